@@ -1,0 +1,9 @@
+Namespace Controllers
+''' <summary>
+''' Holds only KeysRow, typed to this dataset's eaTransactionRow, and has no logic.
+''' </summary>
+Public Class vwReportCheckOutEmployeeController
+	Inherits Microsoft.Practices.CompositeUI.Controller
+    Public KeysRow As ZenlaRix.vwReportCheckOutEmployeeDataSet.eaTransactionRow
+End Class
+End Namespace

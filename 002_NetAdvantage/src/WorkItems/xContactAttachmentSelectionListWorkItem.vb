@@ -1,0 +1,51 @@
+Option Explicit On
+Imports Deklarit.Practices.CompositeUI.WorkItems
+Imports Deklarit.Practices.CompositeUI
+Imports NetAdvantage.SmartParts
+
+Namespace WorkItems
+''' <summary>
+''' Selection list for xContactAttachment. The view controls can come from the caller, or default to
+''' a new xContactAttachmentWorkWith.
+''' </summary>
+Public Class xContactAttachmentSelectionListWorkItem
+    Inherits SelectionListWorkItemBase
+
+    ''' <summary>
+    ''' The default path always adds the CRUD commands.
+    ''' </summary>
+    Public Sub New()
+        Me.New(New NetAdvantage.SmartParts.xContactAttachmentWorkWith, True)
+    End Sub
+
+    Public Sub New(ByVal filteredView As System.Windows.Forms.Control, ByVal addCRUDCommands As Boolean)
+        ' No unfiltered view is given on this path, so Nothing goes to the base for it.
+        Me.New(filteredView, Nothing, addCRUDCommands)
+    End Sub
+
+    Public Sub New(ByVal filteredView As System.Windows.Forms.Control, ByVal unfilteredView As System.Windows.Forms.Control, ByVal addCrudCommands As Boolean)
+        MyBase.New(filteredView, unfilteredView)
+
+        ' With False, nothing is added here. Children point at Site ".Tasks", but no "Tasks" entry
+        ' is in this list. Copy needs Insert rights, and only View carries the negated Update
+        ' part.
+        If addCrudCommands Then
+            MyBase.UICommandDefinitionContainer.Add(New UICommandDefinition() {
+                    New UICommandDefinition("View", Deklarit.Resources.Resources.toolDisplay, MyBase.Site & ".Tasks", 15, Nothing, "xContactAttachment.Select;!xContactAttachment.Update"),
+                    New UICommandDefinition("Insert", Deklarit.Resources.Resources.toolInsert, MyBase.Site & ".Tasks", 0, System.Windows.Forms.Keys.Insert, "xContactAttachment.Insert"),
+                    New UICommandDefinition("Update", Deklarit.Resources.Resources.toolUpdate, MyBase.Site & ".Tasks", 1, Nothing, "xContactAttachment.Update"),
+                    New UICommandDefinition("Delete", Deklarit.Resources.Resources.toolDelete, MyBase.Site & ".Tasks", 2, System.Windows.Forms.Keys.Delete, "xContactAttachment.Delete"),
+                    New UICommandDefinition("Copy", Deklarit.Resources.Resources.toolCopy, MyBase.Site & ".Tasks", 12, Nothing, "xContactAttachment.Insert"),
+                    New UICommandDefinition("Refresh", Deklarit.Resources.Resources.toolRefresh, MyBase.Site & ".Tasks", 3, System.Windows.Forms.Keys.F5, "xContactAttachment.Select"),
+                    New UICommandDefinition("FillAll", Deklarit.Resources.Resources.toolLoadAll, MyBase.Site & ".Tasks", 9, System.Windows.Forms.Keys.F6, "xContactAttachment.Select"),
+                    New UICommandDefinition("Print", Deklarit.Resources.Resources.toolPrint, MyBase.Site & ".Tasks", 5, System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.P, "xContactAttachment.Select"),
+                    New UICommandDefinition("Export", Deklarit.Resources.Resources.toolExport, MyBase.Site),
+                    New UICommandDefinition("ExportExcel", Deklarit.Resources.Resources.toolExportExcel, MyBase.Site & ".Export", 8, Nothing, "xContactAttachment.Select"),
+                    New UICommandDefinition("Relationships", Deklarit.Resources.Resources.toolRelations, MyBase.Site)})
+
+        End If
+    End Sub
+
+
+End Class
+End Namespace
