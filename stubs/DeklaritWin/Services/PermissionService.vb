@@ -17,3 +17,25 @@ Namespace Deklarit.Practices.CompositeUI.Services
     End Class
 
 End Namespace
+
+Namespace Deklarit.Practices.CompositeUI.Services
+
+    Public NotInheritable Class PermissionServices
+
+        Private Shared ReadOnly s_GrantAll As New GrantAllPermissionService()
+
+        Private Sub New()
+        End Sub
+
+        ''' <summary>The IPermissionService of workItem (or a parent); the stand-in that grants every
+        ''' name when none is registered.</summary>
+        Public Shared Function [For](ByVal workItem As Microsoft.Practices.CompositeUI.WorkItem) As IPermissionService
+            Dim service As IPermissionService = Nothing
+            If workItem IsNot Nothing Then service = workItem.Services.Get(Of IPermissionService)()
+            If service Is Nothing Then service = s_GrantAll
+            Return service
+        End Function
+
+    End Class
+
+End Namespace
