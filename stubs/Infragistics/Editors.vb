@@ -94,23 +94,15 @@ Namespace Infragistics.Win.UltraWinEditors
         Inherits Infragistics.Win.UltraControlBase
 
         Private ReadOnly m_ButtonsRight As New EditorButtonsCollection()
-        Private ReadOnly m_ButtonPanel As New FlowLayoutPanel()
+        Private ReadOnly m_Buttons As New List(Of Button)
         Private m_Inner As Control
 
         Public Event EditorButtonClick As EditorButtonEventHandler
 
         Protected Sub New(ByVal inner As Control)
             m_Inner = inner
-            m_ButtonPanel.Dock = DockStyle.Right
-            m_ButtonPanel.AutoSize = True
-            m_ButtonPanel.AutoSizeMode = AutoSizeMode.GrowAndShrink
-            m_ButtonPanel.WrapContents = False
-            m_ButtonPanel.Margin = New Padding(0)
-            m_ButtonPanel.Padding = New Padding(0)
-            m_ButtonPanel.Visible = False
             inner.Dock = DockStyle.Fill
             Controls.Add(inner)
-            Controls.Add(m_ButtonPanel)
             AddHandler inner.MouseEnter, Sub(s, e) OnMouseEnter(e)
             AddHandler inner.MouseLeave, Sub(s, e) OnMouseLeave(e)
             AddHandler inner.MouseDown, Sub(s, e) OnMouseDown(e)
@@ -138,20 +130,25 @@ Namespace Infragistics.Win.UltraWinEditors
         End Property
 
         Private Sub RebuildButtons(ByVal sender As Object, ByVal e As EventArgs)
-            m_ButtonPanel.Controls.Clear()
+            For Each old As Button In m_Buttons
+                Controls.Remove(old)
+                old.Dispose()
+            Next
+            m_Buttons.Clear()
             For Each eb As EditorButton In m_ButtonsRight
                 Dim b As New Button()
                 b.Text = eb.Text
                 b.Tag = eb
                 b.Enabled = eb.Enabled
-                b.Margin = New Padding(0)
-                b.Width = Math.Max(22, TextRenderer.MeasureText(If(eb.Text, ""), Font).Width + 8)
-                b.Height = 20
+                b.Dock = DockStyle.Right
+                b.Width = Math.Max(24, TextRenderer.MeasureText(If(eb.Text, ""), Font).Width + 10)
                 b.TabStop = False
                 AddHandler b.Click, AddressOf Button_Click
-                m_ButtonPanel.Controls.Add(b)
+                m_Buttons.Add(b)
+                Controls.Add(b)
             Next
-            m_ButtonPanel.Visible = m_ButtonsRight.Count > 0
+            ' The editing control is docked last, so that it fills what the buttons leave.
+            m_Inner.BringToFront()
         End Sub
 
         Private Sub Button_Click(ByVal sender As Object, ByVal e As EventArgs)

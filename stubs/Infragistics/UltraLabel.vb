@@ -57,14 +57,21 @@ Namespace Infragistics.Win.Misc
 
         ''' <summary>The size the content needs; the control's own size when it has no content to measure.</summary>
         Protected Overridable Function ContentSize() As Size
-            Return Size
+            Return New Size(Width, Height)
         End Function
 
         Protected Sub FitToContent()
+            If m_AutoSize Then SetBounds(Left, Top, 0, 0, BoundsSpecified.Size)
+        End Sub
+
+        ''' <summary>With AutoSize on, the control keeps the size of its content (at least its MinimumSize).</summary>
+        Protected Overrides Sub SetBoundsCore(ByVal x As Integer, ByVal y As Integer, ByVal width As Integer, ByVal height As Integer, ByVal specified As BoundsSpecified)
             If m_AutoSize Then
                 Dim s As Size = ContentSize()
-                Size = New Size(Math.Max(s.Width, MinimumSize.Width), Math.Max(s.Height, MinimumSize.Height))
+                width = Math.Max(s.Width, MinimumSize.Width)
+                height = Math.Max(s.Height, MinimumSize.Height)
             End If
+            MyBase.SetBoundsCore(x, y, width, height, specified)
         End Sub
     End Class
 
