@@ -980,7 +980,7 @@ Implements IeaDepreciationClassDataAdapter
            Public Sub New(ByVal message As String)
                MyBase.New(message)
            End Sub
-           Public Sub New(ByVal message As String, ByVal inner As Exception)
+           Public Sub New(ByVal message As String, ByVal inner As System.Exception)
                MyBase.New(message, inner)
            End Sub
 
@@ -999,7 +999,7 @@ Implements IeaDepreciationClassDataAdapter
            Public Sub New(ByVal message As String)
                MyBase.New(message)
            End Sub
-           Public Sub New(ByVal message As String, ByVal inner As Exception)
+           Public Sub New(ByVal message As String, ByVal inner As System.Exception)
                MyBase.New(message, inner)
            End Sub
 
@@ -1018,7 +1018,7 @@ Implements IeaDepreciationClassDataAdapter
            Public Sub New(ByVal message As String)
                MyBase.New(message)
            End Sub
-           Public Sub New(ByVal message As String, ByVal inner As Exception)
+           Public Sub New(ByVal message As String, ByVal inner As System.Exception)
                MyBase.New(message, inner)
            End Sub
 
@@ -1037,7 +1037,7 @@ Implements IeaDepreciationClassDataAdapter
            Public Sub New(ByVal message As String)
                MyBase.New(message)
            End Sub
-           Public Sub New(ByVal message As String, ByVal inner As Exception)
+           Public Sub New(ByVal message As String, ByVal inner As System.Exception)
                MyBase.New(message, inner)
            End Sub
 
@@ -1056,7 +1056,7 @@ Implements IeaDepreciationClassDataAdapter
            Public Sub New(ByVal message As String)
                MyBase.New(message)
            End Sub
-           Public Sub New(ByVal message As String, ByVal inner As Exception)
+           Public Sub New(ByVal message As String, ByVal inner As System.Exception)
                MyBase.New(message, inner)
            End Sub
 

@@ -867,7 +867,7 @@ Public Class eaMobileNewLocationsDataAdapter
             MyBase.New(message)
         End Sub
 
-        Public Sub New(ByVal message As String, ByVal inner As Exception)
+        Public Sub New(ByVal message As String, ByVal inner As System.Exception)
             MyBase.New(message, inner)
         End Sub
 
@@ -890,7 +890,7 @@ Public Class eaMobileNewLocationsDataAdapter
             MyBase.New(message)
         End Sub
 
-        Public Sub New(ByVal message As String, ByVal inner As Exception)
+        Public Sub New(ByVal message As String, ByVal inner As System.Exception)
             MyBase.New(message, inner)
         End Sub
 
@@ -914,7 +914,7 @@ Public Class eaMobileNewLocationsDataAdapter
             MyBase.New(message)
         End Sub
 
-        Public Sub New(ByVal message As String, ByVal inner As Exception)
+        Public Sub New(ByVal message As String, ByVal inner As System.Exception)
             MyBase.New(message, inner)
         End Sub
 
@@ -937,7 +937,7 @@ Public Class eaMobileNewLocationsDataAdapter
             MyBase.New(message)
         End Sub
 
-        Public Sub New(ByVal message As String, ByVal inner As Exception)
+        Public Sub New(ByVal message As String, ByVal inner As System.Exception)
             MyBase.New(message, inner)
         End Sub
 
@@ -961,7 +961,7 @@ Public Class eaMobileNewLocationsDataAdapter
             MyBase.New(message)
         End Sub
 
-        Public Sub New(ByVal message As String, ByVal inner As Exception)
+        Public Sub New(ByVal message As String, ByVal inner As System.Exception)
             MyBase.New(message, inner)
         End Sub
 

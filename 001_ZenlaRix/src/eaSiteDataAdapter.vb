@@ -962,7 +962,7 @@ Public Class eaSiteDataAdapter
             MyBase.New(message)
         End Sub
 
-        Public Sub New(ByVal message As String, ByVal inner As Exception)
+        Public Sub New(ByVal message As String, ByVal inner As System.Exception)
             MyBase.New(message, inner)
         End Sub
 
@@ -984,7 +984,7 @@ Public Class eaSiteDataAdapter
             MyBase.New(message)
         End Sub
 
-        Public Sub New(ByVal message As String, ByVal inner As Exception)
+        Public Sub New(ByVal message As String, ByVal inner As System.Exception)
             MyBase.New(message, inner)
         End Sub
 
@@ -1007,7 +1007,7 @@ Public Class eaSiteDataAdapter
             MyBase.New(message)
         End Sub
 
-        Public Sub New(ByVal message As String, ByVal inner As Exception)
+        Public Sub New(ByVal message As String, ByVal inner As System.Exception)
             MyBase.New(message, inner)
         End Sub
 
@@ -1026,7 +1026,7 @@ Public Class eaSiteDataAdapter
         Public Sub New(ByVal message As String)
             MyBase.New(message)
         End Sub
-        Public Sub New(ByVal message As String, ByVal inner As Exception)
+        Public Sub New(ByVal message As String, ByVal inner As System.Exception)
             MyBase.New(message, inner)
         End Sub
         Protected Sub New(ByVal info As SerializationInfo, _
@@ -1043,7 +1043,7 @@ Public Class eaSiteDataAdapter
         Public Sub New(ByVal message As String)
             MyBase.New(message)
         End Sub
-        Public Sub New(ByVal message As String, ByVal inner As Exception)
+        Public Sub New(ByVal message As String, ByVal inner As System.Exception)
             MyBase.New(message, inner)
         End Sub
         Protected Sub New(ByVal info As SerializationInfo, _

@@ -1598,7 +1598,7 @@ Public Class eaTransactionDataAdapter
             MyBase.New(message)
         End Sub        
 	
-		Public Sub New(ByVal message As String, ByVal inner As Exception)
+		Public Sub New(ByVal message As String, ByVal inner As System.Exception)
             MyBase.New(message, inner)
         End Sub
 
@@ -1621,7 +1621,7 @@ Public Class eaTransactionDataAdapter
             MyBase.New(message)
 		End Sub
 
-        Public Sub New(ByVal message As String, ByVal inner As Exception)
+        Public Sub New(ByVal message As String, ByVal inner As System.Exception)
             MyBase.New(message, inner)
 		End Sub        
         
@@ -1644,7 +1644,7 @@ Public Class eaTransactionDataAdapter
             MyBase.New(message)
 		End Sub
 
-		Public Sub New(ByVal message As String, ByVal inner As Exception )
+		Public Sub New(ByVal message As String, ByVal inner As System.Exception )
             MyBase.New(message, inner)
 		End Sub
 
@@ -1668,7 +1668,7 @@ Public Class eaTransactionDataAdapter
             MyBase.New(message)
 		End Sub
 
-		Public Sub New(ByVal message As String, ByVal inner As Exception)
+		Public Sub New(ByVal message As String, ByVal inner As System.Exception)
             MyBase.New(message, inner)
 		End Sub
 
@@ -1692,7 +1692,7 @@ Public Class eaTransactionDataAdapter
             MyBase.New(message)
         End Sub
 
-		Public Sub New(ByVal message As String, ByVal inner As Exception)
+		Public Sub New(ByVal message As String, ByVal inner As System.Exception)
             MyBase.New(message, inner)
 		End Sub
 
@@ -1716,7 +1716,7 @@ Public Class eaTransactionDataAdapter
             MyBase.New(message)
 		End Sub
 
-		Public Sub New(ByVal message As String, ByVal inner As Exception )
+		Public Sub New(ByVal message As String, ByVal inner As System.Exception )
             MyBase.New(message, inner)
 		End Sub
 
@@ -1740,7 +1740,7 @@ Public Class eaTransactionDataAdapter
             MyBase.New(message)
 		End Sub
 
-		Public Sub New(ByVal message As String, ByVal inner As Exception )
+		Public Sub New(ByVal message As String, ByVal inner As System.Exception )
             MyBase.New(message, inner)
 		End Sub
 
@@ -1764,7 +1764,7 @@ Public Class eaTransactionDataAdapter
             MyBase.New(message)
         End Sub        
         
-		Public Sub New(ByVal message As String, ByVal inner As Exception)
+		Public Sub New(ByVal message As String, ByVal inner As System.Exception)
             MyBase.New(message, inner)
 		End Sub        
         
@@ -1789,7 +1789,7 @@ Public Class eaTransactionDataAdapter
             MyBase.New(message)
         End Sub
 
-		Public Sub New(ByVal message As String, ByVal inner As Exception )
+		Public Sub New(ByVal message As String, ByVal inner As System.Exception )
             MyBase.New(message, inner)
 		End Sub
 
