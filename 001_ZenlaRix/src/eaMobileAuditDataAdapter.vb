@@ -252,7 +252,7 @@ Public Class eaMobileAuditDataAdapter
     ''' The parameter array is created once and cached on this instance. From then on the
     ''' parameterless Fill switches to a single-row fill.
     ''' </summary>
-    Public Overridable Function GetFillParameters() As IDataParameter()
+    Public Overridable Function GetFillParameters() As IDataParameter() Implements IDataAdapter.GetFillParameters
         If fillDataParameters is Nothing Then
             Dim databaseFactory As DbProviderFactory = DbProviderFactories.GetFactory("System.Data.SqlClient")
             Dim mobileAuditID As DbParameter = databaseFactory.CreateParameter()
