@@ -343,7 +343,7 @@ Public Class xContactAttachmentDataAdapter
 		Return (recordCount)
 	End Function
 	'-------------------------------------------------------------------------------
-	Public Overridable Function GetFillParameters() As System.Data.IDataParameter()
+	Public Overridable Function GetFillParameters() As System.Data.IDataParameter() Implements System.Data.IDataAdapter.GetFillParameters
 		' Created once and kept on the instance. Callers set Value on the returned parameter to
 		' make Fill(dataSet) load a single record.
 		If fillDataParameters Is Nothing Then

@@ -61,7 +61,7 @@ Public Class xContactAttachmentTypeDataAdapter
         dsDefault = New DataStore(New SqlServer2005Handler, "System.Data.SqlClient", Configuration.ConnectionString, DeklaritTransaction.TransactionSlotName)
     End Sub
 
-    Public Property Transaction() As IDbTransaction Implements IxDataAdapter.Transaction
+    Public Property Transaction() As IDbTransaction Implements IxContactAttachmentTypeDataAdapter.Transaction
         Get
             Return daCurrentTransaction
         End Get
@@ -73,7 +73,7 @@ Public Class xContactAttachmentTypeDataAdapter
     ''' <summary>
     ''' The setter ignores its value; the getter always returns Passthrough.
     ''' </summary>
-    Property MissingMappingAction() As MissingMappingAction Implements IDataAdapter.MissingMappingAction, IxDataAdapter.MissingMappingAction
+    Property MissingMappingAction() As MissingMappingAction Implements IDataAdapter.MissingMappingAction, IxContactAttachmentTypeDataAdapter.MissingMappingAction
         Get
             Return MissingMappingAction.Passthrough
         End Get
@@ -84,7 +84,7 @@ Public Class xContactAttachmentTypeDataAdapter
     ''' <summary>
     ''' The setter ignores its value; the getter always returns Ignore.
     ''' </summary>
-    Property MissingSchemaAction() As MissingSchemaAction Implements IDataAdapter.MissingSchemaAction, IxDataAdapter.MissingSchemaAction
+    Property MissingSchemaAction() As MissingSchemaAction Implements IDataAdapter.MissingSchemaAction, IxContactAttachmentTypeDataAdapter.MissingSchemaAction
         Get
             Return MissingSchemaAction.Ignore
         End Get
@@ -95,7 +95,7 @@ Public Class xContactAttachmentTypeDataAdapter
     ''' <summary>
     ''' A new empty collection is returned on every call, so mappings added to it are not kept.
     ''' </summary>
-    ReadOnly Property TableMappings() As ITableMappingCollection Implements IDataAdapter.TableMappings, IxDataAdapter.TableMappings
+    ReadOnly Property TableMappings() As ITableMappingCollection Implements IDataAdapter.TableMappings, IxContactAttachmentTypeDataAdapter.TableMappings
         Get
             Dim collection As ITableMappingCollection
 
@@ -104,7 +104,7 @@ Public Class xContactAttachmentTypeDataAdapter
         End Get
     End Property
 
-    Public Overridable Function FillSchema(ByVal dataSet As DataSet, ByVal schemaType As SchemaType) As DataTable() Implements IDataAdapter.FillSchema, IxDataAdapter.FillSchema
+    Public Overridable Function FillSchema(ByVal dataSet As DataSet, ByVal schemaType As SchemaType) As DataTable() Implements IDataAdapter.FillSchema, IxContactAttachmentTypeDataAdapter.FillSchema
         Dim dt() As DataTable
         ReDim dt(dataSet.Tables.Count)
         dataSet.Tables.CopyTo(dt, dataSet.Tables.Count)
@@ -206,7 +206,7 @@ Public Class xContactAttachmentTypeDataAdapter
         Return 0
     End Function
 
-    Public Overridable Function GetRecordCount() As Integer Implements IxDataAdapter.GetRecordCount
+    Public Overridable Function GetRecordCount() As Integer Implements IxContactAttachmentTypeDataAdapter.GetRecordCount
         Dim iRecCount As Integer
         Try
             Me.InitializeMembers()
@@ -238,7 +238,7 @@ Public Class xContactAttachmentTypeDataAdapter
     ''' The parameter is created once and cached. The caller sets its Value, and Fill(dataSet)
     ''' then reads that Value.
     ''' </summary>
-    Public Overridable Function GetFillParameters() As IDataParameter() Implements IDataAdapter.GetFillParameters, IxDataAdapter.GetFillParameters
+    Public Overridable Function GetFillParameters() As IDataParameter() Implements IDataAdapter.GetFillParameters, IxContactAttachmentTypeDataAdapter.GetFillParameters
         If (fillDataParameters Is Nothing) Then
             Dim factory As DbProviderFactory = DbProviderFactories.GetFactory("System.Data.SqlClient")
             Dim param As DbParameter = factory.CreateParameter

@@ -213,7 +213,7 @@ Public Class xContactsDataAdapter
 
     End Function
 
-    Public Overridable Function Fill(ByVal dataSet As xContactsDataSet, ByVal contactID As Int64) As Integer
+    Public Overridable Function Fill(ByVal dataSet As xContactsDataSet, ByVal contactID As Int64) As Integer Implements IxContactsDataAdapter.Fill
 
 
         If Not FillByContactID(dataSet, contactID) Then
