@@ -27,7 +27,11 @@ Namespace Deklarit.Practices.CompositeUI
             m_Items.Add(definition)
         End Sub
 
-        Public Sub Add(ByVal definitions As UICommandDefinition())
+        Public Sub Add(ByVal ParamArray definitions As UICommandDefinition())
+            AddRange(definitions)
+        End Sub
+
+        Public Sub Add(ByVal definitions As IEnumerable(Of UICommandDefinition))
             AddRange(definitions)
         End Sub
 

@@ -19,7 +19,7 @@ Namespace Deklarit.Practices.CompositeUI.Controllers
             Dim owner As Control = TryCast(userControl, Control)
             Try
                 DoUpdate()
-            Catch ex As Exception
+            Catch ex As System.Exception
                 MessageBox.Show(owner, ex.Message, If(owner IsNot Nothing, owner.Text, ""), MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 Return False
             End Try
