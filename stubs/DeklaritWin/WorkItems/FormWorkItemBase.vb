@@ -1,6 +1,6 @@
 ' Stand-in for the generator vendor's edit form work item (Deklarit.Practices.CompositeUI.
 ' WorkItems.FormWorkItemBase): the work item of one record's edit form. It keeps the record's data
-' set (State "InstanceDataSet", made by CreateDataSet), the form definitions that its subclass adds
+' set (State "InstanceDataSet", made by CreateDataSet once the work item is built), the form definitions that its subclass adds
 ' in OnInitialized (run once the work item is built), and its root form.
 Imports Microsoft.Practices.CompositeUI
 Imports Deklarit.Practices.CompositeUI.BuilderStrategies
@@ -34,6 +34,7 @@ Namespace Deklarit.Practices.CompositeUI.WorkItems
         Friend Sub InitializeOnce()
             If m_Initialized Then Return
             m_Initialized = True
+            If State(InstanceDataSetKey) Is Nothing Then State(InstanceDataSetKey) = CreateDataSet()
             OnInitialized()
         End Sub
 
