@@ -30,6 +30,7 @@ Namespace Deklarit.Practices.CompositeUI
         Modify = 2
         Modified = 2
         Inserted = 2
+        AddNewInstance = 2
         SimpleEdit = 2
         BrowseDetail = 2
         FullMode = 2
