@@ -67,12 +67,14 @@ Namespace Microsoft.Practices.CompositeUI.WinForms
             If Not m_Pages.TryGetValue(smartPart, page) Then Return
             m_Pages.Remove(smartPart)
             m_Shown.Remove(smartPart)
-            page.Controls.Remove(DirectCast(smartPart, Control))
-            TabPages.Remove(page)
-            page.Dispose()
+            If Not IsDisposed Then
+                page.Controls.Remove(DirectCast(smartPart, Control))
+                TabPages.Remove(page)
+                page.Dispose()
+            End If
             If m_Active Is smartPart Then m_Active = Nothing
             RaiseEvent SmartPartClosed(Me, New WorkspaceEventArgs(smartPart))
-            If SelectedTab IsNot Nothing Then SetActive(SmartPartOf(SelectedTab))
+            If Not IsDisposed AndAlso TabCount > 0 AndAlso SelectedTab IsNot Nothing Then SetActive(SmartPartOf(SelectedTab))
         End Sub
 
         ''' <summary>Asks the SmartPartClosing subscribers, then closes the smart part unless one cancels.
@@ -85,7 +87,7 @@ Namespace Microsoft.Practices.CompositeUI.WinForms
 
         Protected Overrides Sub OnSelectedIndexChanged(ByVal e As EventArgs)
             MyBase.OnSelectedIndexChanged(e)
-            If SelectedTab IsNot Nothing Then SetActive(SmartPartOf(SelectedTab))
+            If TabCount > 0 AndAlso SelectedTab IsNot Nothing Then SetActive(SmartPartOf(SelectedTab))
         End Sub
 
         Private Function SmartPartOf(ByVal page As TabPage) As Object
