@@ -106,8 +106,10 @@ Namespace Microsoft.Practices.CompositeUI.Commands
     End Class
 
     ''' <summary>
-    ''' The commands of a work item by name. The indexer returns the command of that name from the
-    ''' work item or its nearest parent that has one, and creates it in the work item otherwise.
+    ''' The commands of a work item by name. The indexer (which the CommandHandler wiring uses)
+    ''' returns the command of that name from the work item or its nearest parent that has one, and
+    ''' creates it in the work item otherwise; Add makes a command that belongs to this work item
+    ''' alone, ahead of any parent's command of the same name.
     ''' </summary>
     Public Class CommandCollection
         Implements IEnumerable(Of KeyValuePair(Of String, Command))
@@ -129,6 +131,12 @@ Namespace Microsoft.Practices.CompositeUI.Commands
                 Return cmd
             End Get
         End Property
+
+        ''' <summary>Adds a command of this work item; its name must be new here.</summary>
+        Public Function Add(ByVal command As Command) As Command
+            m_Commands.Add(command.Name, command)
+            Return command
+        End Function
 
         ''' <summary>The command of that name in the work item or its parents, or Nothing.</summary>
         Public Function Find(ByVal name As String) As Command
