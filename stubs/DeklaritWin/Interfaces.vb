@@ -1,6 +1,6 @@
 ' Stand-in for the generator vendor's screen contracts (Deklarit.Practices.CompositeUI): the list
 ' view that a work-with or selection work item shows (IFilteredView) and the edit form user control
-' that a form definition hosts (IUserControl, also named IBusinessComponentUserControl).
+' that a form definition hosts (IBusinessComponentUserControl).
 Namespace Deklarit.Practices.CompositeUI
 
     ''' <summary>A list screen: told how it is used and which fill method and row filter it, it
@@ -13,7 +13,7 @@ Namespace Deklarit.Practices.CompositeUI
     End Interface
 
     ''' <summary>An edit form's user control.</summary>
-    Public Interface IUserControl
+    Public Interface IBusinessComponentUserControl
         Property Mode() As DeklaritMode
         ''' <summary>Runs once the control is built: registers what it offers to other parts.</summary>
         Sub RegisterUserControls()
@@ -24,10 +24,6 @@ Namespace Deklarit.Practices.CompositeUI
         Sub ChangeBinding()
         ''' <summary>Runs after a successful update (a saved new record becomes an existing one).</summary>
         Sub ResumeBindingPostUpdate()
-    End Interface
-
-    Public Interface IBusinessComponentUserControl
-        Inherits IUserControl
     End Interface
 
 End Namespace

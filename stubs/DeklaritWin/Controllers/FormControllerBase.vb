@@ -24,7 +24,7 @@ Namespace Deklarit.Practices.CompositeUI.Controllers
                 Return False
             End Try
 
-            Dim formControl As IUserControl = TryCast(userControl, IUserControl)
+            Dim formControl As IBusinessComponentUserControl = TryCast(userControl, IBusinessComponentUserControl)
             If formControl IsNot Nothing Then formControl.ResumeBindingPostUpdate()
 
             Dim formWorkItem As FormWorkItemBase = TryCast(WorkItem, FormWorkItemBase)

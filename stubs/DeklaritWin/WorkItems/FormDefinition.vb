@@ -85,7 +85,7 @@ Namespace Deklarit.Practices.CompositeUI.WorkItems
         ''' set) and the tool bar follows the form's mode. Returns once the dialog is closed.
         ''' </summary>
         Public Function Show(ByVal mode As DeklaritMode, ByVal foreignKeys As DataRow, Optional ByVal isCopy As Boolean = False) As DialogResult
-            Dim formControl As IUserControl = TryCast(m_UserControl, IUserControl)
+            Dim formControl As IBusinessComponentUserControl = TryCast(m_UserControl, IBusinessComponentUserControl)
             If formControl IsNot Nothing Then formControl.Initialize(mode, foreignKeys, isCopy)
 
             Dim currentMode As Func(Of DeklaritMode) = Function() If(formControl IsNot Nothing, formControl.Mode, mode)
