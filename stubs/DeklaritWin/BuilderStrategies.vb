@@ -78,7 +78,11 @@ Namespace Deklarit.Practices.CompositeUI.BuilderStrategies
             If existing Is Nothing Then Return existing
             For Each method As MethodInfo In existing.GetType().GetMethods(Flags)
                 If method.IsDefined(GetType(OnBuiltUpAttribute), True) AndAlso method.GetParameters().Length = 0 Then
-                    method.Invoke(existing, Nothing)
+                    Try
+                        method.Invoke(existing, Nothing)
+                    Catch ex As TargetInvocationException When ex.InnerException IsNot Nothing
+                        System.Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(ex.InnerException).Throw()
+                    End Try
                 End If
             Next
             Dim formWorkItem As WorkItems.FormWorkItemBase = TryCast(existing, WorkItems.FormWorkItemBase)
