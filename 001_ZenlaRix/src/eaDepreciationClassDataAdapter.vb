@@ -395,7 +395,7 @@ Implements IeaDepreciationClassDataAdapter
 
                    connDefault.Commit()
 
-               Catch e As Exception
+               Catch e As System.Exception
                    connDefault.Rollback()
                    Throw e
                Finally

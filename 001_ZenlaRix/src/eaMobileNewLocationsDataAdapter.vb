@@ -324,7 +324,7 @@ Public Class eaMobileNewLocationsDataAdapter
 
                 connDefault.Commit()
 
-            Catch ex As Exception
+            Catch ex As System.Exception
                 connDefault.Rollback()
                 Throw ex
             Finally

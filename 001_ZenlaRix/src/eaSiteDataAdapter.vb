@@ -319,7 +319,7 @@ Public Class eaSiteDataAdapter
 
                 Me.connDefault.Commit()
 
-            Catch e As Exception
+            Catch e As System.Exception
                 Me.connDefault.Rollback()
                 Throw e
 

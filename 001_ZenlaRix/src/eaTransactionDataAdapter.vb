@@ -774,7 +774,7 @@ Public Class eaTransactionDataAdapter
                 connDefault.Commit()
                 ' success
 
-            Catch ex As Exception
+            Catch ex As System.Exception
                 connDefault.Rollback()
                 Throw ex
             Finally

@@ -153,6 +153,45 @@ Namespace Deklarit.Data
             If v Is DBNull.Value OrElse TypeOf v Is Byte() Then Return v
             Return Encoding.UTF8.GetBytes(Convert.ToString(v, Globalization.CultureInfo.InvariantCulture))
         End Function
+
+        ' The forms with isNull give the column's value as its type (the type's empty value for a
+        ' NULL) and tell in isNull whether it was NULL.
+
+        Public Function GetString(ByVal reader As IDataRecord, ByVal index As Integer, ByRef isNull As Boolean) As String
+            isNull = reader.IsDBNull(index)
+            If isNull Then Return ""
+            Return CStr(GetString(reader, index))
+        End Function
+
+        Public Function GetInt64(ByVal reader As IDataRecord, ByVal index As Integer, ByRef isNull As Boolean) As Long
+            isNull = reader.IsDBNull(index)
+            If isNull Then Return 0
+            Return CLng(GetInt64(reader, index))
+        End Function
+
+        Public Function GetInt32(ByVal reader As IDataRecord, ByVal index As Integer, ByRef isNull As Boolean) As Integer
+            isNull = reader.IsDBNull(index)
+            If isNull Then Return 0
+            Return CInt(GetInt32(reader, index))
+        End Function
+
+        Public Function GetBoolean(ByVal reader As IDataRecord, ByVal index As Integer, ByRef isNull As Boolean) As Boolean
+            isNull = reader.IsDBNull(index)
+            If isNull Then Return False
+            Return CBool(GetBoolean(reader, index))
+        End Function
+
+        Public Function GetDecimal(ByVal reader As IDataRecord, ByVal index As Integer, ByRef isNull As Boolean) As Decimal
+            isNull = reader.IsDBNull(index)
+            If isNull Then Return 0D
+            Return CDec(GetDecimal(reader, index))
+        End Function
+
+        Public Function GetDateTime(ByVal reader As IDataRecord, ByVal index As Integer, ByRef isNull As Boolean) As DateTime
+            isNull = reader.IsDBNull(index)
+            If isNull Then Return DateTime.MinValue
+            Return CDate(GetDateTime(reader, index))
+        End Function
     End Class
 
     ''' <summary>

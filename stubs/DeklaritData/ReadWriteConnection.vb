@@ -25,6 +25,9 @@ Namespace Deklarit.Data
         IgnoreDupKey = 1
         IgnoreDuplicateKey = 1
         EMDuplicatesAreErrors = 1
+        DupKeyError = 1
+        Dup = 1
+        CheckDuplicateKey = 1
         ' A missing or still referenced foreign key sets ForeignKeyError.
         ForeignKeyError = 2
         ForeignKey = 2
@@ -38,7 +41,12 @@ Namespace Deklarit.Data
         ReferentialError = 2
         DeleteErrors = 2
         IgnoreMissingConstraint = 2
-        ' No row found is never an error here; these only mark the statement.
+        ErrForeignKey = 2
+        FkReferenced = 2
+        ConstraintError = 2
+        CheckConstraintsKey = 2
+        DataChanged = 2
+        ' Marks of a query: no row found is never an error here.
         NoDataFound = 4
         NoData = 4
         FetchNotFound = 4
@@ -47,12 +55,28 @@ Namespace Deklarit.Data
         IgnoreMissing = 4
         DeleteInexistentRecord = 4
         EMAlreadyDeletedIsError = 4
+        IgnoreNotFound = 4
+        NotFound = 4
+        NoRowFound = 4
+        KeyNotFound = 4
+        EntryNotFound = 4
+        WhereNotFound = 4
+        ReturnNoRows = 4
+        ThrowOnNoRows = 4
+        IgnoreEof = 4
+        Empty = 4
+        IgnoreRowAlreadyExists = 4
+        ExecuteReader_MoreThanOneRow = 4
+        DataTruncation = 4
+        MrLock = 4
         ' The identity of the inserted row is read by the statement itself.
         GetIdentity = 8
         SelectIdentity = 8
+        ReturnsIdentity = 8
         ' Any other database error still throws.
         DBMS = 16
         NullConstraint = 16
+        ErrNull = 16
     End Enum
 
     ''' <summary>
@@ -61,6 +85,14 @@ Namespace Deklarit.Data
     ''' connection began itself; under the caller's transaction the caller commits.
     ''' </summary>
     Public Class ReadWriteConnection
+        Inherits Connection
+
+        Friend Sub New(ByVal store As DataStore, ByVal connection As IDbConnection, ByVal outerTransaction As IDbTransaction, ByVal owned As Boolean)
+            MyBase.New(store, connection, outerTransaction, owned)
+        End Sub
+    End Class
+
+    Public Class Connection
 
         Private ReadOnly m_Store As DataStore
         Private ReadOnly m_Connection As IDbConnection
@@ -136,7 +168,7 @@ Namespace Deklarit.Data
     ''' <summary>A statement of a connection, with its parameters and its error flags.</summary>
     Public Class Command
 
-        Protected ReadOnly m_Connection As ReadWriteConnection
+        Protected ReadOnly m_Connection As Connection
         Protected ReadOnly m_Sql As String
         Protected ReadOnly m_Command As IDbCommand
         Private m_ErrorMask As ErrorMask
@@ -145,7 +177,7 @@ Namespace Deklarit.Data
         Private m_ForeignKeyError As Boolean
         Private m_DupKey As Boolean
 
-        Friend Sub New(ByVal connection As ReadWriteConnection, ByVal sql As String)
+        Friend Sub New(ByVal connection As Connection, ByVal sql As String)
             m_Connection = connection
             m_Sql = sql
             m_Command = connection.IDbConnection.CreateCommand()
@@ -312,7 +344,7 @@ Namespace Deklarit.Data
     Public Class ReadWriteCommand
         Inherits Command
 
-        Friend Sub New(ByVal connection As ReadWriteConnection, ByVal sql As String)
+        Friend Sub New(ByVal connection As Connection, ByVal sql As String)
             MyBase.New(connection, sql)
         End Sub
     End Class
