@@ -138,6 +138,17 @@ Public Class DataTests
     End Sub
 
     <Fact()> _
+    Public Sub AdaptersJoinTheThreadsTransactionAndItsRollbackUndoesTheirWork()
+        Dim siteID As Long = NewSite(UniqueName("Site "), True)
+        Using transaction As New DeklaritTransaction()
+            NewLocation(siteID, UniqueName("Location "))
+            Assert.Equal(1, New eaLocationDataAdapter().GetRecordCountBySiteID(siteID))
+            transaction.Rollback()
+        End Using
+        Assert.Equal(0, New eaLocationDataAdapter().GetRecordCountBySiteID(siteID))
+    End Sub
+
+    <Fact()> _
     Public Sub SiteProviderCountsAndPagesTheSitesItsFilterMatches()
         Dim prefix As String = UniqueName("Paged ")
         Dim ids As New List(Of Long)

@@ -46,6 +46,7 @@ Namespace Deklarit.Data
         ConstraintError = 2
         CheckConstraintsKey = 2
         DataChanged = 2
+        DBMS = 2
         ' Marks of a query: no row found is never an error here.
         NoDataFound = 4
         NoData = 4
@@ -74,7 +75,6 @@ Namespace Deklarit.Data
         SelectIdentity = 8
         ReturnsIdentity = 8
         ' Any other database error still throws.
-        DBMS = 16
         NullConstraint = 16
         ErrNull = 16
     End Enum
