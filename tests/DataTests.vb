@@ -115,6 +115,21 @@ Public Class DataTests
     End Sub
 
     <Fact()> _
+    Public Sub SavingALocationWhileAnotherConnectionWritesThrowsLocked()
+        Dim siteID As Long = NewSite(UniqueName("Site "), True)
+        Dim locationID As Long = NewLocation(siteID, UniqueName("Location ")).eaLocation(0).LocationID
+        Dim mine As eaLocationDataSet = LoadLocation(locationID)
+        mine.eaLocation(0).LocationNotes = "Closed"
+        Using other As IDbConnection = Deklarit.Data.DataStore.OpenConnection(Configuration.ConnectionString)
+            Using writing As IDbTransaction = other.BeginTransaction(IsolationLevel.Serializable)
+                Assert.Throws(Of eaLocationDataAdapter.eaLocationDataLockedException)(Sub() Call New eaLocationDataAdapter().Update(mine))
+                writing.Rollback()
+            End Using
+        End Using
+        Assert.Equal("Ground floor", LoadLocation(locationID).eaLocation(0).LocationNotes)
+    End Sub
+
+    <Fact()> _
     Public Sub LocationOfAMissingSiteThrowsForeignKeyNotFound()
         Dim name As String = UniqueName("Location ")
         Dim ex As Exception = Assert.Throws(Of eaLocationDataAdapter.eaSiteForeignKeyNotFoundException)( _

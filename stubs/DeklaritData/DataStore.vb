@@ -70,7 +70,7 @@ Namespace Deklarit.Data
             Dim connection As New SqliteConnection(connectionString)
             connection.Open()
             Using pragma As IDbCommand = connection.CreateCommand()
-                pragma.CommandText = "PRAGMA foreign_keys = ON; PRAGMA busy_timeout = 2000"
+                pragma.CommandText = "PRAGMA foreign_keys = ON"
                 pragma.ExecuteNonQuery()
             End Using
             Return connection

@@ -137,7 +137,9 @@ Namespace Deklarit.Data
 
         Public Sub BeginTransaction()
             If m_OuterTransaction IsNot Nothing OrElse m_Transaction IsNot Nothing Then Return
-            m_Transaction = m_Connection.BeginTransaction()
+            ' Deferred, as a SQL Server transaction: it locks nothing until a statement writes
+            ' (or holds rows WITH (UPDLOCK)).
+            m_Transaction = m_Connection.BeginTransaction(IsolationLevel.ReadCommitted)
         End Sub
 
         Public Sub Commit()
@@ -325,11 +327,15 @@ Namespace Deklarit.Data
         ''' SQLite locks the whole database for writing: a statement that changes nothing takes
         ''' that lock for the transaction. False when another connection holds it.
         ''' </summary>
+        ''' <summary>How long a statement WITH (UPDLOCK) waits for the write lock before it reports Locked.</summary>
+        Public Const LockTimeoutSeconds As Integer = 2
+
         Private Function TakeWriteLock(ByVal table As String) As Boolean
             If table Is Nothing Then Return True
             Using lockCommand As IDbCommand = m_Connection.IDbConnection.CreateCommand()
                 lockCommand.Transaction = m_Connection.Transaction
                 lockCommand.CommandText = "DELETE FROM " & table & " WHERE 0"
+                lockCommand.CommandTimeout = LockTimeoutSeconds
                 Try
                     lockCommand.ExecuteNonQuery()
                 Catch ex As SqliteException
