@@ -58,10 +58,6 @@ Namespace Deklarit.Data
             Return result
         End Function
 
-        Public Function GetReadWriteConnection() As ReadWriteConnection
-            Return GetReadWriteConnection(Nothing)
-        End Function
-
         ''' <summary>
         ''' Opens a SQLite connection with foreign keys enforced (SQLite checks them only when
         ''' asked, per connection).
@@ -122,12 +118,6 @@ Namespace Deklarit.Data
             Dim v As Object = Value(reader, index)
             If v Is DBNull.Value Then Return v
             Return Convert.ToInt32(v, Globalization.CultureInfo.InvariantCulture)
-        End Function
-
-        Public Function GetInt16(ByVal reader As IDataRecord, ByVal index As Integer) As Object
-            Dim v As Object = Value(reader, index)
-            If v Is DBNull.Value Then Return v
-            Return Convert.ToInt16(v, Globalization.CultureInfo.InvariantCulture)
         End Function
 
         Public Function GetBoolean(ByVal reader As IDataRecord, ByVal index As Integer) As Object

@@ -127,11 +127,8 @@ Namespace Deklarit.Data
             End Get
         End Property
 
-        Public Function GetCommand(ByVal sql As String, ByVal isStoredProcedure As Boolean) As ReadWriteCommand
-            Return New ReadWriteCommand(Me, sql)
-        End Function
-
-        Public Function GetCommand(ByVal sql As String) As ReadWriteCommand
+        ''' <summary>A new command of this connection for the statement (every caller passes False as the flag).</summary>
+        Public Function GetCommand(ByVal sql As String, ByVal cached As Boolean) As ReadWriteCommand
             Return New ReadWriteCommand(Me, sql)
         End Function
 
@@ -289,10 +286,6 @@ Namespace Deklarit.Data
             Catch ex As SqliteException
                 Throw New Deklarit.Exception(ex.Message, ex)
             End Try
-        End Function
-
-        Public Function ExecuteReader() As IDataReader
-            Return ExecuteReader(CommandBehavior.Default)
         End Function
 
         ''' <summary>Runs a statement that gives no rows; the result is the number of rows changed.</summary>
