@@ -58,10 +58,6 @@ Namespace Deklarit.Data
             Return result
         End Function
 
-        Public Function GetReadWriteConnection() As ReadWriteConnection
-            Return GetReadWriteConnection(Nothing)
-        End Function
-
         ''' <summary>
         ''' Opens a SQLite connection with foreign keys enforced (SQLite checks them only when
         ''' asked, per connection).
@@ -70,7 +66,7 @@ Namespace Deklarit.Data
             Dim connection As New SqliteConnection(connectionString)
             connection.Open()
             Using pragma As IDbCommand = connection.CreateCommand()
-                pragma.CommandText = "PRAGMA foreign_keys = ON; PRAGMA busy_timeout = 2000"
+                pragma.CommandText = "PRAGMA foreign_keys = ON"
                 pragma.ExecuteNonQuery()
             End Using
             Return connection
@@ -124,12 +120,6 @@ Namespace Deklarit.Data
             Return Convert.ToInt32(v, Globalization.CultureInfo.InvariantCulture)
         End Function
 
-        Public Function GetInt16(ByVal reader As IDataRecord, ByVal index As Integer) As Object
-            Dim v As Object = Value(reader, index)
-            If v Is DBNull.Value Then Return v
-            Return Convert.ToInt16(v, Globalization.CultureInfo.InvariantCulture)
-        End Function
-
         Public Function GetBoolean(ByVal reader As IDataRecord, ByVal index As Integer) As Object
             Dim v As Object = Value(reader, index)
             If v Is DBNull.Value Then Return v
@@ -152,6 +142,45 @@ Namespace Deklarit.Data
             Dim v As Object = Value(reader, index)
             If v Is DBNull.Value OrElse TypeOf v Is Byte() Then Return v
             Return Encoding.UTF8.GetBytes(Convert.ToString(v, Globalization.CultureInfo.InvariantCulture))
+        End Function
+
+        ' The forms with isNull give the column's value as its type (the type's empty value for a
+        ' NULL) and tell in isNull whether it was NULL.
+
+        Public Function GetString(ByVal reader As IDataRecord, ByVal index As Integer, ByRef isNull As Boolean) As String
+            isNull = reader.IsDBNull(index)
+            If isNull Then Return ""
+            Return CStr(GetString(reader, index))
+        End Function
+
+        Public Function GetInt64(ByVal reader As IDataRecord, ByVal index As Integer, ByRef isNull As Boolean) As Long
+            isNull = reader.IsDBNull(index)
+            If isNull Then Return 0
+            Return CLng(GetInt64(reader, index))
+        End Function
+
+        Public Function GetInt32(ByVal reader As IDataRecord, ByVal index As Integer, ByRef isNull As Boolean) As Integer
+            isNull = reader.IsDBNull(index)
+            If isNull Then Return 0
+            Return CInt(GetInt32(reader, index))
+        End Function
+
+        Public Function GetBoolean(ByVal reader As IDataRecord, ByVal index As Integer, ByRef isNull As Boolean) As Boolean
+            isNull = reader.IsDBNull(index)
+            If isNull Then Return False
+            Return CBool(GetBoolean(reader, index))
+        End Function
+
+        Public Function GetDecimal(ByVal reader As IDataRecord, ByVal index As Integer, ByRef isNull As Boolean) As Decimal
+            isNull = reader.IsDBNull(index)
+            If isNull Then Return 0D
+            Return CDec(GetDecimal(reader, index))
+        End Function
+
+        Public Function GetDateTime(ByVal reader As IDataRecord, ByVal index As Integer, ByRef isNull As Boolean) As DateTime
+            isNull = reader.IsDBNull(index)
+            If isNull Then Return DateTime.MinValue
+            Return CDate(GetDateTime(reader, index))
         End Function
     End Class
 

@@ -25,6 +25,9 @@ Namespace Deklarit.Data
         IgnoreDupKey = 1
         IgnoreDuplicateKey = 1
         EMDuplicatesAreErrors = 1
+        DupKeyError = 1
+        Dup = 1
+        CheckDuplicateKey = 1
         ' A missing or still referenced foreign key sets ForeignKeyError.
         ForeignKeyError = 2
         ForeignKey = 2
@@ -38,7 +41,13 @@ Namespace Deklarit.Data
         ReferentialError = 2
         DeleteErrors = 2
         IgnoreMissingConstraint = 2
-        ' No row found is never an error here; these only mark the statement.
+        ErrForeignKey = 2
+        FkReferenced = 2
+        ConstraintError = 2
+        CheckConstraintsKey = 2
+        DataChanged = 2
+        DBMS = 2
+        ' Marks of a query: no row found is never an error here.
         NoDataFound = 4
         NoData = 4
         FetchNotFound = 4
@@ -47,12 +56,27 @@ Namespace Deklarit.Data
         IgnoreMissing = 4
         DeleteInexistentRecord = 4
         EMAlreadyDeletedIsError = 4
+        IgnoreNotFound = 4
+        NotFound = 4
+        NoRowFound = 4
+        KeyNotFound = 4
+        EntryNotFound = 4
+        WhereNotFound = 4
+        ReturnNoRows = 4
+        ThrowOnNoRows = 4
+        IgnoreEof = 4
+        Empty = 4
+        IgnoreRowAlreadyExists = 4
+        ExecuteReader_MoreThanOneRow = 4
+        DataTruncation = 4
+        MrLock = 4
         ' The identity of the inserted row is read by the statement itself.
         GetIdentity = 8
         SelectIdentity = 8
+        ReturnsIdentity = 8
         ' Any other database error still throws.
-        DBMS = 16
         NullConstraint = 16
+        ErrNull = 16
     End Enum
 
     ''' <summary>
@@ -61,6 +85,14 @@ Namespace Deklarit.Data
     ''' connection began itself; under the caller's transaction the caller commits.
     ''' </summary>
     Public Class ReadWriteConnection
+        Inherits Connection
+
+        Friend Sub New(ByVal store As DataStore, ByVal connection As IDbConnection, ByVal outerTransaction As IDbTransaction, ByVal owned As Boolean)
+            MyBase.New(store, connection, outerTransaction, owned)
+        End Sub
+    End Class
+
+    Public Class Connection
 
         Private ReadOnly m_Store As DataStore
         Private ReadOnly m_Connection As IDbConnection
@@ -95,17 +127,16 @@ Namespace Deklarit.Data
             End Get
         End Property
 
-        Public Function GetCommand(ByVal sql As String, ByVal isStoredProcedure As Boolean) As ReadWriteCommand
-            Return New ReadWriteCommand(Me, sql)
-        End Function
-
-        Public Function GetCommand(ByVal sql As String) As ReadWriteCommand
+        ''' <summary>A new command of this connection for the statement (every caller passes False as the flag).</summary>
+        Public Function GetCommand(ByVal sql As String, ByVal cached As Boolean) As ReadWriteCommand
             Return New ReadWriteCommand(Me, sql)
         End Function
 
         Public Sub BeginTransaction()
             If m_OuterTransaction IsNot Nothing OrElse m_Transaction IsNot Nothing Then Return
-            m_Transaction = m_Connection.BeginTransaction()
+            ' Deferred, as a SQL Server transaction: it locks nothing until a statement writes
+            ' (or holds rows WITH (UPDLOCK)).
+            m_Transaction = m_Connection.BeginTransaction(IsolationLevel.ReadCommitted)
         End Sub
 
         Public Sub Commit()
@@ -136,7 +167,7 @@ Namespace Deklarit.Data
     ''' <summary>A statement of a connection, with its parameters and its error flags.</summary>
     Public Class Command
 
-        Protected ReadOnly m_Connection As ReadWriteConnection
+        Protected ReadOnly m_Connection As Connection
         Protected ReadOnly m_Sql As String
         Protected ReadOnly m_Command As IDbCommand
         Private m_ErrorMask As ErrorMask
@@ -145,7 +176,7 @@ Namespace Deklarit.Data
         Private m_ForeignKeyError As Boolean
         Private m_DupKey As Boolean
 
-        Friend Sub New(ByVal connection As ReadWriteConnection, ByVal sql As String)
+        Friend Sub New(ByVal connection As Connection, ByVal sql As String)
             m_Connection = connection
             m_Sql = sql
             m_Command = connection.IDbConnection.CreateCommand()
@@ -257,10 +288,6 @@ Namespace Deklarit.Data
             End Try
         End Function
 
-        Public Function ExecuteReader() As IDataReader
-            Return ExecuteReader(CommandBehavior.Default)
-        End Function
-
         ''' <summary>Runs a statement that gives no rows; the result is the number of rows changed.</summary>
         Public Function ExecuteStmt() As Integer
             Prepare()
@@ -293,11 +320,15 @@ Namespace Deklarit.Data
         ''' SQLite locks the whole database for writing: a statement that changes nothing takes
         ''' that lock for the transaction. False when another connection holds it.
         ''' </summary>
+        ''' <summary>How long a statement WITH (UPDLOCK) waits for the write lock before it reports Locked.</summary>
+        Public Const LockTimeoutSeconds As Integer = 2
+
         Private Function TakeWriteLock(ByVal table As String) As Boolean
             If table Is Nothing Then Return True
             Using lockCommand As IDbCommand = m_Connection.IDbConnection.CreateCommand()
                 lockCommand.Transaction = m_Connection.Transaction
                 lockCommand.CommandText = "DELETE FROM " & table & " WHERE 0"
+                lockCommand.CommandTimeout = LockTimeoutSeconds
                 Try
                     lockCommand.ExecuteNonQuery()
                 Catch ex As SqliteException
@@ -312,7 +343,7 @@ Namespace Deklarit.Data
     Public Class ReadWriteCommand
         Inherits Command
 
-        Friend Sub New(ByVal connection As ReadWriteConnection, ByVal sql As String)
+        Friend Sub New(ByVal connection As Connection, ByVal sql As String)
             MyBase.New(connection, sql)
         End Sub
     End Class
