@@ -60,7 +60,7 @@ Public Class eaAssetAttachmentFormUserControl
       End Set
    End Property
 
-   Public Property Mode() As DeklaritMode Implements Deklarit.Practices.CompositeUI.IUserControl.Mode
+   Public Property Mode() As DeklaritMode Implements Deklarit.Practices.CompositeUI.IBusinessComponentUserControl.Mode
       Get
          Return m_Mode
       End Get
@@ -74,7 +74,7 @@ Public Class eaAssetAttachmentFormUserControl
 #Region "Form Control Handlers"
 
    <Deklarit.Practices.CompositeUI.BuilderStrategies.OnBuiltUp()> _
-   Public Sub RegisterUserControls()
+   Public Sub RegisterUserControls() Implements IBusinessComponentUserControl.RegisterUserControls
    End Sub
 
    Private Sub eaAssetAttachmentFormUserControl_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
@@ -91,7 +91,7 @@ Public Class eaAssetAttachmentFormUserControl
    ''' dseaAssetAttachmentDataSet1 point at the controller's data set before GenericFormClass is
    ''' built on them.
    ''' </summary>
-   Public Sub Initialize(ByVal initMode As Deklarit.Practices.CompositeUI.DeklaritMode, ByVal foreignKeys As DataRow, ByVal isCopy As Boolean) Implements Deklarit.Practices.CompositeUI.IUserControl.Initialize
+   Public Sub Initialize(ByVal initMode As Deklarit.Practices.CompositeUI.DeklaritMode, ByVal foreignKeys As DataRow, ByVal isCopy As Boolean) Implements Deklarit.Practices.CompositeUI.IBusinessComponentUserControl.Initialize
 
       'Binding the ds data set with the binding source
       'and the user controler
@@ -146,7 +146,7 @@ Public Class eaAssetAttachmentFormUserControl
       End If
    End Sub
 
-   Public Sub ChangeBinding()
+   Public Sub ChangeBinding() Implements IBusinessComponentUserControl.ChangeBinding
       ' The binding source and the local data set field must always refer to the same data set.
       ' SaveAndNew calls this again after it replaces the controller's data set.
       Me.bindingSourceeaAssetAttachment.DataSource = m_Controller.DataSet
@@ -214,7 +214,7 @@ Public Class eaAssetAttachmentFormUserControl
       End If
    End Sub
 
-   Public Sub ResumeBindingPostUpdate() Implements Deklarit.Practices.CompositeUI.IUserControl.ResumeBindingPostUpdate
+   Public Sub ResumeBindingPostUpdate() Implements Deklarit.Practices.CompositeUI.IBusinessComponentUserControl.ResumeBindingPostUpdate
       ' Once an insert has been saved, the form switches to Delete mode and reapplies its style,
       ' so IsInsert no longer holds for the stored row.
       If Not Me.dseaAssetAttachmentDataSet1.eaAssetAttachment.Rows(0) Is Nothing Then

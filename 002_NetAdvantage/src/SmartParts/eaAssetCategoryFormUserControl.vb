@@ -58,7 +58,7 @@ Public Class eaAssetCategoryFormUserControl
 
 
     Private m_Mode As DeklaritMode
-    Public Property Mode() As DeklaritMode
+    Public Property Mode() As DeklaritMode Implements IBusinessComponentUserControl.Mode
         Get
             Return m_Mode
         End Get
@@ -78,7 +78,7 @@ Public Class eaAssetCategoryFormUserControl
 #Region "Userclontrol"
 
     <OnBuiltUp()> _
-    Public Sub RegisterUserControls()
+    Public Sub RegisterUserControls() Implements IBusinessComponentUserControl.RegisterUserControls
 
     End Sub
 
@@ -105,7 +105,7 @@ Public Class eaAssetCategoryFormUserControl
         End If
     End Sub
 
-    Sub ChangeBinding()
+    Sub ChangeBinding() Implements IBusinessComponentUserControl.ChangeBinding
 
         ' Both the binding source and the local field must point at the controller's dataset, or
         ' Delete and ResumeBindingPostUpdate would act on rows the user no longer sees.
@@ -171,7 +171,7 @@ Public Class eaAssetCategoryFormUserControl
         End If
     End Sub
 
-    Public Sub ResumeBindingPostUpdate()
+    Public Sub ResumeBindingPostUpdate() Implements IBusinessComponentUserControl.ResumeBindingPostUpdate
 
         If Me.dseaAssetCategoryDataSet1.eaAssetCategory.Rows(0) Is Nothing = False Then
             ' After an insert has been saved, the form changes to BrowseDetail so it reloads in

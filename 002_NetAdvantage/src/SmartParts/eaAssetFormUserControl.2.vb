@@ -116,7 +116,7 @@ Namespace SmartParts
                 m_Mode = Value
             End Set
         End Property
-        <OnBuiltUp()> Public Sub RegisterUserControls()
+        <OnBuiltUp()> Public Sub RegisterUserControls() Implements IBusinessComponentUserControl.RegisterUserControls
             ' put here extra code for form initialization: add user handlers, etc.
         End Sub
         Private Sub eaAssetFormUserControl_Load(ByVal sender As Object, ByVal e As System.EventArgs)
@@ -144,7 +144,7 @@ Namespace SmartParts
         ''' and dseaAssetDataSet1 on the same dataset, which Delete and ResumeBindingPostUpdate
         ''' read.
         ''' </summary>
-        Public Sub ChangeBinding()
+        Public Sub ChangeBinding() Implements IBusinessComponentUserControl.ChangeBinding
             bindingSourceeaAsset.DataSource = m_Controller.DataSet
             Me.dseaAssetDataSet1 = m_Controller.DataSet
         End Sub
@@ -227,7 +227,7 @@ Namespace SmartParts
         ''' Called after a successful update. A row that was just inserted now exists, so the mode
         ''' switches to Update and the next save does not insert it a second time.
         ''' </summary>
-        Public Sub ResumeBindingPostUpdate()
+        Public Sub ResumeBindingPostUpdate() Implements IBusinessComponentUserControl.ResumeBindingPostUpdate
 
             If Me.dseaAssetDataSet1.eaAsset.Rows(0) Is Nothing _
             Then

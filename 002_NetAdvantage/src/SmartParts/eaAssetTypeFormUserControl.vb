@@ -76,7 +76,7 @@ Public Class eaAssetTypeFormUserControl
         End Set
     End Property
 
-    Public Property Mode() As DeklaritMode
+    Public Property Mode() As DeklaritMode Implements IBusinessComponentUserControl.Mode
         'No necesario
         Get
             Return m_Mode
@@ -89,7 +89,7 @@ Public Class eaAssetTypeFormUserControl
 
 
     <OnBuiltUp()> _
-    Public Sub RegisterUserControls()
+    Public Sub RegisterUserControls() Implements IBusinessComponentUserControl.RegisterUserControls
     End Sub
 
 #Region "Load User Control"
@@ -234,7 +234,7 @@ Public Class eaAssetTypeFormUserControl
     End Sub
 #End Region
 
-    Public Sub ResumeBindingPostUpdate()
+    Public Sub ResumeBindingPostUpdate() Implements IBusinessComponentUserControl.ResumeBindingPostUpdate
         If dseaAssetTypeDataSet1.eaAssetType.Rows(0) Is Nothing Then Return
         ' After an update that leaves the row as an insert, the form is switched back to add-new
         ' mode and restyled.

@@ -91,7 +91,7 @@ Namespace SmartParts
 
 
         <OnBuiltUp()> _
-        Public Sub RegisterUserControls()
+        Public Sub RegisterUserControls() Implements IBusinessComponentUserControl.RegisterUserControls
         End Sub
 
         Private Sub eaConditionFormUserControl_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
@@ -125,7 +125,7 @@ Namespace SmartParts
         ''' Delete works on dseaConditionDataSet1, so both fields must point at the controller's
         ''' dataset for the changes to reach the controller.
         ''' </summary>
-        Public Sub ChangeBinding()
+        Public Sub ChangeBinding() Implements IBusinessComponentUserControl.ChangeBinding
             'always work with controller dataset to prevent coupling between user control and business controller
 
             Me.bindingSourceeaCondition.DataSource = m_Controller.DataSet
@@ -192,7 +192,7 @@ Namespace SmartParts
         ''' Called after an update so that a just-inserted record is shown in Update mode rather
         ''' than being treated as a new insert.
         ''' </summary>
-        Public Sub ResumeBindingPostUpdate()
+        Public Sub ResumeBindingPostUpdate() Implements IBusinessComponentUserControl.ResumeBindingPostUpdate
 
             'if nothing happen to dataset, then back to original binding, that is bind to controller's dataset
             If Me.dseaConditionDataSet1.eaCondition.Rows(0) Is Nothing = False Then

@@ -55,7 +55,7 @@ Public Class eaDepreciationClassFormUserControl
         End Set
     End Property
 
-    Public Property Mode() As DeklaritMode
+    Public Property Mode() As DeklaritMode Implements IBusinessComponentUserControl.Mode
         Get
             Return m_Mode
         End Get
@@ -65,7 +65,7 @@ Public Class eaDepreciationClassFormUserControl
     End Property
 
     <OnBuiltUp()> _
-    Public Sub RegisterUserControls()
+    Public Sub RegisterUserControls() Implements IBusinessComponentUserControl.RegisterUserControls
 
     End Sub
 
@@ -77,7 +77,7 @@ Public Class eaDepreciationClassFormUserControl
 
     End Sub
 
-    Public Sub Initialize(ByVal mode As DeklaritMode, ByVal foreignKeys As DataRow, ByVal isCopy As Boolean)
+    Public Sub Initialize(ByVal mode As DeklaritMode, ByVal foreignKeys As DataRow, ByVal isCopy As Boolean) Implements IBusinessComponentUserControl.Initialize
 
         ' Must run before the GenericFormClass below is built, so that it gets the controller's
         ' dataset and not the designer's.
@@ -132,7 +132,7 @@ Public Class eaDepreciationClassFormUserControl
     ''' The binding source and the field must point at the same dataset, because Delete and
     ''' ResumeBindingPostUpdate read the field.
     ''' </summary>
-    Public Sub ChangeBinding()
+    Public Sub ChangeBinding() Implements IBusinessComponentUserControl.ChangeBinding
         bindingSourceeaDepreciationClass.DataSource = m_Controller.DataSet
         dseaDepreciationClassDataSet1 = m_Controller.DataSet
     End Sub
@@ -226,7 +226,7 @@ Public Class eaDepreciationClassFormUserControl
             End If
         End If
     End Sub
-    Public Sub ResumeBindingPostUpdate()
+    Public Sub ResumeBindingPostUpdate() Implements IBusinessComponentUserControl.ResumeBindingPostUpdate
         If (dseaDepreciationClassDataSet1.eaDepreciationClass.Rows(0) Is Nothing) Then
             'do nothing
         Else

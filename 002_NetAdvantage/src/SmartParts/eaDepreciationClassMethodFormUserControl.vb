@@ -73,7 +73,7 @@ Partial Public Class eaDepreciationClassMethodFormUserControl
    End Property
 
    <OnBuiltUp()> _
-   Public Sub RegisterUserControls()
+   Public Sub RegisterUserControls() Implements IBusinessComponentUserControl.RegisterUserControls
    End Sub
 
    Private Sub eaDepreciationClassMethodFormUserControl_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
@@ -135,7 +135,7 @@ Partial Public Class eaDepreciationClassMethodFormUserControl
       End If
    End Sub
 
-   Public Sub ChangeBinding()
+   Public Sub ChangeBinding() Implements IBusinessComponentUserControl.ChangeBinding
       Me.bindingSourceeaDepreciationClassMethod.DataSource = m_Controller.DataSet
       Me.dseaDepreciationClassMethodDataSet1 = Me.m_Controller.DataSet
    End Sub

@@ -55,7 +55,7 @@ Public Class eaDepreciationFormUserControl
     End Property
 
     Private m_Mode As DeklaritMode
-    Public Property Mode() As Deklarit.Practices.CompositeUI.DeklaritMode
+    Public Property Mode() As Deklarit.Practices.CompositeUI.DeklaritMode Implements IBusinessComponentUserControl.Mode
         Get
             Return m_Mode
         End Get
@@ -65,7 +65,7 @@ Public Class eaDepreciationFormUserControl
     End Property
 
     <OnBuiltUp()> _
-    Public Sub RegisterUserControls()
+    Public Sub RegisterUserControls() Implements IBusinessComponentUserControl.RegisterUserControls
     End Sub
 
 #Region "Private variables & properties"
@@ -99,7 +99,7 @@ Public Class eaDepreciationFormUserControl
         End If
     End Sub
 
-    Public Sub ChangeBinding()
+    Public Sub ChangeBinding() Implements IBusinessComponentUserControl.ChangeBinding
         'Change Binding
         bindingSourceeaDepreciation.DataSource = m_Controller.DataSet
         ' Delete and ResumeBindingPostUpdate read this field rather than the controller, so it
@@ -174,7 +174,7 @@ Public Class eaDepreciationFormUserControl
         End If
     End Sub
 
-    Public Sub ResumeBindingPostUpdate()
+    Public Sub ResumeBindingPostUpdate() Implements IBusinessComponentUserControl.ResumeBindingPostUpdate
         If Me.dseaDepreciationDataSet1.eaDepreciation.Rows(0) Is Nothing Then
             Exit Sub
         End If

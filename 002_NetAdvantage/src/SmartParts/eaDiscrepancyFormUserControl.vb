@@ -63,7 +63,7 @@ Namespace SmartParts
 
 #Region " Methods "
 
-    <OnBuiltUp()> Public Sub RegisterUserControls()
+    <OnBuiltUp()> Public Sub RegisterUserControls() Implements IBusinessComponentUserControl.RegisterUserControls
 
     End Sub
 
@@ -126,7 +126,7 @@ Namespace SmartParts
             m_Controller.WorkItem.Items.Add(Me.bindingSourceeaDiscrepancy, "eaDiscrepancy|eaDiscrepancy")
         End If
     End Sub
-    Public Sub ChangeBinding()
+    Public Sub ChangeBinding() Implements IBusinessComponentUserControl.ChangeBinding
         Me.bindingSourceeaDiscrepancy.DataSource = m_Controller.DataSet
         Me.dseaDiscrepancyDataSet1 = m_Controller.DataSet
     End Sub
@@ -192,7 +192,7 @@ Namespace SmartParts
         End If
     End Sub
 
-    Public Sub ResumeBindingPostUpdate()
+    Public Sub ResumeBindingPostUpdate() Implements IBusinessComponentUserControl.ResumeBindingPostUpdate
         ' Switch to Update mode
         If (Not dseaDiscrepancyDataSet1.eaDiscrepancy.Rows.Item(0) Is Nothing) Then
             ' After a record is first inserted, the form switches to Update mode and the

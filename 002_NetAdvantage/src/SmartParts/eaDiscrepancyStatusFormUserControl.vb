@@ -77,7 +77,7 @@ Partial Public Class eaDiscrepancyStatusFormUserControl
     End Property
 
     <OnBuiltUp()> _
-    Public Sub RegisterUserControls()
+    Public Sub RegisterUserControls() Implements IBusinessComponentUserControl.RegisterUserControls
     End Sub
 
     Private Sub eaDiscrepancyStatusFormUserControl_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
@@ -138,7 +138,7 @@ Partial Public Class eaDiscrepancyStatusFormUserControl
     End If
   End Sub
 
-  Public Sub ChangeBinding() 
+  Public Sub ChangeBinding() Implements IBusinessComponentUserControl.ChangeBinding
     Me.bindingSourceDiscrepancyStatus.DataSource = m_Controller.DataSet
     Me.dseaDiscrepancyStatusDataSet1 = m_Controller.DataSet
 
@@ -202,7 +202,7 @@ Partial Public Class eaDiscrepancyStatusFormUserControl
     End If
 
   End Sub
-	Public Sub ResumeBindingPostUpdate()
+	Public Sub ResumeBindingPostUpdate() Implements IBusinessComponentUserControl.ResumeBindingPostUpdate
     If Not Me.dseaDiscrepancyStatusDataSet1.DiscrepancyStatus.Rows(0) Is Nothing Then
 		' After a successful insert the form switches to Update mode, so the next save updates the
 		' stored row instead of inserting it again.

@@ -78,7 +78,7 @@ Partial Public Class eaLocationFormUserControl
 #End Region
 
     <OnBuiltUp()> _
-    Public Sub RegisterUserControls()
+    Public Sub RegisterUserControls() Implements IBusinessComponentUserControl.RegisterUserControls
 
     End Sub
 
@@ -101,7 +101,7 @@ Partial Public Class eaLocationFormUserControl
         End If
     End Sub
 
-    Public Sub ChangeBinding()
+    Public Sub ChangeBinding() Implements IBusinessComponentUserControl.ChangeBinding
         ' The binding source and the dataset field must both point at the controller's dataset,
         ' because Delete and ResumeBindingPostUpdate read the field.
         bindingSourceeaLocation.DataSource = Me.eaLocationController.DataSet
@@ -179,7 +179,7 @@ Partial Public Class eaLocationFormUserControl
         End If
     End Sub
 
-    Public Sub ResumeBindingPostUpdate()
+    Public Sub ResumeBindingPostUpdate() Implements IBusinessComponentUserControl.ResumeBindingPostUpdate
         If Not dseaLocationDataSet1.eaLocation.Rows(0) Is Nothing Then
             ' After a successful insert the form switches to update mode and reloads its layout. A
             ' form already in update mode is left as it is.

@@ -106,7 +106,7 @@ Partial Public Class eaMaintenanceFormUserControl
         End If
     End Sub
 
-    Public Sub ChangeBinding()
+    Public Sub ChangeBinding() Implements IBusinessComponentUserControl.ChangeBinding
         bindingSourceeaMaintenance.DataSource = m_Controller.DataSet
         ' The field is kept pointing at the controller's dataset, because Delete and
         ' ResumeBindingPostUpdate read it rather than the binding source.
@@ -183,7 +183,7 @@ Partial Public Class eaMaintenanceFormUserControl
         End If
     End Sub
 
-    Public Sub ResumeBindingPostUpdate()
+    Public Sub ResumeBindingPostUpdate() Implements IBusinessComponentUserControl.ResumeBindingPostUpdate
 
         ' After a save, an inserting form is switched to Modify mode and restyled, so the record
         ' it just stored is treated as existing from then on.

@@ -70,7 +70,7 @@ Partial Public Class eaMaintenanceOccursFormUserControl
     Private m_ForeignKeys As DataRow
 
   <Deklarit.Practices.CompositeUI.BuilderStrategies.OnBuiltUp()> _
- Public Sub RegisterUserControls()
+ Public Sub RegisterUserControls() Implements Deklarit.Practices.CompositeUI.IBusinessComponentUserControl.RegisterUserControls
 
 
   End Sub
@@ -90,7 +90,7 @@ Partial Public Class eaMaintenanceOccursFormUserControl
             m_Controller.WorkItem.Items.Add(Me.bindingSourceeaMaintenanceOccurs, "eaMaintenanceOccurs|eaMaintenanceOccurs")
         End If
     End Sub
-    Public Sub ChangeBinding()
+    Public Sub ChangeBinding() Implements Deklarit.Practices.CompositeUI.IBusinessComponentUserControl.ChangeBinding
 
         ' The binding source and the local field must point to the same data set. Otherwise the
         ' controls edit one set while Delete walks another.
@@ -175,7 +175,7 @@ Public Sub Save(ByVal sender As Object, ByVal e As System.EventArgs)
         End If
     End Sub
 
-    Public Sub ResumeBindingPostUpdate()
+    Public Sub ResumeBindingPostUpdate() Implements Deklarit.Practices.CompositeUI.IBusinessComponentUserControl.ResumeBindingPostUpdate
         If Me.dseaMaintenanceOccursDataSet1.eaMaintenanceOccurs.Rows(0) Is Nothing Then
             'no row
         Else

@@ -80,7 +80,7 @@ Namespace SmartParts
     '----------------------------------------------------------------------
     ' Properties 
     '----------------------------------------------------------------------
-    WriteOnly Property WorkWithMode() As WorkWithMode
+    WriteOnly Property WorkWithMode() As WorkWithMode Implements IFilteredView.WorkWithMode
         Set(ByVal Value As WorkWithMode)
             m_WorkWithMode = Value
             ' The title depends only on the mode. Setting FillByRow reapplies the same title.

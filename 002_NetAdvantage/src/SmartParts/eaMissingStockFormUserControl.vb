@@ -79,7 +79,7 @@ Public Class eaMissingStockFormUserControl
     End Property
 
     <BuilderStrategies.OnBuiltUp()> _
-    Public Sub RegisterUserControls()
+    Public Sub RegisterUserControls() Implements IBusinessComponentUserControl.RegisterUserControls
     End Sub
 
     Private Sub eaMissingStockFormUserControl_Load(ByVal sender As Object, ByVal e As EventArgs)
@@ -139,7 +139,7 @@ Public Class eaMissingStockFormUserControl
         Me.m_Controller.WorkItem.Items.Add(Me.bindingSourceeaMissingStock, "eaMissingStock|eaMissingStock")
     End Sub
 
-    Public Sub ChangeBinding()
+    Public Sub ChangeBinding() Implements IBusinessComponentUserControl.ChangeBinding
         bindingSourceeaMissingStock.DataSource = m_Controller.DataSet
         dseaMissingStockDataSet1 = m_Controller.DataSet
     End Sub

@@ -65,7 +65,7 @@ Namespace SmartParts
 			End Set
 		End Property
 		<Deklarit.Practices.CompositeUI.BuilderStrategies.OnBuiltUp()> _
-		Public Sub RegisterUserControls()
+		Public Sub RegisterUserControls() Implements IBusinessComponentUserControl.RegisterUserControls
 
 		End Sub
 
@@ -78,7 +78,7 @@ Namespace SmartParts
 
 		End Sub
 
-		Public Sub Initialize(ByVal mode As Deklarit.Practices.CompositeUI.DeklaritMode, ByVal foreignKeys As DataRow, ByVal isCopy As Boolean)
+		Public Sub Initialize(ByVal mode As Deklarit.Practices.CompositeUI.DeklaritMode, ByVal foreignKeys As DataRow, ByVal isCopy As Boolean) Implements IBusinessComponentUserControl.Initialize
 			' Must run first: it points the data set field at the controller's DataSet, which the
 			' next steps and GenericFormClass read. The controller must already be set here.
 			ChangeBinding()
@@ -126,7 +126,7 @@ Namespace SmartParts
 			End If
 		End Sub
 
-		Public Sub ChangeBinding()
+		Public Sub ChangeBinding() Implements IBusinessComponentUserControl.ChangeBinding
 			Me.bindingSourceeaMobileAudit.DataSource = Me.m_Controller.DataSet
 			Me.dseaMobileAuditDataSet1 = Me.m_Controller.DataSet
 		End Sub
@@ -193,7 +193,7 @@ Namespace SmartParts
 
 		'Method invoked after the update of the database. This is where the DataSet returned by
 		'the business object is resumed.
-		Public Sub ResumeBindingPostUpdate()
+		Public Sub ResumeBindingPostUpdate() Implements IBusinessComponentUserControl.ResumeBindingPostUpdate
 			If (Not dseaMobileAuditDataSet1.eaMobileAudit.Rows(0) Is Nothing) Then
 				' After a successful insert the record exists, so switching to SimpleEdit makes
 				' the next Save update it instead of inserting again.

@@ -53,7 +53,7 @@ Namespace SmartParts
         End Property
         'in this region, insert the Subs and Functions you need for your UserControl
 
-        Public Property Mode() As DeklaritMode Implements IUserControl.Mode
+        Public Property Mode() As DeklaritMode Implements IBusinessComponentUserControl.Mode
             Get
                 Return Me.m_Mode
             End Get
@@ -62,7 +62,7 @@ Namespace SmartParts
             End Set
         End Property
 
-        <Deklarit.Practices.CompositeUI.BuilderStrategies.OnBuiltUp()> Public Sub RegisterUserControls()
+        <Deklarit.Practices.CompositeUI.BuilderStrategies.OnBuiltUp()> Public Sub RegisterUserControls() Implements IBusinessComponentUserControl.RegisterUserControls
         End Sub
 
         Private Sub eaMobileCheckInFormUserControl_Load(ByVal sender As Object, ByVal e As System.EventArgs)
@@ -126,7 +126,7 @@ Namespace SmartParts
             End If
         End Sub
 
-        Public Sub ChangeBinding()
+        Public Sub ChangeBinding() Implements IBusinessComponentUserControl.ChangeBinding
 
             Me.bindingSourceeaMobileCheckIn.DataSource = Me.m_Controller.DataSet
             dseaMobileCheckInDataSet1 = Me.m_Controller.DataSet
@@ -204,7 +204,7 @@ Namespace SmartParts
         End Sub
 
 
-        Public Sub ResumeBindingPostUpdate()
+        Public Sub ResumeBindingPostUpdate() Implements IBusinessComponentUserControl.ResumeBindingPostUpdate
 
             If Me.dseaMobileCheckInDataSet1.eaMobileCheckIn.Rows(0) IsNot Nothing Then
 

@@ -89,7 +89,7 @@ Namespace SmartParts
         End Property
 
         <Deklarit.Practices.CompositeUI.BuilderStrategies.OnBuiltUp()> _
-        Public Sub RegisterUserControls()
+        Public Sub RegisterUserControls() Implements IBusinessComponentUserControl.RegisterUserControls
         End Sub
 
         Private Sub eaMobileCheckOutFormUserControl_Load(ByVal sender As Object, ByVal e As EventArgs)
@@ -109,7 +109,7 @@ Namespace SmartParts
             End If
         End Sub
 
-        Public Sub ChangeBinding()
+        Public Sub ChangeBinding() Implements IBusinessComponentUserControl.ChangeBinding
             ' The binding source and the local dataset field must both follow the controller's
             ' dataset. Delete and ResumeBindingPostUpdate read the local field, so updating only
             ' one of them would make those methods act on a dataset the form no longer shows.
@@ -180,7 +180,7 @@ Namespace SmartParts
 
         End Sub
 
-        Public Sub ResumeBindingPostUpdate()
+        Public Sub ResumeBindingPostUpdate() Implements IBusinessComponentUserControl.ResumeBindingPostUpdate
             If Not dseaMobileCheckOutDataSet1.eaMobileCheckOut.Rows.Item(0) Is Nothing Then
                 ' After the first successful insert the form switches to Modified mode. A later
                 ' Save then updates the same record instead of inserting another one.

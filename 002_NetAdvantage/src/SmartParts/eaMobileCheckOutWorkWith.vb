@@ -84,20 +84,20 @@ Namespace SmartParts
 		''' Changing the mode or the filter row rebuilds the title. Setting FillMethod alone does
 		''' not.
 		''' </summary>
-		Public WriteOnly Property WorkWithMode() As Deklarit.Practices.CompositeUI.WorkWithMode
+		Public WriteOnly Property WorkWithMode() As Deklarit.Practices.CompositeUI.WorkWithMode Implements IFilteredView.WorkWithMode
 			Set(ByVal Value As Deklarit.Practices.CompositeUI.WorkWithMode)
 				m_WorkWithMode = Value
 				SetSmartPartInfoInformation()
 			End Set
 		End Property
 
-		Public WriteOnly Property FillMethod() As String
+		Public WriteOnly Property FillMethod() As String Implements IFilteredView.FillMethod
 			Set(ByVal Value As String)
 				m_FillByMethod = Value
 			End Set
 		End Property
 
-		Public WriteOnly Property FillByRow() As DataRow
+		Public WriteOnly Property FillByRow() As DataRow Implements IFilteredView.FillByRow
 			Set(ByVal Value As DataRow)
 				m_FillByRow = Value
 				SetSmartPartInfoInformation()
@@ -105,7 +105,7 @@ Namespace SmartParts
 		End Property
 
 
-		Public ReadOnly Property SelectedRow() As DataRow
+		Public ReadOnly Property SelectedRow() As DataRow Implements IFilteredView.SelectedRow
 			Get
 				SelectedRow = m_RowSelected
 			End Get

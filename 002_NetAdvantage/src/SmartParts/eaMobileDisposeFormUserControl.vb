@@ -66,7 +66,7 @@ Partial Public Class eaMobileDisposeFormUserControl
 
 
     <OnBuiltUp()> _
-    Public Sub RegisterUserControls()
+    Public Sub RegisterUserControls() Implements IBusinessComponentUserControl.RegisterUserControls
 
     End Sub
 
@@ -81,7 +81,7 @@ Partial Public Class eaMobileDisposeFormUserControl
     ''' it swaps dseaMobileDisposeDataSet1 for the controller's data set, which every later step
     ''' reads.
     ''' </summary>
-    Public Sub Initialize(ByVal mode As DeklaritMode, ByVal foreignKeys As DataRow, ByVal isCopy As Boolean)
+    Public Sub Initialize(ByVal mode As DeklaritMode, ByVal foreignKeys As DataRow, ByVal isCopy As Boolean) Implements IBusinessComponentUserControl.Initialize
         ChangeBinding()
         m_ForeignKeys = foreignKeys
         RegisterBindingSources()
@@ -122,7 +122,7 @@ Partial Public Class eaMobileDisposeFormUserControl
         End If
     End Sub
 
-    Public Sub ChangeBinding()
+    Public Sub ChangeBinding() Implements IBusinessComponentUserControl.ChangeBinding
 
         ' Both the binding source and the typed field must point at the controller's data set.
         ' SaveAndNew replaces that data set, so it has to call this again.
@@ -192,7 +192,7 @@ Partial Public Class eaMobileDisposeFormUserControl
     End Sub
 
 
-    Public Sub ResumeBindingPostUpdate()
+    Public Sub ResumeBindingPostUpdate() Implements IBusinessComponentUserControl.ResumeBindingPostUpdate
         If (dseaMobileDisposeDataSet1.eaMobileDispose.Rows(0) IsNot Nothing) Then
             ' After a successful insert the form switches to Update mode, so the next save updates
             ' the row rather than inserting it again.

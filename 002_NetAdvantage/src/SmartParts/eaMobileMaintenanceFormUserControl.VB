@@ -76,7 +76,7 @@ Namespace SmartParts
             End Set
         End Property
 
-        <OnBuiltUp()> Public Sub RegisterUserControls()
+        <OnBuiltUp()> Public Sub RegisterUserControls() Implements IBusinessComponentUserControl.RegisterUserControls
         End Sub
 
         Private Sub eaMobileMaintenanceFormUserControl_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
@@ -99,7 +99,7 @@ Namespace SmartParts
 
         End Sub
 
-        Public Sub ChangeBinding()
+        Public Sub ChangeBinding() Implements IBusinessComponentUserControl.ChangeBinding
             bindingSourceeaMobileMaintenance.DataSource = m_Controller.DataSet
             Me.dseaMobileMaintenanceDataSet1 = m_Controller.DataSet
         End Sub
@@ -158,7 +158,7 @@ Namespace SmartParts
             End If
         End Sub
 
-        Public Sub ResumeBindingPostUpdate()
+        Public Sub ResumeBindingPostUpdate() Implements IBusinessComponentUserControl.ResumeBindingPostUpdate
             If Not Me.dseaMobileMaintenanceDataSet1.eaMobileMaintenance.Rows(0) Is Nothing Then
                 If m_BaseMethods.IsInsert() Then
                     m_Mode = DeklaritMode.AddNewInstance

@@ -89,27 +89,27 @@ Public Class eaMobileMaintenanceWorkWith
     End Sub
 
 
-    Public WriteOnly Property WorkWithMode() As Deklarit.Practices.CompositeUI.WorkWithMode
+    Public WriteOnly Property WorkWithMode() As Deklarit.Practices.CompositeUI.WorkWithMode Implements IFilteredView.WorkWithMode
         Set(ByVal Value As Deklarit.Practices.CompositeUI.WorkWithMode)
             m_WorkWithMode = Value
             SetSmartPartInfoInformation()
         End Set
     End Property
 
-    Public WriteOnly Property FillMethod() As String
+    Public WriteOnly Property FillMethod() As String Implements IFilteredView.FillMethod
         Set(ByVal Value As String)
             m_FillByMethod = Value
         End Set
     End Property
 
-    Public WriteOnly Property FillByRow() As System.Data.DataRow
+    Public WriteOnly Property FillByRow() As System.Data.DataRow Implements IFilteredView.FillByRow
         Set(ByVal Value As System.Data.DataRow)
             m_FillByRow = Value
             SetSmartPartInfoInformation()
         End Set
     End Property
 
-    Public ReadOnly Property SelectedRow() As DataRow
+    Public ReadOnly Property SelectedRow() As DataRow Implements IFilteredView.SelectedRow
         Get
             Return m_RowSelected
         End Get

@@ -79,7 +79,7 @@ Partial Public Class eaMobileMoveFormUserControl
         End Set
     End Property
 
-    <OnBuiltUp()> Public Sub RegisterUserControls()
+    <OnBuiltUp()> Public Sub RegisterUserControls() Implements IBusinessComponentUserControl.RegisterUserControls
 
     End Sub
 
@@ -132,7 +132,7 @@ Partial Public Class eaMobileMoveFormUserControl
     End Sub
 
 
-    Public Sub ChangeBinding()
+    Public Sub ChangeBinding() Implements IBusinessComponentUserControl.ChangeBinding
         bindingSourceeaMobileMove.DataSource = m_Controller.DataSet
         Me.dseaMobileMoveDataSet1 = m_Controller.DataSet
     End Sub
@@ -196,7 +196,7 @@ Partial Public Class eaMobileMoveFormUserControl
         End If
     End Sub
 
-    Public Sub ResumeBindingPostUpdate()
+    Public Sub ResumeBindingPostUpdate() Implements IBusinessComponentUserControl.ResumeBindingPostUpdate
         If dseaMobileMoveDataSet1.eaMobileMove.Rows.Item(0) IsNot Nothing Then
             ' After an insert has been saved, the form switches to Select mode and restyles, so
             ' the saved record is no longer treated as new.

@@ -72,7 +72,7 @@ Namespace SmartParts
         End Property
 
         <OnBuiltUp()> _
-        Public Sub RegisterUserControls()
+        Public Sub RegisterUserControls() Implements IBusinessComponentUserControl.RegisterUserControls
         End Sub
 
         Private Sub eaMobileNewAssetFormUserControl_Load(ByVal sender As Object, ByVal e As System.EventArgs)
@@ -139,7 +139,7 @@ Namespace SmartParts
 
         End Sub
 
-        Public Sub ChangeBinding()
+        Public Sub ChangeBinding() Implements IBusinessComponentUserControl.ChangeBinding
             bindingSourceeaMobileNewAsset.DataSource = m_Controller.DataSet
             dseaMobileNewAssetDataSet1 = m_Controller.DataSet
         End Sub
@@ -213,7 +213,7 @@ Namespace SmartParts
             End If
         End Sub
 
-        Public Sub ResumeBindingPostUpdate()
+        Public Sub ResumeBindingPostUpdate() Implements IBusinessComponentUserControl.ResumeBindingPostUpdate
             ' After an insert is saved, the form switches to Update mode so the next save changes
             ' this row instead of adding another.
             If dseaMobileNewAssetDataSet1.eaMobileNewAsset.Rows(0) IsNot Nothing Then

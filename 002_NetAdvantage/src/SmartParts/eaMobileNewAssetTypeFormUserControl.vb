@@ -59,7 +59,7 @@ Namespace SmartParts
         ''' The composite UI builder supplies a new controller here; Initialize and every command
         ''' depend on it.
         ''' </summary>
-        <CreateNew()> _
+        <Microsoft.Practices.ObjectBuilder.CreateNew()> _
          <System.ComponentModel.Browsable(False)> Public Property eaMobileNewAssetTypeController() As eaMobileNewAssetTypeController
             Get
                 Return m_Controller

@@ -86,7 +86,7 @@ Namespace SmartParts
         ''' casts WorkItem by mode, so a mode that does not match the WorkItem type throws
         ''' InvalidCastException.
         ''' </summary>
-        Public WriteOnly Property WorkWithMode() As Deklarit.Practices.CompositeUI.WorkWithMode
+        Public WriteOnly Property WorkWithMode() As Deklarit.Practices.CompositeUI.WorkWithMode Implements IFilteredView.WorkWithMode
             Set(ByVal Value As WorkWithMode)
                 m_WorkWithMode = Value
                 SetSmartPartInfoInformation()
@@ -97,13 +97,13 @@ Namespace SmartParts
         ''' "FillBySiteID" needs FillByRow to be set first. Any other value, including the empty
         ''' default, fills with "Fill".
         ''' </summary>
-        Public WriteOnly Property FillMethod() As String
+        Public WriteOnly Property FillMethod() As String Implements IFilteredView.FillMethod
             Set(ByVal Value As String)
                 m_FillByMethod = Value
             End Set
         End Property
 
-        Public WriteOnly Property FillByRow() As DataRow
+        Public WriteOnly Property FillByRow() As DataRow Implements IFilteredView.FillByRow
             Set(ByVal Value As DataRow)
                 m_FillByRow = Value
                 SetSmartPartInfoInformation()

@@ -57,7 +57,7 @@ Namespace SmartParts
 
 
         <Deklarit.Practices.CompositeUI.BuilderStrategies.OnBuiltUp()> _
-        Public Sub RegisterUserControls()
+        Public Sub RegisterUserControls() Implements IBusinessComponentUserControl.RegisterUserControls
         End Sub
 
         Private Sub eaReasonFormUserControl_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
@@ -116,7 +116,7 @@ Namespace SmartParts
             End If
         End Sub
 
-        Public Sub ChangeBinding()
+        Public Sub ChangeBinding() Implements IBusinessComponentUserControl.ChangeBinding
             ' The binding source and the dseaReasonDataSet1 field must always point at the same
             ' dataset. Delete and InValidState act on the field, while the controls show the
             ' binding source.
@@ -181,7 +181,7 @@ Namespace SmartParts
         ''' After the first successful save of a new row, switch to Update mode so the next Save
         ''' updates that row instead of inserting it again.
         ''' </summary>
-        Public Sub ResumeBindingPostUpdate()
+        Public Sub ResumeBindingPostUpdate() Implements IBusinessComponentUserControl.ResumeBindingPostUpdate
             If Me.dseaReasonDataSet1.eaReason.Rows(0) IsNot Nothing Then
                 If Me.m_BaseMethods.IsInsert Then
                     m_Mode = DeklaritMode.Update

@@ -112,7 +112,7 @@ Namespace SmartParts
     ''' A WorkWith enum value that is SELECT
     ''' or WORKWITH.
     ''' </returns>
-    Public WriteOnly Property WorkWithMode() As Deklarit.Practices.CompositeUI.WorkWithMode
+    Public WriteOnly Property WorkWithMode() As Deklarit.Practices.CompositeUI.WorkWithMode Implements IFilteredView.WorkWithMode
         Set(ByVal Value As Deklarit.Practices.CompositeUI.WorkWithMode)
             ' WorkWithMode must be set before Load. Load reads it once to choose the double-click
             ' handler, and FillData reads it to choose the WorkItem type.
@@ -125,7 +125,7 @@ Namespace SmartParts
 
 #Region "FillMethod Property"
 
-    Public WriteOnly Property FillMethod() As String
+    Public WriteOnly Property FillMethod() As String Implements IFilteredView.FillMethod
         Set(ByVal Value As String)
             m_FillByMethod = Value
         End Set
@@ -142,7 +142,7 @@ Namespace SmartParts
     ''' A System.Data.DataRow to filter the user control
     ''' data grid (datagrid).
     ''' </value>
-    Public WriteOnly Property FillByRow() As System.Data.DataRow
+    Public WriteOnly Property FillByRow() As System.Data.DataRow Implements IFilteredView.FillByRow
         Set(ByVal Value As System.Data.DataRow)
             ' The title depends only on the mode. Refreshing it here keeps smartPartInfo1 in step
             ' whichever property is assigned last. Insert passes this row as is, so it may be
@@ -168,7 +168,7 @@ Namespace SmartParts
     ''' A System.Data.DataRow with the information of 
     ''' the selected row.
     ''' </returns>
-    Public ReadOnly Property SelectedRow() As DataRow
+    Public ReadOnly Property SelectedRow() As DataRow Implements IFilteredView.SelectedRow
         Get
             Return m_RowSelected
         End Get

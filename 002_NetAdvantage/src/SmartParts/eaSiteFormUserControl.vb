@@ -64,7 +64,7 @@ Public Partial Class eaSiteFormUserControl
     ''' <summary>
     ''' CreateNew makes the framework supply a new controller when this part is built up.
     ''' </summary>
-    <Browsable(False), CreateNew()> _
+    <Browsable(False), Microsoft.Practices.ObjectBuilder.CreateNew()> _
     Public Property eaSiteController() As eaSiteController
         Get
             Return Me.m_Controller
@@ -102,7 +102,7 @@ Public Partial Class eaSiteFormUserControl
             Me.m_Controller.WorkItem.Items.Add(bindingSourceeaSite, "eaSite" + "|" + "eaSite")
         End If
     End Sub
-    Public Sub ChangeBinding()
+    Public Sub ChangeBinding() Implements IBusinessComponentUserControl.ChangeBinding
         ' Both the binding source and dseaSiteDataSet1 must follow the controller's dataset,
         ' because Delete and ResumeBindingPostUpdate read dseaSiteDataSet1.
         bindingSourceeaSite.DataSource = m_Controller.DataSet
@@ -165,7 +165,7 @@ Public Partial Class eaSiteFormUserControl
             End If
         End If
     End Sub
-    Public Sub ResumeBindingPostUpdate()
+    Public Sub ResumeBindingPostUpdate() Implements IBusinessComponentUserControl.ResumeBindingPostUpdate
         If Not dseaSiteDataSet1.eaSite.Rows(0) Is Nothing Then
             ' After a row saved in insert mode, the form switches to Edit and reapplies its load
             ' style.

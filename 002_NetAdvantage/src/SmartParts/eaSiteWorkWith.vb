@@ -96,7 +96,7 @@ Public Class eaSiteWorkWith
 #Region " Set Mode ( Select / WorkWith ) "
 
 
-    WriteOnly Property WorkWithMode() As Deklarit.Practices.CompositeUI.WorkWithMode
+    WriteOnly Property WorkWithMode() As Deklarit.Practices.CompositeUI.WorkWithMode Implements IFilteredView.WorkWithMode
         Set(ByVal Value As Deklarit.Practices.CompositeUI.WorkWithMode)
             Me.m_WorkWithMode = Value
             Me.SetSmartPartInfoInformation()
@@ -108,7 +108,7 @@ Public Class eaSiteWorkWith
 
 #Region " Set Fill By Method "
 
-    WriteOnly Property FillMethod() As String
+    WriteOnly Property FillMethod() As String Implements IFilteredView.FillMethod
         Set(ByVal Value As String)
             Me.m_FillByMethod = Value
         End Set
@@ -118,7 +118,7 @@ Public Class eaSiteWorkWith
 
 #Region " Set Fill By DataRow "
 
-    WriteOnly Property FillByRow() As DataRow
+    WriteOnly Property FillByRow() As DataRow Implements IFilteredView.FillByRow
         Set(ByVal Value As DataRow)
             Me.m_FillByRow = Value
             Me.SetSmartPartInfoInformation()
@@ -130,7 +130,7 @@ Public Class eaSiteWorkWith
 
 #Region "GetDataObjectSelected (Metodo para retornar objeto seleccionado)"
 
-    ReadOnly Property SelectedRow() As DataRow
+    ReadOnly Property SelectedRow() As DataRow Implements IFilteredView.SelectedRow
         Get
             Return Me.m_RowSelected
         End Get

@@ -109,7 +109,7 @@ Public Class eaTransactionFormUserControl
 #Region "  CompositeUI Methods  "
 
   <OnBuiltUp()> _
-  Public Sub RegisterUserControls()
+  Public Sub RegisterUserControls() Implements IBusinessComponentUserControl.RegisterUserControls
   End Sub
 
 #End Region
@@ -132,7 +132,7 @@ Public Class eaTransactionFormUserControl
     End If
   End Sub
 
-  Public Sub ChangeBinding()
+  Public Sub ChangeBinding() Implements IBusinessComponentUserControl.ChangeBinding
     ' Both assignments must change together: the editors bind through the binding source, while
     ' the commands use the field.
     Me.bindingSourceeaTransaction.DataSource = m_Controller.DataSet
@@ -201,7 +201,7 @@ Public Class eaTransactionFormUserControl
     End If
   End Sub
 
-  Public Sub ResumeBindingPostUpdate()
+  Public Sub ResumeBindingPostUpdate() Implements IBusinessComponentUserControl.ResumeBindingPostUpdate
     If dseaTransactionDataSet1.eaTransaction.Rows(0) IsNot Nothing Then
       ' After an insert is saved, both this control and m_BaseMethods switch to Inserted, and the
       ' form style is reapplied.

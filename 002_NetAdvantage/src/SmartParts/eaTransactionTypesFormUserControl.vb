@@ -89,7 +89,7 @@ Namespace SmartParts
 
 
     <BuilderStrategies.OnBuiltUp()> _
-    Public Sub RegisterUserControls()
+    Public Sub RegisterUserControls() Implements IBusinessComponentUserControl.RegisterUserControls
     End Sub
 
     Private Sub eaTransactionTypesFormUserControl_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
@@ -102,7 +102,7 @@ Namespace SmartParts
     ''' <summary>
     ''' Method Initialize
     ''' </summary>
-    Public Sub Initialize(ByVal mode As DeklaritMode, ByVal foreignKeys As Data.DataRow, ByVal isCopy As Boolean)
+    Public Sub Initialize(ByVal mode As DeklaritMode, ByVal foreignKeys As Data.DataRow, ByVal isCopy As Boolean) Implements IBusinessComponentUserControl.Initialize
         ' The designer's dataset is swapped for the controller's here, so this must run before
         ' RegisterBindingSources and before GenericFormClass is built, which would otherwise work
         ' on the wrong dataset. m_Controller must already be injected when Initialize is called.
@@ -152,7 +152,7 @@ Namespace SmartParts
         End If
     End Sub
 
-    Public Sub ChangeBinding()
+    Public Sub ChangeBinding() Implements IBusinessComponentUserControl.ChangeBinding
         bindingSourceeaTransactionTypes.DataSource = m_Controller.DataSet
         Me.dseaTransactionTypesDataSet1 = m_Controller.DataSet
     End Sub
@@ -234,7 +234,7 @@ Namespace SmartParts
     ''' <summary>
     ''' Method ResumeBindingPostUpdate
     ''' </summary>
-    Public Sub ResumeBindingPostUpdate()
+    Public Sub ResumeBindingPostUpdate() Implements IBusinessComponentUserControl.ResumeBindingPostUpdate
         If Me.dseaTransactionTypesDataSet1.eaTransactionTypes.Rows(0) IsNot Nothing Then
             ' After an insert is saved, the form switches to Update so a later Save updates the
             ' same record instead of inserting it again.

@@ -178,7 +178,7 @@ Partial Public Class eaTransactionWorkWith
     ''' Fill User Control Grid 
     ''' </summary>
     ''' <remarks>In the event of exception, the exception message is shown to user</remarks>
-    Public Overridable Sub FillData() Implements Deklarit.Practices.CompositeUI.IFilteredView.FillData
+    Public Overridable Sub FillData()
         Try
             ' Any value other than these five names, including the initial empty string, falls
             ' back to the unfiltered "Fill".

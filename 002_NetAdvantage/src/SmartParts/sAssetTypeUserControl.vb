@@ -87,7 +87,7 @@ Namespace SmartParts
 
 #Region "Public Properties"
 
-    WriteOnly Property WorkWithMode() As Deklarit.Practices.CompositeUI.WorkWithMode
+    WriteOnly Property WorkWithMode() As Deklarit.Practices.CompositeUI.WorkWithMode Implements IFilteredView.WorkWithMode
         Set(ByVal Value As Deklarit.Practices.CompositeUI.WorkWithMode)
             m_WorkWithMode = Value
             ' The title and description follow the mode, and ShowMessage uses the description as
@@ -96,13 +96,13 @@ Namespace SmartParts
         End Set
     End Property
 
-    WriteOnly Property FillMethod() As String
+    WriteOnly Property FillMethod() As String Implements IFilteredView.FillMethod
         Set(ByVal Value As String)
             m_FillByMethod = Value
         End Set
     End Property
 
-    WriteOnly Property FillByRow() As DataRow
+    WriteOnly Property FillByRow() As DataRow Implements IFilteredView.FillByRow
         Set(ByVal Value As DataRow)
             m_FillByRow = Value
             ' Setting a fill row refreshes the titles in the same way as setting the mode does.
@@ -110,7 +110,7 @@ Namespace SmartParts
         End Set
     End Property
 
-    ReadOnly Property SelectedRow() As DataRow
+    ReadOnly Property SelectedRow() As DataRow Implements IFilteredView.SelectedRow
         Get
             Return m_RowSelected
         End Get

@@ -85,7 +85,7 @@ Partial Public Class sAssetUserControl
         m_Controller.WorkItem.Services.Add(GetType(Deklarit.Practices.CompositeUI.Services.ISelectedRowsProviderService), selectedRowsService)
     End Sub
 
-    Public WriteOnly Property WorkWithMode() As WorkWithMode
+    Public WriteOnly Property WorkWithMode() As WorkWithMode Implements IFilteredView.WorkWithMode
         Set(ByVal Value As WorkWithMode)
             m_WorkWithMode = Value
             ' The title is rebuilt whenever the mode changes. Setting FillMethod does not affect
@@ -93,12 +93,12 @@ Partial Public Class sAssetUserControl
             SetSmartPartInfoInformation()
         End Set
     End Property
-    Public WriteOnly Property FillMethod() As String
+    Public WriteOnly Property FillMethod() As String Implements IFilteredView.FillMethod
         Set(ByVal Value As String)
             m_FillByMethod = Value
         End Set
     End Property
-    Public WriteOnly Property FillByRow() As DataRow
+    Public WriteOnly Property FillByRow() As DataRow Implements IFilteredView.FillByRow
         Set(ByVal Value As DataRow)
             m_FillByRow = Value
             SetSmartPartInfoInformation()

@@ -94,7 +94,7 @@ Partial Public Class sAssetViewUserControl
     End Sub
 
     Private m_WorkWithMode As Deklarit.Practices.CompositeUI.WorkWithMode
-    Public WriteOnly Property WorkWithMode() As Deklarit.Practices.CompositeUI.WorkWithMode
+    Public WriteOnly Property WorkWithMode() As Deklarit.Practices.CompositeUI.WorkWithMode Implements Deklarit.Practices.CompositeUI.IFilteredView.WorkWithMode
         Set(ByVal Value As Deklarit.Practices.CompositeUI.WorkWithMode)
             m_WorkWithMode = Value
             SetSmartPartInfoInformation()
@@ -105,7 +105,7 @@ Partial Public Class sAssetViewUserControl
 
     ' The method to fill setup
     Private m_FillByMethod As String = ""
-    Public WriteOnly Property FillMethod() As String
+    Public WriteOnly Property FillMethod() As String Implements Deklarit.Practices.CompositeUI.IFilteredView.FillMethod
         Set(ByVal Value As String)
             m_FillByMethod = Value
         End Set
@@ -117,7 +117,7 @@ Partial Public Class sAssetViewUserControl
     ''' FillByRow must be assigned before Load, because LoadDefault reads it only then. Setting it
     ''' also refreshes the title.
     ''' </summary>
-    Public WriteOnly Property FillByRow() As DataRow
+    Public WriteOnly Property FillByRow() As DataRow Implements Deklarit.Practices.CompositeUI.IFilteredView.FillByRow
         Set(ByVal Value As DataRow)
             m_FillByRow = Value
 
@@ -126,7 +126,7 @@ Partial Public Class sAssetViewUserControl
         End Set
     End Property
 
-    Public ReadOnly Property SelectedRow() As DataRow
+    Public ReadOnly Property SelectedRow() As DataRow Implements Deklarit.Practices.CompositeUI.IFilteredView.SelectedRow
         Get
             Return m_RowSelected
         End Get

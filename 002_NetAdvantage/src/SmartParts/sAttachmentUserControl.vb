@@ -118,14 +118,14 @@ Namespace SmartParts
         ''' Set this before the control loads. Load reads the mode once to choose the double-click
         ''' handler, so changing it later only changes the title.
         ''' </summary>
-        Public WriteOnly Property WorkWithMode() As WorkWithMode
+        Public WriteOnly Property WorkWithMode() As WorkWithMode Implements IFilteredView.WorkWithMode
             Set(ByVal Value As WorkWithMode)
                 m_WorkWithMode = Value
                 SetSmartPartInfoInformation()
             End Set
         End Property
 
-        Public WriteOnly Property FillMethod() As String
+        Public WriteOnly Property FillMethod() As String Implements IFilteredView.FillMethod
             Set(ByVal Value As String)
                 m_FillByMethod = Value
             End Set
@@ -135,14 +135,14 @@ Namespace SmartParts
         ''' The stored row does not appear in the title. Setting it only recomputes the title from
         ''' the current mode.
         ''' </summary>
-        Public WriteOnly Property FillByRow() As Data.DataRow
+        Public WriteOnly Property FillByRow() As Data.DataRow Implements IFilteredView.FillByRow
             Set(ByVal Value As Data.DataRow)
                 m_FillByRow = Value
                 SetSmartPartInfoInformation()
             End Set
         End Property
 
-        Public ReadOnly Property SelectedRow() As Data.DataRow
+        Public ReadOnly Property SelectedRow() As Data.DataRow Implements IFilteredView.SelectedRow
             Get
                 Return m_RowSelected
             End Get

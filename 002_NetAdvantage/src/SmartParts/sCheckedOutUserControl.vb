@@ -102,7 +102,7 @@ Partial Public Class sCheckedOutUserControl
     ''' <summary>
     ''' Setting the mode also refreshes the title, so the title always matches the last mode set.
     ''' </summary>
-    Public WriteOnly Property WorkWithMode() As WorkWithMode
+    Public WriteOnly Property WorkWithMode() As WorkWithMode Implements IFilteredView.WorkWithMode
         Set(ByVal Value As WorkWithMode)
             Me.m_WorkWithMode = Value
             SetSmartPartInfoInformation()
@@ -110,7 +110,7 @@ Partial Public Class sCheckedOutUserControl
     End Property
 
 
-    Public WriteOnly Property FillMethod() As String
+    Public WriteOnly Property FillMethod() As String Implements IFilteredView.FillMethod
         Set(ByVal Value As String)
             m_FillByMethod = Value
         End Set

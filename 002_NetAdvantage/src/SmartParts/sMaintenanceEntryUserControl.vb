@@ -113,12 +113,12 @@ Public Class sMaintenanceEntryUserControl
             SetSmartPartInfoInformation()
         End Set
     End Property
-    WriteOnly Property FillMethod() As String Implements IFilteredView.FillParameterMethodName
+    WriteOnly Property FillMethod() As String Implements IFilteredView.FillMethod
         Set(ByVal Value As String)
             m_FillByMethod = Value
         End Set
     End Property
-    Public WriteOnly Property FillByRow() As DataRow Implements IFilteredView.FillParameterDataRow
+    Public WriteOnly Property FillByRow() As DataRow Implements IFilteredView.FillByRow
         Set(ByVal Value As DataRow)
             m_FillByRow = Value
             SetSmartPartInfoInformation()

@@ -80,7 +80,7 @@ Partial Public Class sNonEmployeeUserControl
     End Sub
 
 
-    Public WriteOnly Property WorkWithMode() As WorkWithMode
+    Public WriteOnly Property WorkWithMode() As WorkWithMode Implements IFilteredView.WorkWithMode
         Set(ByVal Value As WorkWithMode)
             ' The title is rebuilt whenever the mode or FillByRow is set. It depends only on the
             ' mode.
@@ -89,20 +89,20 @@ Partial Public Class sNonEmployeeUserControl
         End Set
     End Property
 
-    Public WriteOnly Property FillMethod() As String
+    Public WriteOnly Property FillMethod() As String Implements IFilteredView.FillMethod
         Set(ByVal Value As String)
             m_FillByMethod = Value
         End Set
     End Property
 
-    Public WriteOnly Property FillByRow() As DataRow
+    Public WriteOnly Property FillByRow() As DataRow Implements IFilteredView.FillByRow
         Set(ByVal Value As DataRow)
             m_FillByRow = Value
             SetSmartPartInfoInformation()
         End Set
     End Property
 
-    Public ReadOnly Property SelectedRow() As DataRow
+    Public ReadOnly Property SelectedRow() As DataRow Implements IFilteredView.SelectedRow
         Get
             Return m_RowSelected
         End Get

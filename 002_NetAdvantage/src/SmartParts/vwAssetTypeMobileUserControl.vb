@@ -74,7 +74,7 @@ Namespace SmartParts
         ''' <summary>
         ''' The setter also refreshes the title, so it can be assigned before or after WorkWithMode.
         ''' </summary>
-        Public WriteOnly Property FillByRow() As DataRow
+        Public WriteOnly Property FillByRow() As DataRow Implements IFilteredView.FillByRow
             Set(ByVal Value As DataRow)
                 m_FillByRow = Value
                 SetSmartPartInfoInformation()

@@ -84,7 +84,7 @@ Public Class vwAssetUserControl
 
     'Used to know is the grid in work with or selection mode
     'in order to set the default action double click\enter
-    Public WriteOnly Property WorkWithMode() As Deklarit.Practices.CompositeUI.WorkWithMode
+    Public WriteOnly Property WorkWithMode() As Deklarit.Practices.CompositeUI.WorkWithMode Implements Deklarit.Practices.CompositeUI.IFilteredView.WorkWithMode
         Set(ByVal Value As Deklarit.Practices.CompositeUI.WorkWithMode)
             ' The title text depends on the mode, so it is rebuilt here.
             m_WorkWithMode = Value
@@ -93,14 +93,14 @@ Public Class vwAssetUserControl
         End Set
     End Property
     'To select the kind of the query
-    Public WriteOnly Property FillMethod() As String
+    Public WriteOnly Property FillMethod() As String Implements Deklarit.Practices.CompositeUI.IFilteredView.FillMethod
         Set(ByVal Value As String)
             m_FillByMethod = Value
         End Set
     End Property
     'if work with mode is not selecting, when the dataset is filling passing
     'the selected row from the general vwAssetWorkWith
-    Public WriteOnly Property FillByRow() As DataRow
+    Public WriteOnly Property FillByRow() As DataRow Implements Deklarit.Practices.CompositeUI.IFilteredView.FillByRow
         Set(ByVal Value As DataRow)
             m_FillByRow = Value
             ' Setting the SmartPartInfo information
@@ -108,7 +108,7 @@ Public Class vwAssetUserControl
         End Set
     End Property
 
-    Public ReadOnly Property SelectedRow() As DataRow
+    Public ReadOnly Property SelectedRow() As DataRow Implements Deklarit.Practices.CompositeUI.IFilteredView.SelectedRow
         Get
             Return m_RowSelected
         End Get

@@ -239,7 +239,7 @@ Public Class vwAuditReportUserControl
     End Sub
 
 
-    Public Sub RefreshGrid(ByVal sender As Object, ByVal args As Deklarit.Practices.CompositeUI.ComponentEventArgs) Implements Deklarit.Practices.CompositeUI.IFilteredView.RefreshGrid
+    Public Sub RefreshGrid(ByVal sender As Object, ByVal args As Deklarit.Practices.CompositeUI.ComponentEventArgs)
 
         FillData()
 

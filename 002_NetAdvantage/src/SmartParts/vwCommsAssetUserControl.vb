@@ -91,27 +91,27 @@ Namespace SmartParts
         ''' Set this before the control loads, because Load reads it once to choose which
         ''' double-click handler to attach.
         ''' </summary>
-        Public WriteOnly Property WorkWithMode() As WorkWithMode
+        Public WriteOnly Property WorkWithMode() As WorkWithMode Implements IFilteredView.WorkWithMode
             Set(ByVal Value As WorkWithMode)
                 m_WorkWithMode = Value
                 Me.SetSmartPartInfoInformation()
             End Set
         End Property
 
-        Public WriteOnly Property FillMethod() As String
+        Public WriteOnly Property FillMethod() As String Implements IFilteredView.FillMethod
             Set(ByVal Value As String)
                 m_FillByMethod = Value
             End Set
         End Property
 
-        Public WriteOnly Property FillByRow() As DataRow
+        Public WriteOnly Property FillByRow() As DataRow Implements IFilteredView.FillByRow
             Set(ByVal Value As DataRow)
                 m_FillByRow = Value
                 Me.SetSmartPartInfoInformation()
             End Set
         End Property
 
-        Public ReadOnly Property SelectedRow() As DataRow
+        Public ReadOnly Property SelectedRow() As DataRow Implements IFilteredView.SelectedRow
             Get
                 Return m_RowSelected
             End Get

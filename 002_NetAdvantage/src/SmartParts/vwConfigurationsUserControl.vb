@@ -96,14 +96,14 @@ Partial Public Class vwConfigurationsUserControl
     ''' <summary>
     ''' Changing the mode retitles the smart part right away.
     ''' </summary>
-    Public WriteOnly Property WorkWithMode() As WorkWithMode
+    Public WriteOnly Property WorkWithMode() As WorkWithMode Implements IFilteredView.WorkWithMode
         Set(ByVal Value As WorkWithMode)
             m_WorkWithMode = Value
             SetSmartPartInfoInformation()
         End Set
     End Property
 
-    Public WriteOnly Property FillMethod() As String
+    Public WriteOnly Property FillMethod() As String Implements IFilteredView.FillMethod
         Set(ByVal Value As String)
             m_FillByMethod = Value
         End Set
@@ -112,14 +112,14 @@ Partial Public Class vwConfigurationsUserControl
     ''' <summary>
     ''' Also retitles the smart part, matching the WorkWithMode setter.
     ''' </summary>
-    Public WriteOnly Property FillByRow() As DataRow
+    Public WriteOnly Property FillByRow() As DataRow Implements IFilteredView.FillByRow
         Set(ByVal Value As DataRow)
             m_FillByRow = Value
             SetSmartPartInfoInformation()
         End Set
     End Property
 
-    Public ReadOnly Property SelectedRow() As DataRow
+    Public ReadOnly Property SelectedRow() As DataRow Implements IFilteredView.SelectedRow
         Get
             Return m_RowSelected
         End Get

@@ -245,7 +245,7 @@ Namespace SmartParts
         ''' <summary>
         ''' Consulta de Clientes
         ''' </summary>
-        Public Overridable Sub FillData() Implements IFilteredView.FillData
+        Public Overridable Sub FillData()
             Try
                 ' Empty editors are passed as empty strings, not Nothing.
                 Me.userControlDataGridvwCustomerContacts.ParameterstrFirstName = Me.textstrFirstName.Text

@@ -106,13 +106,13 @@ Public Class vwDiscrepancyUserControl
     ''' Set this before Load, because Load reads the mode once to decide which double-click handler
     ''' to attach.
     ''' </summary>
-    Public WriteOnly Property WorkWithMode() As WorkWithMode
+    Public WriteOnly Property WorkWithMode() As WorkWithMode Implements IFilteredView.WorkWithMode
         Set(ByVal Value As WorkWithMode)
             m_WorkWithMode = Value
             SetSmartPartInfoInformation()
         End Set
     End Property
-    Public WriteOnly Property FillMethod() As String
+    Public WriteOnly Property FillMethod() As String Implements IFilteredView.FillMethod
         Set(ByVal Value As String)
             m_fillByMethod = Value
         End Set
@@ -121,13 +121,13 @@ Public Class vwDiscrepancyUserControl
     ''' Set this before Load. LoadDefault reads it to fix filters and to decide whether to fill on
     ''' load.
     ''' </summary>
-    Public WriteOnly Property FillByRow() As DataRow
+    Public WriteOnly Property FillByRow() As DataRow Implements IFilteredView.FillByRow
         Set(ByVal Value As DataRow)
             m_fillByRow = Value
             SetSmartPartInfoInformation()
         End Set
     End Property
-    Public ReadOnly Property SelectedRow() As DataRow
+    Public ReadOnly Property SelectedRow() As DataRow Implements IFilteredView.SelectedRow
         Get
             Return m_RowSelected
         End Get

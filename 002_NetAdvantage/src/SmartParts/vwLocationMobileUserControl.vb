@@ -168,7 +168,7 @@ Partial Public Class vwLocationMobileUserControl
     ''' any other mode needs vwLocationMobileWorkWithWorkItem. Only Deklarit.Exception becomes a
     ''' message; any other exception propagates to the caller.
     ''' </summary>
-    Public Overridable Sub FillData() Implements Deklarit.Practices.CompositeUI.IFilteredView.FillData
+    Public Overridable Sub FillData()
         Try
             Me.userControlDataGridvwLocationMobile.Fill()
 

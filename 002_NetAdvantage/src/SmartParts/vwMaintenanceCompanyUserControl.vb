@@ -79,14 +79,14 @@ Inherits System.Windows.Forms.UserControl
     Me.Controller.WorkItem.Services.Add(GetType(Practices.CompositeUI.Services.ISelectedRowsProviderService), _SelectedRowProviderService)
   End Sub
 
-  Public WriteOnly Property WorkWithMode() As WorkWithMode
+  Public WriteOnly Property WorkWithMode() As WorkWithMode Implements IFilteredView.WorkWithMode
     Set(ByVal Value As WorkWithMode)
       m_WorkWithMode = Value
       SetSmartPartInfoInformation()
     End Set
   End Property
 
-  Public WriteOnly Property FillMethod() As String
+  Public WriteOnly Property FillMethod() As String Implements IFilteredView.FillMethod
     Set(ByVal Value As String)
       m_FillByMethod = Value
     End Set

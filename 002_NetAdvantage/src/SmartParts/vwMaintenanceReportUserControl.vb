@@ -115,7 +115,7 @@ Partial Public Class vwMaintenanceReportUserControl
     '
     ' Reference to work with mode of the smartpart
     '
-    Public WriteOnly Property WorkWithMode() As WorkWithMode Implements ISmartPartBaseModeProperties.WorkWithMode
+    Public WriteOnly Property WorkWithMode() As WorkWithMode Implements IFilteredView.WorkWithMode
         Set(ByVal Value As WorkWithMode)
             ' The title depends on the mode, so it is rebuilt on every assignment.
             m_WorkWithMode = Value
@@ -134,7 +134,7 @@ Partial Public Class vwMaintenanceReportUserControl
     '
     ' Fill by row
     '
-    Public WriteOnly Property FillByRow() As DataRow Implements IFilteredView.SearchByRow
+    Public WriteOnly Property FillByRow() As DataRow Implements IFilteredView.FillByRow
         Set(ByVal Value As DataRow)
             m_FillByRow = Value
             SetSmartPartInfoInformation()
@@ -146,7 +146,7 @@ Partial Public Class vwMaintenanceReportUserControl
     ''' <summary>
     ''' This is Nothing until Select runs while the work item is active.
     ''' </summary>
-    Public ReadOnly Property SelectedRow() As DataRow Implements ISmartPartPresenterActions.SelectedRow
+    Public ReadOnly Property SelectedRow() As DataRow Implements IFilteredView.SelectedRow
         Get
             Return m_RowSelected
         End Get

@@ -87,7 +87,7 @@ Partial Public Class vwMissingStockByLocationUserControl
 	End Sub
 
 #End Region
-	Public WriteOnly Property WorkWithMode() As Deklarit.Practices.CompositeUI.WorkWithMode
+	Public WriteOnly Property WorkWithMode() As Deklarit.Practices.CompositeUI.WorkWithMode Implements Deklarit.Practices.CompositeUI.IFilteredView.WorkWithMode
 		Set(ByVal Value As Deklarit.Practices.CompositeUI.WorkWithMode)
 			Me.m_WorkWithMode = Value
 			' The title depends on the mode, so it is rebuilt whenever the mode changes.
@@ -95,20 +95,20 @@ Partial Public Class vwMissingStockByLocationUserControl
 		End Set
 	End Property
 
-	Public WriteOnly Property FillMethod() As String
+	Public WriteOnly Property FillMethod() As String Implements Deklarit.Practices.CompositeUI.IFilteredView.FillMethod
 		Set(ByVal Value As String)
 			Me.m_FillByMethod = Value
 		End Set
 	End Property
 
-	Public WriteOnly Property FillByRow() As DataRow
+	Public WriteOnly Property FillByRow() As DataRow Implements Deklarit.Practices.CompositeUI.IFilteredView.FillByRow
 		Set(ByVal Value As DataRow)
 			Me.m_FillByRow = Value
 			SetSmartPartInfoInformation()
 		End Set
 	End Property
 
-	Public ReadOnly Property SelectedRow() As DataRow
+	Public ReadOnly Property SelectedRow() As DataRow Implements Deklarit.Practices.CompositeUI.IFilteredView.SelectedRow
 		Get
 			Return m_RowSelected
 		End Get

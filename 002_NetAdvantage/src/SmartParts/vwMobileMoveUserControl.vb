@@ -109,7 +109,7 @@ Partial Public Class vwMobileMoveUserControl
     ''   </summary>
     ''   <value>The WorkWithMode</value>
     ''   <remarks>This property stores the current WorkWithMode.</remarks>
-    Public WriteOnly Property WorkWithMode() As WorkWithMode
+    Public WriteOnly Property WorkWithMode() As WorkWithMode Implements IFilteredView.WorkWithMode
         Set(ByVal Value As WorkWithMode)
             ' The title depends on the mode. LoadDefault also reads the mode, so it and FillByRow
             ' must be set before the control loads.
@@ -118,20 +118,20 @@ Partial Public Class vwMobileMoveUserControl
         End Set
     End Property
 
-    Public WriteOnly Property FillMethod() As String
+    Public WriteOnly Property FillMethod() As String Implements IFilteredView.FillMethod
         Set(ByVal Value As String)
             Me.m_FillByMethod = Value
         End Set
     End Property
 
-    Public WriteOnly Property FillByRow() As DataRow
+    Public WriteOnly Property FillByRow() As DataRow Implements IFilteredView.FillByRow
         Set(ByVal Value As DataRow)
             Me.m_FillByRow = Value
             SetSmartPartInfoInformation()
         End Set
     End Property
 
-    Public ReadOnly Property SelectedRow() As DataRow
+    Public ReadOnly Property SelectedRow() As DataRow Implements IFilteredView.SelectedRow
         Get
             Return Me.m_RowSelected
         End Get

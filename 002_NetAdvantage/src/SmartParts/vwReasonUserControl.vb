@@ -107,7 +107,7 @@ Public Sub AddSelectedRowProviderService()
     ''' Must be set before the control loads, because the Load handler reads m_WorkWithMode to
     ''' decide which double-click event to hook.
     ''' </summary>
-    Public WriteOnly Property WorkWithMode() As WorkWithMode Implements IFilteredView.WorkMode
+    Public WriteOnly Property WorkWithMode() As WorkWithMode Implements IFilteredView.WorkWithMode
 
         Set(ByVal Value As WorkWithMode)
             Me.m_WorkWithMode = Value
@@ -122,7 +122,7 @@ Public Sub AddSelectedRowProviderService()
         End Set
     End Property
 
-    Public WriteOnly Property FillByRow() As DataRow
+    Public WriteOnly Property FillByRow() As DataRow Implements IFilteredView.FillByRow
 
         Set(ByVal Value As DataRow)
             Me.m_FillByRow = Value
@@ -130,7 +130,7 @@ Public Sub AddSelectedRowProviderService()
         End Set
     End Property
 
-    Public ReadOnly Property SelectedRow() As DataRow
+    Public ReadOnly Property SelectedRow() As DataRow Implements IFilteredView.SelectedRow
 
         Get
             Return Me.m_RowSelected
@@ -221,7 +221,7 @@ Public Sub AddSelectedRowProviderService()
 #End Region
 
 #Region "Controls handlers"
-    Public Overridable Sub FillData() Implements IFilteredView.FillData
+    Public Overridable Sub FillData()
         Try
             ' The text box value is passed on as the filter. An empty box passes an empty string.
             Me.userControlDataGridvwReason.ParameterstrReasonDescription = Me.textstrReasonDescription.Text

@@ -88,7 +88,7 @@ Namespace SmartParts
         ''' <summary>
         ''' Setting the mode also retitles the smart part.
         ''' </summary>
-        Public WriteOnly Property WorkWithMode() As WorkWithMode
+        Public WriteOnly Property WorkWithMode() As WorkWithMode Implements IFilteredView.WorkWithMode
             Set(ByVal Value As WorkWithMode)
                 m_WorkWithMode = Value
                 SetSmartPartInfoInformation()
@@ -98,7 +98,7 @@ Namespace SmartParts
 
 #Region "FillMethod"
         Private m_FillByMethod As String = ""
-        Public WriteOnly Property FillMethod() As String
+        Public WriteOnly Property FillMethod() As String Implements IFilteredView.FillMethod
             Set(ByVal Value As String)
 
                 m_FillByMethod = Value
@@ -107,7 +107,7 @@ Namespace SmartParts
         End Property
 
         Private m_FillByRow As DataRow
-        Public WriteOnly Property FillByRow() As DataRow
+        Public WriteOnly Property FillByRow() As DataRow Implements IFilteredView.FillByRow
             Set(ByVal Value As DataRow)
                 m_FillByRow = Value
                 SetSmartPartInfoInformation()
@@ -115,7 +115,7 @@ Namespace SmartParts
         End Property
 
         Private m_RowSelected As DataRow
-        Public ReadOnly Property SelectedRow() As DataRow
+        Public ReadOnly Property SelectedRow() As DataRow Implements IFilteredView.SelectedRow
             Get
 
                 Return m_RowSelected

@@ -103,27 +103,27 @@ Public Class vwReportMaintenaceByAssetUserControl
     ''' <summary>
     ''' Also retitles the smart part; Load reads this value to decide how double-click behaves.
     ''' </summary>
-    Public WriteOnly Property WorkWithMode() As WorkWithMode Implements IWorkingView.WorkWithMode
+    Public WriteOnly Property WorkWithMode() As WorkWithMode Implements IFilteredView.WorkWithMode
         Set(ByVal Value As WorkWithMode)
             m_WorkWithMode = Value
             SetSmartPartInfoInformation()
         End Set
     End Property
 
-    Public WriteOnly Property FillMethod() As String Implements IWorkingView.FillMethod
+    Public WriteOnly Property FillMethod() As String Implements IFilteredView.FillMethod
         Set(ByVal Value As String)
             Me.m_FillByMethod = Value
         End Set
     End Property
 
-    Public WriteOnly Property FillByRow() As DataRow Implements IWorkingView.FillByRow
+    Public WriteOnly Property FillByRow() As DataRow Implements IFilteredView.FillByRow
         Set(ByVal Value As DataRow)
             Me.m_FillByRow = Value
             SetSmartPartInfoInformation()
         End Set
     End Property
 
-    Public ReadOnly Property SelectedRow() As DataRow Implements IWorkingView.SelectedRow
+    Public ReadOnly Property SelectedRow() As DataRow Implements IFilteredView.SelectedRow
         Get
             Return Me.m_RowSelected
         End Get

@@ -78,7 +78,7 @@ Partial Public Class vwTransactionByTypeUserControl
 
 
     Private m_WorkWithMode As WorkWithMode
-    Public WriteOnly Property WorkWithMode() As WorkWithMode
+    Public WriteOnly Property WorkWithMode() As WorkWithMode Implements IFilteredView.WorkWithMode
         Set(ByVal Value As WorkWithMode)
             m_WorkWithMode = Value
             ' The title is rebuilt whenever the mode or FillByRow is set, so the two properties
@@ -89,20 +89,20 @@ Partial Public Class vwTransactionByTypeUserControl
 
     Private m_RowSelected As DataRow
     Private m_FillByMethod As String = ""
-    Public WriteOnly Property FillMethod() As String
+    Public WriteOnly Property FillMethod() As String Implements IFilteredView.FillMethod
         Set(ByVal Value As String)
             m_FillByMethod = Value
         End Set
     End Property
     Private m_FillByRow As DataRow
-    Public WriteOnly Property FillByRow() As DataRow
+    Public WriteOnly Property FillByRow() As DataRow Implements IFilteredView.FillByRow
         Set(ByVal Value As DataRow)
             m_FillByRow = Value
             SetSmartPartInfoInformation()
         End Set
     End Property
 
-    Public ReadOnly Property SelectedRow() As DataRow
+    Public ReadOnly Property SelectedRow() As DataRow Implements IFilteredView.SelectedRow
         Get
             Return m_RowSelected
 

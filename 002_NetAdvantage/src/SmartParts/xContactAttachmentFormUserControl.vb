@@ -77,7 +77,7 @@ Public Class xContactAttachmentFormUserControl
             m_Controller = value
         End Set
     End Property
-    Public Property Mode() As DeklaritMode
+    Public Property Mode() As DeklaritMode Implements IBusinessComponentUserControl.Mode
         Get
             Return (Me.m_Mode)
         End Get
@@ -87,7 +87,7 @@ Public Class xContactAttachmentFormUserControl
     End Property
 
     <OnBuiltUp()> _
-    Public Sub RegisterUserControls()
+    Public Sub RegisterUserControls() Implements IBusinessComponentUserControl.RegisterUserControls
     End Sub
 
     Private Sub xContactAttachmentFormUserControl_Load(ByVal sender As Object, ByVal e As System.EventArgs)
@@ -270,7 +270,7 @@ Public Class xContactAttachmentFormUserControl
     ''' After a successful insert the mode becomes Update, so the next save modifies the saved row
     ''' instead of inserting it again.
     ''' </summary>
-    Public Sub ResumeBindingPostUpdate()
+    Public Sub ResumeBindingPostUpdate() Implements IBusinessComponentUserControl.ResumeBindingPostUpdate
 
         ' If row is deleted
         If Me.dsxContactAttachmentDataSet1.xAttachment.Rows(0) Is Nothing Then

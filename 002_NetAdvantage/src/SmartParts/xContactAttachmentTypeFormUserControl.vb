@@ -91,7 +91,7 @@ Namespace SmartParts
         End Property
 
         <OnBuiltUp()> _
-        Public Sub RegisterUserControls()
+        Public Sub RegisterUserControls() Implements IBusinessComponentUserControl.RegisterUserControls
         End Sub
 
         Private Sub xContactAttachmentTypeFormUserControl_Load(ByVal sender As Object, ByVal e As System.EventArgs)
@@ -275,7 +275,7 @@ Namespace SmartParts
         ''' After an inserted record is saved, the form switches to Modify and restyles itself, so
         ''' the record on screen is then handled as an existing one.
         ''' </summary>
-        Public Sub ResumeBindingPostUpdate()
+        Public Sub ResumeBindingPostUpdate() Implements IBusinessComponentUserControl.ResumeBindingPostUpdate
 
             If Not dsxContactAttachmentTypeDataSet1.xAttachmentType.Rows(0) Is Nothing Then
                 If m_BaseMethods.IsInsert Then

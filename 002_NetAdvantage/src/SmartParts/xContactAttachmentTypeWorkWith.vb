@@ -98,7 +98,7 @@ Namespace SmartParts
         ''' Set this before Load. Load picks the double-click behaviour from it, and FillData casts
         ''' the work item according to it.
         ''' </summary>
-        Public WriteOnly Property WorkWithMode() As WorkWithMode
+        Public WriteOnly Property WorkWithMode() As WorkWithMode Implements IFilteredView.WorkWithMode
             Set(ByVal Value As WorkWithMode)
                 m_WorkWithMode = Value
                 SetSmartPartInfoInformation()
@@ -106,7 +106,7 @@ Namespace SmartParts
         End Property
 
         Dim m_FillByMethod As String = ""
-        Public WriteOnly Property FillMethod() As String
+        Public WriteOnly Property FillMethod() As String Implements IFilteredView.FillMethod
             Set(ByVal Value As String)
                 m_FillByMethod = Value
             End Set
@@ -116,7 +116,7 @@ Namespace SmartParts
         ''' <summary>
         ''' Insert passes this row to the controller. It may be Nothing.
         ''' </summary>
-        Public WriteOnly Property FillByRow() As System.Data.DataRow
+        Public WriteOnly Property FillByRow() As System.Data.DataRow Implements IFilteredView.FillByRow
             Set(ByVal Value As System.Data.DataRow)
                 m_FillByRow = Value
                 SetSmartPartInfoInformation()
@@ -124,7 +124,7 @@ Namespace SmartParts
         End Property
 
         Dim m_RowSelected As System.Data.DataRow
-        Public ReadOnly Property SelectedRow() As System.Data.DataRow
+        Public ReadOnly Property SelectedRow() As System.Data.DataRow Implements IFilteredView.SelectedRow
             Get
                 Return m_RowSelected
             End Get

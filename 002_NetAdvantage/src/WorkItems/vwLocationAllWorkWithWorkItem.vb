@@ -2,7 +2,7 @@ Namespace WorkItems
 ''' <summary>
 ''' Adds nothing to the base. FillData casts the controller's work item to this type.
 ''' </summary>
-<SmartPart()> _
+<Microsoft.Practices.CompositeUI.SmartParts.SmartPart()> _
 Public Class vwLocationAllWorkWithWorkItem
     Inherits vwLocationAllBaseWorkItem
 

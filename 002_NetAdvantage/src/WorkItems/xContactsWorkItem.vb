@@ -81,7 +81,7 @@ Namespace WorkItems
             ' through that property, so this Add must stay first.
             m_FormDefinitionDictionary.Add("xContacts", New FormDefinition(Me, New SmartParts.xContactsFormUserControl, StringResources.xContactsName, StringResources.xContactsDescription, "NetAdvantage"))
 
-            xContacts.UICommandDefinitionContainer.Add(Constants.StandardCommandDefinitions.GetFormCommands(xContacts.Site))
+            xContacts.UICommandDefinitionContainer.Add(Deklarit.Practices.CompositeUI.Constants.StandardCommandDefinitions.GetFormCommands(xContacts.Site))
 
             ' Reused for all eight commands. Each one is added before the variable is reassigned.
             Dim newitem As UICommandDefinition = Nothing

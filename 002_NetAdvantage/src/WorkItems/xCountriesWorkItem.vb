@@ -76,7 +76,7 @@ Namespace WorkItems
             ' because every later line reaches the form through that property.
             m_FormDefinitionDictionary.Add("xCountries", New FormDefinition(Me, New SmartParts.xCountriesFormUserControl, StringResources.xCountriesName, StringResources.xCountriesDescription, "NetAdvantage"))
 
-            xCountries.UICommandDefinitionContainer.Add(Constants.StandardCommandDefinitions.GetFormCommands(xCountries.Site))
+            xCountries.UICommandDefinitionContainer.Add(Deklarit.Practices.CompositeUI.Constants.StandardCommandDefinitions.GetFormCommands(xCountries.Site))
 
             ' One variable is reused. Each command is built, given its permission and added before
             ' the next assignment replaces it.
