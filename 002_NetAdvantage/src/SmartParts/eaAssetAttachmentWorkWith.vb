@@ -117,7 +117,7 @@ Public Class eaAssetAttachmentWorkWith
     End Property
 
     Private Sub SetSmartPartInfoInformation()
-        If Me.m_WorkWithMode = WorkWithMode.Select Then
+        If Me.m_WorkWithMode = Deklarit.Practices.CompositeUI.WorkWithMode.Select Then
             ' For example, "{Select} eaAssetAttachment ". The description below is kept identical
             ' to the title.
             smartPartInfo1.Title = String.Format("{0} eaAssetAttachment ", Deklarit.Resources.Resources.Select)
@@ -131,7 +131,7 @@ Public Class eaAssetAttachmentWorkWith
 
         ' The handler is chosen once, at Load. In Select mode a double-click anywhere on the grid
         ' selects; otherwise a double-click on a row opens Update.
-        If Me.m_WorkWithMode = WorkWithMode.Select Then
+        If Me.m_WorkWithMode = Deklarit.Practices.CompositeUI.WorkWithMode.Select Then
             AddHandler Me.userControlDataGrideaAssetAttachment.DataGrid.DoubleClick, AddressOf Select_Click
         Else
             AddHandler Me.userControlDataGrideaAssetAttachment.DataGrid.DoubleClickRow, AddressOf DataGrid_DoubleClickRow
@@ -177,7 +177,7 @@ Public Class eaAssetAttachmentWorkWith
             ' eaAssetAttachmentSelectionListWorkItem, any other mode needs
             ' eaAssetAttachmentWorkWithWorkItem. A mismatch throws InvalidCastException, which the
             ' Catch below does not handle.
-            If Me.m_WorkWithMode = WorkWithMode.Select Then
+            If Me.m_WorkWithMode = Deklarit.Practices.CompositeUI.WorkWithMode.Select Then
                 CType(Me.m_Controller.WorkItem, eaAssetAttachmentSelectionListWorkItem).DataSet = Me.userControlDataGrideaAssetAttachment.DataView.Table.DataSet
             Else
                 CType(Me.m_Controller.WorkItem, eaAssetAttachmentWorkWithWorkItem).DataSet = Me.userControlDataGrideaAssetAttachment.DataView.Table.DataSet
@@ -204,7 +204,7 @@ Public Class eaAssetAttachmentWorkWith
         ' The window text is only replaced when the filter row has no description of its own.
         If FormHelperClass.GetDescription(m_FillByRow).Length = 0 Then
 
-            If m_WorkWithMode = WorkWithMode.Select Then
+            If m_WorkWithMode = Deklarit.Practices.CompositeUI.WorkWithMode.Select Then
                 Me.Text = String.Concat(Deklarit.Resources.Resources.Select, "eaAssetAttachment ", Deklarit.Resources.Resources.For, " ", WindowTitle.Substring(1))
             Else
                 Me.Text = String.Concat(Deklarit.Resources.Resources.Workwith, "eaAssetAttachment ", Deklarit.Resources.Resources.For, " ", WindowTitle.Substring(1))
@@ -220,7 +220,7 @@ Public Class eaAssetAttachmentWorkWith
 
         If FormHelperClass.GetDescription(m_FillByRow).Length = 0 Then
 
-            If m_WorkWithMode = WorkWithMode.Select Then
+            If m_WorkWithMode = Deklarit.Practices.CompositeUI.WorkWithMode.Select Then
                 Me.Text = String.Concat(Deklarit.Resources.Resources.Select, "eaAssetAttachment ", Deklarit.Resources.Resources.For, " ", WindowTitle.Substring(1))
             Else
                 Me.Text = String.Concat(Deklarit.Resources.Resources.Workwith, "eaAssetAttachment ", Deklarit.Resources.Resources.For, " ", WindowTitle.Substring(1))

@@ -108,7 +108,7 @@ Namespace SmartParts
     End Property
 
     Private Sub SetSmartPartInfoInformation()
-        If m_WorkWithMode = WorkWithMode.Selection Then
+        If m_WorkWithMode = Deklarit.Practices.CompositeUI.WorkWithMode.Selection Then
             smartPartInfo1.Title = String.Format("{0} eaMaintenance ", Deklarit.Resources.Resources.Select)
         Else
             smartPartInfo1.Title = String.Format("{0} eaMaintenance ", Deklarit.Resources.Resources.Workwith)
@@ -141,7 +141,7 @@ Namespace SmartParts
         ' The double-click handler is chosen once, at Load, so WorkWithMode must be set before the
         ' control loads. In selection mode, any double-click on the grid completes the selection.
         ' Otherwise only a row double-click opens the update.
-        If m_WorkWithMode = WorkWithMode.Selection Then
+        If m_WorkWithMode = Deklarit.Practices.CompositeUI.WorkWithMode.Selection Then
             AddHandler userControlDataGrideaMaintenance.DataGrid.DoubleClick, AddressOf Select_Click
         Else
             AddHandler userControlDataGrideaMaintenance.DataGrid.DoubleClickRow, AddressOf DataGrid_DoubleClickRow
@@ -185,7 +185,7 @@ Namespace SmartParts
             ' eaMaintenanceSelectionListWorkItem and any other mode under
             ' eaMaintenanceWorkWithWorkItem, or the cast throws. Only Deklarit.Exception is caught
             ' here.
-            If Me.m_WorkWithMode = WorkWithMode.Selection Then
+            If Me.m_WorkWithMode = Deklarit.Practices.CompositeUI.WorkWithMode.Selection Then
                 CType(m_Controller.WorkItem, eaMaintenanceSelectionListWorkItem).DataSet = userControlDataGrideaMaintenance.DataView.Table.DataSet
             Else
                 CType(m_Controller.WorkItem, eaMaintenanceWorkWithWorkItem).DataSet = userControlDataGrideaMaintenance.DataView.Table.DataSet
@@ -211,7 +211,7 @@ Namespace SmartParts
 
         ' The title is only rewritten with the raw ID when the filter row gives no description.
         If FormHelperClass.GetDescription(m_FillByRow).Length = 0 Then
-            If m_WorkWithMode = WorkWithMode.Selection Then
+            If m_WorkWithMode = Deklarit.Practices.CompositeUI.WorkWithMode.Selection Then
                 Me.Text = "" + Deklarit.Resources.Resources.Select + "eaMaintenance" + " " + Deklarit.Resources.Resources.For + " " + FilterValue.Substring(1)
             Else
                 Me.Text = "" + Deklarit.Resources.Resources.Workwith + "eaMaintenance" + " " + Deklarit.Resources.Resources.For + " " + FilterValue.Substring(1)

@@ -103,7 +103,7 @@ Partial Public Class eaMobileMoveWorkWith
     End Property
 
     Private Sub SetSmartPartInfoInformation()
-        If Me.m_WorkWithMode = WorkWithMode.Select Then
+        If Me.m_WorkWithMode = Deklarit.Practices.CompositeUI.WorkWithMode.Select Then
             Me.smartPartInfo1.Title = String.Format("{0} eaMobileMove ", Deklarit.Resources.Resources.Select)
         Else
             Me.smartPartInfo1.Title = String.Format("{0} eaMobileMove ", Deklarit.Resources.Resources.Workwith)
@@ -122,7 +122,7 @@ Partial Public Class eaMobileMoveWorkWith
         ' control loads, because changing it afterwards does not rewire the handlers. In Select
         ' mode a double-click anywhere on the grid selects; otherwise a double-click on a row
         ' opens Update.
-        If m_WorkWithMode = WorkWithMode.Select Then
+        If m_WorkWithMode = Deklarit.Practices.CompositeUI.WorkWithMode.Select Then
             AddHandler userControlDataGrideaMobileMove.DataGrid.DoubleClick, AddressOf Select_Click
         Else
             AddHandler userControlDataGrideaMobileMove.DataGrid.DoubleClickRow, AddressOf Me.DataGrid_DoubleClickRow
@@ -153,7 +153,7 @@ Partial Public Class eaMobileMoveWorkWith
             Dim aux As String = m_FillByMethod
             userControlDataGrideaMobileMove.FillMethod = "Fill"
             userControlDataGrideaMobileMove.Fill()
-            If m_WorkWithMode = WorkWithMode.Select Then
+            If m_WorkWithMode = Deklarit.Practices.CompositeUI.WorkWithMode.Select Then
                 CType(m_Controller.WorkItem, eaMobileMoveSelectionListWorkItem).DataSet = userControlDataGrideaMobileMove.DataView.Table.DataSet
             Else
                 CType(m_Controller.WorkItem, eaMobileMoveWorkWithWorkItem).DataSet = userControlDataGrideaMobileMove.DataView.Table.DataSet

@@ -120,7 +120,7 @@ Namespace SmartParts
         ''' Description always mirrors Title.
         ''' </summary>
         Private Sub SetSmartPartInfoInformation()
-            If m_WorkWithMode = WorkWithMode.Select Then
+            If m_WorkWithMode = Deklarit.Practices.CompositeUI.WorkWithMode.Select Then
                 smartPartInfo1.Title = String.Format("{0} eaMobileNewLocations ", Deklarit.Resources.Resources.Select)
             Else
                 smartPartInfo1.Title = String.Format("{0} eaMobileNewLocations ", Deklarit.Resources.Resources.workwith)
@@ -136,7 +136,7 @@ Namespace SmartParts
         ''' </summary>
         Private Sub eaMobileNewLocationsWorkWith_Load(ByVal sender As Object, ByVal e As System.EventArgs)
 
-            If Me.m_WorkWithMode = WorkWithMode.Select Then
+            If Me.m_WorkWithMode = Deklarit.Practices.CompositeUI.WorkWithMode.Select Then
                 AddHandler Me.userControlDataGrideaMobileNewLocations.DataGrid.DoubleClick, AddressOf Select_Click
             Else
                 AddHandler Me.userControlDataGrideaMobileNewLocations.DataGrid.DoubleClickRow, AddressOf DataGrid_DoubleClickRow
@@ -174,7 +174,7 @@ Namespace SmartParts
 
                 userControlDataGrideaMobileNewLocations.Fill()
 
-                If m_WorkWithMode = WorkWithMode.Select Then
+                If m_WorkWithMode = Deklarit.Practices.CompositeUI.WorkWithMode.Select Then
                     CType(m_Controller.WorkItem, NetAdvantage.WorkItems.eaMobileNewLocationsSelectionListWorkItem).DataSet = Me.userControlDataGrideaMobileNewLocations.DataView.Table.DataSet
                 Else
                     CType(m_Controller.WorkItem, NetAdvantage.WorkItems.eaMobileNewLocationsWorkWithWorkItem).DataSet = Me.userControlDataGrideaMobileNewLocations.DataView.Table.DataSet
@@ -198,7 +198,7 @@ Namespace SmartParts
             userControlDataGrideaMobileNewLocations.FillBySiteIDSiteID = CType(Me.GetValueFromRow("SiteID", "SiteID"), Long)
             DescriptionValue = DescriptionValue & "," & userControlDataGrideaMobileNewLocations.FillBySiteIDSiteID.ToString & " "
             If FormHelperClass.GetDescription(m_FillByRow).Length = 0 Then
-                If m_WorkWithMode = WorkWithMode.Select Then
+                If m_WorkWithMode = Deklarit.Practices.CompositeUI.WorkWithMode.Select Then
                     Me.Text = Deklarit.Resources.Resources.Select & "eaMobileNewLocations " & Deklarit.Resources.Resources.For & " " & DescriptionValue.Substring(1)
                 Else
                     Me.Text = Deklarit.Resources.Resources.WorkWith & "eaMobileNewLocations " & Deklarit.Resources.Resources.For & " " & DescriptionValue.Substring(1)

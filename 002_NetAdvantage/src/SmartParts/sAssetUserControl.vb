@@ -116,7 +116,7 @@ Partial Public Class sAssetUserControl
     ''' caption.
     ''' </summary>
     Private Sub SetSmartPartInfoInformation()
-        If m_WorkWithMode = WorkWithMode.Select Then
+        If m_WorkWithMode = Deklarit.Practices.CompositeUI.WorkWithMode.Select Then
             smartPartInfo1.Title = String.Format("{0} eaAsset ", Resources.Select)
         Else
             smartPartInfo1.Title = String.Format("{0} eaAsset ", Resources.Workwith)
@@ -129,7 +129,7 @@ Partial Public Class sAssetUserControl
 		' The double-click handler is chosen once, at Load. WorkWithMode and FillByRow must be set
 		' before the control loads, because changing them later does not rewire the handler or
 		' reload the filters.
-		If m_WorkWithMode = WorkWithMode.Select Then
+		If m_WorkWithMode = Deklarit.Practices.CompositeUI.WorkWithMode.Select Then
             AddHandler Me.userControlDataGridsAsset.DataGrid.DoubleClick, AddressOf Me.Select_Click
         Else
             AddHandler Me.userControlDataGridsAsset.DataGrid.DoubleClickRow, AddressOf DataGrid_DoubleClickRow
@@ -243,7 +243,7 @@ Partial Public Class sAssetUserControl
 			End If
 
 			If parameterSeted Then
-				If m_WorkWithMode = WorkWithMode.Select Then
+				If m_WorkWithMode = Deklarit.Practices.CompositeUI.WorkWithMode.Select Then
 					' Substring(1) drops only the leading comma. With two fixed values "North" and
 					' "Yard", parameter is ",North ,Yard ", so the title ends "North ,Yard ". This
 					' branch runs only when at least one value was appended, so parameter is never
@@ -276,7 +276,7 @@ Partial Public Class sAssetUserControl
 
             userControlDataGridsAsset.Fill()
 
-            If m_WorkWithMode = WorkWithMode.Select Then
+            If m_WorkWithMode = Deklarit.Practices.CompositeUI.WorkWithMode.Select Then
                 ' The work item cast depends on the mode. Select mode needs an
                 ' eaAssetSelectionListWorkItem and other modes need an sAssetWorkWithWorkItem. A
                 ' mismatch throws InvalidCastException, which the Catch below does not handle.

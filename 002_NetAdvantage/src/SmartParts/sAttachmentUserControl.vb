@@ -150,7 +150,7 @@ Namespace SmartParts
 
         Private Sub SetSmartPartInfoInformation()
             ' Only Selection gets the "Select" title. Every other mode gets the "Work with" title.
-            If m_WorkWithMode = WorkWithMode.Selection Then
+            If m_WorkWithMode = Deklarit.Practices.CompositeUI.WorkWithMode.Selection Then
                 smartPartInfo1.Title = String.Format("{0} xContactAttachment ", Deklarit.Resources.Resources.Select)
             Else
                 smartPartInfo1.Title = String.Format("{0} xContactAttachment ", Deklarit.Resources.Resources.Workwith)
@@ -163,7 +163,7 @@ Namespace SmartParts
         Private Sub sAttachmentUserControl_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
             ' In Selection mode a double click anywhere on the grid selects the current row and
             ' closes the parent form.
-            If m_WorkWithMode = WorkWithMode.Selection Then
+            If m_WorkWithMode = Deklarit.Practices.CompositeUI.WorkWithMode.Selection Then
                 AddHandler userControlDataGridsAttachment.DataGrid.DoubleClick, AddressOf Select_Click
             Else
                 AddHandler userControlDataGridsAttachment.DataGrid.DoubleClickRow, AddressOf DataGrid_DoubleClickRow
@@ -209,7 +209,7 @@ Namespace SmartParts
                 ' Selection mode and an sAttachmentWorkWithWorkItem otherwise. A mismatch throws
                 ' InvalidCastException, which this Catch does not handle.
                 userControlDataGridsAttachment.Fill()
-                If m_WorkWithMode = WorkWithMode.Selection Then
+                If m_WorkWithMode = Deklarit.Practices.CompositeUI.WorkWithMode.Selection Then
                     CType(m_Controller.WorkItem, xContactAttachmentSelectionListWorkItem).DataSet = userControlDataGridsAttachment.DataView.Table.DataSet
                 Else
                     CType(m_Controller.WorkItem, sAttachmentWorkWithWorkItem).DataSet = userControlDataGridsAttachment.DataView.Table.DataSet

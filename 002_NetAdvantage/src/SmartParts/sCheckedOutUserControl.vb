@@ -136,7 +136,7 @@ Partial Public Class sCheckedOutUserControl
     Private Sub SetSmartPartInfoInformation()
 
         ' Any mode other than Select gets the "work with" title.
-        If Me.m_WorkWithMode = WorkWithMode.Select Then
+        If Me.m_WorkWithMode = Deklarit.Practices.CompositeUI.WorkWithMode.Select Then
             Me.smartPartInfo1.Title = String.Format("{0} eaAsset ", (Deklarit.Resources.Resources.Select))
         Else
             Me.smartPartInfo1.Title = String.Format("{0} eaAsset ", (Deklarit.Resources.Resources.Workwith))
@@ -150,7 +150,7 @@ Partial Public Class sCheckedOutUserControl
 
         'Associo all'evento doppio click del grid la gestioen della selezione se in modalità seleziona
         'Event Handler
-        If Me.m_WorkWithMode = WorkWithMode.Select Then
+        If Me.m_WorkWithMode = Deklarit.Practices.CompositeUI.WorkWithMode.Select Then
             ' The double-click handler is chosen once, at Load. WorkWithMode must therefore be set
             ' before the control loads, because changing it later does not rewire the grid.
             AddHandler Me.userControlDataGridsCheckedOut.DataGrid.DoubleClick, AddressOf Me.Select_Click
@@ -276,7 +276,7 @@ Partial Public Class sCheckedOutUserControl
             End If
 
             If Me.parameterSeted = True Then
-                If Me.m_WorkWithMode = WorkWithMode.Select Then
+                If Me.m_WorkWithMode = Deklarit.Practices.CompositeUI.WorkWithMode.Select Then
                     ' Each value is appended as "," + value + " ", and Substring(1) drops the
                     ' leading comma. For example, "North" and "Main" build ",North ,Main ", which
                     ' becomes "North ,Main ".
@@ -313,7 +313,7 @@ Partial Public Class sCheckedOutUserControl
             Me.userControlDataGridsCheckedOut.ParameterboolIsCheckedOut = Me.checkboolIsCheckedOut.Checked
             Me.userControlDataGridsCheckedOut.Fill()
 
-            If Me.m_WorkWithMode = WorkWithMode.Select Then
+            If Me.m_WorkWithMode = Deklarit.Practices.CompositeUI.WorkWithMode.Select Then
                 ' The work item must be an eaAssetSelectionListWorkItem in Select mode and an
                 ' sCheckedOutWorkWithWorkItem otherwise. A mismatched type makes the cast throw,
                 ' and that exception is not caught below.

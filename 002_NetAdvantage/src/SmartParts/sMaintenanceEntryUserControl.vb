@@ -132,7 +132,7 @@ Public Class sMaintenanceEntryUserControl
     End Property
 
     Private Sub SetSmartPartInfoInformation()
-        If m_WorkWithMode = WorkWithMode.Select Then
+        If m_WorkWithMode = Deklarit.Practices.CompositeUI.WorkWithMode.Select Then
             smartPartInfo1.Title = String.Format("{0} eaAsset ", Resources.Select)
         Else
             smartPartInfo1.Title = String.Format("{0} eaAsset ", Resources.Workwith)
@@ -150,7 +150,7 @@ Public Class sMaintenanceEntryUserControl
     Private Sub sMaintenanceEntryUserControl_Load(ByVal sender As Object, ByVal e As EventArgs)
 
 
-        If m_WorkWithMode = WorkWithMode.Select Then
+        If m_WorkWithMode = Deklarit.Practices.CompositeUI.WorkWithMode.Select Then
             AddHandler userControlDataGridsMaintenanceEntry.DataGrid.DoubleClick, AddressOf Select_Click
         Else
             AddHandler userControlDataGridsMaintenanceEntry.DataGrid.DoubleClickRow, AddressOf DataGrid_DoubleClickRow
@@ -253,7 +253,7 @@ Public Class sMaintenanceEntryUserControl
             ' The title changes only when at least one context value was applied, so P is never
             ' empty when Substring(1) runs.
             If parameterSeted Then
-                If m_WorkWithMode = WorkWithMode.Select Then
+                If m_WorkWithMode = Deklarit.Practices.CompositeUI.WorkWithMode.Select Then
                     Text = Resources.Select & "sMaintenanceEntry " & Resources.For & " " & P.Substring(1)
                 Else
                     Text = Resources.Workwith & "sMaintenanceEntry " & Resources.For & " " & P.Substring(1)
@@ -284,7 +284,7 @@ Public Class sMaintenanceEntryUserControl
             ' eaAssetSelectionListWorkItem and the other modes expect
             ' sMaintenanceEntryWorkWithWorkItem. A mismatch raises InvalidCastException, which the
             ' Catch below does not handle.
-            If m_WorkWithMode = WorkWithMode.Select Then
+            If m_WorkWithMode = Deklarit.Practices.CompositeUI.WorkWithMode.Select Then
                 CType(CType(Me.m_Controller.WorkItem, WorkItems.eaAssetSelectionListWorkItem), WorkItems.eaAssetSelectionListWorkItem).DataSet = _
                 Me.userControlDataGridsMaintenanceEntry.DataView.Table.DataSet
             Else

@@ -171,7 +171,7 @@ Public Class sMoveUserControl
     End Property
 
     Private Sub SetSmartPartInfoInformation()
-        If m_WorkWithMode = WorkWithMode.Selection Then
+        If m_WorkWithMode = Deklarit.Practices.CompositeUI.WorkWithMode.Selection Then
             smartPartInfo1.Title = String.Format("{0} eaAsset ", Deklarit.Resources.Resources.Select)
         Else
             smartPartInfo1.Title = String.Format("{0} eaAsset ", Deklarit.Resources.Resources.Workwith)
@@ -186,7 +186,7 @@ Public Class sMoveUserControl
     Private Sub sMoveUserControl_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' In Selection mode a double-click anywhere on the grid commits the current row and closes
         ' the dialog.
-        If m_WorkWithMode = WorkWithMode.Selection Then
+        If m_WorkWithMode = Deklarit.Practices.CompositeUI.WorkWithMode.Selection Then
             AddHandler userControlDataGridsMove.DataGrid.DoubleClick, AddressOf Select_Click
         Else
             AddHandler userControlDataGridsMove.DataGrid.DoubleClickRow, AddressOf DataGrid_DoubleClickRow
@@ -282,7 +282,7 @@ Public Class sMoveUserControl
             ' strText is non-empty whenever a value was appended in this call, which keeps
             ' Substring(1) in range.
             If parameterSeted Then
-                If m_WorkWithMode = WorkWithMode.Selection Then
+                If m_WorkWithMode = Deklarit.Practices.CompositeUI.WorkWithMode.Selection Then
                     Me.Text = String.Concat(Deklarit.Resources.Resources.Select, "sMove ", Deklarit.Resources.Resources.For, " ", strText.Substring(1))
                 Else
                     Me.Text = String.Concat(Deklarit.Resources.Resources.Workwith, "sMove ", Deklarit.Resources.Resources.For, " ", strText.Substring(1))
@@ -313,7 +313,7 @@ Public Class sMoveUserControl
             ' The work item cast must match the mode: Selection needs eaAssetSelectionListWorkItem
             ' and any other mode needs sMoveWorkWithWorkItem, or the cast throws
             ' InvalidCastException.
-            If m_WorkWithMode = WorkWithMode.Selection Then
+            If m_WorkWithMode = Deklarit.Practices.CompositeUI.WorkWithMode.Selection Then
                 CType(m_Controller.WorkItem, eaAssetSelectionListWorkItem).DataSet = userControlDataGridsMove.DataView.Table.DataSet
             Else
                 CType(m_Controller.WorkItem, sMoveWorkWithWorkItem).DataSet = userControlDataGridsMove.DataView.Table.DataSet

@@ -110,7 +110,7 @@ Partial Public Class sNonEmployeeUserControl
 
     Private Sub SetSmartPartInfoInformation()
 
-        If m_WorkWithMode = WorkWithMode.Select Then
+        If m_WorkWithMode = Deklarit.Practices.CompositeUI.WorkWithMode.Select Then
             smartPartInfo1.Title = String.Format("{0} xContacts ", Deklarit.Resources.Resources.Select)
         Else
             smartPartInfo1.Title = String.Format("{0} xContacts ", Deklarit.Resources.Resources.Workwith)
@@ -121,7 +121,7 @@ Partial Public Class sNonEmployeeUserControl
 
     Private Sub sNonEmployeeUserControl_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
 
-        If m_WorkWithMode = WorkWithMode.Select Then
+        If m_WorkWithMode = Deklarit.Practices.CompositeUI.WorkWithMode.Select Then
             ' In Select mode a double-click anywhere on the grid picks the current row. In other
             ' modes DoubleClickRow is wired instead. Both are attached on each Load.
             AddHandler userControlDataGridsNonEmployee.DataGrid.DoubleClick, AddressOf Me.Select_Click
@@ -171,7 +171,7 @@ Partial Public Class sNonEmployeeUserControl
                 str = str & "," & m_FillByRow("intCompanyId").ToString & " "
             End If
             If parameterSeted Then
-                If m_WorkWithMode = WorkWithMode.Select Then
+                If m_WorkWithMode = Deklarit.Practices.CompositeUI.WorkWithMode.Select Then
                     Me.Text = Deklarit.Resources.Resources.Select & _
                         "sNonEmployee" & " " & Deklarit.Resources.Resources.For & " " & str.Substring(1)
                 Else
@@ -198,7 +198,7 @@ Partial Public Class sNonEmployeeUserControl
             ' The work item cast must match the mode. Select mode expects
             ' xContactsSelectionListWorkItem, and every other mode expects
             ' sNonEmployeeWorkWithWorkItem.
-            If m_WorkWithMode = WorkWithMode.Select Then
+            If m_WorkWithMode = Deklarit.Practices.CompositeUI.WorkWithMode.Select Then
                 CType(Controller.WorkItem, NetAdvantage.WorkItems.xContactsSelectionListWorkItem).DataSet = Me.userControlDataGridsNonEmployee.DataView.Table.DataSet
             Else
                 CType(Controller.WorkItem, NetAdvantage.WorkItems.sNonEmployeeWorkWithWorkItem).DataSet = Me.userControlDataGridsNonEmployee.DataView.Table.DataSet

@@ -133,7 +133,7 @@ Partial Public Class vwAssetIsCheckedOutUserControl
     Private Sub SetSmartPartInfoInformation()
         ' The title is the localized Select or Work With word followed by "eaAsset". The
         ' description is kept equal to it and is used as the message box caption.
-        If m_WorkWithMode = WorkWithMode.Select Then
+        If m_WorkWithMode = Deklarit.Practices.CompositeUI.WorkWithMode.Select Then
             smartPartInfo1.Title = String.Format("{0} eaAsset ", Deklarit.Resources.Resources.Select)
         Else
             smartPartInfo1.Title = String.Format("{0} eaAsset ", Deklarit.Resources.Resources.Workwith)
@@ -147,7 +147,7 @@ Partial Public Class vwAssetIsCheckedOutUserControl
         ' The double-click behaviour is chosen once, on Load, so WorkWithMode must be set before
         ' the control loads. In Select mode a double-click anywhere on the grid selects the active
         ' row.
-        If m_WorkWithMode = WorkWithMode.Select Then
+        If m_WorkWithMode = Deklarit.Practices.CompositeUI.WorkWithMode.Select Then
             AddHandler userControlDataGridvwAssetIsCheckedOut.DataGrid.DoubleClick, AddressOf Me.Select_Click
         Else
             AddHandler userControlDataGridvwAssetIsCheckedOut.DataGrid.DoubleClickRow, AddressOf Me.DataGrid_DoubleClickRow
@@ -254,7 +254,7 @@ Partial Public Class vwAssetIsCheckedOutUserControl
             ' defaultControl holds ",value " for each applied filter. Substring(1) drops the first
             ' comma, so "A12" and "North" give "A12 ,North ".
             If parameterSeted Then
-                If m_WorkWithMode = WorkWithMode.Select Then
+                If m_WorkWithMode = Deklarit.Practices.CompositeUI.WorkWithMode.Select Then
                     Me.Text = Deklarit.Resources.Resources.Select + "vwAssetIsCheckedOut " & Deklarit.Resources.Resources.For & " " & defaultControl.Substring(1)
 
                 Else
@@ -287,7 +287,7 @@ Partial Public Class vwAssetIsCheckedOutUserControl
             ' The cast requires the controller's work item to be the selection-list type in Select
             ' mode and the work-with type otherwise. A mismatch throws InvalidCastException, which
             ' the Catch below does not handle.
-            If m_WorkWithMode = WorkWithMode.Select Then
+            If m_WorkWithMode = Deklarit.Practices.CompositeUI.WorkWithMode.Select Then
                 CType(m_Controller.WorkItem, eaAssetSelectionListWorkItem).DataSet = userControlDataGridvwAssetIsCheckedOut.DataView.Table.DataSet
             Else
                 CType(m_Controller.WorkItem, vwAssetIsCheckedOutWorkWithWorkItem).DataSet = userControlDataGridvwAssetIsCheckedOut.DataView.Table.DataSet

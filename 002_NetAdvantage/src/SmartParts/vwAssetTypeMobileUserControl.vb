@@ -145,7 +145,7 @@ Namespace SmartParts
         ''' copies the title because ShowMessage uses it as the caption.
         ''' </summary>
         Private Sub SetSmartPartInfoInformation()
-            If m_WorkWithMode = WorkWithMode.Select Then
+            If m_WorkWithMode = Deklarit.Practices.CompositeUI.WorkWithMode.Select Then
                 smartPartInfo1.Title = String.Format("{0} eaMobileNewAssetType ", Deklarit.Resources.Resources.Select)
             Else
                 smartPartInfo1.Title = String.Format("{0} eaMobileNewAssetType ", Deklarit.Resources.Resources.Workwith)
@@ -159,7 +159,7 @@ Namespace SmartParts
         Private Sub vwAssetTypeMobileUserControl_Load(ByVal sender As Object, ByVal e As EventArgs)
             ' Handlers are attached once, at load, so WorkWithMode must be set before the control
             ' loads. Changing it later updates the title but not the double-click behaviour.
-            If m_WorkWithMode = WorkWithMode.Select Then
+            If m_WorkWithMode = Deklarit.Practices.CompositeUI.WorkWithMode.Select Then
                 AddHandler userControlDataGridvwAssetTypeMobile.DataGrid.DoubleClick, AddressOf Select_Click
             Else
                 AddHandler userControlDataGridvwAssetTypeMobile.DataGrid.DoubleClickRow, AddressOf DataGrid_DoubleClickRow
@@ -213,7 +213,7 @@ Namespace SmartParts
 
                 If parameterSeted Then
 
-                    If m_WorkWithMode = WorkWithMode.Select Then
+                    If m_WorkWithMode = Deklarit.Practices.CompositeUI.WorkWithMode.Select Then
                         ' Substring(1) drops the leading comma of the first value. With name
                         ' "Truck" and description "Heavy", str1 is ",Truck ,Heavy " and the title
                         ' ends "Truck ,Heavy ". This branch runs only when at least one value was
@@ -243,7 +243,7 @@ Namespace SmartParts
                 ' The cast must match the mode: a selection-list work item in Select mode, a
                 ' work-with work item otherwise. A mismatch throws InvalidCastException, which the
                 ' Catch below does not handle.
-                If m_WorkWithMode = WorkWithMode.Select Then
+                If m_WorkWithMode = Deklarit.Practices.CompositeUI.WorkWithMode.Select Then
                     CType(m_Controller.WorkItem, eaMobileNewAssetTypeSelectionListWorkItem).DataSet = userControlDataGridvwAssetTypeMobile.DataView.Table.DataSet
                 Else
                     CType(m_Controller.WorkItem, vwAssetTypeMobileWorkWithWorkItem).DataSet = userControlDataGridvwAssetTypeMobile.DataView.Table.DataSet

@@ -114,7 +114,7 @@ Public Class vwAssetTypeUserControl
     End Property
 
     Private Sub SetSmartPartInfoInformation()
-        If m_WorkWithMode = WorkWithMode.Select Then
+        If m_WorkWithMode = Deklarit.Practices.CompositeUI.WorkWithMode.Select Then
             smartPartInfo1.Title = String.Format("{0} eaAssetType ", Resources.Select)
         Else
             smartPartInfo1.Title = String.Format("{0} eaAssetType ", Resources.Workwith)
@@ -128,7 +128,7 @@ Public Class vwAssetTypeUserControl
 
         ' The double-click handler is chosen once, at Load. Setting WorkWithMode after Load does
         ' not swap it. In Select mode a double-click anywhere on the grid selects the current row.
-        If m_WorkWithMode = WorkWithMode.Select Then
+        If m_WorkWithMode = Deklarit.Practices.CompositeUI.WorkWithMode.Select Then
             AddHandler userControlDataGridvwAssetType.DataGrid.DoubleClick, AddressOf Me.Select_Click
         Else
             AddHandler userControlDataGridvwAssetType.DataGrid.DoubleClickRow, AddressOf Me.DataGrid_DoubleClickRow
@@ -178,7 +178,7 @@ Public Class vwAssetTypeUserControl
             End If
 
             If Me.parameterSeted Then
-                If m_WorkWithMode = WorkWithMode.Select Then
+                If m_WorkWithMode = Deklarit.Practices.CompositeUI.WorkWithMode.Select Then
                     ' sTitle holds "," & value & " " for each filter supplied by the caller's row,
                     ' and Substring(1) drops the leading comma. A name "Pump" and description
                     ' "Rotary" give ",Pump ,Rotary ", which becomes "Pump ,Rotary ". This branch
@@ -206,7 +206,7 @@ Public Class vwAssetTypeUserControl
             Me.userControlDataGridvwAssetType.ParameterstrAssetTypeDescription = Me.textstrAssetTypeDescription.Text
             Me.userControlDataGridvwAssetType.Fill()
 
-            If m_WorkWithMode = WorkWithMode.Select Then
+            If m_WorkWithMode = Deklarit.Practices.CompositeUI.WorkWithMode.Select Then
                 ' The cast depends on the mode. In Select mode the WorkItem must be an
                 ' eaAssetTypeSelectionListWorkItem, and otherwise a vwAssetTypeWorkWithWorkItem,
                 ' or CType throws InvalidCastException.

@@ -123,7 +123,7 @@ Namespace SmartParts
         ''' Description is kept equal to Title. ShowMessage uses it as the message box caption.
         ''' </summary>
         Private Sub SetSmartPartInfoInformation()
-            If m_WorkWithMode = WorkWithMode.Select Then
+            If m_WorkWithMode = Deklarit.Practices.CompositeUI.WorkWithMode.Select Then
                 smartPartInfo1.Title = String.Format("{0} vwCommsAsset ", Deklarit.Resources.Resources.Select)
             Else
                 smartPartInfo1.Title = String.Format("{0} vwCommsAsset ", Deklarit.Resources.Resources.Workwith)
@@ -135,7 +135,7 @@ Namespace SmartParts
 
             ' In Select mode a double-click anywhere on the grid selects the current row and
             ' closes the host dialog. Otherwise it goes to the row handler.
-            If m_WorkWithMode = WorkWithMode.Select Then
+            If m_WorkWithMode = Deklarit.Practices.CompositeUI.WorkWithMode.Select Then
                 AddHandler userControlDataGridvwCommsAsset.DataGrid.DoubleClick, AddressOf Select_Click
             Else
                 AddHandler userControlDataGridvwCommsAsset.DataGrid.DoubleClickRow, AddressOf DataGrid_DoubleClickRow
@@ -213,7 +213,7 @@ Namespace SmartParts
                 ' and department "D2", strText is ",S1 ,D2 " and the title ends "S1 ,D2 ". Only
                 ' reached when at least one value was set, so strText is never empty here.
                 If Me.parameterSeted Then
-                    If m_WorkWithMode = WorkWithMode.Select Then
+                    If m_WorkWithMode = Deklarit.Practices.CompositeUI.WorkWithMode.Select Then
                         Me.Text = Deklarit.Resources.Resources.Select + "vwCommsAsset " + Deklarit.Resources.Resources.For + " " + strText.Substring(1)
                     Else
                         Me.Text = Deklarit.Resources.Resources.Workwith + "vwCommsAsset " + Deklarit.Resources.Resources.For + " " + strText.Substring(1)

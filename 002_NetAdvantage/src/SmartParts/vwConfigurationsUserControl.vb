@@ -128,7 +128,7 @@ Partial Public Class vwConfigurationsUserControl
     Private Sub SetSmartPartInfoInformation()
 
 
-        If m_WorkWithMode = WorkWithMode.Select Then
+        If m_WorkWithMode = Deklarit.Practices.CompositeUI.WorkWithMode.Select Then
             smartPartInfo1.Title = String.Format("{0} xConfigurations ", Deklarit.Resources.Resources.Select)
         Else
             smartPartInfo1.Title = String.Format("{0} xConfigurations ", Deklarit.Resources.Resources.Workwith)
@@ -144,7 +144,7 @@ Partial Public Class vwConfigurationsUserControl
     ''' </summary>
     Private Sub vwConfigurationsUserControl_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
         'Subscribing DoubleClick Select Event
-        If m_WorkWithMode = WorkWithMode.Select Then
+        If m_WorkWithMode = Deklarit.Practices.CompositeUI.WorkWithMode.Select Then
             ' In Select mode a double-click anywhere on the grid selects the current row.
             AddHandler userControlDataGridvwConfigurations.DataGrid.DoubleClick, AddressOf Me.Select_Click
         Else
@@ -219,7 +219,7 @@ Partial Public Class vwConfigurationsUserControl
             End If
        
             If Me.parameterSeted Then
-                If m_WorkWithMode = WorkWithMode.Select Then
+                If m_WorkWithMode = Deklarit.Practices.CompositeUI.WorkWithMode.Select Then
                     ' Only reached when a filter value was pinned, so description is never empty
                     ' here. Each value adds a leading comma, and Substring(1) drops the first one.
                     ' For key "A" and PC "B", ",A ,B " becomes "A ,B ".
@@ -250,7 +250,7 @@ Partial Public Class vwConfigurationsUserControl
             userControlDataGridvwConfigurations.Fill()
             ' The mode must match the work item type the controller was built with, or DirectCast
             ' throws InvalidCastException.
-            If m_WorkWithMode = WorkWithMode.Select Then
+            If m_WorkWithMode = Deklarit.Practices.CompositeUI.WorkWithMode.Select Then
                 DirectCast(m_Controller.WorkItem, xConfigurationsSelectionListWorkItem).DataSet = userControlDataGridvwConfigurations.DataView.Table.DataSet
             Else
                 DirectCast(m_Controller.WorkItem, vwConfigurationsWorkWithWorkItem).DataSet = userControlDataGridvwConfigurations.DataView.Table.DataSet

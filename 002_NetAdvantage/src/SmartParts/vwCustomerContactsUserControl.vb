@@ -135,7 +135,7 @@ Namespace SmartParts
         End Property
 
         Private Sub SetSmartPartInfoInformation()
-            If m_WorkWithMode = WorkWithMode.ChooseMode Then
+            If m_WorkWithMode = Deklarit.Practices.CompositeUI.WorkWithMode.ChooseMode Then
                 smartPartInfo1.Title = String.Format("{0} xContacts ", Resources.Select)
             Else
                 smartPartInfo1.Title = String.Format("{0} xContacts ", Resources.Workwith)
@@ -152,7 +152,7 @@ Namespace SmartParts
         ''' afterwards does not rewire the grid or refill the fields.
         ''' </summary>
         Private Sub vwCustomerContactsUserControl_Load(ByVal sender As Object, ByVal e As System.EventArgs)
-            If m_WorkWithMode = WorkWithMode.ChooseMode Then
+            If m_WorkWithMode = Deklarit.Practices.CompositeUI.WorkWithMode.ChooseMode Then
                 ' In choose mode a double-click anywhere on the grid selects the current row and
                 ' closes the dialog.
                 AddHandler Me.userControlDataGridvwCustomerContacts.DataGrid.DoubleClick, AddressOf Select_Click
@@ -224,7 +224,7 @@ Namespace SmartParts
                 End If
 
                 If parameterSeted Then
-                    If m_WorkWithMode = WorkWithMode.ChooseMode Then
+                    If m_WorkWithMode = Deklarit.Practices.CompositeUI.WorkWithMode.ChooseMode Then
                         ' Title starts with a comma, so Substring(1) drops it. For first name
                         ' "Ann" and company "Acme", Title is ",Ann ,Acme " and the caption ends in
                         ' "Ann ,Acme ". This is only reached when at least one field was preset,
@@ -257,7 +257,7 @@ Namespace SmartParts
                 ' The WorkItem is cast to a different type in each mode. A controller whose
                 ' WorkItem does not match the mode raises InvalidCastException. That exception is
                 ' not handled by the catch below.
-                If Me.m_WorkWithMode = WorkWithMode.ChooseMode Then
+                If Me.m_WorkWithMode = Deklarit.Practices.CompositeUI.WorkWithMode.ChooseMode Then
                     CType(Me.m_Controller.WorkItem, WorkItems.xContactsSelectionListWorkItem).DataSet = userControlDataGridvwCustomerContacts.DataView.Table.DataSet
                 Else
                     CType(Me.m_Controller.WorkItem, WorkItems.vwCustomerContactsWorkWithWorkItem).DataSet = userControlDataGridvwCustomerContacts.DataView.Table.DataSet

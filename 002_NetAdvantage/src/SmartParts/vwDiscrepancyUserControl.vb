@@ -139,7 +139,7 @@ Public Class vwDiscrepancyUserControl
     ''' Description mirrors Title, and it is also used as the caption of ShowMessage boxes.
     ''' </summary>
     Private Sub SetSmartPartInfoInformation()
-        If m_WorkWithMode = WorkWithMode.Select Then
+        If m_WorkWithMode = Deklarit.Practices.CompositeUI.WorkWithMode.Select Then
             smartPartInfo1.Title = String.Format("{0} eaDiscrepancy ", Deklarit.Resources.Resources.Select)
         Else
             smartPartInfo1.Title = String.Format("{0} eaDiscrepancy ", Deklarit.Resources.Resources.Workwith)
@@ -152,7 +152,7 @@ Public Class vwDiscrepancyUserControl
     ''' </summary>
     Private Sub vwDiscrepancyUserControl_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
 
-        If m_WorkWithMode = WorkWithMode.Select Then
+        If m_WorkWithMode = Deklarit.Practices.CompositeUI.WorkWithMode.Select Then
             'one 'Give me the row to 'Select' 
             AddHandler userControlDataGridvwDiscrepancy.DataGrid.DoubleClick, AddressOf Select_Click
         Else
@@ -215,7 +215,7 @@ Public Class vwDiscrepancyUserControl
             ' leading comma. For example, location 12 and status "Open" give ",12 ,Open ", which
             ' becomes "12 ,Open ".
             If parameterSeted Then
-                If m_WorkWithMode = WorkWithMode.Select Then
+                If m_WorkWithMode = Deklarit.Practices.CompositeUI.WorkWithMode.Select Then
                     Me.Text = Deklarit.Resources.Resources.Select & "vwDiscrepancy " & Deklarit.Resources.Resources.For & " " & FormTitle.Substring(1)
                 Else
                     Me.Text = Deklarit.Resources.Resources.Workwith & "vwDiscrepancy " & Deklarit.Resources.Resources.For & " " & FormTitle.Substring(1)
@@ -241,7 +241,7 @@ Public Class vwDiscrepancyUserControl
             userControlDataGridvwDiscrepancy.Fill()
             ' The work item must be the type that matches the mode, otherwise the CType throws
             ' InvalidCastException.
-            If m_WorkWithMode = WorkWithMode.Select Then
+            If m_WorkWithMode = Deklarit.Practices.CompositeUI.WorkWithMode.Select Then
                 CType(m_Controller.WorkItem, eaDiscrepancySelectionListWorkItem).DataSet = userControlDataGridvwDiscrepancy.DataView.Table.DataSet
             Else
                 CType(m_Controller.WorkItem, vwDiscrepancyWorkWithWorkItem).DataSet = userControlDataGridvwDiscrepancy.DataView.Table.DataSet

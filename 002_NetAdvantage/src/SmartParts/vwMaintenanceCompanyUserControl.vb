@@ -114,7 +114,7 @@ Inherits System.Windows.Forms.UserControl
   ''' </summary>
   Private Sub SetSmartPartInfoInformation()
     Dim oSmartPartInfo As ISmartPartInfo = smartPartInfo1
-    If m_WorkWithMode = WorkWithMode.SelectOne Then
+    If m_WorkWithMode = Deklarit.Practices.CompositeUI.WorkWithMode.SelectOne Then
       oSmartPartInfo.Title = String.Format("{0} xCompanies ", Deklarit.Resources.Resources.Select)
     Else
       oSmartPartInfo.Title = String.Format("{0} xCompanies ", Deklarit.Resources.Resources.Workwith)
@@ -129,7 +129,7 @@ Inherits System.Windows.Forms.UserControl
   ''' </summary>
   Private Sub vwMaintenanceCompanyUserControl_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
 
-    If m_WorkWithMode = WorkWithMode.SelectOne Then
+    If m_WorkWithMode = Deklarit.Practices.CompositeUI.WorkWithMode.SelectOne Then
       AddHandler CType(Me.userControlDataGridvwMaintenanceCompany.DataGrid, Control).DoubleClick, AddressOf Me.Select_Click
     Else
       AddHandler Me.userControlDataGridvwMaintenanceCompany.DataGrid.DoubleClickRow, AddressOf Me.DataGrid_DoubleClickRow
@@ -171,7 +171,7 @@ Inherits System.Windows.Forms.UserControl
 		Try
       Me.userControlDataGridvwMaintenanceCompany.Fill()
 
-			If m_WorkWithMode = WorkWithMode.SelectOne Then
+			If m_WorkWithMode = Deklarit.Practices.CompositeUI.WorkWithMode.SelectOne Then
 				CType(Me.Controller.WorkItem, NetAdvantage.WorkItems.xCompaniesSelectionListWorkItem).DataSet = Me.userControlDataGridvwMaintenanceCompany.DataView.Table.DataSet
 			else
 				CType(Me.Controller.WorkItem, NetAdvantage.WorkItems.vwMaintenanceCompanyWorkWithWorkItem).DataSet = Me.userControlDataGridvwMaintenanceCompany.DataView.Table.DataSet

@@ -96,7 +96,7 @@ Namespace SmartParts
             End Get
         End Property
         Private Sub SetSmartPartInfoInformation()
-            If m_WorkWithMode = WorkWithMode.Select Then
+            If m_WorkWithMode = Deklarit.Practices.CompositeUI.WorkWithMode.Select Then
                 smartPartInfo1.Title = String.Format("{0} eaMobileNewAsset ", Resources.Select)
             Else
                 smartPartInfo1.Title = String.Format("{0} eaMobileNewAsset ", Resources.Workwith)
@@ -106,7 +106,7 @@ Namespace SmartParts
         Private Sub vwMobileAssetUserControl_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
             ' The mode is read once here, so WorkWithMode must be set before the control loads. In
             ' Select mode any double-click on the grid selects, not only a double-click on a row.
-            Dim bSelectMode As Boolean = (m_WorkWithMode = WorkWithMode.Select)
+            Dim bSelectMode As Boolean = (m_WorkWithMode = Deklarit.Practices.CompositeUI.WorkWithMode.Select)
             If bSelectMode Then
                 AddHandler userControlDataGridvwMobileAsset.DataGrid.DoubleClick, AddressOf Select_Click
             Else
@@ -142,7 +142,7 @@ Namespace SmartParts
                     strOwner &= "," & m_FillByRow("strAssetNo").ToString() & " "
                 End If
                 If parameterSeted Then
-                    If m_WorkWithMode = WorkWithMode.Select Then
+                    If m_WorkWithMode = Deklarit.Practices.CompositeUI.WorkWithMode.Select Then
                         ' strOwner always starts with "," here, because the flag is set only next
                         ' to the append. Substring(1) drops that comma, e.g. asset "A1" gives ",A1
                         ' " and then "A1 ".
@@ -160,7 +160,7 @@ Namespace SmartParts
             Try
                 userControlDataGridvwMobileAsset.ParameterstrAssetNo = textstrAssetNo.Text
                 userControlDataGridvwMobileAsset.Fill()
-                If m_WorkWithMode = WorkWithMode.Select Then
+                If m_WorkWithMode = Deklarit.Practices.CompositeUI.WorkWithMode.Select Then
                     ' The cast must match the mode: a selection-list work item in Select mode, a
                     ' work-with work item otherwise. A mismatch throws InvalidCastException, which
                     ' the Catch below does not handle.

@@ -138,7 +138,7 @@ Partial Public Class vwMobileMoveUserControl
     End Property
 
     Private Sub SetSmartPartInfoInformation()
-        If Me.m_WorkWithMode = WorkWithMode.Select Then
+        If Me.m_WorkWithMode = Deklarit.Practices.CompositeUI.WorkWithMode.Select Then
             Me.smartPartInfo1.Title = String.Format("{0} eaMobileMove ", Deklarit.Resources.Resources.Select)
         Else
             Me.smartPartInfo1.Title = String.Format("{0} eaMobileMove ", Deklarit.Resources.Resources.Workwith)
@@ -149,7 +149,7 @@ Partial Public Class vwMobileMoveUserControl
 
 
     Private Sub vwMobileMoveUserControl_Load(ByVal sender As Object, ByVal e As System.EventArgs)
-        If (Me.m_WorkWithMode = WorkWithMode.Select) Then
+        If (Me.m_WorkWithMode = Deklarit.Practices.CompositeUI.WorkWithMode.Select) Then
             ' In Select mode a double-click anywhere on the grid selects. In other modes the row
             ' double-click handler does nothing.
             AddHandler Me.userControlDataGridvwMobileMove.DataGrid.DoubleClick, New EventHandler(AddressOf Select_Click)
@@ -205,7 +205,7 @@ Partial Public Class vwMobileMoveUserControl
 
             If parameterSeted Then
 
-                If Me.m_WorkWithMode = WorkWithMode.Select Then
+                If Me.m_WorkWithMode = Deklarit.Practices.CompositeUI.WorkWithMode.Select Then
                     ' Substring(1) is reached only after a value was appended above, so the string
                     ' is never empty here.
                     Me.Text = Deklarit.Resources.Resources.Select & "vwMobileMove " & Deklarit.Resources.Resources.For & " " & whereCondition.Substring(1)
@@ -235,7 +235,7 @@ Partial Public Class vwMobileMoveUserControl
 
 
             Me.userControlDataGridvwMobileMove.Fill()
-            If Me.m_WorkWithMode = WorkWithMode.Select Then
+            If Me.m_WorkWithMode = Deklarit.Practices.CompositeUI.WorkWithMode.Select Then
                 ' The work item is cast by mode: Select mode needs an
                 ' eaMobileMoveSelectionListWorkItem, any other mode a
                 ' vwMobileMoveWorkWithWorkItem. A mismatch raises InvalidCastException, which the

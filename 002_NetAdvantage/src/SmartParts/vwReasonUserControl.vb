@@ -138,7 +138,7 @@ Public Sub AddSelectedRowProviderService()
     End Property
 
     Private Sub SetSmartPartInfoInformation()
-        If Me.m_WorkWithMode = WorkWithMode.Select Then
+        If Me.m_WorkWithMode = Deklarit.Practices.CompositeUI.WorkWithMode.Select Then
             Me.smartPartInfo1.Title = String.Format("{0} eaReason ", Deklarit.Resources.Resources.Select)
         Else
             Me.smartPartInfo1.Title = String.Format("{0} eaReason ", Deklarit.Resources.Resources.Workwith)
@@ -157,7 +157,7 @@ Public Sub AddSelectedRowProviderService()
     Private Sub vwReasonUserControl_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
         ' In Select mode a double-click anywhere on the grid picks the current row. Otherwise
         ' DoubleClickRow is hooked to a handler with an empty body.
-        If Me.m_WorkWithMode = WorkWithMode.Select Then
+        If Me.m_WorkWithMode = Deklarit.Practices.CompositeUI.WorkWithMode.Select Then
             AddHandler userControlDataGridvwReason.DataGrid.DoubleClick, AddressOf Me.Select_Click
         Else
             AddHandler Me.userControlDataGridvwReason.DataGrid.DoubleClickRow, AddressOf Me.DataGrid_DoubleClickRow
@@ -201,7 +201,7 @@ Public Sub AddSelectedRowProviderService()
             End If
 
             If Me.parameterSeted Then
-                If m_WorkWithMode = WorkWithMode.Select Then
+                If m_WorkWithMode = Deklarit.Practices.CompositeUI.WorkWithMode.Select Then
                     Me.Text = Deklarit.Resources.Resources.Select & "vwReason " & Deklarit.Resources.Resources.For & " " & parameters.Substring(1)
                 Else
                     Me.Text = Deklarit.Resources.Resources.Workwith & "vwReason " & Deklarit.Resources.Resources.For & " " & parameters.Substring(1)
@@ -228,7 +228,7 @@ Public Sub AddSelectedRowProviderService()
             Me.userControlDataGridvwReason.Fill()
             ' The work item must be the type that matches the mode. Otherwise the CType cast
             ' throws, and only Deklarit.Exception is caught below.
-            If Me.m_WorkWithMode = WorkWithMode.Select Then
+            If Me.m_WorkWithMode = Deklarit.Practices.CompositeUI.WorkWithMode.Select Then
                 CType(Me.m_Controller.WorkItem, eaReasonSelectionListWorkItem).DataSet = Me.userControlDataGridvwReason.DataView.Table.DataSet
             Else
                 CType(Me.m_Controller.WorkItem, vwReasonWorkWithWorkItem).DataSet = Me.userControlDataGridvwReason.DataView.Table.DataSet

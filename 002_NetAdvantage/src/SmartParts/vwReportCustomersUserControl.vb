@@ -98,7 +98,7 @@ Public Class vwReportCustomersUserControl
     Private Sub SetSmartPartInfoInformation()
         ' Both the WorkWithMode and FillByRow setters call this, so the title follows the last
         ' mode set whichever order they arrive in.
-        If m_WorkWithMode = WorkWithMode.FindView Then
+        If m_WorkWithMode = Deklarit.Practices.CompositeUI.WorkWithMode.FindView Then
             smartPartInfo1.Title = String.Format("{0} vwReportCustomers ", Deklarit.Resources.Resources.Select)
         Else
             smartPartInfo1.Title = String.Format("{0} vwReportCustomers ", Deklarit.Resources.Resources.Workwith)
@@ -109,7 +109,7 @@ Public Class vwReportCustomersUserControl
     Private Sub vwReportCustomersUserControl_Load(ByVal sender As Object, ByVal e As System.EventArgs)
         ' The double-click behaviour is fixed at load, so WorkWithMode must be set before the
         ' control is shown.
-        If m_WorkWithMode = WorkWithMode.FindView Then
+        If m_WorkWithMode = Deklarit.Practices.CompositeUI.WorkWithMode.FindView Then
             'In find mode, handle double click a row as select, then close dialog
             AddHandler userControlDataGridvwReportCustomers.DataGrid.DoubleClick, AddressOf Me.Select_Click
         Else
@@ -152,7 +152,7 @@ Public Class vwReportCustomersUserControl
                 s = s + "," + Me.m_FillByRow("strCompanyName").ToString() + " "
             End If
             If parameterSeted Then
-                If Me.m_WorkWithMode = WorkWithMode.FindView Then
+                If Me.m_WorkWithMode = Deklarit.Practices.CompositeUI.WorkWithMode.FindView Then
                     ' Substring(1) is only reached when a value was added, so s always holds at
                     ' least the leading comma here.
                     Me.Text = Deklarit.Resources.Resources.Select + "vwReportCustomers " + Deklarit.Resources.Resources.For + " " + s.Substring(1)

@@ -97,7 +97,7 @@ Public Class vwTransactionTypesUserControl
     End Property
 
     Private Sub SetSmartPartInfoInformation()
-        If (m_WorkWithMode = WorkWithMode.Select) Then
+        If (m_WorkWithMode = Deklarit.Practices.CompositeUI.WorkWithMode.Select) Then
             smartPartInfo1.Title = String.Format("{0} eaTransactionTypes ", Deklarit.Resources.Resources.Select)
         Else
             smartPartInfo1.Title = String.Format("{0} eaTransactionTypes ", Deklarit.Resources.Resources.Workwith)
@@ -112,7 +112,7 @@ Public Class vwTransactionTypesUserControl
     ''' the grid.
     ''' </summary>
     Private Sub vwTransactionTypesUserControl_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        If m_WorkWithMode = WorkWithMode.Select Then
+        If m_WorkWithMode = Deklarit.Practices.CompositeUI.WorkWithMode.Select Then
             AddHandler userControlDataGridvwTransactionTypes.DataGrid.DoubleClick, AddressOf Select_Click
         Else
             AddHandler userControlDataGridvwTransactionTypes.DataGrid.DoubleClickRow, AddressOf DataGrid_DoubleClickRow
@@ -154,7 +154,7 @@ Public Class vwTransactionTypesUserControl
                 parms = parms & "," & CStr(m_FillByRow.Item("strTypeDescription").ToString()) & " "
             End If
             If ParameterSeted Then
-                If m_WorkWithMode = WorkWithMode.Select Then
+                If m_WorkWithMode = Deklarit.Practices.CompositeUI.WorkWithMode.Select Then
                     Me.Text = Deklarit.Resources.Resources.Select & "vwTransactionTypes " & Deklarit.Resources.Resources.For & " " & parms.Substring(1)
                 Else
                     Me.Text = Deklarit.Resources.Resources.Workwith & "vwTransactionTypes " & Deklarit.Resources.Resources.For & " " & parms.Substring(1)
@@ -177,7 +177,7 @@ Public Class vwTransactionTypesUserControl
             ' The work item is cast to the selection-list type or the work-with type, depending on
             ' the mode. A work item of the other type throws InvalidCastException, which the
             ' handler below does not catch.
-            If m_WorkWithMode = WorkWithMode.Select Then
+            If m_WorkWithMode = Deklarit.Practices.CompositeUI.WorkWithMode.Select Then
                 CType(Me.Controller.WorkItem, WorkItems.eaTransactionTypesSelectionListWorkItem).DataSet = userControlDataGridvwTransactionTypes.DataView.Table.DataSet
             Else
                 CType(Me.Controller.WorkItem, WorkItems.vwTransactionTypesWorkWithWorkItem).DataSet = userControlDataGridvwTransactionTypes.DataView.Table.DataSet

@@ -137,7 +137,7 @@ Namespace SmartParts
         ''' mode's title.
         ''' </summary>
         Private Sub SetSmartPartInfoInformation()
-            If m_WorkWithMode = WorkWithMode.Select Then
+            If m_WorkWithMode = Deklarit.Practices.CompositeUI.WorkWithMode.Select Then
                 smartPartInfo1.Title = String.Format("{0} xxContactAttachmentType ", Deklarit.Resources.Resources.Select)
             Else
                 smartPartInfo1.Title = String.Format("{0} xxContactAttachmentType ", Deklarit.Resources.Resources.Workwith)
@@ -148,7 +148,7 @@ Namespace SmartParts
         Private Sub xContactAttachmentTypeWorkWith_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
             ' In Select mode a double-click anywhere on the grid selects. Otherwise only a
             ' double-click on a row starts an update.
-            If m_WorkWithMode = WorkWithMode.Select Then
+            If m_WorkWithMode = Deklarit.Practices.CompositeUI.WorkWithMode.Select Then
                 AddHandler Me.userControlDataGridxContactAttachmentType.DataGrid.DoubleClick, AddressOf Select_Click
             Else
                 AddHandler Me.userControlDataGridxContactAttachmentType.DataGrid.DoubleClickRow, AddressOf DataGrid_DoubleClickRow
@@ -181,7 +181,7 @@ Namespace SmartParts
                 userControlDataGridxContactAttachmentType.FillMethod = "Fill"
                 userControlDataGridxContactAttachmentType.Fill()
 
-                If m_WorkWithMode = WorkWithMode.Select Then
+                If m_WorkWithMode = Deklarit.Practices.CompositeUI.WorkWithMode.Select Then
                     ' The work item must match the mode. A Select mode part in a WorkWith work
                     ' item, or the reverse, throws InvalidCastException.
                     CType(Controller.WorkItem, xContactAttachmentTypeSelectionListWorkItem).DataSet = userControlDataGridxContactAttachmentType.DataView.Table.DataSet

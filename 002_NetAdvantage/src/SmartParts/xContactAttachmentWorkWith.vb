@@ -100,7 +100,7 @@ Public Class xContactAttachmentWorkWith
     End Property
 
     Private Sub SetSmartPartInfoInformation()
-        If Me.m_WorkWithMode = WorkWithMode.Select Then
+        If Me.m_WorkWithMode = Deklarit.Practices.CompositeUI.WorkWithMode.Select Then
             smartPartInfo1.Title = String.Format("{0} xContactAttachment ", Resources.Select)
         Else
             smartPartInfo1.Title = String.Format("{0} xContactAttachment ", Resources.Workwith)
@@ -111,7 +111,7 @@ Public Class xContactAttachmentWorkWith
     Private Sub xContactAttachmentWorkWith_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' In Select mode a double-click anywhere on the grid picks the current row. Otherwise a
         ' double-click on a row opens it for update.
-        If Me.m_WorkWithMode = WorkWithMode.Select Then
+        If Me.m_WorkWithMode = Deklarit.Practices.CompositeUI.WorkWithMode.Select Then
             AddHandler Me.userControlDataGridxContactAttachment.DataGrid.DoubleClick, AddressOf Me.Select_Click
         Else
             AddHandler Me.userControlDataGridxContactAttachment.DataGrid.DoubleClickRow, AddressOf DataGrid_DoubleClickRow
@@ -149,7 +149,7 @@ Public Class xContactAttachmentWorkWith
                     userControlDataGridxContactAttachment.FillMethod = "Fill"
             End Select
             userControlDataGridxContactAttachment.Fill()
-            If m_WorkWithMode = WorkWithMode.Select Then
+            If m_WorkWithMode = Deklarit.Practices.CompositeUI.WorkWithMode.Select Then
                 ' The work item must be a selection-list work item in Select mode and a work-with
                 ' work item otherwise, or this cast throws.
                 CType(m_Controller.WorkItem, WorkItems.xContactAttachmentSelectionListWorkItem).DataSet = userControlDataGridxContactAttachment.DataView.Table.DataSet()
@@ -172,7 +172,7 @@ Public Class xContactAttachmentWorkWith
         GridCaption += "," + Me.userControlDataGridxContactAttachment.FillByContactIDContactID.ToString() + " "
         ' The title is rewritten only when the fill row has no description.
         If FormHelperClass.GetDescription(m_FillByRow).Length = 0 Then
-            If m_WorkWithMode = WorkWithMode.Select Then
+            If m_WorkWithMode = Deklarit.Practices.CompositeUI.WorkWithMode.Select Then
                 Me.Text = Resources.Select + "xContactAttachment " + Resources.For + " " + GridCaption.Substring(1)
             Else
                 Me.Text = Resources.Workwith + "xContactAttachment " + Resources.For + " " + GridCaption.Substring(1)
@@ -185,7 +185,7 @@ Public Class xContactAttachmentWorkWith
         Me.userControlDataGridxContactAttachment.FillByAttachmentTypeIDAttachmentTypeID = CLng(GetValueFromRow("AttachmentTypeID", "AttachmentTypeID"))
         GridCaption += "," + Me.userControlDataGridxContactAttachment.FillByAttachmentTypeIDAttachmentTypeID.ToString() + " "
         If FormHelperClass.GetDescription(m_FillByRow).Length = 0 Then
-            If m_WorkWithMode = WorkWithMode.Select Then
+            If m_WorkWithMode = Deklarit.Practices.CompositeUI.WorkWithMode.Select Then
                 Me.Text = Resources.Select + "xContactAttachment " + Resources.For + " " + GridCaption.Substring(1)
             Else
                 Me.Text = Resources.Workwith + "xContactAttachment " + Resources.For + " " + GridCaption.Substring(1)

@@ -117,7 +117,7 @@ Namespace SmartParts
 
         Private Sub SetSmartPartInfoInformation()
 
-            If m_WorkWithMode = WorkWithMode.Select Then
+            If m_WorkWithMode = Deklarit.Practices.CompositeUI.WorkWithMode.Select Then
                 Me.smartPartInfo1.Title = String.Format("{0} xErrorLogging ", Deklarit.Resources.Resources.Select)
             Else
                 Me.smartPartInfo1.Title = String.Format("{0} xErrorLogging ", Deklarit.Resources.Resources.Workwith)
@@ -133,7 +133,7 @@ Namespace SmartParts
             ' loads; changing it later does not rewire them. In Select mode a double-click
             ' anywhere on the grid control selects the current row; otherwise only a row
             ' double-click opens it for update.
-            If m_WorkWithMode = WorkWithMode.Select Then
+            If m_WorkWithMode = Deklarit.Practices.CompositeUI.WorkWithMode.Select Then
                 AddHandler CType(userControlDataGridxErrorLogging.DataGrid, Control).DoubleClick, AddressOf Select_Click
             Else
                 AddHandler userControlDataGridxErrorLogging.DataGrid.DoubleClickRow, AddressOf DataGrid_DoubleClickRow
@@ -176,7 +176,7 @@ Namespace SmartParts
                 End Select
                 userControlDataGridxErrorLogging.Fill()
 
-                If m_WorkWithMode = WorkWithMode.Select Then
+                If m_WorkWithMode = Deklarit.Practices.CompositeUI.WorkWithMode.Select Then
                     ' The work item must be the type matching the mode, or the cast throws
                     ' InvalidCastException.
                     CType(m_Controller.WorkItem, WorkItems.xErrorLoggingSelectionListWorkItem).DataSet = userControlDataGridxErrorLogging.DataView.Table.DataSet
@@ -198,7 +198,7 @@ Namespace SmartParts
             strFilter &= "," & userControlDataGridxErrorLogging.FillByUserIDUserID.ToString & " "
             ' The title names the user ID only when the filter row has no description.
             If FormHelperClass.GetDescription(m_FillByRow).Length = 0 Then
-                If m_WorkWithMode = WorkWithMode.Select Then
+                If m_WorkWithMode = Deklarit.Practices.CompositeUI.WorkWithMode.Select Then
                     Me.Text = Resources.Select & "xErrorLogging " & Resources.For & " " & strFilter.Substring(1)
                 Else
                     Me.Text = Resources.Workwith & "xErrorLogging " & Resources.For & " " & strFilter.Substring(1)
