@@ -188,7 +188,7 @@ Namespace SmartParts
     ''' is SET, so smartpartInfo1 gets the title and description values
     ''' </remarks>
     Private Sub SetSmartPartInfoInformation()
-        If m_WorkWithMode = Deklarit.Practices.CompositeUI.WorkWithMode.SELECT_ Then
+        If m_WorkWithMode = Deklarit.Practices.CompositeUI.WorkWithMode.Select Then
             smartPartInfo1.Title = String.Format("{0} eaReason ", Deklarit.Resources.Resources.Select)
         Else
             smartPartInfo1.Title = String.Format("{0} eaReason ", Deklarit.Resources.Resources.Workwith)
@@ -208,7 +208,7 @@ Namespace SmartParts
     ''' </summary>
     Private Sub eaReasonWorkWith_Load(ByVal sender As Object, ByVal e As System.EventArgs)
 
-        If m_WorkWithMode = Deklarit.Practices.CompositeUI.WorkWithMode.SELECT_ Then
+        If m_WorkWithMode = Deklarit.Practices.CompositeUI.WorkWithMode.Select Then
             'In the select mode, the user can select a row and return a selected
             'row data. The user selects the row clicking select button or doubleclicking
             'the row
@@ -244,7 +244,7 @@ Namespace SmartParts
             ' The cast must match the mode. SELECT_ needs an eaReasonSelectionListWorkItem, and
             ' any other mode needs an eaReasonWorkWithWorkItem. A mismatch throws
             ' InvalidCastException, which the Catch below does not handle.
-            If m_WorkWithMode = Deklarit.Practices.CompositeUI.WorkWithMode.SELECT_ Then
+            If m_WorkWithMode = Deklarit.Practices.CompositeUI.WorkWithMode.Select Then
                 ' Reassigned after every fill so the WorkItem always holds the DataSet behind the
                 ' current grid contents.
                 CType(m_Controller.WorkItem, eaReasonSelectionListWorkItem).DataSet = Me.userControlDataGrideaReason.DataView.Table.DataSet

@@ -46,7 +46,7 @@ Namespace SmartParts
         infoProvider.Items.Add(smartPartInfo1)
         ' The grid is created in InitializeComponent, so this handler can only be attached after
         ' that call.
-        AddHandler CType(Me.userControlDataGridsAssetType.DataGrid, DeKlaritDataGrid).AfterRowActivate, AddressOf DataGrid_AfterRowActivate
+        AddHandler CType(Me.userControlDataGridsAssetType.DataGrid, Deklarit.Controls.DeKlaritDataGrid).AfterRowActivate, AddressOf DataGrid_AfterRowActivate
         ' Localize replaces the placeholder label text set in the designer.
         Me.Localize()
     End Sub
@@ -134,14 +134,14 @@ Namespace SmartParts
         ' must therefore be set before the control loads, because changing it later does not swap
         ' the handler.
         If Me.m_WorkWithMode = Deklarit.Practices.CompositeUI.WorkWithMode.Select Then
-            AddHandler CType(Me.userControlDataGridsAssetType.DataGrid, DeKlaritDataGrid).DoubleClick, AddressOf Select_Click
+            AddHandler CType(Me.userControlDataGridsAssetType.DataGrid, Deklarit.Controls.DeKlaritDataGrid).DoubleClick, AddressOf Select_Click
         Else
-            AddHandler CType(Me.userControlDataGridsAssetType.DataGrid, DeKlaritDataGrid).DoubleClickRow, AddressOf DataGrid_DoubleClickRow
+            AddHandler CType(Me.userControlDataGridsAssetType.DataGrid, Deklarit.Controls.DeKlaritDataGrid).DoubleClickRow, AddressOf DataGrid_DoubleClickRow
         End If
         ' The grid is read-only. Rows cannot be deleted, edited or added from this screen.
         Me.userControlDataGridsAssetType.DataGrid.DisplayLayout.Override.AllowDelete = DefaultableBoolean.False
         Me.userControlDataGridsAssetType.DataGrid.DisplayLayout.Override.AllowUpdate = DefaultableBoolean.False
-        CType(Me.userControlDataGridsAssetType.DataGrid, DeKlaritDataGrid).DisplayLayout.Override.AllowAddNew = Infragistics.Win.UltraWinGrid.AllowAddNew.No
+        CType(Me.userControlDataGridsAssetType.DataGrid, Deklarit.Controls.DeKlaritDataGrid).DisplayLayout.Override.AllowAddNew = Infragistics.Win.UltraWinGrid.AllowAddNew.No
 
         userControlDataGridsAssetType.DataGrid.DisplayLayout.Override.AllowRowFiltering = DefaultableBoolean.True
         userControlDataGridsAssetType.DataGrid.DisplayLayout.ViewStyleBand = Infragistics.Win.UltraWinGrid.ViewStyleBand.OutlookGroupBy

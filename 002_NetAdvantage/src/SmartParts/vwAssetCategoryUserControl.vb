@@ -294,7 +294,7 @@ Namespace SmartParts
 
     <Deklarit.Practices.CompositeUI.LocalCommandHandler("FillAll")> Public Sub FillAll(ByVal sender As Object, ByVal e As EventArgs)
         ' The command is ignored unless the work item is active.
-        If Controller.WorkItem.Status = WorkItemStatus.Active Then
+        If Controller.WorkItem.Status = Microsoft.Practices.CompositeUI.WorkItemStatus.Active Then
             ' Paging is switched off only for this fill, and the previous setting is put back
             ' afterwards.
             Dim bFillByPage As Boolean = userControlDataGridvwAssetCategory.DataGrid.FillByPage
@@ -305,13 +305,13 @@ Namespace SmartParts
     End Sub
 
     <Deklarit.Practices.CompositeUI.LocalCommandHandler("Refresh")> Public Sub RefreshHandler(ByVal sender As Object, ByVal e As EventArgs)
-        If Controller.WorkItem.Status = WorkItemStatus.Active Then
+        If Controller.WorkItem.Status = Microsoft.Practices.CompositeUI.WorkItemStatus.Active Then
             FillData()
         End If
     End Sub
 
     <Deklarit.Practices.CompositeUI.LocalCommandHandler("ExportExcel")> Public Sub ExportExcelHandler(ByVal sender As Object, ByVal e As EventArgs)
-        If Controller.WorkItem.Status = WorkItemStatus.Active Then
+        If Controller.WorkItem.Status = Microsoft.Practices.CompositeUI.WorkItemStatus.Active Then
             ' The export uses the .xls format. Process.Start then opens the file with whatever
             ' application is associated with .xls.
             Dim saveDialog As New SaveFileDialog
@@ -336,14 +336,14 @@ Namespace SmartParts
 
         ' The document is wired even when the work item is inactive, but the preview is shown only
         ' when it is active.
-        If Controller.WorkItem.Status = WorkItemStatus.Active Then
+        If Controller.WorkItem.Status = Microsoft.Practices.CompositeUI.WorkItemStatus.Active Then
             ultraPrintPreviewDialog1.ShowDialog(Me)
         End If
 
     End Sub
 
     <Deklarit.Practices.CompositeUI.LocalCommandHandler("Select")> Public Sub SelectHandler(ByVal sender As Object, ByVal e As EventArgs)
-        If Controller.WorkItem.Status = WorkItemStatus.Active Then
+        If Controller.WorkItem.Status = Microsoft.Practices.CompositeUI.WorkItemStatus.Active Then
             ' This may be Nothing when no row is current. Callers read it through SelectedRow.
             m_RowSelected = CurrentDataRow
             ' This assumes the control is hosted in a form. Setting DialogResult closes that form
@@ -358,7 +358,7 @@ Namespace SmartParts
     End Sub
 
     Private Function InValidState() As Boolean
-        Return Controller.WorkItem.Status = WorkItemStatus.Active AndAlso CurrentDataRow IsNot Nothing
+        Return Controller.WorkItem.Status = Microsoft.Practices.CompositeUI.WorkItemStatus.Active AndAlso CurrentDataRow IsNot Nothing
     End Function
 
     Private ReadOnly Property CurrentDataRow() As System.Data.DataRow
