@@ -47,6 +47,12 @@ Namespace Deklarit.Practices.CompositeUI
             m_ImageIndex = imageIndex
         End Sub
 
+        ''' <summary>A group at an image position (Export, Relationships), begun with a separator as
+        ''' the other lists' (name, text, site, False, True) groups are.</summary>
+        Public Sub New(ByVal name As String, ByVal text As String, ByVal parentPath As String, ByVal position As PositionsDefaultForm)
+            Me.New(name, text, parentPath, CInt(position), False, True, DeklaritMode.None)
+        End Sub
+
         ''' <summary>A command gated by a permission expression.</summary>
         Public Sub New(ByVal name As String, ByVal text As String, ByVal parentPath As String, ByVal imageIndex As Integer, ByVal shortcutKeys As Nullable(Of Keys), ByVal permissionName As String)
             Me.New(name, text, parentPath)
