@@ -1,13 +1,12 @@
-' Stand-in for the generator vendor's data grid helpers (Deklarit.Controls.DeklaritDataGrid): the
-' designer's list of fill methods for a grid's FillMethod property.
+' Stand-in for the generator vendor's data grid (Deklarit.Controls.DeklaritDataGrid): the grid that
+' the lists' own data grids are, on the Infragistics stand-in's UltraGrid, and the designer's list of
+' fill methods for a grid's FillMethod property.
 Imports System.ComponentModel
 
 Namespace Deklarit.Controls
 
-    Public NotInheritable Class DeklaritDataGrid
-
-        Private Sub New()
-        End Sub
+    Public Class DeklaritDataGrid
+        Inherits Infragistics.Win.UltraWinGrid.UltraGrid
 
         ''' <summary>Offers as FillMethod values "Fill" and the names of the public Fill... methods of
         ''' the edited object and of its DataGrid.</summary>
