@@ -95,19 +95,28 @@ Namespace Microsoft.Practices.CompositeUI
                         service = workItem.Services.Get(serviceType)
                     End If
                     If service Is Nothing AndAlso dependency.Required Then Throw New ServiceMissingException(serviceType)
-                    If service IsNot Nothing Then prop.SetValue(existing, service, Nothing)
+                    If service IsNot Nothing Then SetValue(prop, existing, service)
                 End If
                 If Attribute.IsDefined(prop, GetType(CreateNewAttribute), True) Then
-                    prop.SetValue(existing, workItem.Items.AddNew(prop.PropertyType), Nothing)
+                    SetValue(prop, existing, workItem.Items.AddNew(prop.PropertyType))
                 End If
                 Dim stateAttr As StateAttribute = CType(Attribute.GetCustomAttribute(prop, GetType(StateAttribute), True), StateAttribute)
                 If stateAttr IsNot Nothing Then
                     Dim value As Object = workItem.State(If(stateAttr.StateKey, prop.Name))
-                    If value IsNot Nothing Then prop.SetValue(existing, value, Nothing)
+                    If value IsNot Nothing Then SetValue(prop, existing, value)
                 End If
             Next
             Return existing
         End Function
+
+        ''' <summary>Sets the property; a setter's own exception reaches the caller as it is.</summary>
+        Private Shared Sub SetValue(ByVal prop As PropertyInfo, ByVal target As Object, ByVal value As Object)
+            Try
+                prop.SetValue(target, value, Nothing)
+            Catch ex As TargetInvocationException
+                System.Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(ex.InnerException).Throw()
+            End Try
+        End Sub
     End Class
 
     ''' <summary>

@@ -285,7 +285,7 @@ Namespace Microsoft.Practices.CompositeUI
         End Function
 
         Friend Function AddNewItem(ByVal typeToBuild As Type, ByVal id As String) As Object
-            Return AddItem(Activator.CreateInstance(typeToBuild), id)
+            Return AddItem(Construction.CreateInstance(typeToBuild), id)
         End Function
 
         Friend Sub RemoveItem(ByVal item As Object)

@@ -11,11 +11,11 @@ Namespace Microsoft.Practices.EnterpriseLibrary.PolicyInjection
 
         ''' <summary>A new TObject (built with args for its constructor), returned as TInterface.</summary>
         Public Shared Function Create(Of TObject, TInterface)(ByVal ParamArray args As Object()) As TInterface
-            Return DirectCast(Activator.CreateInstance(GetType(TObject), args), TInterface)
+            Return DirectCast(Microsoft.Practices.ObjectBuilder.Construction.CreateInstance(GetType(TObject), args), TInterface)
         End Function
 
         Public Shared Function Create(Of TObject)(ByVal ParamArray args As Object()) As TObject
-            Return DirectCast(Activator.CreateInstance(GetType(TObject), args), TObject)
+            Return DirectCast(Microsoft.Practices.ObjectBuilder.Construction.CreateInstance(GetType(TObject), args), TObject)
         End Function
     End Class
 

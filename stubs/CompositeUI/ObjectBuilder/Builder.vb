@@ -117,8 +117,24 @@ Namespace Microsoft.Practices.ObjectBuilder
         Inherits BuilderStrategy
 
         Public Overrides Function BuildUp(ByVal context As IBuilderContext, ByVal typeToBuild As Type, ByVal existing As Object, ByVal idToBuild As String) As Object
-            If existing Is Nothing Then existing = Activator.CreateInstance(typeToBuild)
+            If existing Is Nothing Then existing = Construction.CreateInstance(typeToBuild)
             Return existing
+        End Function
+    End Class
+
+    ''' <summary>Creates objects so that a constructor's own exception reaches the caller as it is.</summary>
+    Public NotInheritable Class Construction
+
+        Private Sub New()
+        End Sub
+
+        Public Shared Function CreateInstance(ByVal typeToBuild As Type, ByVal ParamArray args As Object()) As Object
+            Try
+                Return Activator.CreateInstance(typeToBuild, args)
+            Catch ex As TargetInvocationException
+                System.Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(ex.InnerException).Throw()
+                Throw
+            End Try
         End Function
     End Class
 
