@@ -342,7 +342,10 @@ Namespace Infragistics.Win.UltraWinEditors
         Private m_NumericType As NumericType = NumericType.Integer
         Private m_MinValue As Object
         Private m_MaxValue As Object
+        Private m_Value As Object = DBNull.Value
         Private m_LastValue As Object = DBNull.Value
+        Private m_Nullable As Boolean
+        Private m_Setting As Boolean
 
         Public Event ValueChanged As EventHandler
 
@@ -377,43 +380,78 @@ Namespace Infragistics.Win.UltraWinEditors
             End Set
         End Property
 
-        ''' <summary>The number typed, of the NumericType's type; DBNull when the editor is empty.</summary>
-        <Bindable(True)>
-        Public Property Value() As Object
+        ''' <summary>True: an emptied editor's value is DBNull; False: it is zero.</summary>
+        Public Property Nullable() As Boolean
             Get
-                Dim s As String = TextBox.Text.Replace(PromptChar, "").Trim()
-                If s = "" OrElse s = "-" Then Return DBNull.Value
-                Dim d As Decimal
-                If Not Decimal.TryParse(s, NumberStyles.Number, CultureInfo.CurrentCulture, d) Then Return DBNull.Value
-                If m_MinValue IsNot Nothing AndAlso d < Convert.ToDecimal(m_MinValue) Then d = Convert.ToDecimal(m_MinValue)
-                If m_MaxValue IsNot Nothing AndAlso d > Convert.ToDecimal(m_MaxValue) Then d = Convert.ToDecimal(m_MaxValue)
-                Select Case m_NumericType
-                    Case NumericType.Integer
-                        Return CLng(Decimal.Truncate(d))
-                    Case NumericType.Double
-                        Return CDbl(d)
-                    Case Else
-                        Return d
-                End Select
+                Return m_Nullable
             End Get
-            Set(ByVal value As Object)
-                If value Is Nothing OrElse TypeOf value Is DBNull Then
-                    TextBox.Text = ""
-                ElseIf TypeOf value Is IFormattable Then
-                    TextBox.Text = DirectCast(value, IFormattable).ToString(Nothing, CultureInfo.CurrentCulture)
-                Else
-                    TextBox.Text = value.ToString()
-                End If
+            Set(ByVal value As Boolean)
+                m_Nullable = value
             End Set
         End Property
 
-        Protected Overrides Sub OnTextChanged(ByVal e As EventArgs)
-            MyBase.OnTextChanged(e)
-            Dim v As Object = Value
-            If Not Object.Equals(v, m_LastValue) Then
-                m_LastValue = v
+        ''' <summary>
+        ''' The editor's value: what was set (DBNull included) until the user edits the text, then the
+        ''' number typed, of the NumericType's type, within MinValue and MaxValue; an emptied editor
+        ''' gives DBNull when Nullable, else zero.
+        ''' </summary>
+        <Bindable(True)>
+        Public Property Value() As Object
+            Get
+                Return m_Value
+            End Get
+            Set(ByVal value As Object)
+                m_Setting = True
+                Try
+                    If value Is Nothing OrElse TypeOf value Is DBNull Then
+                        m_Value = DBNull.Value
+                        TextBox.Text = ""
+                    Else
+                        m_Value = value
+                        If TypeOf value Is IFormattable Then
+                            TextBox.Text = DirectCast(value, IFormattable).ToString(Nothing, CultureInfo.CurrentCulture)
+                        Else
+                            TextBox.Text = value.ToString()
+                        End If
+                    End If
+                Finally
+                    m_Setting = False
+                End Try
+                RaiseValueChanged()
+            End Set
+        End Property
+
+        Private Function ParseText() As Object
+            Dim s As String = TextBox.Text.Replace(PromptChar, "").Trim()
+            Dim d As Decimal
+            If s = "" OrElse s = "-" OrElse Not Decimal.TryParse(s, NumberStyles.Number, CultureInfo.CurrentCulture, d) Then
+                If m_Nullable Then Return DBNull.Value
+                d = 0
+            End If
+            If m_MinValue IsNot Nothing AndAlso d < Convert.ToDecimal(m_MinValue) Then d = Convert.ToDecimal(m_MinValue)
+            If m_MaxValue IsNot Nothing AndAlso d > Convert.ToDecimal(m_MaxValue) Then d = Convert.ToDecimal(m_MaxValue)
+            Select Case m_NumericType
+                Case NumericType.Integer
+                    Return CLng(Decimal.Truncate(d))
+                Case NumericType.Double
+                    Return CDbl(d)
+                Case Else
+                    Return d
+            End Select
+        End Function
+
+        Private Sub RaiseValueChanged()
+            If Not Object.Equals(m_Value, m_LastValue) Then
+                m_LastValue = m_Value
                 RaiseEvent ValueChanged(Me, EventArgs.Empty)
             End If
+        End Sub
+
+        Protected Overrides Sub OnTextChanged(ByVal e As EventArgs)
+            MyBase.OnTextChanged(e)
+            If m_Setting Then Return
+            m_Value = ParseText()
+            RaiseValueChanged()
         End Sub
 
         Protected Overrides Function AllowsChar(ByVal c As Char) As Boolean
@@ -425,9 +463,8 @@ Namespace Infragistics.Win.UltraWinEditors
         End Function
 
         Protected Overrides Sub OnValidating(ByVal e As CancelEventArgs)
-            ' Shows the value as it is kept (clamped to MinValue and MaxValue).
-            Dim v As Object = Value
-            If Not (TypeOf v Is DBNull) Then Value = v
+            ' Shows a typed value as it is kept (clamped to MinValue and MaxValue); an empty editor stays empty.
+            If Not (TypeOf m_Value Is DBNull) AndAlso TextBox.Text.Trim() <> "" Then Value = m_Value
             MyBase.OnValidating(e)
         End Sub
     End Class
