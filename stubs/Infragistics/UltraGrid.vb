@@ -646,7 +646,11 @@ Namespace Infragistics.Win.UltraWinGrid
                     Case Else
                         style.Alignment = DataGridViewContentAlignment.MiddleLeft
                 End Select
-                If Not c.CellAppearance.ForeColor.IsEmpty Then style.ForeColor = c.CellAppearance.ForeColor
+                If Not c.CellAppearance.ForeColor.IsEmpty Then
+                    style.ForeColor = c.CellAppearance.ForeColor
+                ElseIf c.CellActivation = Activation.Disabled Then
+                    style.ForeColor = SystemColors.GrayText
+                End If
                 If Not c.CellAppearance.BackColor.IsEmpty Then style.BackColor = c.CellAppearance.BackColor
             Next
             If Not layoutAppearance.ForeColor.IsEmpty Then m_View.DefaultCellStyle.ForeColor = layoutAppearance.ForeColor
