@@ -231,6 +231,12 @@ Partial Friend Class StringResources
         End Get
     End Property
     
+    Friend Shared ReadOnly Property eaAssetBlock() As String
+        Get
+            Return ResourceManager.GetString("eaAssetBlock", resourceCulture)
+        End Get
+    End Property
+    
     Friend Shared ReadOnly Property eaAssetCategoryAssetCategoryDescriptionDescription() As String
         Get
             Return ResourceManager.GetString("eaAssetCategoryAssetCategoryDescriptionDescription", resourceCulture)
