@@ -40,7 +40,7 @@ Namespace SmartParts
       Dim DepreciationID As Infragistics.Win.UltraWinGrid.UltraGridColumn = New Infragistics.Win.UltraWinGrid.UltraGridColumn("DepreciationID")
       DepreciationID.CellActivation = Infragistics.Win.UltraWinGrid.Activation.NoEdit
       DepreciationID.ButtonDisplayStyle = Infragistics.Win.UltraWinGrid.ButtonDisplayStyle.OnCellActivate
-      DepreciationID.Header.Caption = My.Resources.StringResources.eaDepreciationDepreciationIDDescription
+      DepreciationID.Header.Caption = NetAdvantage.StringResources.eaDepreciationDepreciationIDDescription
       DepreciationID.Width = 119
       avColumn1.TextHAlign = Infragistics.Win.HAlign.Right
       DepreciationID.MaskInput = "{LOC}-nnnnnnnnnnnn"
@@ -56,7 +56,7 @@ Namespace SmartParts
       Dim DepreciationPurchaseOrder As Infragistics.Win.UltraWinGrid.UltraGridColumn = New Infragistics.Win.UltraWinGrid.UltraGridColumn("DepreciationPurchaseOrder")
       DepreciationPurchaseOrder.CellActivation = Infragistics.Win.UltraWinGrid.Activation.NoEdit
       DepreciationPurchaseOrder.ButtonDisplayStyle = Infragistics.Win.UltraWinGrid.ButtonDisplayStyle.OnCellActivate
-      DepreciationPurchaseOrder.Header.Caption = My.Resources.StringResources.eaDepreciationDepreciationPurchaseOrderDescription
+      DepreciationPurchaseOrder.Header.Caption = NetAdvantage.StringResources.eaDepreciationDepreciationPurchaseOrderDescription
       DepreciationPurchaseOrder.Width = 296
       DepreciationPurchaseOrder.Format = ""
       DepreciationPurchaseOrder.CellAppearance = avColumn2
@@ -68,7 +68,7 @@ Namespace SmartParts
       Dim DepreciationBeginDate As Infragistics.Win.UltraWinGrid.UltraGridColumn = New Infragistics.Win.UltraWinGrid.UltraGridColumn("DepreciationBeginDate")
       DepreciationBeginDate.CellActivation = Infragistics.Win.UltraWinGrid.Activation.NoEdit
       DepreciationBeginDate.ButtonDisplayStyle = Infragistics.Win.UltraWinGrid.ButtonDisplayStyle.OnCellActivate
-      DepreciationBeginDate.Header.Caption = My.Resources.StringResources.eaDepreciationDepreciationBeginDateDescription
+      DepreciationBeginDate.Header.Caption = NetAdvantage.StringResources.eaDepreciationDepreciationBeginDateDescription
       DepreciationBeginDate.Width = 177
       DepreciationBeginDate.MinValue = CType(Date.MinValue, Date)
       DepreciationBeginDate.MaxValue = CType(Date.MaxValue, Date)
@@ -82,7 +82,7 @@ Namespace SmartParts
       Dim DepreciationPurchaseDate As Infragistics.Win.UltraWinGrid.UltraGridColumn = New Infragistics.Win.UltraWinGrid.UltraGridColumn("DepreciationPurchaseDate")
       DepreciationPurchaseDate.CellActivation = Infragistics.Win.UltraWinGrid.Activation.NoEdit
       DepreciationPurchaseDate.ButtonDisplayStyle = Infragistics.Win.UltraWinGrid.ButtonDisplayStyle.OnCellActivate
-      DepreciationPurchaseDate.Header.Caption = My.Resources.StringResources.eaDepreciationDepreciationPurchaseDateDescription
+      DepreciationPurchaseDate.Header.Caption = NetAdvantage.StringResources.eaDepreciationDepreciationPurchaseDateDescription
       DepreciationPurchaseDate.Width = 198
       DepreciationPurchaseDate.MinValue = CType(Date.MinValue, Date)
       DepreciationPurchaseDate.MaxValue = CType(Date.MaxValue, Date)
@@ -96,7 +96,7 @@ Namespace SmartParts
       Dim DepreciationLastDepreciationDate As Infragistics.Win.UltraWinGrid.UltraGridColumn = New Infragistics.Win.UltraWinGrid.UltraGridColumn("DepreciationLastDepreciationDate")
       DepreciationLastDepreciationDate.CellActivation = Infragistics.Win.UltraWinGrid.Activation.NoEdit
       DepreciationLastDepreciationDate.ButtonDisplayStyle = Infragistics.Win.UltraWinGrid.ButtonDisplayStyle.OnCellActivate
-      DepreciationLastDepreciationDate.Header.Caption = My.Resources.StringResources.eaDepreciationDepreciationLastDepreciationDateDescription
+      DepreciationLastDepreciationDate.Header.Caption = NetAdvantage.StringResources.eaDepreciationDepreciationLastDepreciationDateDescription
       DepreciationLastDepreciationDate.Width = 261
       DepreciationLastDepreciationDate.MinValue = CType(Date.MinValue, Date)
       DepreciationLastDepreciationDate.MaxValue = CType(Date.MaxValue, Date)
@@ -110,7 +110,7 @@ Namespace SmartParts
       Dim DepreciationPurchaseCost As Infragistics.Win.UltraWinGrid.UltraGridColumn = New Infragistics.Win.UltraWinGrid.UltraGridColumn("DepreciationPurchaseCost")
       DepreciationPurchaseCost.CellActivation = Infragistics.Win.UltraWinGrid.Activation.NoEdit
       DepreciationPurchaseCost.ButtonDisplayStyle = Infragistics.Win.UltraWinGrid.ButtonDisplayStyle.OnCellActivate
-      DepreciationPurchaseCost.Header.Caption = My.Resources.StringResources.eaDepreciationDepreciationPurchaseCostDescription
+      DepreciationPurchaseCost.Header.Caption = NetAdvantage.StringResources.eaDepreciationDepreciationPurchaseCostDescription
       DepreciationPurchaseCost.Width = 193
       avColumn6.TextHAlign = Infragistics.Win.HAlign.Right
       DepreciationPurchaseCost.MaskInput = "{LOC}-nnnnn"
@@ -125,7 +125,7 @@ Namespace SmartParts
       Dim DepreciationSalvageValue As Infragistics.Win.UltraWinGrid.UltraGridColumn = New Infragistics.Win.UltraWinGrid.UltraGridColumn("DepreciationSalvageValue")
       DepreciationSalvageValue.CellActivation = Infragistics.Win.UltraWinGrid.Activation.NoEdit
       DepreciationSalvageValue.ButtonDisplayStyle = Infragistics.Win.UltraWinGrid.ButtonDisplayStyle.OnCellActivate
-      DepreciationSalvageValue.Header.Caption = My.Resources.StringResources.eaDepreciationDepreciationSalvageValueDescription
+      DepreciationSalvageValue.Header.Caption = NetAdvantage.StringResources.eaDepreciationDepreciationSalvageValueDescription
       DepreciationSalvageValue.Width = 193
       avColumn7.TextHAlign = Infragistics.Win.HAlign.Right
       DepreciationSalvageValue.MaskInput = "{LOC}-nnnnn"
@@ -140,7 +140,7 @@ Namespace SmartParts
       Dim AssetID As Infragistics.Win.UltraWinGrid.UltraGridColumn = New Infragistics.Win.UltraWinGrid.UltraGridColumn("AssetID")
       AssetID.CellActivation = Infragistics.Win.UltraWinGrid.Activation.NoEdit
       AssetID.ButtonDisplayStyle = Infragistics.Win.UltraWinGrid.ButtonDisplayStyle.OnCellActivate
-      AssetID.Header.Caption = My.Resources.StringResources.eaDepreciationAssetIDDescription
+      AssetID.Header.Caption = NetAdvantage.StringResources.eaDepreciationAssetIDDescription
       AssetID.Width = 99
       avColumn8.TextHAlign = Infragistics.Win.HAlign.Right
       AssetID.MaskInput = "{LOC}-nnnnnnnnnnnn"
@@ -155,7 +155,7 @@ Namespace SmartParts
       Dim DepreciationClassID As Infragistics.Win.UltraWinGrid.UltraGridColumn = New Infragistics.Win.UltraWinGrid.UltraGridColumn("DepreciationClassID")
       DepreciationClassID.CellActivation = Infragistics.Win.UltraWinGrid.Activation.NoEdit
       DepreciationClassID.ButtonDisplayStyle = Infragistics.Win.UltraWinGrid.ButtonDisplayStyle.OnCellActivate
-      DepreciationClassID.Header.Caption = My.Resources.StringResources.eaDepreciationDepreciationClassIDDescription
+      DepreciationClassID.Header.Caption = NetAdvantage.StringResources.eaDepreciationDepreciationClassIDDescription
       DepreciationClassID.Width = 159
       avColumn9.TextHAlign = Infragistics.Win.HAlign.Right
       DepreciationClassID.MaskInput = "{LOC}-nnnnnnnnnnnn"

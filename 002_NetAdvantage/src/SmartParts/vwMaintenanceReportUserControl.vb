@@ -3,7 +3,7 @@ Option Explicit On
 
 #Region " Imports "
 
-Imports sr = ZenlaRix.StringResources
+Imports sr = NetAdvantage.StringResources
 Imports System.Windows.Forms
 
 Imports ZenlaRix

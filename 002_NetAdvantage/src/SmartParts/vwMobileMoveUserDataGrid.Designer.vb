@@ -45,7 +45,7 @@ Partial Class vwMobileMoveUserDataGrid
         eaMobileMoveID_ColumnAppearance.TextHAlign = Infragistics.Win.HAlign.Right
         eaMobileMoveID_Column.CellActivation = Infragistics.Win.UltraWinGrid.Activation.NoEdit
         eaMobileMoveID_Column.ButtonDisplayStyle = Infragistics.Win.UltraWinGrid.ButtonDisplayStyle.Always
-        eaMobileMoveID_Column.Header.Caption = Global.StringResources.vwMobileMoveeaMobileMoveIDDescription
+        eaMobileMoveID_Column.Header.Caption = Global.NetAdvantage.StringResources.vwMobileMoveeaMobileMoveIDDescription
         eaMobileMoveID_Column.Width = 132
         eaMobileMoveID_Column.MaskInput = "{LOC}-nnnnnnnnnnnn"
         eaMobileMoveID_Column.PromptChar = Global.Microsoft.VisualBasic.ChrW(32)
@@ -57,7 +57,7 @@ Partial Class vwMobileMoveUserDataGrid
         '
         eaMobileMoveAssetNo_Column.CellActivation = Infragistics.Win.UltraWinGrid.Activation.NoEdit
         eaMobileMoveAssetNo_Column.ButtonDisplayStyle = Infragistics.Win.UltraWinGrid.ButtonDisplayStyle.Always
-        eaMobileMoveAssetNo_Column.Header.Caption = Global.StringResources.vwMobileMoveeaMobileMoveAssetNoDescription
+        eaMobileMoveAssetNo_Column.Header.Caption = Global.NetAdvantage.StringResources.vwMobileMoveeaMobileMoveAssetNoDescription
         eaMobileMoveAssetNo_Column.Width = 296
         eaMobileMoveAssetNo_Column.Format = ""
         eaMobileMoveAssetNo_Column.CellAppearance = eaMobileMoveAssetNo_ColumnAppearance
@@ -67,7 +67,7 @@ Partial Class vwMobileMoveUserDataGrid
         '
         eaMobileMoveSiteCode_Column.CellActivation = Infragistics.Win.UltraWinGrid.Activation.NoEdit
         eaMobileMoveSiteCode_Column.ButtonDisplayStyle = Infragistics.Win.UltraWinGrid.ButtonDisplayStyle.Always
-        eaMobileMoveSiteCode_Column.Header.Caption = Global.StringResources.vwMobileMoveeaMobileMoveSiteCodeDescription
+        eaMobileMoveSiteCode_Column.Header.Caption = Global.NetAdvantage.StringResources.vwMobileMoveeaMobileMoveSiteCodeDescription
         eaMobileMoveSiteCode_Column.Width = 296
         eaMobileMoveSiteCode_Column.Format = ""
         eaMobileMoveSiteCode_Column.CellAppearance = eaMobileMoveSiteCode_ColumnAppearance
@@ -77,7 +77,7 @@ Partial Class vwMobileMoveUserDataGrid
         '
         eaMobileMoveLocationCode_Column.CellActivation = Infragistics.Win.UltraWinGrid.Activation.NoEdit
         eaMobileMoveLocationCode_Column.ButtonDisplayStyle = Infragistics.Win.UltraWinGrid.ButtonDisplayStyle.Always
-        eaMobileMoveLocationCode_Column.Header.Caption = Global.StringResources.vwMobileMoveeaMobileMoveLocationCodeDescription
+        eaMobileMoveLocationCode_Column.Header.Caption = Global.NetAdvantage.StringResources.vwMobileMoveeaMobileMoveLocationCodeDescription
         eaMobileMoveLocationCode_Column.Width = 296
         eaMobileMoveLocationCode_Column.Format = ""
         eaMobileMoveLocationCode_Column.CellAppearance = eaMobileMoveLocationCode_ColumnAppearance

@@ -1,5 +1,5 @@
 Imports NetAdvantage.Controls
-Imports NetAdvantage.SmartParts.StringResources
+Imports NetAdvantage.StringResources
 
 Namespace SmartParts
 

@@ -3,7 +3,7 @@ Option Strict On
 
 Imports DeKlarit.Win.Helper
 Imports NetAdvantage.Controls
-Imports NetAdvantage.SmartParts.StringResources
+Imports NetAdvantage.StringResources
 
 Namespace SmartParts
 
