@@ -90,6 +90,39 @@ Public Class eaAssetCategoryFormUserControl
     End Sub
 #End Region
 #Region "Operations"
+    ''' <summary>
+    ''' Call only after eaAssetCategoryController is set, because ChangeBinding and RegisterBindingSources
+    ''' both read it. ChangeBinding swaps in the controller's dataset before GenericFormClass is
+    ''' built from dseaAssetCategoryDataSet1, so the helper sees the bound data.
+    ''' </summary>
+    Public Sub Initialize(ByVal mode As Deklarit.Practices.CompositeUI.DeklaritMode, ByVal foreignKeys As System.Data.DataRow, ByVal isCopy As Boolean) Implements Deklarit.Practices.CompositeUI.IBusinessComponentUserControl.Initialize
+
+        Dim keyPropertyName As String
+        ChangeBinding()
+        m_ForeignKeys = foreignKeys
+        RegisterBindingSources()
+        m_Mode = mode
+        m_BaseMethods = New GenericFormClass(Me.m_FrameworkDescription, m_FirstLevelName, "eaAssetCategory", m_Mode, Me.dseaAssetCategoryDataSet1, Me.dseaAssetCategoryDataSet1.eaAssetCategory.Columns, Me.Controls, m_DataGrids, Me.m_AutoNumber)
+        m_BaseMethods.FormLoadStyle()
+
+        ' Update, Delete, View and Copy show the record that the controller's dataset already holds;
+        ' an empty table makes this index throw.
+        If m_BaseMethods.IsUpdate OrElse m_BaseMethods.IsDelete() OrElse m_BaseMethods.IsSelect() OrElse isCopy Then
+            m_CurrentRow = Me.dseaAssetCategoryDataSet1.eaAssetCategory(0)
+        End If
+        If m_BaseMethods.IsInsert() AndAlso Not isCopy Then
+            ' In a plain insert, AddNew creates the working row. Each column filled from the parent's
+            ' foreign keys is made read-only and hidden with its label, so the user cannot change the link.
+            m_CurrentRow = DirectCast(Me.bindingSourceeaAssetCategory.AddNew, DataRowView).Row
+            For Each keyPropertyName In Deklarit.Practices.CompositeUI.DataSetUtil.CopyForeignKeyValues(m_CurrentRow, foreignKeys)
+                Me.m_BaseMethods.SetReadOnly(keyPropertyName, True)
+                Me.m_BaseMethods.GetLabelControl(keyPropertyName).Visible = False
+                Me.m_BaseMethods.GetControl(keyPropertyName).Visible = False
+            Next
+        End If
+        SetFocusInFirstField()
+    End Sub
+
     Private Sub SetFocusInFirstField()
 
         Me.textAssetCategoryDescription.Focus()
