@@ -44,7 +44,8 @@ CREATE TABLE [xCompanies] (
 
 CREATE TABLE [xCountries] (
     [CountryID] INTEGER PRIMARY KEY AUTOINCREMENT,
-    [CountryName] TEXT
+    [CountryName] TEXT,
+    [CountryCode] TEXT
 );
 
 CREATE TABLE [xStates] (
@@ -62,8 +63,15 @@ CREATE TABLE [xPostcodes] (
     [PostcodeNumber] TEXT
 );
 
+CREATE TABLE [xAddressTypes] (
+    [AddressTypeID] INTEGER PRIMARY KEY AUTOINCREMENT,
+    [AddressTypeName] TEXT,
+    [AddressTypeShow] INTEGER
+);
+
 CREATE TABLE [xAddresses] (
     [AddressID] INTEGER PRIMARY KEY AUTOINCREMENT,
+    [AddressTypeID] INTEGER,
     [CompanyID] INTEGER,
     [AddressLine1] TEXT,
     [AddressLine2] TEXT,
@@ -71,6 +79,7 @@ CREATE TABLE [xAddresses] (
     [StateID] INTEGER,
     [PostcodeID] INTEGER,
     [CountryID] INTEGER,
+    FOREIGN KEY ([AddressTypeID]) REFERENCES [xAddressTypes] ([AddressTypeID]),
     FOREIGN KEY ([CompanyID]) REFERENCES [xCompanies] ([CompanyID]),
     FOREIGN KEY ([SuburbID]) REFERENCES [xSuburbs] ([SuburbID]),
     FOREIGN KEY ([StateID]) REFERENCES [xStates] ([StateID]),
@@ -85,11 +94,61 @@ CREATE TABLE [xDepartment] (
 );
 
 CREATE TABLE [xSalutation] (
-    [SalutationID] INTEGER PRIMARY KEY AUTOINCREMENT
+    [SalutationID] INTEGER PRIMARY KEY AUTOINCREMENT,
+    [SalutationName] TEXT
+);
+
+CREATE TABLE [xPrivileges] (
+    [PrivilegeID] INTEGER PRIMARY KEY AUTOINCREMENT,
+    [PrivilegeDescription] TEXT,
+    [PrivilegeLevel] INTEGER
 );
 
 CREATE TABLE [xUsers] (
-    [UserID] INTEGER PRIMARY KEY AUTOINCREMENT
+    [UserID] INTEGER PRIMARY KEY AUTOINCREMENT,
+    [UserName] TEXT,
+    [UserPassword] TEXT,
+    [UserIsActive] INTEGER,
+    [PrivilegeID] INTEGER,
+    FOREIGN KEY ([PrivilegeID]) REFERENCES [xPrivileges] ([PrivilegeID])
+);
+
+CREATE TABLE [xErrorLogging] (
+    [LogId] INTEGER PRIMARY KEY AUTOINCREMENT,
+    [LogDate] DATETIME,
+    [LogDescription] TEXT,
+    [UserID] INTEGER,
+    FOREIGN KEY ([UserID]) REFERENCES [xUsers] ([UserID])
+);
+
+CREATE TABLE [xStatus] (
+    [StatusID] INTEGER PRIMARY KEY AUTOINCREMENT,
+    [StatusName] TEXT
+);
+
+CREATE TABLE [xDefaults] (
+    [DefaultID] INTEGER PRIMARY KEY AUTOINCREMENT,
+    [DefaultKey] TEXT,
+    [DefaultValue] TEXT
+);
+
+CREATE TABLE [xConfigurations] (
+    [ConfigurationKey] TEXT,
+    [ConfigurationPC] TEXT,
+    [ConfigurationValue] TEXT,
+    PRIMARY KEY ([ConfigurationKey], [ConfigurationPC])
+);
+
+CREATE TABLE [xLicenses] (
+    [LicenseKey] TEXT PRIMARY KEY,
+    [LicenseValue] TEXT,
+    [LicenseDate] DATETIME
+);
+
+CREATE TABLE [xLicenseServer] (
+    [LicenseServerKey] TEXT PRIMARY KEY,
+    [LicenseServerValue] TEXT,
+    [LicenseServerDate] DATETIME
 );
 
 CREATE TABLE [xContacts] (

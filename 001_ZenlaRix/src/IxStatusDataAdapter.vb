@@ -1,0 +1,46 @@
+Option Strict On
+Option Explicit On 
+
+''' <summary>
+''' Contract of the status business component: reads xStatusDataSet by key, in full or one page at a
+''' time, and writes it back.
+''' </summary>
+Public Interface IxStatusDataAdapter
+
+    Property Transaction() As System.Data.IDbTransaction
+
+    Property MissingMappingAction() As System.Data.MissingMappingAction
+
+    Property MissingSchemaAction() As System.Data.MissingSchemaAction
+
+    ReadOnly Property TableMappings() As System.Data.ITableMappingCollection
+
+    Function FillSchema(ByVal dataSet As System.Data.DataSet, ByVal schemaType As System.Data.SchemaType) As System.Data.DataTable()
+
+    Function Fill(ByVal dataSet As xStatusDataSet, ByVal dataRecord As System.Data.IDataRecord) As Integer
+
+    Function Fill(ByVal dataSet As xStatusDataSet, ByVal dataRecord As System.Data.DataRow) As Integer
+
+    ''' <summary>
+    ''' Loads the one row with this key; throws when there is none.
+    ''' </summary>
+    Function Fill(ByVal dataSet As xStatusDataSet, ByVal statusID As Int64) As Integer
+
+    Function Fill(ByVal dataSet As xStatusDataSet) As Integer
+
+    ''' <summary>
+    ''' Returns Boolean, where Fill with the same arguments returns Integer.
+    ''' </summary>
+    Function FillByStatusID(ByVal dataSet As xStatusDataSet, ByVal statusID As Int64) As Boolean
+
+    Function Fill(ByVal dataSet As System.Data.DataSet) As Integer
+
+    Function FillPage(ByVal dataSet As xStatusDataSet, ByVal startRow As Integer, ByVal maxRows As Integer) As Integer
+
+    Function GetRecordCount() As Integer
+
+    Function GetFillParameters() As System.Data.IDataParameter()
+
+    Function Update(ByVal dataSet As System.Data.DataSet) As Integer
+
+End Interface

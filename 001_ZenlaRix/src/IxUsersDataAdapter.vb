@@ -1,0 +1,52 @@
+Option Strict On
+Option Explicit On 
+
+''' <summary>
+''' Contract of the user business component: reads xUsersDataSet by key or by PrivilegeID, in full
+''' or one page at a time, and writes it back.
+''' </summary>
+Public Interface IxUsersDataAdapter
+
+    Property Transaction() As System.Data.IDbTransaction
+
+    Property MissingMappingAction() As System.Data.MissingMappingAction
+
+    Property MissingSchemaAction() As System.Data.MissingSchemaAction
+
+    ReadOnly Property TableMappings() As System.Data.ITableMappingCollection
+
+    Function FillSchema(ByVal dataSet As System.Data.DataSet, ByVal schemaType As System.Data.SchemaType) As System.Data.DataTable()
+
+    Function Fill(ByVal dataSet As xUsersDataSet, ByVal dataRecord As System.Data.IDataRecord) As Integer
+
+    Function Fill(ByVal dataSet As xUsersDataSet, ByVal dataRecord As System.Data.DataRow) As Integer
+
+    ''' <summary>
+    ''' Loads the one row with this key; throws when there is none.
+    ''' </summary>
+    Function Fill(ByVal dataSet As xUsersDataSet, ByVal userID As Int64) As Integer
+
+    Function Fill(ByVal dataSet As xUsersDataSet) As Integer
+
+    ''' <summary>
+    ''' Returns Boolean, where Fill with the same arguments returns Integer.
+    ''' </summary>
+    Function FillByUserID(ByVal dataSet As xUsersDataSet, ByVal userID As Int64) As Boolean
+
+    Function FillByPrivilegeID(ByVal dataSet As xUsersDataSet, ByVal privilegeID As Int64) As Integer
+
+    Function FillPageByPrivilegeID(ByVal dataSet As xUsersDataSet, ByVal privilegeID As Int64, ByVal startRow As Integer, ByVal maxRows As Integer) As Integer
+
+    Function GetRecordCountByPrivilegeID(ByVal privilegeID As Int64) As Integer
+
+    Function Fill(ByVal dataSet As System.Data.DataSet) As Integer
+
+    Function FillPage(ByVal dataSet As xUsersDataSet, ByVal startRow As Integer, ByVal maxRows As Integer) As Integer
+
+    Function GetRecordCount() As Integer
+
+    Function GetFillParameters() As System.Data.IDataParameter()
+
+    Function Update(ByVal dataSet As System.Data.DataSet) As Integer
+
+End Interface
