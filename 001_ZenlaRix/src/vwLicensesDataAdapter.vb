@@ -1,0 +1,521 @@
+Option Strict Off
+Option Explicit On
+
+Imports System
+Imports System.Data
+Imports System.Data.Common
+Imports System.Collections
+Imports Deklarit.Data
+Imports Deklarit.Utils
+Imports System.Resources
+Imports System.Reflection
+Imports System.Globalization
+Imports System.Threading
+
+''' <summary>
+''' Read-only adapter that counts licence rows filtered by key and value, or loads them into a
+''' vwLicensesDataSet.
+''' </summary>
+Public Class vwLicensesDataAdapter
+
+    Implements System.Data.IDataAdapter
+    Implements IvwLicensesDataAdapter
+
+    Public Sub New()
+        dsDefault = New DataStore(New Deklarit.Data.SqlServer2005Handler, "System.Data.SqlClient", ZenlaRix.Configuration.ConnectionString, DeklaritTransaction.TransactionSlotName)
+        Init_order_Xlicenses()
+        orderString = GetOrderString(Order, True)
+        reverseOrderString = GetOrderString(Order, False)
+    End Sub
+
+#Region " Transaction Property "
+    Public Property Transaction() As System.Data.IDbTransaction
+        Get
+            Return daCurrentTransaction
+        End Get
+        Set(ByVal Value As System.Data.IDbTransaction)
+            daCurrentTransaction = Value
+        End Set
+    End Property
+    Private daCurrentTransaction As IDbTransaction
+#End Region
+
+#Region " Order Property "
+    Public Property Order() As ArrayList
+        Get
+            Return orderArray
+        End Get
+        Set(ByVal Value As ArrayList)
+            orderArray = Value
+        End Set
+    End Property
+    Private orderArray As ArrayList
+    ''' <summary>
+    ''' Entries whose flag differs from AscendingOrder get DESC, and an empty list gives "".
+    ''' </summary>
+    Public Shared Function GetOrderString(ByVal ListOrder As ArrayList, ByVal AscendingOrder As Boolean) As String
+        Dim _orderString As String = ""
+        Dim LinkOrder As String = ""
+        If ListOrder.Count > 0 Then LinkOrder = " ORDER BY "
+        ' Iterate Instances
+        For Each OrderAttribute As OrderAttribute In ListOrder
+            ' To Add Ascending/Descending Attributes Changes These Lines
+            If OrderAttribute.OrderAttributeAscending = AscendingOrder Then
+                _orderString = _orderString & LinkOrder & " " & OrderAttribute.OrderAttributeString
+            Else
+                _orderString = _orderString & LinkOrder & " " & OrderAttribute.OrderAttributeString & " DESC"
+            End If
+            LinkOrder = ", "
+        Next
+        Return _orderString
+    End Function
+    Private orderString, reverseOrderString As String
+    ' Key values
+    ' Non key values
+    Dim AV8strKey, AV9strValu As String
+    Dim lV8strKey, lV9strValu As String
+
+    Public Class OrderAttribute
+        Public Sub New(ByVal orderAttributeName As Attribute, ByVal orderAttributeAscending As Boolean)
+            Me.OrderAttributeName = orderAttributeName
+            Me.OrderAttributeAscending = orderAttributeAscending
+            OrderAttributeString = attributeNames(Me.OrderAttributeName)
+        End Sub
+        Public Sub New(ByVal orderAttributeName As Attribute)
+            Me.OrderAttributeName = orderAttributeName
+            Me.OrderAttributeAscending = True
+            OrderAttributeString = attributeNames(Me.OrderAttributeName)
+        End Sub
+        Public OrderAttributeName As Attribute
+        Public OrderAttributeAscending As Boolean
+        Public OrderAttributeString As String
+    End Class
+
+#End Region
+
+    ''' <summary>
+    ''' Filter is not applied to the count, so with a Filter set the count can exceed the rows Fill
+    ''' loads.
+    ''' </summary>
+    Public Overridable Function GetRecordCount(ByVal strKey As String, ByVal strValue As String) As Integer Implements IvwLicensesDataAdapter.GetRecordCount
+        Try
+            SetFillParameters(strKey, strValue)
+            GetRecordCount = GetInternalRecordCount(strKey, strValue)
+        Finally
+            Cleanup()
+        End Try
+    End Function
+
+    Private Function GetInternalRecordCount(ByVal strKey As String, ByVal strValue As String) As Integer
+        ' Create Command
+        connDefault = dsDefault.GetReadWriteConnection(daCurrentTransaction)
+        ' Same fixed conditions as executePrivate, but with no Filter and no ORDER BY.
+        Dim filterStringCond As String = " WHERE ([LicenseKey] like '%' + @strKey + '%') AND ([LicenseValue] like '%' + @strValue + '%')"
+        scmdbuf = "SELECT COUNT(*) FROM [xLicenses]" + filterStringCond + "  "
+        cmxLicensesSelect1 = connDefault.GetCommand(scmdbuf, False)
+        If cmxLicensesSelect1.IDbCommand.Parameters.Count = 0 Then
+            cmxLicensesSelect1.IDbCommand.Parameters.Add(dsDefault.GetDbParameter("@strKey", DbType.String, 50))
+            cmxLicensesSelect1.IDbCommand.Parameters.Add(dsDefault.GetDbParameter("@strValue", DbType.String, 50))
+        End If
+        ' Each text is right-trimmed, then '%' is added up to 50 characters, e.g. "Lee" plus 47
+        ' '%'. Inside LIKE '%' + @p + '%' the padding does not narrow the match, and an empty
+        ' text matches every non-null value.
+        lV8strKey = StringUtil.PadRight(StringUtil.RTrim(strKey), 50, "%")
+        lV9strValu = StringUtil.PadRight(StringUtil.RTrim(strValue), 50, "%")
+        cmxLicensesSelect1.SetParameter(0, lV8strKey)
+        cmxLicensesSelect1.SetParameter(1, lV9strValu)
+        cmxLicensesSelect1.ErrorMask = cmxLicensesSelect1.ErrorMask Or Deklarit.Data.ErrorMask.SingleRow
+        xLicensesSelect1 = cmxLicensesSelect1.FetchData()
+        ' A NULL in the first column is reported as 0.
+        If xLicensesSelect1.IsDBNull(0) Then
+            m_RecordCount = 0
+        Else
+            m_RecordCount = xLicensesSelect1.GetInt32(0)
+        End If
+        xLicensesSelect1.Close()
+        Return m_RecordCount
+    End Function
+
+    ''' <summary>
+    ''' Only a vwLicensesDataSet, or Nothing, gets past the CType. Any other DataSet type throws
+    ''' InvalidCastException. The return value is 0, not a row count.
+    ''' </summary>
+    Public Overridable Function Fill(ByVal dataSet As System.Data.DataSet) As Integer Implements System.Data.IDataAdapter.Fill, IvwLicensesDataAdapter.Fill
+        Me.vwLicensesSet = CType(dataSet, vwLicensesDataSet)
+        If Not vwLicensesSet Is Nothing Then
+            Return Fill(vwLicensesSet)
+        Else
+            Me.vwLicensesSet = New vwLicensesDataSet()
+            Fill(vwLicensesSet)
+            dataSet.Merge(vwLicensesSet)
+            Return 0
+        End If
+    End Function
+
+
+#Region " FillPage() "
+    Public Overridable Function FillPage(ByVal dataSet As System.Data.DataSet, ByVal startRow As Integer, ByVal maxRows As Integer) As Integer Implements IvwLicensesDataAdapter.FillPage
+        Me.vwLicensesSet = CType(dataSet, vwLicensesDataSet)
+        If Not vwLicensesSet Is Nothing Then
+            Return FillPage(vwLicensesSet, startRow, maxRows)
+        Else
+            Me.vwLicensesSet = New vwLicensesDataSet()
+            FillPage(vwLicensesSet, startRow, maxRows)
+            dataSet.Merge(vwLicensesSet)
+            Return 0
+        End If
+    End Function
+#End Region
+
+    ''' <summary>
+    ''' Uses the values held in fillDataParameters, so an earlier call must have stored them. If
+    ''' none are stored, this throws ArgumentException.
+    ''' </summary>
+    Public Overridable Function Fill(ByVal dataSet As vwLicensesDataSet) As Integer Implements IvwLicensesDataAdapter.Fill
+        If Not fillDataParameters Is Nothing Then
+            Fill(dataSet, fillDataParameters(0).Value.ToString(), fillDataParameters(1).Value.ToString())
+        Else
+            Throw New ArgumentException()
+        End If
+        Return 0
+    End Function
+
+    Public Overridable Function FillPage(ByVal dataSet As vwLicensesDataSet, ByVal startRow As Integer, ByVal maxRows As Integer) As Integer Implements IvwLicensesDataAdapter.FillPage
+        If Not fillDataParameters Is Nothing Then
+            FillPage(dataSet, fillDataParameters(0).Value.ToString(), fillDataParameters(1).Value.ToString(), startRow, maxRows)
+        Else
+            Throw New ArgumentException()
+        End If
+        Return 0
+    End Function
+
+
+#Region " Fill() "
+
+    ''' <summary>
+    ''' Rows are appended to dataSet's xLicenses table, and rows already there are not removed here.
+    ''' The return value is 0 whatever was loaded.
+    ''' </summary>
+    Public Overridable Function Fill(ByVal dataSet As vwLicensesDataSet, ByVal strKey As String, ByVal strValue As String) As Integer Implements IvwLicensesDataAdapter.Fill
+        Initialize()
+        ' Create Command
+        connDefault = dsDefault.GetReadWriteConnection(daCurrentTransaction)
+        Me.vwLicensesSet = dataSet
+        SetFillParameters(strKey, strValue)
+        AV8strKey = strKey
+        AV9strValu = strValue
+        ' The order strings are rebuilt on each fill, so changes made to Order since construction
+        ' apply.
+        orderString = GetOrderString(Order, True)
+        reverseOrderString = GetOrderString(Order, False)
+        Try
+            executePrivate(0, -1)
+        Finally
+            Cleanup()
+        End Try
+        Return 0
+    End Function
+
+    ''' <summary>
+    ''' startRow is zero-based and maxRows caps the number of rows. executePrivate shows the SQL
+    ''' each pair produces.
+    ''' </summary>
+    Public Overridable Function FillPage(ByVal dataSet As vwLicensesDataSet, ByVal strKey As String, ByVal strValue As String, ByVal startRow As Integer, ByVal maxRows As Integer) As Integer Implements IvwLicensesDataAdapter.FillPage
+        Initialize()
+        ' Create Command
+        connDefault = dsDefault.GetReadWriteConnection(daCurrentTransaction)
+        Me.vwLicensesSet = dataSet
+        SetFillParameters(strKey, strValue)
+        AV8strKey = strKey
+        AV9strValu = strValue
+        orderString = GetOrderString(Order, True)
+        reverseOrderString = GetOrderString(Order, False)
+        Try
+            executePrivate(startRow, maxRows)
+        Finally
+            Cleanup()
+        End Try
+        Return 0
+    End Function
+
+#End Region
+
+#Region " Helper Sub-routines "
+    ''' <summary>
+    ''' A negative maxRows loads every matching row, because the loop test RowCount &lt;&gt; maxRows
+    ''' never ends the loop for it. A maxRows of zero gives TOP 0 and no rows.
+    ''' </summary>
+    Public Sub executePrivate(ByVal startRow As Integer, ByVal maxRows As Integer)
+        ' Filter text, if any, sits verbatim between WHERE and the fixed conditions. Nothing
+        ' concatenates as empty.
+        m_WhereString = " WHERE " + filterString + "  (TM1.[LicenseKey] like '%' + @strKey + '%') AND (TM1.[LicenseValue] like '%' + @strValue + '%')"
+        ' Create Command
+
+        ' Paging implementation
+        If maxRows >= 0 Then
+            ' The first page needs no row numbering: it is TOP maxRows over the ordered query.
+            If startRow = 0 Then
+                scmdbuf = "SELECT TOP " & maxRows.ToString() & "  TM1.[LicenseKey], TM1.[LicenseValue]  FROM [xLicenses] TM1" & m_WhereString + "" & orderString & ""
+            Else
+                If String.Compare(m_WhereString.TrimEnd(" "c), "".TrimEnd(" "c), False, CultureInfo.CurrentCulture) = 0 Then
+                    sWhereSep = " WHERE "
+                Else
+                    sWhereSep = " AND "
+                End If
+                ' ROW_NUMBER starts at 1, so startRow 20 with maxRows 10 selects DK_PAGENUM 21 to
+                ' 30. orderString goes inside OVER(), and SQL Server requires an ORDER BY there, so
+                ' Order must hold at least one entry when startRow is above zero.
+                scmdbuf = " SELECT * FROM ( SELECT  TM1.[LicenseKey], TM1.[LicenseValue], ROW_NUMBER() OVER  ( " + orderString + " ) AS DK_PAGENUM   FROM [xLicenses] TM1 " + m_WhereString + " ) AS DK_PAGE WHERE DK_PAGENUM BETWEEN " & (startRow + 1).ToString() & " AND " & (startRow + maxRows).ToString() & " "
+            End If
+        Else
+            ' this was the standard code before paging was implemented
+            scmdbuf = "SELECT TM1.[LicenseKey], TM1.[LicenseValue] FROM [xLicenses] TM1" + m_WhereString + "" + orderString + " "
+        End If
+        ' end of paging
+        cmxLicensesSelect2 = connDefault.GetCommand(scmdbuf, False)
+        If cmxLicensesSelect2.IDbCommand.Parameters.Count = 0 Then
+            cmxLicensesSelect2.IDbCommand.Parameters.Add(dsDefault.GetDbParameter("@strKey", DbType.String, 50))
+            cmxLicensesSelect2.IDbCommand.Parameters.Add(dsDefault.GetDbParameter("@strValue", DbType.String, 50))
+        End If
+        lV8strKey = StringUtil.PadRight(StringUtil.RTrim(AV8strKey), 50, "%")
+        lV9strValu = StringUtil.PadRight(StringUtil.RTrim(AV9strValu), 50, "%")
+        cmxLicensesSelect2.SetParameter(0, lV8strKey)
+        cmxLicensesSelect2.SetParameter(1, lV9strValu)
+        cmxLicensesSelect2.ErrorMask = cmxLicensesSelect2.ErrorMask Or Deklarit.Data.ErrorMask.SingleRow
+        xLicensesSelect2 = cmxLicensesSelect2.FetchData()
+        Dim RowCount As Integer = 0
+        ' The count check keeps at most maxRows rows whenever maxRows is zero or more, whatever the
+        ' query returns.
+        While (cmxLicensesSelect2.HasMoreRows AndAlso RowCount <> maxRows)
+            m_LicenseKey = dsDefault.Db.GetString(xLicensesSelect2, 0, m__LicenseKeyIsNull)
+            m_LicenseValue = dsDefault.Db.GetString(xLicensesSelect2, 1, m__LicenseValueIsNull)
+            rowxLicenses = vwLicensesSet.xLicenses.NewxLicensesRow()
+            ' The IsNull flags set by the data store reads decide whether a column gets DBNull
+            ' rather than the typed default held in the temp variable.
+            rowxLicenses.Item("LicenseKey") = IIf(m__LicenseKeyIsNull, System.Convert.DBNull, m_LicenseKey)
+            rowxLicenses.Item("LicenseValue") = IIf(m__LicenseValueIsNull, System.Convert.DBNull, m_LicenseValue)
+            AddRowXlicenses()
+            RowCount += 1
+            cmxLicensesSelect2.HasMoreRows = xLicensesSelect2.Read()
+        End While
+        xLicensesSelect2.Close()
+        Cleanup()
+    End Sub
+
+    Protected Sub Cleanup()
+        dsDefault.Dispose()
+    End Sub
+
+    ''' <summary>
+    ''' AcceptChanges marks each loaded row Unchanged, so GetChanges on the set does not report
+    ''' fetched rows as additions.
+    ''' </summary>
+    Private Sub AddRowXlicenses()
+        vwLicensesSet.xLicenses.AddxLicensesRow(rowxLicenses)
+        rowxLicenses.AcceptChanges()
+    End Sub
+#End Region
+
+#Region " Filter Property "
+    Public Property Filter() As String Implements IvwLicensesDataAdapter.Filter
+        Get
+            Return filterCondition
+        End Get
+        Set(ByVal Value As String)
+            filterCondition = Value
+            filterString = Deklarit.Data.QueryHelper.AddFilterString(filterCondition)
+        End Set
+    End Property
+    Private filterCondition As String
+    Private filterString As String
+    Private filterStringCond As String
+#End Region
+
+#Region " Init Order Array "
+    ''' <summary>
+    ''' Rows come ordered by LicenseKey unless the caller changes Order before a fill.
+    ''' </summary>
+    Private Sub Init_order_Xlicenses()
+        Me.Order = New ArrayList()
+        Order.Add(New OrderAttribute(Attribute.LicenseKey, True))
+    End Sub
+#End Region
+
+#Region " Attribute names "
+
+    ''' <summary>
+    ''' Indexed by Attribute enum values, so this array must keep the same order as the enum
+    ''' members.
+    ''' </summary>
+    Private Shared attributeNames() As String = New String() {"TM1.[LicenseKey]", "TM1.[LicenseValue]"}
+
+    Public Enum Attribute
+        ''' <summary>
+        '''   <para>xLicenses.LicenseKey</para>
+        ''' </summary>
+        LicenseKey
+        ''' <summary>
+        '''   <para>xLicenses.LicenseValue</para>
+        ''' </summary>
+        LicenseValue
+    End Enum
+
+    Public Shared Function GetAttributeName(ByVal attribute As Attribute) As String
+        Return attributeNames(attribute)
+    End Function
+#End Region
+
+    ''' <summary>
+    ''' Resets every working field so values from an earlier fill do not carry into this one. An
+    ''' explicit Transaction takes precedence. Otherwise the thread's named data slot is read, and
+    ''' the result stays set for later calls.
+    ''' </summary>
+    Private Sub Initialize()
+        resourceManager = Deklarit.Utils.ResourceManager.Instance
+        resourceManagerTables = New System.Resources.ResourceManager("Tables", System.Reflection.Assembly.GetExecutingAssembly())
+        ' Program variables
+        AV8strKey = ""
+        AV9strValu = ""
+        scmdbuf = ""
+        m_WhereString = ""
+        lV8strKey = ""
+        lV9strValu = ""
+        ' Physical variables
+        m_RecordCount = Nothing
+        sWhereSep = ""
+        m__LicenseKeyIsNull = False
+        m_LicenseKey = ""
+        m__LicenseValueIsNull = False
+        m_LicenseValue = ""
+        If Transaction Is Nothing Then
+            Transaction = CType(Thread.GetData(Thread.GetNamedDataSlot(DeklaritTransaction.TransactionSlotName)), IDbTransaction)
+        End If
+    End Sub
+    ' Dataset
+    Dim vwLicensesSet As vwLicensesDataSet
+    ' Status variables
+    Dim m_RecordCount As Integer
+    ' Temp variables
+    Dim m_LicenseKey As String
+    Dim m_LicenseValue As String
+    Dim scmdbuf As String
+    Dim m_WhereString As String
+    Dim sWhereSep As String
+    ' whether each field is null
+    Dim m__LicenseKeyIsNull As Boolean
+    Dim m__LicenseValueIsNull As Boolean
+    ' Rowtypes
+    Dim rowxLicenses As vwLicensesDataSet.xLicensesRow
+    ' Datastore attributes
+    Dim dsDefault As DataStore
+    Dim resourceManager As System.Resources.ResourceManager
+    Dim resourceManagerTables As System.Resources.ResourceManager
+    ' Connection objects
+    Dim connDefault As ReadWriteConnection
+    ' Command objects
+    Dim cmxLicensesSelect1 As ReadWriteCommand
+    Dim cmxLicensesSelect2 As ReadWriteCommand
+    ' DataReader objects
+    Dim xLicensesSelect1 As IDataReader
+    Dim xLicensesSelect2 As IDataReader
+
+#Region "IDataAdapter Implementation"
+
+#Region " FillSchema() "
+    ''' <summary>
+    ''' Returns the tables already in dataSet. No schema is read from the database.
+    ''' </summary>
+    Public Overridable Function FillSchema(ByVal dataSet As System.Data.DataSet, ByVal schemaType As System.Data.SchemaType) As System.Data.DataTable() Implements System.Data.IDataAdapter.FillSchema
+        Dim dataTables(dataSet.Tables.Count - 1) As DataTable
+        dataSet.Tables.CopyTo(dataTables, 0)
+        Return dataTables
+    End Function
+#End Region
+
+#Region " GetFillParameters() "
+
+    ''' <summary>
+    ''' The parameters are created once and reused. Unlike the command parameters, they carry no "@"
+    ''' prefix and no size.
+    ''' </summary>
+    Public Overridable Function GetFillParameters() As System.Data.IDataParameter() Implements System.Data.IDataAdapter.GetFillParameters
+        If fillDataParameters Is Nothing Then
+
+            Dim factory As DbProviderFactory = System.Data.Common.DbProviderFactories.GetFactory("System.Data.SqlClient")
+            Dim fillDataParameterstrKey As DbParameter = factory.CreateParameter()
+            fillDataParameterstrKey.ParameterName = "strKey"
+            fillDataParameterstrKey.DbType = DbType.String
+
+            Dim fillDataParameterstrValue As DbParameter = factory.CreateParameter()
+            fillDataParameterstrValue.ParameterName = "strValue"
+            fillDataParameterstrValue.DbType = DbType.String
+
+            fillDataParameters = New System.Data.Common.DbParameter() {fillDataParameterstrKey, fillDataParameterstrValue}
+        End If
+        Return fillDataParameters
+    End Function
+
+    Private Sub SetFillParameters(ByVal strKey As String, ByVal strValue As String)
+        If fillDataParameters Is Nothing Then
+            GetFillParameters()
+
+            fillDataParameters(0).Value = strKey
+            fillDataParameters(1).Value = strValue
+        End If
+    End Sub
+
+    Private fillDataParameters() As System.Data.Common.DbParameter
+
+#End Region
+
+#Region " Update() Implementation "
+
+    ''' <summary>
+    ''' Loaded data cannot be written back. Every Update call throws InvalidOperationException.
+    ''' </summary>
+    Public Overridable Function Update(ByVal dataSet As System.Data.DataSet) As Integer Implements System.Data.IDataAdapter.Update
+        Throw New InvalidOperationException()
+    End Function
+#End Region
+
+#Region " TableMappings property "
+    ''' <summary>
+    ''' Each get returns a new empty collection, so mappings added to it are not kept.
+    ''' </summary>
+    Public ReadOnly Property TableMappings() As System.Data.ITableMappingCollection Implements System.Data.IDataAdapter.TableMappings
+        Get
+            Dim tm As New Data.Common.DataTableMappingCollection()
+            Return tm
+        End Get
+    End Property
+#End Region
+
+#Region " MissingMappingAction property "
+    ''' <summary>
+    ''' Always returns Passthrough. Assigned values are discarded.
+    ''' </summary>
+    Public Property MissingMappingAction() As System.Data.MissingMappingAction Implements System.Data.IDataAdapter.MissingMappingAction
+        Get
+            Return System.Data.MissingMappingAction.Passthrough
+        End Get
+        Set(ByVal Value As System.Data.MissingMappingAction)
+        End Set
+    End Property
+#End Region
+
+#Region " MissingSchemaAction property "
+    ''' <summary>
+    ''' Always returns Ignore. Assigned values are discarded.
+    ''' </summary>
+    Public Property MissingSchemaAction() As System.Data.MissingSchemaAction Implements System.Data.IDataAdapter.MissingSchemaAction
+        Get
+            Return System.Data.MissingSchemaAction.Ignore
+        End Get
+        Set(ByVal Value As System.Data.MissingSchemaAction)
+        End Set
+    End Property
+#End Region
+
+#End Region
+
+End Class

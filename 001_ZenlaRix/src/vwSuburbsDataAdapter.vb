@@ -1,0 +1,506 @@
+Option Strict Off
+Option Explicit On
+
+Imports System
+Imports System.Data
+Imports System.Data.Common
+Imports System.Collections
+Imports Deklarit.Data
+Imports Deklarit.Utils
+Imports System.Resources
+Imports System.Reflection
+Imports System.Globalization
+Imports System.Threading
+
+''' <summary>
+''' Read-only adapter that counts suburbs narrowed by their name, or loads them into a
+''' vwSuburbsDataSet.
+''' </summary>
+Public Class vwSuburbsDataAdapter
+
+    Implements System.Data.IDataAdapter
+    Implements IvwSuburbsDataAdapter
+
+    Public Sub New()
+        dsDefault = New DataStore(New Deklarit.Data.SqlServer2005Handler, "System.Data.SqlClient", ZenlaRix.Configuration.ConnectionString, DeklaritTransaction.TransactionSlotName)
+        Init_order_Xsuburbs()
+        orderString = GetOrderString(Order, True)
+        reverseOrderString = GetOrderString(Order, False)
+    End Sub
+
+#Region " Transaction Property "
+    Public Property Transaction() As System.Data.IDbTransaction
+        Get
+            Return daCurrentTransaction
+        End Get
+        Set(ByVal Value As System.Data.IDbTransaction)
+            daCurrentTransaction = Value
+        End Set
+    End Property
+    Private daCurrentTransaction As IDbTransaction
+#End Region
+
+#Region " Order Property "
+    Public Property Order() As ArrayList
+        Get
+            Return orderArray
+        End Get
+        Set(ByVal Value As ArrayList)
+            orderArray = Value
+        End Set
+    End Property
+    Private orderArray As ArrayList
+    ''' <summary>
+    ''' Entries whose flag differs from AscendingOrder get DESC, and an empty list gives "".
+    ''' </summary>
+    Public Shared Function GetOrderString(ByVal ListOrder As ArrayList, ByVal AscendingOrder As Boolean) As String
+        Dim _orderString As String = ""
+        Dim LinkOrder As String = ""
+        If ListOrder.Count > 0 Then LinkOrder = " ORDER BY "
+        ' Iterate Instances
+        For Each OrderAttribute As OrderAttribute In ListOrder
+            ' To Add Ascending/Descending Attributes Changes These Lines
+            If OrderAttribute.OrderAttributeAscending = AscendingOrder Then
+                _orderString = _orderString & LinkOrder & " " & OrderAttribute.OrderAttributeString
+            Else
+                _orderString = _orderString & LinkOrder & " " & OrderAttribute.OrderAttributeString & " DESC"
+            End If
+            LinkOrder = ", "
+        Next
+        Return _orderString
+    End Function
+    Private orderString, reverseOrderString As String
+    ' Key values
+    ' Non key values
+    Dim AV8strSubu As String
+    Dim lV8strSubu As String
+
+    Public Class OrderAttribute
+        Public Sub New(ByVal orderAttributeName As Attribute, ByVal orderAttributeAscending As Boolean)
+            Me.OrderAttributeName = orderAttributeName
+            Me.OrderAttributeAscending = orderAttributeAscending
+            OrderAttributeString = attributeNames(Me.OrderAttributeName)
+        End Sub
+        Public Sub New(ByVal orderAttributeName As Attribute)
+            Me.OrderAttributeName = orderAttributeName
+            Me.OrderAttributeAscending = True
+            OrderAttributeString = attributeNames(Me.OrderAttributeName)
+        End Sub
+        Public OrderAttributeName As Attribute
+        Public OrderAttributeAscending As Boolean
+        Public OrderAttributeString As String
+    End Class
+
+#End Region
+
+    ''' <summary>
+    ''' Filter is not applied to the count, so with a Filter set the count can exceed the rows Fill
+    ''' loads.
+    ''' </summary>
+    Public Overridable Function GetRecordCount(ByVal strSuburb As String) As Integer Implements IvwSuburbsDataAdapter.GetRecordCount
+        Try
+            SetFillParameters(strSuburb)
+            GetRecordCount = GetInternalRecordCount(strSuburb)
+        Finally
+            Cleanup()
+        End Try
+    End Function
+
+    Private Function GetInternalRecordCount(ByVal strSuburb As String) As Integer
+        ' Create Command
+        connDefault = dsDefault.GetReadWriteConnection(daCurrentTransaction)
+        ' Same fixed conditions as executePrivate, but with no Filter and no ORDER BY.
+        Dim filterStringCond As String = " WHERE ([SuburbName] like '%' + @strSuburb + '%')"
+        scmdbuf = "SELECT COUNT(*) FROM [xSuburbs]" + filterStringCond + "  "
+        cmxSuburbsSelect1 = connDefault.GetCommand(scmdbuf, False)
+        If cmxSuburbsSelect1.IDbCommand.Parameters.Count = 0 Then
+            cmxSuburbsSelect1.IDbCommand.Parameters.Add(dsDefault.GetDbParameter("@strSuburb", DbType.String, 50))
+        End If
+        ' Each text is right-trimmed, then '%' is added up to 50 characters, e.g. "Lee" plus 47
+        ' '%'. Inside LIKE '%' + @p + '%' the padding does not narrow the match, and an empty
+        ' text matches every non-null value.
+        lV8strSubu = StringUtil.PadRight(StringUtil.RTrim(strSuburb), 50, "%")
+        cmxSuburbsSelect1.SetParameter(0, lV8strSubu)
+        cmxSuburbsSelect1.ErrorMask = cmxSuburbsSelect1.ErrorMask Or Deklarit.Data.ErrorMask.SingleRow
+        xSuburbsSelect1 = cmxSuburbsSelect1.FetchData()
+        ' A NULL in the first column is reported as 0.
+        If xSuburbsSelect1.IsDBNull(0) Then
+            m_RecordCount = 0
+        Else
+            m_RecordCount = xSuburbsSelect1.GetInt32(0)
+        End If
+        xSuburbsSelect1.Close()
+        Return m_RecordCount
+    End Function
+
+    ''' <summary>
+    ''' Only a vwSuburbsDataSet, or Nothing, gets past the CType. Any other DataSet type throws
+    ''' InvalidCastException. The return value is 0, not a row count.
+    ''' </summary>
+    Public Overridable Function Fill(ByVal dataSet As System.Data.DataSet) As Integer Implements System.Data.IDataAdapter.Fill, IvwSuburbsDataAdapter.Fill
+        Me.vwSuburbsSet = CType(dataSet, vwSuburbsDataSet)
+        If Not vwSuburbsSet Is Nothing Then
+            Return Fill(vwSuburbsSet)
+        Else
+            Me.vwSuburbsSet = New vwSuburbsDataSet()
+            Fill(vwSuburbsSet)
+            dataSet.Merge(vwSuburbsSet)
+            Return 0
+        End If
+    End Function
+
+
+#Region " FillPage() "
+    Public Overridable Function FillPage(ByVal dataSet As System.Data.DataSet, ByVal startRow As Integer, ByVal maxRows As Integer) As Integer Implements IvwSuburbsDataAdapter.FillPage
+        Me.vwSuburbsSet = CType(dataSet, vwSuburbsDataSet)
+        If Not vwSuburbsSet Is Nothing Then
+            Return FillPage(vwSuburbsSet, startRow, maxRows)
+        Else
+            Me.vwSuburbsSet = New vwSuburbsDataSet()
+            FillPage(vwSuburbsSet, startRow, maxRows)
+            dataSet.Merge(vwSuburbsSet)
+            Return 0
+        End If
+    End Function
+#End Region
+
+    ''' <summary>
+    ''' Uses the values held in fillDataParameters, so an earlier call must have stored them. If
+    ''' none are stored, this throws ArgumentException.
+    ''' </summary>
+    Public Overridable Function Fill(ByVal dataSet As vwSuburbsDataSet) As Integer Implements IvwSuburbsDataAdapter.Fill
+        If Not fillDataParameters Is Nothing Then
+            Fill(dataSet, fillDataParameters(0).Value.ToString())
+        Else
+            Throw New ArgumentException()
+        End If
+        Return 0
+    End Function
+
+    Public Overridable Function FillPage(ByVal dataSet As vwSuburbsDataSet, ByVal startRow As Integer, ByVal maxRows As Integer) As Integer Implements IvwSuburbsDataAdapter.FillPage
+        If Not fillDataParameters Is Nothing Then
+            FillPage(dataSet, fillDataParameters(0).Value.ToString(), startRow, maxRows)
+        Else
+            Throw New ArgumentException()
+        End If
+        Return 0
+    End Function
+
+
+#Region " Fill() "
+
+    ''' <summary>
+    ''' Rows are appended to dataSet's xSuburbs table, and rows already there are not removed here.
+    ''' The return value is 0 whatever was loaded.
+    ''' </summary>
+    Public Overridable Function Fill(ByVal dataSet As vwSuburbsDataSet, ByVal strSuburb As String) As Integer Implements IvwSuburbsDataAdapter.Fill
+        Initialize()
+        ' Create Command
+        connDefault = dsDefault.GetReadWriteConnection(daCurrentTransaction)
+        Me.vwSuburbsSet = dataSet
+        SetFillParameters(strSuburb)
+        AV8strSubu = strSuburb
+        ' The order strings are rebuilt on each fill, so changes made to Order since construction
+        ' apply.
+        orderString = GetOrderString(Order, True)
+        reverseOrderString = GetOrderString(Order, False)
+        Try
+            executePrivate(0, -1)
+        Finally
+            Cleanup()
+        End Try
+        Return 0
+    End Function
+
+    ''' <summary>
+    ''' startRow is zero-based and maxRows caps the number of rows. executePrivate shows the SQL
+    ''' each pair produces.
+    ''' </summary>
+    Public Overridable Function FillPage(ByVal dataSet As vwSuburbsDataSet, ByVal strSuburb As String, ByVal startRow As Integer, ByVal maxRows As Integer) As Integer Implements IvwSuburbsDataAdapter.FillPage
+        Initialize()
+        ' Create Command
+        connDefault = dsDefault.GetReadWriteConnection(daCurrentTransaction)
+        Me.vwSuburbsSet = dataSet
+        SetFillParameters(strSuburb)
+        AV8strSubu = strSuburb
+        orderString = GetOrderString(Order, True)
+        reverseOrderString = GetOrderString(Order, False)
+        Try
+            executePrivate(startRow, maxRows)
+        Finally
+            Cleanup()
+        End Try
+        Return 0
+    End Function
+
+#End Region
+
+#Region " Helper Sub-routines "
+    ''' <summary>
+    ''' A negative maxRows loads every matching row, because the loop test RowCount &lt;&gt; maxRows
+    ''' never ends the loop for it. A maxRows of zero gives TOP 0 and no rows.
+    ''' </summary>
+    Public Sub executePrivate(ByVal startRow As Integer, ByVal maxRows As Integer)
+        ' Filter text, if any, sits verbatim between WHERE and the fixed conditions. Nothing
+        ' concatenates as empty.
+        m_WhereString = " WHERE " + filterString + "  (TM1.[SuburbName] like '%' + @strSuburb + '%')"
+        ' Create Command
+
+        ' Paging implementation
+        If maxRows >= 0 Then
+            ' The first page needs no row numbering: it is TOP maxRows over the ordered query.
+            If startRow = 0 Then
+                scmdbuf = "SELECT TOP " & maxRows.ToString() & "  TM1.[SuburbID], TM1.[SuburbName]  FROM [xSuburbs] TM1" & m_WhereString + "" & orderString & ""
+            Else
+                If String.Compare(m_WhereString.TrimEnd(" "c), "".TrimEnd(" "c), False, CultureInfo.CurrentCulture) = 0 Then
+                    sWhereSep = " WHERE "
+                Else
+                    sWhereSep = " AND "
+                End If
+                ' ROW_NUMBER starts at 1, so startRow 20 with maxRows 10 selects DK_PAGENUM 21 to
+                ' 30. orderString goes inside OVER(), and SQL Server requires an ORDER BY there, so
+                ' Order must hold at least one entry when startRow is above zero.
+                scmdbuf = " SELECT * FROM ( SELECT  TM1.[SuburbID], TM1.[SuburbName], ROW_NUMBER() OVER  ( " + orderString + " ) AS DK_PAGENUM   FROM [xSuburbs] TM1 " + m_WhereString + " ) AS DK_PAGE WHERE DK_PAGENUM BETWEEN " & (startRow + 1).ToString() & " AND " & (startRow + maxRows).ToString() & " "
+            End If
+        Else
+            ' this was the standard code before paging was implemented
+            scmdbuf = "SELECT TM1.[SuburbID], TM1.[SuburbName] FROM [xSuburbs] TM1" + m_WhereString + "" + orderString + " "
+        End If
+        ' end of paging
+        cmxSuburbsSelect2 = connDefault.GetCommand(scmdbuf, False)
+        If cmxSuburbsSelect2.IDbCommand.Parameters.Count = 0 Then
+            cmxSuburbsSelect2.IDbCommand.Parameters.Add(dsDefault.GetDbParameter("@strSuburb", DbType.String, 50))
+        End If
+        lV8strSubu = StringUtil.PadRight(StringUtil.RTrim(AV8strSubu), 50, "%")
+        cmxSuburbsSelect2.SetParameter(0, lV8strSubu)
+        cmxSuburbsSelect2.ErrorMask = cmxSuburbsSelect2.ErrorMask Or Deklarit.Data.ErrorMask.SingleRow
+        xSuburbsSelect2 = cmxSuburbsSelect2.FetchData()
+        Dim RowCount As Integer = 0
+        ' The count check keeps at most maxRows rows whenever maxRows is zero or more, whatever the
+        ' query returns.
+        While (cmxSuburbsSelect2.HasMoreRows AndAlso RowCount <> maxRows)
+            m_SuburbID = dsDefault.Db.GetInt64(xSuburbsSelect2, 0, m__SuburbIDIsNull)
+            m_SuburbName = dsDefault.Db.GetString(xSuburbsSelect2, 1, m__SuburbNameIsNull)
+            rowxSuburbs = vwSuburbsSet.xSuburbs.NewxSuburbsRow()
+            ' The IsNull flags set by the data store reads decide whether a column gets DBNull
+            ' rather than the typed default held in the temp variable.
+            rowxSuburbs.Item("SuburbID") = IIf(m__SuburbIDIsNull, System.Convert.DBNull, m_SuburbID)
+            rowxSuburbs.Item("SuburbName") = IIf(m__SuburbNameIsNull, System.Convert.DBNull, m_SuburbName)
+            AddRowXsuburbs()
+            RowCount += 1
+            cmxSuburbsSelect2.HasMoreRows = xSuburbsSelect2.Read()
+        End While
+        xSuburbsSelect2.Close()
+        Cleanup()
+    End Sub
+
+    Protected Sub Cleanup()
+        dsDefault.Dispose()
+    End Sub
+
+    ''' <summary>
+    ''' AcceptChanges marks each loaded row Unchanged, so GetChanges on the set does not report
+    ''' fetched rows as additions.
+    ''' </summary>
+    Private Sub AddRowXsuburbs()
+        vwSuburbsSet.xSuburbs.AddxSuburbsRow(rowxSuburbs)
+        rowxSuburbs.AcceptChanges()
+    End Sub
+#End Region
+
+#Region " Filter Property "
+    Public Property Filter() As String Implements IvwSuburbsDataAdapter.Filter
+        Get
+            Return filterCondition
+        End Get
+        Set(ByVal Value As String)
+            filterCondition = Value
+            filterString = Deklarit.Data.QueryHelper.AddFilterString(filterCondition)
+        End Set
+    End Property
+    Private filterCondition As String
+    Private filterString As String
+    Private filterStringCond As String
+#End Region
+
+#Region " Init Order Array "
+    ''' <summary>
+    ''' Rows come ordered by SuburbID unless the caller changes Order before a fill.
+    ''' </summary>
+    Private Sub Init_order_Xsuburbs()
+        Me.Order = New ArrayList()
+        Order.Add(New OrderAttribute(Attribute.SuburbID, True))
+    End Sub
+#End Region
+
+#Region " Attribute names "
+
+    ''' <summary>
+    ''' Indexed by Attribute enum values, so this array must keep the same order as the enum
+    ''' members.
+    ''' </summary>
+    Private Shared attributeNames() As String = New String() {"TM1.[SuburbID]", "TM1.[SuburbName]"}
+
+    Public Enum Attribute
+        ''' <summary>
+        '''   <para>xSuburbs.SuburbID</para>
+        ''' </summary>
+        SuburbID
+        ''' <summary>
+        '''   <para>xSuburbs.SuburbName</para>
+        ''' </summary>
+        SuburbName
+    End Enum
+
+    Public Shared Function GetAttributeName(ByVal attribute As Attribute) As String
+        Return attributeNames(attribute)
+    End Function
+#End Region
+
+    ''' <summary>
+    ''' Resets every working field so values from an earlier fill do not carry into this one. An
+    ''' explicit Transaction takes precedence. Otherwise the thread's named data slot is read, and
+    ''' the result stays set for later calls.
+    ''' </summary>
+    Private Sub Initialize()
+        resourceManager = Deklarit.Utils.ResourceManager.Instance
+        resourceManagerTables = New System.Resources.ResourceManager("Tables", System.Reflection.Assembly.GetExecutingAssembly())
+        ' Program variables
+        AV8strSubu = ""
+        scmdbuf = ""
+        m_WhereString = ""
+        lV8strSubu = ""
+        ' Physical variables
+        m_RecordCount = Nothing
+        sWhereSep = ""
+        m__SuburbIDIsNull = False
+        m_SuburbID = Nothing
+        m__SuburbNameIsNull = False
+        m_SuburbName = ""
+        If Transaction Is Nothing Then
+            Transaction = CType(Thread.GetData(Thread.GetNamedDataSlot(DeklaritTransaction.TransactionSlotName)), IDbTransaction)
+        End If
+    End Sub
+    ' Dataset
+    Dim vwSuburbsSet As vwSuburbsDataSet
+    ' Status variables
+    Dim m_RecordCount As Integer
+    ' Temp variables
+    Dim m_SuburbID As Int64
+    Dim m_SuburbName As String
+    Dim scmdbuf As String
+    Dim m_WhereString As String
+    Dim sWhereSep As String
+    ' whether each field is null
+    Dim m__SuburbIDIsNull As Boolean
+    Dim m__SuburbNameIsNull As Boolean
+    ' Rowtypes
+    Dim rowxSuburbs As vwSuburbsDataSet.xSuburbsRow
+    ' Datastore attributes
+    Dim dsDefault As DataStore
+    Dim resourceManager As System.Resources.ResourceManager
+    Dim resourceManagerTables As System.Resources.ResourceManager
+    ' Connection objects
+    Dim connDefault As ReadWriteConnection
+    ' Command objects
+    Dim cmxSuburbsSelect1 As ReadWriteCommand
+    Dim cmxSuburbsSelect2 As ReadWriteCommand
+    ' DataReader objects
+    Dim xSuburbsSelect1 As IDataReader
+    Dim xSuburbsSelect2 As IDataReader
+
+#Region "IDataAdapter Implementation"
+
+#Region " FillSchema() "
+    ''' <summary>
+    ''' Returns the tables already in dataSet. No schema is read from the database.
+    ''' </summary>
+    Public Overridable Function FillSchema(ByVal dataSet As System.Data.DataSet, ByVal schemaType As System.Data.SchemaType) As System.Data.DataTable() Implements System.Data.IDataAdapter.FillSchema
+        Dim dataTables(dataSet.Tables.Count - 1) As DataTable
+        dataSet.Tables.CopyTo(dataTables, 0)
+        Return dataTables
+    End Function
+#End Region
+
+#Region " GetFillParameters() "
+
+    ''' <summary>
+    ''' The parameters are created once and reused. Unlike the command parameters, they carry no "@"
+    ''' prefix and no size.
+    ''' </summary>
+    Public Overridable Function GetFillParameters() As System.Data.IDataParameter() Implements System.Data.IDataAdapter.GetFillParameters
+        If fillDataParameters Is Nothing Then
+
+            Dim factory As DbProviderFactory = System.Data.Common.DbProviderFactories.GetFactory("System.Data.SqlClient")
+            Dim fillDataParameterstrSuburb As DbParameter = factory.CreateParameter()
+            fillDataParameterstrSuburb.ParameterName = "strSuburb"
+            fillDataParameterstrSuburb.DbType = DbType.String
+
+            fillDataParameters = New System.Data.Common.DbParameter() {fillDataParameterstrSuburb}
+        End If
+        Return fillDataParameters
+    End Function
+
+    Private Sub SetFillParameters(ByVal strSuburb As String)
+        If fillDataParameters Is Nothing Then
+            GetFillParameters()
+
+            fillDataParameters(0).Value = strSuburb
+        End If
+    End Sub
+
+    Private fillDataParameters() As System.Data.Common.DbParameter
+
+#End Region
+
+#Region " Update() Implementation "
+
+    ''' <summary>
+    ''' Loaded data cannot be written back. Every Update call throws InvalidOperationException.
+    ''' </summary>
+    Public Overridable Function Update(ByVal dataSet As System.Data.DataSet) As Integer Implements System.Data.IDataAdapter.Update
+        Throw New InvalidOperationException()
+    End Function
+#End Region
+
+#Region " TableMappings property "
+    ''' <summary>
+    ''' Each get returns a new empty collection, so mappings added to it are not kept.
+    ''' </summary>
+    Public ReadOnly Property TableMappings() As System.Data.ITableMappingCollection Implements System.Data.IDataAdapter.TableMappings
+        Get
+            Dim tm As New Data.Common.DataTableMappingCollection()
+            Return tm
+        End Get
+    End Property
+#End Region
+
+#Region " MissingMappingAction property "
+    ''' <summary>
+    ''' Always returns Passthrough. Assigned values are discarded.
+    ''' </summary>
+    Public Property MissingMappingAction() As System.Data.MissingMappingAction Implements System.Data.IDataAdapter.MissingMappingAction
+        Get
+            Return System.Data.MissingMappingAction.Passthrough
+        End Get
+        Set(ByVal Value As System.Data.MissingMappingAction)
+        End Set
+    End Property
+#End Region
+
+#Region " MissingSchemaAction property "
+    ''' <summary>
+    ''' Always returns Ignore. Assigned values are discarded.
+    ''' </summary>
+    Public Property MissingSchemaAction() As System.Data.MissingSchemaAction Implements System.Data.IDataAdapter.MissingSchemaAction
+        Get
+            Return System.Data.MissingSchemaAction.Ignore
+        End Get
+        Set(ByVal Value As System.Data.MissingSchemaAction)
+        End Set
+    End Property
+#End Region
+
+#End Region
+
+End Class
