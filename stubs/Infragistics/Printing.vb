@@ -1,7 +1,8 @@
 ' Stand-in for Infragistics.Win.UltraWinGrid.UltraGridPrintDocument and
 ' Infragistics.Win.Printing.UltraPrintPreviewDialog: a print document that prints its grid's visible
-' columns and rows as a table over as many pages as it needs, and the Windows Forms print preview
-' dialog that shows it.
+' columns and rows as a table over as many pages as it needs, and a print preview dialog that lays
+' the pages out itself into page images, so that it needs no printer, and prints them where Mono
+' sees a printer.
 Imports System.Drawing
 Imports System.Drawing.Printing
 
@@ -79,6 +80,37 @@ Namespace Infragistics.Win.UltraWinGrid
             e.HasMorePages = m_NextRow < m_Rows.Count
         End Sub
 
+        ''' <summary>Lays the pages out into images of the page size, raising the print events as printing
+        ''' does, so that a preview needs no printer: the printer's page where Mono sees one, else A4.</summary>
+        Friend Function PrintToImages() As List(Of Bitmap)
+            Dim pageBounds As New Rectangle(0, 0, 827, 1169)
+            Dim margins As New Margins()
+            If PrinterSettings.IsValid Then
+                pageBounds = DefaultPageSettings.Bounds
+                margins = DefaultPageSettings.Margins
+            End If
+            Dim marginBounds As New Rectangle(margins.Left, margins.Top, pageBounds.Width - margins.Left - margins.Right, pageBounds.Height - margins.Top - margins.Bottom)
+            Dim pages As New List(Of Bitmap)
+            Dim begin As New PrintEventArgs()
+            OnBeginPrint(begin)
+            If begin.Cancel Then Return pages
+            Dim morePages As Boolean = True
+            While morePages
+                ' One pixel a hundredth of an inch, the unit of the page bounds.
+                Dim page As New Bitmap(pageBounds.Width, pageBounds.Height)
+                page.SetResolution(100, 100)
+                Using g As Graphics = Graphics.FromImage(page)
+                    g.Clear(Color.White)
+                    Dim e As New PrintPageEventArgs(g, marginBounds, pageBounds, DefaultPageSettings)
+                    OnPrintPage(e)
+                    morePages = e.HasMorePages AndAlso Not e.Cancel
+                End Using
+                pages.Add(page)
+            End While
+            OnEndPrint(New PrintEventArgs())
+            Return pages
+        End Function
+
         Private Sub DrawLine(ByVal g As Graphics, ByVal font As Font, ByVal texts() As String, ByVal widths() As Single, ByVal left As Single, ByVal top As Single, ByVal height As Single, ByVal format As StringFormat, ByVal header As Boolean)
             Dim x As Single = left
             For i As Integer = 0 To texts.Length - 1
@@ -98,14 +130,51 @@ End Namespace
 Namespace Infragistics.Win.Printing
 
     Public Class UltraPrintPreviewDialog
-        Inherits System.Windows.Forms.PrintPreviewDialog
+        Inherits System.Windows.Forms.Form
+
+        Private ReadOnly m_PrintButton As New System.Windows.Forms.Button()
+        Private ReadOnly m_Pages As New System.Windows.Forms.Panel()
 
         Public Sub New()
+            m_PrintButton.Text = "Print"
+            m_PrintButton.Dock = System.Windows.Forms.DockStyle.Top
+            AddHandler m_PrintButton.Click, Sub() Document.Print()
+            m_Pages.Dock = System.Windows.Forms.DockStyle.Fill
+            m_Pages.AutoScroll = True
+            m_Pages.BackColor = SystemColors.AppWorkspace
+            Controls.Add(m_Pages)
+            Controls.Add(m_PrintButton)
+            Size = New Size(900, 700)
+            StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
+            ShowInTaskbar = False
         End Sub
 
         Public Sub New(ByVal container As System.ComponentModel.IContainer)
             Me.New()
             If container IsNot Nothing Then container.Add(Me)
+        End Sub
+
+        ''' <summary>The grid print document whose pages are shown.</summary>
+        Public Property Document() As PrintDocument
+
+        ''' <summary>Each showing lays the pages out anew, one image under the other.</summary>
+        Protected Overrides Sub OnVisibleChanged(ByVal e As EventArgs)
+            If Visible Then ShowPages()
+            MyBase.OnVisibleChanged(e)
+        End Sub
+
+        Private Sub ShowPages()
+            For Each shown As System.Windows.Forms.PictureBox In m_Pages.Controls.OfType(Of System.Windows.Forms.PictureBox)().ToList()
+                shown.Image.Dispose()
+                shown.Dispose()
+            Next
+            m_PrintButton.Enabled = Document IsNot Nothing AndAlso Document.PrinterSettings.IsValid
+            If Document Is Nothing Then Return
+            Dim top As Integer = 10
+            For Each page As Bitmap In DirectCast(Document, Infragistics.Win.UltraWinGrid.UltraGridPrintDocument).PrintToImages()
+                m_Pages.Controls.Add(New System.Windows.Forms.PictureBox With {.Image = page, .Bounds = New Rectangle(10, top, page.Width, page.Height)})
+                top += page.Height + 10
+            Next
         End Sub
     End Class
 
