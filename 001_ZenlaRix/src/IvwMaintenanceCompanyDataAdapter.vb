@@ -14,4 +14,8 @@ Public Interface IvwMaintenanceCompanyDataAdapter
 
     Property Filter() As String
 
+    Function FillPage(ByVal dataSet As vwMaintenanceCompanyDataSet, ByVal startRow As Integer, ByVal maxRows As Integer) As Integer
+
+    Function GetRecordCount() As Integer
+
 End Interface

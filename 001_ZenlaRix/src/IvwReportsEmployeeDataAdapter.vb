@@ -12,4 +12,10 @@ Public Interface IvwReportsEmployeeDataAdapter
 
     Function FillPage(ByVal dataSet As vwReportsEmployeeDataSet, ByVal startRow As Integer, ByVal maxRows As Integer) As Integer
 
+    Function Fill(ByVal dataSet As vwReportsEmployeeDataSet, ByVal strDepartmentCode As String) As Integer
+
+    Function FillPage(ByVal dataSet As vwReportsEmployeeDataSet, ByVal strDepartmentCode As String, ByVal startRow As Integer, ByVal maxRows As Integer) As Integer
+
+    Function GetRecordCount(ByVal strDepartmentCode As String) As Integer
+
 End Interface

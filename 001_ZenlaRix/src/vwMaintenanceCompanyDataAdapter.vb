@@ -196,7 +196,7 @@ reverseOrderString = GetOrderString(Order, False)
     ''' startRow is the number of rows to skip and maxRows the page size. Both feed
     ''' executePrivate.
     ''' </summary>
-    Public Overridable Function FillPage(ByVal dataSet As vwMaintenanceCompanyDataSet, ByVal startRow As Int32, ByVal maxRows As Int32) As Int32
+    Public Overridable Function FillPage(ByVal dataSet As vwMaintenanceCompanyDataSet, ByVal startRow As Int32, ByVal maxRows As Int32) As Int32 Implements IvwMaintenanceCompanyDataAdapter.FillPage
 Initialize()
         connDefault = dsDefault.GetReadWriteConnection(daCurrentTransaction)
         vwMaintenanceCompanySet = dataSet
@@ -216,7 +216,7 @@ reverseOrderString = GetOrderString(Order, False)
     ''' Counts every row in the table. Filter is not applied, because the WHERE part is always
     ''' empty.
     ''' </summary>
-    Public Overridable Function GetRecordCount() As Int32
+    Public Overridable Function GetRecordCount() As Int32 Implements IvwMaintenanceCompanyDataAdapter.GetRecordCount
         Dim oldRowCount As Int32
         Try
             oldRowCount = GetInternalRecordCount()

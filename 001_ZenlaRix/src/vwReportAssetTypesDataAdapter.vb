@@ -298,7 +298,7 @@ Public Class vwReportAssetTypesDataAdapter
     ''' This number does not include rows affected by statements that simply
     ''' return rows, or rows that could not be added to, or refreshed in the dataSet.
     ''' </returns>
-    Public Overridable Overloads Function Fill(ByVal dataSet As vwReportAssetTypesDataSet, ByVal strSupplierName As String) As Integer
+    Public Overridable Overloads Function Fill(ByVal dataSet As vwReportAssetTypesDataSet, ByVal strSupplierName As String) As Integer Implements IvwReportAssetTypesDataAdapter.Fill
 
         Initialize()
 
@@ -339,7 +339,7 @@ Public Class vwReportAssetTypesDataAdapter
     ''' This number does not include rows affected by statements that simply
     ''' return rows, or rows that could not be added to, or refreshed in the dataSet.
     ''' </returns>
-    Public Overridable Overloads Function FillPage(ByVal dataSet As vwReportAssetTypesDataSet, ByVal strSupplierName As String, ByVal startRow As Integer, ByVal maxRows As Integer) As Integer
+    Public Overridable Overloads Function FillPage(ByVal dataSet As vwReportAssetTypesDataSet, ByVal strSupplierName As String, ByVal startRow As Integer, ByVal maxRows As Integer) As Integer Implements IvwReportAssetTypesDataAdapter.FillPage
 
         ' Same order of steps as Fill: Initialize, then connection, then supplier text.
         Initialize()
@@ -367,7 +367,7 @@ Public Class vwReportAssetTypesDataAdapter
     ''' <summary>
     ''' Returns the number of records in the Entity table used to fill dataSet.
     ''' </summary>
-    Public Overridable Function GetRecordCount(ByVal strSupplierName As String) As Integer
+    Public Overridable Function GetRecordCount(ByVal strSupplierName As String) As Integer Implements IvwReportAssetTypesDataAdapter.GetRecordCount
 
         ' This count uses the same join and fixed conditions as Fill, but not the Filter
         ' property.

@@ -167,7 +167,7 @@ Public Class vwReportLocationDataAdapter
     ''' Returns 0, not the number of rows loaded. The data store is disposed afterwards even if the
     ''' query throws.
     ''' </summary>
-    Public Overridable Function Fill(ByVal dataSet As vwReportLocationDataSet, ByVal strSiteDescription As String) As Integer
+    Public Overridable Function Fill(ByVal dataSet As vwReportLocationDataSet, ByVal strSiteDescription As String) As Integer Implements IvwReportLocationDataAdapter.Fill
         Initialize()
 
         connDefault = dsDefault.GetReadWriteConnection(daCurrentTransaction)
@@ -189,7 +189,7 @@ Public Class vwReportLocationDataAdapter
         Return 0
     End Function
 
-    Public Overridable Function FillPage(ByVal dataSet As vwReportLocationDataSet, ByVal strSiteDescription As String, ByVal startRow As Integer, ByVal maxRows As Integer) As Integer
+    Public Overridable Function FillPage(ByVal dataSet As vwReportLocationDataSet, ByVal strSiteDescription As String, ByVal startRow As Integer, ByVal maxRows As Integer) As Integer Implements IvwReportLocationDataAdapter.FillPage
         Initialize()
 
         connDefault = dsDefault.GetReadWriteConnection(daCurrentTransaction)
@@ -213,7 +213,7 @@ Public Class vwReportLocationDataAdapter
     ''' <summary>
     ''' The data store is disposed afterwards even if the count query throws.
     ''' </summary>
-    Public Overridable Function GetRecordCount(ByVal strSiteDescription As String) As Integer
+    Public Overridable Function GetRecordCount(ByVal strSiteDescription As String) As Integer Implements IvwReportLocationDataAdapter.GetRecordCount
         Dim recordCount As Integer
 
         Try

@@ -144,7 +144,7 @@ Public Class vwReportsEmployeeDataAdapter
 	Private fillDataParameters() As DbParameter
 
 
-	Public Overridable Overloads Function Fill(ByVal dataSet As vwReportsEmployeeDataSet, ByVal strDepartmentCode As String) As Integer
+	Public Overridable Overloads Function Fill(ByVal dataSet As vwReportsEmployeeDataSet, ByVal strDepartmentCode As String) As Integer Implements IvwReportsEmployeeDataAdapter.Fill
 		Initialize()
 		connDefault = dsDefault.GetReadWriteConnection(Transaction)
 		Me.vwReportsEmployeeSet = dataSet
@@ -160,7 +160,7 @@ Public Class vwReportsEmployeeDataAdapter
 		End Try
 	End Function
 
-	Public Overridable Overloads Function FillPage(ByVal dataSet As vwReportsEmployeeDataSet, ByVal strDepartmentCode As String, ByVal startRow As Integer, ByVal maxRows As Integer) As Integer
+	Public Overridable Overloads Function FillPage(ByVal dataSet As vwReportsEmployeeDataSet, ByVal strDepartmentCode As String, ByVal startRow As Integer, ByVal maxRows As Integer) As Integer Implements IvwReportsEmployeeDataAdapter.FillPage
 		Initialize()
 		connDefault = dsDefault.GetReadWriteConnection(Transaction)
 		Me.vwReportsEmployeeSet = dataSet
@@ -177,7 +177,7 @@ Public Class vwReportsEmployeeDataAdapter
 	End Function
 
 	' Get record count for the view
-	Public Overridable Function GetRecordCount(ByVal strDepartmentCode As String) As Integer
+	Public Overridable Function GetRecordCount(ByVal strDepartmentCode As String) As Integer Implements IvwReportsEmployeeDataAdapter.GetRecordCount
 		Try
 			SetFillParameters(strDepartmentCode)
 			Return GetInternalRecordCount(strDepartmentCode)

@@ -223,7 +223,7 @@ Implements IvwSiteDataAdapter
     ''' <summary>
     ''' Always returns 0, not the number of rows loaded.
     ''' </summary>
-    Public Overridable Function Fill(ByVal dataSet As vwSiteDataSet, ByVal strSiteName As String, ByVal blnIsActive As Boolean) As Integer
+    Public Overridable Function Fill(ByVal dataSet As vwSiteDataSet, ByVal strSiteName As String, ByVal blnIsActive As Boolean) As Integer Implements IvwSiteDataAdapter.Fill
         ' Initialize has to run before the connection is taken, because it may pick up the
         ' thread's transaction that GetReadWriteConnection then uses.
         Initialize()
@@ -254,7 +254,7 @@ Implements IvwSiteDataAdapter
 
     End Function
 
-    Public Overridable Function FillPage(ByVal dataSet As vwSiteDataSet, ByVal strSiteName As String, ByVal blnIsActive As Boolean, ByVal startRow As Integer, ByVal maxRows As Integer) As Integer
+    Public Overridable Function FillPage(ByVal dataSet As vwSiteDataSet, ByVal strSiteName As String, ByVal blnIsActive As Boolean, ByVal startRow As Integer, ByVal maxRows As Integer) As Integer Implements IvwSiteDataAdapter.FillPage
         Initialize()
         connDefault = dsDefault.GetReadWriteConnection(daCurrentTransaction)
         Me.vwSiteSet = dataSet
@@ -284,7 +284,7 @@ Implements IvwSiteDataAdapter
     ''' <summary>
     ''' The count uses only the name and active conditions, on [eaSite] without Filter.
     ''' </summary>
-    Public Overridable Function GetRecordCount(ByVal strSiteName As String, ByVal blnIsActive As Boolean) As Integer
+    Public Overridable Function GetRecordCount(ByVal strSiteName As String, ByVal blnIsActive As Boolean) As Integer Implements IvwSiteDataAdapter.GetRecordCount
         Dim intReturnValue As Integer
 
         Try

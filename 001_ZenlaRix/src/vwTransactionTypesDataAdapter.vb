@@ -163,7 +163,7 @@ Public Class vwTransactionTypesDataAdapter
         End If
 	End Sub
 
-	Public Overridable Function Fill(ByVal dataSet As vwTransactionTypesDataSet, ByVal strTypeDescription As String) As Integer
+	Public Overridable Function Fill(ByVal dataSet As vwTransactionTypesDataSet, ByVal strTypeDescription As String) As Integer Implements IvwTransactionTypesDataAdapter.Fill
         Initialize()
 		' The connection is bound to the current transaction, if any.
 		connDefault = dsDefault.GetReadWriteConnection(daCurrentTransaction)
@@ -186,7 +186,7 @@ Public Class vwTransactionTypesDataAdapter
 	End Function
 
 
-    Public Overridable Function FillPage(ByVal dataSet As vwTransactionTypesDataSet, ByVal strTypeDescription As String, ByVal startRow As Integer, ByVal maxRows As Integer) As Integer
+    Public Overridable Function FillPage(ByVal dataSet As vwTransactionTypesDataSet, ByVal strTypeDescription As String, ByVal startRow As Integer, ByVal maxRows As Integer) As Integer Implements IvwTransactionTypesDataAdapter.FillPage
         Initialize()
 		connDefault = dsDefault.GetReadWriteConnection(daCurrentTransaction)
         vwTransactionTypesSet = dataSet
@@ -205,7 +205,7 @@ Public Class vwTransactionTypesDataAdapter
 		Return 0
 	End Function
 
-    Public Overridable Function GetRecordCount(ByVal strTypeDescription As String) As Integer
+    Public Overridable Function GetRecordCount(ByVal strTypeDescription As String) As Integer Implements IvwTransactionTypesDataAdapter.GetRecordCount
         Try
             SetFillParameters(strTypeDescription)
             ' Initialize is not called, so Transaction is whatever the caller or an earlier Fill
