@@ -1,0 +1,139 @@
+Imports System.ComponentModel
+
+Namespace Controls
+
+''' <summary>
+''' The list grid of the sAssetView data provider. It reads the provider's rows through the
+''' provider's adapter, with the parameters that the user control sets from its filter fields: all
+''' of them, or a page at a time up to the record count when the grid fills by page.
+''' </summary>
+Public Class sAssetViewDataGrid
+    Inherits Deklarit.Controls.DeklaritDataGrid
+
+#Region "Data Provider Parameters"
+
+    Private m_ParameterstrLocationName As String = ""
+
+    <Category("DeKlarit Data Provider Parameters")> _
+    Public Property ParameterstrLocationName() As String
+        Get
+            Return m_ParameterstrLocationName
+        End Get
+        Set(ByVal Value As String)
+            m_ParameterstrLocationName = Value
+        End Set
+    End Property
+
+    Private m_ParameterstrSiteName As String = ""
+
+    <Category("DeKlarit Data Provider Parameters")> _
+    Public Property ParameterstrSiteName() As String
+        Get
+            Return m_ParameterstrSiteName
+        End Get
+        Set(ByVal Value As String)
+            m_ParameterstrSiteName = Value
+        End Set
+    End Property
+
+    Private m_ParameterstrConditionDescription As String = ""
+
+    <Category("DeKlarit Data Provider Parameters")> _
+    Public Property ParameterstrConditionDescription() As String
+        Get
+            Return m_ParameterstrConditionDescription
+        End Get
+        Set(ByVal Value As String)
+            m_ParameterstrConditionDescription = Value
+        End Set
+    End Property
+
+    Private m_ParameterstrSerialNo As String = ""
+
+    <Category("DeKlarit Data Provider Parameters")> _
+    Public Property ParameterstrSerialNo() As String
+        Get
+            Return m_ParameterstrSerialNo
+        End Get
+        Set(ByVal Value As String)
+            m_ParameterstrSerialNo = Value
+        End Set
+    End Property
+
+    Private m_ParameterstrDepartmentName As String = ""
+
+    <Category("DeKlarit Data Provider Parameters")> _
+    Public Property ParameterstrDepartmentName() As String
+        Get
+            Return m_ParameterstrDepartmentName
+        End Get
+        Set(ByVal Value As String)
+            m_ParameterstrDepartmentName = Value
+        End Set
+    End Property
+
+    Private m_ParameterstrCategoryDescription As String = ""
+
+    <Category("DeKlarit Data Provider Parameters")> _
+    Public Property ParameterstrCategoryDescription() As String
+        Get
+            Return m_ParameterstrCategoryDescription
+        End Get
+        Set(ByVal Value As String)
+            m_ParameterstrCategoryDescription = Value
+        End Set
+    End Property
+
+    Private m_ParameterstrAssetNo As String = ""
+
+    <Category("DeKlarit Data Provider Parameters")> _
+    Public Property ParameterstrAssetNo() As String
+        Get
+            Return m_ParameterstrAssetNo
+        End Get
+        Set(ByVal Value As String)
+            m_ParameterstrAssetNo = Value
+        End Set
+    End Property
+
+    Private m_ParameterboolIsDisposed As Boolean = False
+
+    <Category("DeKlarit Data Provider Parameters")> _
+    Public Property ParameterboolIsDisposed() As Boolean
+        Get
+            Return m_ParameterboolIsDisposed
+        End Get
+        Set(ByVal Value As Boolean)
+            m_ParameterboolIsDisposed = Value
+        End Set
+    End Property
+
+#End Region
+
+#Region "Fill"
+
+    Protected Overrides Function CreateDataSet() As DataSet
+        Return New ZenlaRix.sAssetViewDataSet()
+    End Function
+
+    ''' <summary>
+    ''' maxRows below 0 loads every row, otherwise maxRows rows from startRow.
+    ''' </summary>
+    Protected Overrides Sub FillData(ByVal dataSet As DataSet, ByVal startRow As Integer, ByVal maxRows As Integer)
+        Dim adapter As ZenlaRix.IsAssetViewDataAdapter = ZenlaRix.DataAdapterFactory.GetsAssetViewDataAdapter()
+        If maxRows < 0 Then
+            adapter.Fill(CType(dataSet, ZenlaRix.sAssetViewDataSet), m_ParameterstrLocationName, m_ParameterstrSiteName, m_ParameterstrConditionDescription, m_ParameterstrSerialNo, m_ParameterstrDepartmentName, m_ParameterstrCategoryDescription, m_ParameterstrAssetNo, m_ParameterboolIsDisposed)
+        Else
+            adapter.FillPage(CType(dataSet, ZenlaRix.sAssetViewDataSet), m_ParameterstrLocationName, m_ParameterstrSiteName, m_ParameterstrConditionDescription, m_ParameterstrSerialNo, m_ParameterstrDepartmentName, m_ParameterstrCategoryDescription, m_ParameterstrAssetNo, m_ParameterboolIsDisposed, startRow, maxRows)
+        End If
+    End Sub
+
+    Protected Overrides Function GetRecordCount() As Integer
+        Return ZenlaRix.DataAdapterFactory.GetsAssetViewDataAdapter().GetRecordCount(m_ParameterstrLocationName, m_ParameterstrSiteName, m_ParameterstrConditionDescription, m_ParameterstrSerialNo, m_ParameterstrDepartmentName, m_ParameterstrCategoryDescription, m_ParameterstrAssetNo, m_ParameterboolIsDisposed)
+    End Function
+
+#End Region
+
+End Class
+
+End Namespace

@@ -1,0 +1,55 @@
+Imports System.ComponentModel
+
+Namespace Controls
+
+''' <summary>
+''' The list grid of the sMaintenance data provider. It reads the provider's rows through the
+''' provider's adapter, with the parameters that the user control sets from its filter fields: all
+''' of them, or a page at a time up to the record count when the grid fills by page.
+''' </summary>
+Public Class sMaintenanceDataGrid
+    Inherits Deklarit.Controls.DeklaritDataGrid
+
+#Region "Data Provider Parameters"
+
+    Private m_ParameterintOccursID As Integer = 0
+
+    <Category("DeKlarit Data Provider Parameters")> _
+    Public Property ParameterintOccursID() As Integer
+        Get
+            Return m_ParameterintOccursID
+        End Get
+        Set(ByVal Value As Integer)
+            m_ParameterintOccursID = Value
+        End Set
+    End Property
+
+#End Region
+
+#Region "Fill"
+
+    Protected Overrides Function CreateDataSet() As DataSet
+        Return New ZenlaRix.sMaintenanceDataSet()
+    End Function
+
+    ''' <summary>
+    ''' maxRows below 0 loads every row, otherwise maxRows rows from startRow.
+    ''' </summary>
+    Protected Overrides Sub FillData(ByVal dataSet As DataSet, ByVal startRow As Integer, ByVal maxRows As Integer)
+        Dim adapter As ZenlaRix.IsMaintenanceDataAdapter = ZenlaRix.DataAdapterFactory.GetsMaintenanceDataAdapter()
+        If maxRows < 0 Then
+            adapter.Fill(CType(dataSet, ZenlaRix.sMaintenanceDataSet), m_ParameterintOccursID)
+        Else
+            adapter.FillPage(CType(dataSet, ZenlaRix.sMaintenanceDataSet), m_ParameterintOccursID, startRow, maxRows)
+        End If
+    End Sub
+
+    Protected Overrides Function GetRecordCount() As Integer
+        Return ZenlaRix.DataAdapterFactory.GetsMaintenanceDataAdapter().GetRecordCount(m_ParameterintOccursID)
+    End Function
+
+#End Region
+
+End Class
+
+End Namespace
