@@ -6,6 +6,7 @@ Namespace Controls
 ''' The list grid of the vwCommsAsset data provider. It reads the provider's rows through the
 ''' provider's adapter, with the parameters that the user control sets from its filter fields: all
 ''' of them, or a page at a time up to the record count when the grid fills by page.
+''' No caller sets boolIsDisposed: the grid always passes False.
 ''' </summary>
 Public Class vwCommsAssetDataGrid
     Inherits Deklarit.Controls.DeklaritDataGrid
@@ -60,18 +61,6 @@ Public Class vwCommsAssetDataGrid
         End Set
     End Property
 
-    Private m_ParameterboolIsDisposed As Boolean = False
-
-    <Category("DeKlarit Data Provider Parameters")> _
-    Public Property ParameterboolIsDisposed() As Boolean
-        Get
-            Return m_ParameterboolIsDisposed
-        End Get
-        Set(ByVal Value As Boolean)
-            m_ParameterboolIsDisposed = Value
-        End Set
-    End Property
-
 #End Region
 
 #Region "Fill"
@@ -86,14 +75,14 @@ Public Class vwCommsAssetDataGrid
     Protected Overrides Sub FillData(ByVal dataSet As DataSet, ByVal startRow As Integer, ByVal maxRows As Integer)
         Dim adapter As ZenlaRix.IvwCommsAssetDataAdapter = ZenlaRix.DataAdapterFactory.GetvwCommsAssetDataAdapter()
         If maxRows < 0 Then
-            adapter.Fill(CType(dataSet, ZenlaRix.vwCommsAssetDataSet), m_ParameterstrSiteCode, m_ParameterstrLocationCode, m_ParameterstrDepartmentCode, m_ParameterstrAssetTypeCode, m_ParameterboolIsDisposed)
+            adapter.Fill(CType(dataSet, ZenlaRix.vwCommsAssetDataSet), m_ParameterstrSiteCode, m_ParameterstrLocationCode, m_ParameterstrDepartmentCode, m_ParameterstrAssetTypeCode, False)
         Else
-            adapter.FillPage(CType(dataSet, ZenlaRix.vwCommsAssetDataSet), m_ParameterstrSiteCode, m_ParameterstrLocationCode, m_ParameterstrDepartmentCode, m_ParameterstrAssetTypeCode, m_ParameterboolIsDisposed, startRow, maxRows)
+            adapter.FillPage(CType(dataSet, ZenlaRix.vwCommsAssetDataSet), m_ParameterstrSiteCode, m_ParameterstrLocationCode, m_ParameterstrDepartmentCode, m_ParameterstrAssetTypeCode, False, startRow, maxRows)
         End If
     End Sub
 
     Protected Overrides Function GetRecordCount() As Integer
-        Return ZenlaRix.DataAdapterFactory.GetvwCommsAssetDataAdapter().GetRecordCount(m_ParameterstrSiteCode, m_ParameterstrLocationCode, m_ParameterstrDepartmentCode, m_ParameterstrAssetTypeCode, m_ParameterboolIsDisposed)
+        Return ZenlaRix.DataAdapterFactory.GetvwCommsAssetDataAdapter().GetRecordCount(m_ParameterstrSiteCode, m_ParameterstrLocationCode, m_ParameterstrDepartmentCode, m_ParameterstrAssetTypeCode, False)
     End Function
 
 #End Region

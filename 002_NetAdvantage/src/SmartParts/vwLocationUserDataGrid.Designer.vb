@@ -48,7 +48,7 @@ Partial Public Class vwLocationUserDataGrid
     '
     vwLocationLocationIDDescription_Column.CellActivation = CType(3, Infragistics.Win.UltraWinGrid.Activation)
     vwLocationLocationIDDescription_Column.ButtonDisplayStyle = CType(2, Infragistics.Win.UltraWinGrid.ButtonDisplayStyle)
-    vwLocationLocationIDDescription_Column.Header.Caption = Global.StringResources.vwLocationLocationIDDescription
+    vwLocationLocationIDDescription_Column.Header.Caption = Global.NetAdvantage.StringResources.vwLocationLocationIDDescription
     vwLocationLocationIDDescription_Column.Width = 99
     vwLocationLocationIDDescription_Appearance.TextHAlign = Infragistics.Win.HAlign.Right
     vwLocationLocationIDDescription_Column.MaskInput = "{LOC}-nnnnnnnnnnnn"
@@ -64,7 +64,7 @@ Partial Public Class vwLocationUserDataGrid
     '
     vwLocationSiteIDDescription_Column.CellActivation = CType(3, Infragistics.Win.UltraWinGrid.Activation)
     vwLocationSiteIDDescription_Column.ButtonDisplayStyle = CType(2, Infragistics.Win.UltraWinGrid.ButtonDisplayStyle)
-    vwLocationSiteIDDescription_Column.Header.Caption = Global.StringResources.vwLocationSiteIDDescription
+    vwLocationSiteIDDescription_Column.Header.Caption = Global.NetAdvantage.StringResources.vwLocationSiteIDDescription
     vwLocationSiteIDDescription_Column.Width = 99
     vwLocationSiteIDDescription_Appearance.TextHAlign = Infragistics.Win.HAlign.Right
     vwLocationSiteIDDescription_Column.MaskInput = "{LOC}-nnnnnnnnnnnn"
@@ -80,7 +80,7 @@ Partial Public Class vwLocationUserDataGrid
     '
     vwLocationLocationNameDescription_Column.CellActivation = CType(3, Infragistics.Win.UltraWinGrid.Activation)
     vwLocationLocationNameDescription_Column.ButtonDisplayStyle = CType(2, Infragistics.Win.UltraWinGrid.ButtonDisplayStyle)
-    vwLocationLocationNameDescription_Column.Header.Caption = Global.StringResources.vwLocationLocationNameDescription
+    vwLocationLocationNameDescription_Column.Header.Caption = Global.NetAdvantage.StringResources.vwLocationLocationNameDescription
     vwLocationLocationNameDescription_Column.Width = 296
     vwLocationLocationNameDescription_Column.Format = ""
     vwLocationLocationNameDescription_Column.CellAppearance = vwLocationLocationNameDescription_Appearance
@@ -93,7 +93,7 @@ Partial Public Class vwLocationUserDataGrid
     '
     vwLocationLocationDescriptionDescription_Column.CellActivation = CType(3, Infragistics.Win.UltraWinGrid.Activation)
     vwLocationLocationDescriptionDescription_Column.ButtonDisplayStyle = CType(2, Infragistics.Win.UltraWinGrid.ButtonDisplayStyle)
-    vwLocationLocationDescriptionDescription_Column.Header.Caption = Global.StringResources.vwLocationLocationDescriptionDescription
+    vwLocationLocationDescriptionDescription_Column.Header.Caption = Global.NetAdvantage.StringResources.vwLocationLocationDescriptionDescription
     vwLocationLocationDescriptionDescription_Column.Width = 296
     vwLocationLocationDescriptionDescription_Column.Format = ""
     vwLocationLocationDescriptionDescription_Column.CellAppearance = vwLocationLocationDescriptionDescription_Appearance
@@ -106,7 +106,7 @@ Partial Public Class vwLocationUserDataGrid
     '
     vwLocationLocationNotesDescription_Column.CellActivation = CType(3, Infragistics.Win.UltraWinGrid.Activation)
     vwLocationLocationNotesDescription_Column.ButtonDisplayStyle = CType(2, Infragistics.Win.UltraWinGrid.ButtonDisplayStyle)
-    vwLocationLocationNotesDescription_Column.Header.Caption = Global.StringResources.vwLocationLocationNotesDescription
+    vwLocationLocationNotesDescription_Column.Header.Caption = Global.NetAdvantage.StringResources.vwLocationLocationNotesDescription
     vwLocationLocationNotesDescription_Column.Width = 296
     vwLocationLocationNotesDescription_Column.Format = ""
     vwLocationLocationNotesDescription_Column.CellAppearance = vwLocationLocationNotesDescription_Appearance
