@@ -101,13 +101,12 @@ Namespace Deklarit.Practices.CompositeUI.WorkItems
                 dialog.Controls.Add(toolBar)
                 dialog.KeyPreview = True
 
-                Dim formWorkItem As FormWorkItemBase = TryCast(m_WorkItem, FormWorkItemBase)
-                If formWorkItem IsNot Nothing Then formWorkItem.DialogOpened()
-                If m_WorkItem.Status = WorkItemStatus.Active Then m_WorkItem.Deactivate()
+                ' The form's work item holds the focus while its dialog is open: the form's
+                ' commands act on an active work item.
+                m_WorkItem.Activate()
                 Try
                     Return dialog.ShowDialog(Form.ActiveForm)
                 Finally
-                    If formWorkItem IsNot Nothing Then formWorkItem.DialogClosed()
                     dialog.Controls.Remove(m_UserControl)
                     dialog.Controls.Remove(toolBar)
                     toolBar.Dispose()

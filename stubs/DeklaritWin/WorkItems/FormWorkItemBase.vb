@@ -14,7 +14,6 @@ Namespace Deklarit.Practices.CompositeUI.WorkItems
 
         Protected m_FormDefinitionDictionary As New Dictionary(Of String, FormDefinition)
         Private m_Initialized As Boolean
-        Private m_DialogsOpen As Integer
 
         Public Sub New()
             MyBase.New()
@@ -58,24 +57,6 @@ Namespace Deklarit.Practices.CompositeUI.WorkItems
                 Return m_FormDefinitionDictionary
             End Get
         End Property
-
-        Friend Sub DialogOpened()
-            m_DialogsOpen += 1
-        End Sub
-
-        Friend Sub DialogClosed()
-            m_DialogsOpen -= 1
-        End Sub
-
-        ''' <summary>
-        ''' While its form's dialog is open the work item stays inactive: the dialog, not a
-        ''' workspace, holds the focus, and the form's commands act only on an inactive work item.
-        ''' (A list opened from the form and closed again activates its parent.)
-        ''' </summary>
-        Protected Overrides Sub OnActivated()
-            MyBase.OnActivated()
-            If m_DialogsOpen > 0 Then Deactivate()
-        End Sub
 
     End Class
 
