@@ -43,8 +43,13 @@ Namespace Deklarit.Win
             End Get
         End Property
 
+        ''' <summary>
+        ''' Mono's provider adds its error icon beside a control when first asked about it: the
+        ''' children are read from a copy, and the icons themselves are not asked about.
+        ''' </summary>
         Private Function ControlHasError(ByVal parent As Control) As Boolean
-            For Each child As Control In parent.Controls
+            For Each child As Control In parent.Controls.Cast(Of Control)().ToArray()
+                If child.GetType().DeclaringType Is GetType(ErrorProvider) Then Continue For
                 If m_ErrorProvider.GetError(child).Length > 0 Then Return True
                 If ControlHasError(child) Then Return True
             Next
