@@ -38,6 +38,30 @@ Namespace SmartParts
             m_Controls = controls
             m_DataGrids = dataGrids
             m_AutoNumber = autoNumber
+            BindValueEditors()
+        End Sub
+
+        ''' <summary>
+        ''' The forms' check and date editors carry their column in Tag but no binding: each one
+        ''' that has none is bound by its Value to the binding source that the form's other editors
+        ''' edit the first level through.
+        ''' </summary>
+        Private Sub BindValueEditors()
+            Dim editors As New Dictionary(Of Control, String)
+            Dim source As BindingSource = Nothing
+            For Each column As DataColumn In m_Columns
+                Dim editor As Control = GetControl(column.ColumnName)
+                If editor Is Nothing Then Continue For
+                If editor.DataBindings.Count > 0 Then
+                    If source Is Nothing Then source = TryCast(editor.DataBindings(0).DataSource, BindingSource)
+                ElseIf TypeOf editor Is UltraCheckEditor OrElse TypeOf editor Is UltraDateTimeEditor Then
+                    editors.Add(editor, column.ColumnName)
+                End If
+            Next
+            If source Is Nothing Then Return
+            For Each editor As KeyValuePair(Of Control, String) In editors
+                editor.Key.DataBindings.Add(New Binding("Value", source, editor.Value))
+            Next
         End Sub
 
 #Region " Mode "
@@ -232,13 +256,14 @@ Namespace SmartParts
 #Region " Binding "
 
         ''' <summary>
-        ''' Commits what the user typed: validates the form's active field, then ends the edit of
-        ''' bindingSource and of the other binding sources the form registered in workItem. A value
-        ''' the row refuses is shown to the user and gives False.
+        ''' Commits what the user typed: the values of form's controls bound to bindingSource are
+        ''' written to it (the field edited last has not been validated yet), then the edit of
+        ''' bindingSource and of the other binding sources that the form registered in workItem
+        ''' ends. A value the row refuses is shown to the user and gives False.
         ''' </summary>
-        Public Shared Function EndEditBindingSource(ByVal bindingSource As BindingSource, ByVal workItem As WorkItem, ByVal form As ContainerControl) As Boolean
+        Public Shared Function EndEditBindingSource(ByVal bindingSource As BindingSource, ByVal workItem As WorkItem, ByVal form As Control) As Boolean
             Try
-                If Not form.Validate() Then Return False
+                WriteBoundValues(form, bindingSource)
                 bindingSource.EndEdit()
                 For Each registered As BindingSource In workItem.Items.FindByType(Of BindingSource)()
                     If registered IsNot bindingSource Then registered.EndEdit()
@@ -249,6 +274,15 @@ Namespace SmartParts
                 Return False
             End Try
         End Function
+
+        Private Shared Sub WriteBoundValues(ByVal control As Control, ByVal bindingSource As BindingSource)
+            For Each binding As Binding In control.DataBindings
+                If binding.DataSource Is bindingSource Then binding.WriteValue()
+            Next
+            For Each child As Control In control.Controls
+                WriteBoundValues(child, bindingSource)
+            Next
+        End Sub
 
 #End Region
 

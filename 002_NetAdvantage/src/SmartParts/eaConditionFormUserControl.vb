@@ -255,7 +255,7 @@ Namespace SmartParts
         ''' are ignored, so a record with invalid fields can still be deleted.
         ''' </summary>
         Private Function InValidState() As Boolean
-            If m_Controller.WorkItem.Status = WorkItemStatus.Inactive Then
+            If m_Controller.WorkItem.Status = WorkItemStatus.Active Then
                 If GenericFormClass.EndEditBindingSource(bindingSourceeaCondition, m_Controller.WorkItem, Me) Then
                     ' IsDelete is checked first, so a delete is never blocked by field errors.
                     If Not m_BaseMethods.IsDelete() AndAlso (errorProviderValidator1.HasErrors) Then

@@ -211,9 +211,9 @@ Partial Public Class eaMobileMoveFormUserControl
 #End Region
 
     Private Function InValidState() As Boolean
-        ' Commands act only while the work item is Inactive. The pending edit is committed before
+        ' Commands act only while the work item is Active. The pending edit is committed before
         ' errors are checked.
-        If Me.m_Controller.WorkItem.Status = WorkItemStatus.Inactive Then
+        If Me.m_Controller.WorkItem.Status = WorkItemStatus.Active Then
             If GenericFormClass.EndEditBindingSource(Me.bindingSourceeaMobileMove, Me.m_Controller.WorkItem, Me) Then
                 ' Delete ignores validation errors, so a row with invalid values can still be
                 ' removed.
