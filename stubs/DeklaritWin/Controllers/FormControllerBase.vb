@@ -1,7 +1,8 @@
 ' Stand-in for the generator vendor's edit form controller (Deklarit.Practices.CompositeUI.
 ' Controllers.FormControllerBase): Update saves the form's record through the subclass's DoUpdate,
-' tells the form that its record is saved (ResumeBindingPostUpdate) and publishes the component's
-' update topic, so that its lists fill again; a refused save is shown to the user and gives False.
+' tells the form that its record is saved (ResumeBindingPostUpdate, unless it was deleted) and
+' publishes the component's update topic, so that its lists fill again; a refused save is shown to
+' the user and gives False.
 Imports System.Windows.Forms
 Imports Microsoft.Practices.CompositeUI
 Imports Deklarit.Practices.CompositeUI.WorkItems
@@ -24,10 +25,12 @@ Namespace Deklarit.Practices.CompositeUI.Controllers
                 Return False
             End Try
 
+            ' A deleted record leaves no row to resume the form's binding on.
             Dim formControl As IBusinessComponentUserControl = TryCast(userControl, IBusinessComponentUserControl)
-            If formControl IsNot Nothing Then formControl.ResumeBindingPostUpdate()
-
             Dim formWorkItem As FormWorkItemBase = TryCast(WorkItem, FormWorkItemBase)
+            Dim saved As DataTable = If(formWorkItem IsNot Nothing, DataSetUtil.GetRootTable(formWorkItem.DataSet), Nothing)
+            If formControl IsNot Nothing AndAlso (saved Is Nothing OrElse saved.Rows.Count > 0) Then formControl.ResumeBindingPostUpdate()
+
             If formWorkItem IsNot Nothing AndAlso formWorkItem.RootForm IsNot Nothing Then
                 Dim form As FormDefinition = formWorkItem.RootForm
                 WorkItem.EventTopics(form.UpdatedTopic).Fire(Me, New ComponentEventArgs(form.Name, formWorkItem.DataSet))
