@@ -96,6 +96,7 @@ Namespace Infragistics.Win.UltraWinEditors
         Private ReadOnly m_ButtonsRight As New EditorButtonsCollection()
         Private ReadOnly m_Buttons As New List(Of Button)
         Private m_Inner As Control
+        Private ReadOnly m_Watched As New List(Of Binding)
 
         Public Event EditorButtonClick As EditorButtonEventHandler
 
@@ -113,6 +114,7 @@ Namespace Infragistics.Win.UltraWinEditors
             AddHandler inner.KeyUp, Sub(s, e) OnKeyUp(e)
             AddHandler inner.KeyPress, Sub(s, e) OnKeyPress(e)
             AddHandler m_ButtonsRight.CollectionChanged, AddressOf RebuildButtons
+            AddHandler DataBindings.CollectionChanged, AddressOf BindingsChanged
             Size = New Size(100, 22)
         End Sub
 
@@ -128,6 +130,22 @@ Namespace Infragistics.Win.UltraWinEditors
                 Return m_ButtonsRight
             End Get
         End Property
+
+        ''' <summary>
+        ''' A binding of the editor to a binding source reads its field again when the source
+        ''' reports that its current item changed (BindingSource.ResetCurrentItem after code wrote
+        ''' the row), which Mono's bindings don't do themselves.
+        ''' </summary>
+        Private Sub BindingsChanged(ByVal sender As Object, ByVal e As CollectionChangeEventArgs)
+            Dim binding As Binding = TryCast(e.Element, Binding)
+            If e.Action <> CollectionChangeAction.Add OrElse binding Is Nothing OrElse m_Watched.Contains(binding) Then Return
+            Dim source As BindingSource = TryCast(binding.DataSource, BindingSource)
+            If source Is Nothing Then Return
+            m_Watched.Add(binding)
+            AddHandler source.ListChanged, Sub(s As Object, args As ListChangedEventArgs)
+                                               If args.ListChangedType = ListChangedType.ItemChanged AndAlso args.NewIndex = source.Position AndAlso binding.IsBinding Then binding.ReadValue()
+                                           End Sub
+        End Sub
 
         Private Sub RebuildButtons(ByVal sender As Object, ByVal e As EventArgs)
             For Each old As Button In m_Buttons
