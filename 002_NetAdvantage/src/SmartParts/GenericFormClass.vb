@@ -256,14 +256,14 @@ Namespace SmartParts
 #Region " Binding "
 
         ''' <summary>
-        ''' Commits what the user typed: the values of form's controls bound to bindingSource are
-        ''' written to it (the field edited last has not been validated yet), then the edit of
-        ''' bindingSource and of the other binding sources that the form registered in workItem
-        ''' ends. A value the row refuses is shown to the user and gives False.
+        ''' Commits what the user typed: the field being edited, whose value is not validated yet,
+        ''' writes it to bindingSource, then the edit of bindingSource and of the other binding
+        ''' sources that the form registered in workItem ends. A value the row refuses is shown to
+        ''' the user and gives False.
         ''' </summary>
         Public Shared Function EndEditBindingSource(ByVal bindingSource As BindingSource, ByVal workItem As WorkItem, ByVal form As Control) As Boolean
             Try
-                WriteBoundValues(form, bindingSource)
+                WriteActiveValue(form, bindingSource)
                 bindingSource.EndEdit()
                 For Each registered As BindingSource In workItem.Items.FindByType(Of BindingSource)()
                     If registered IsNot bindingSource Then registered.EndEdit()
@@ -275,13 +275,17 @@ Namespace SmartParts
             End Try
         End Function
 
-        Private Shared Sub WriteBoundValues(ByVal control As Control, ByVal bindingSource As BindingSource)
-            For Each binding As Binding In control.DataBindings
-                If binding.DataSource Is bindingSource Then binding.WriteValue()
-            Next
-            For Each child As Control In control.Controls
-                WriteBoundValues(child, bindingSource)
-            Next
+        Private Shared Sub WriteActiveValue(ByVal form As Control, ByVal bindingSource As BindingSource)
+            Dim active As Control = form
+            While TypeOf active Is ContainerControl AndAlso CType(active, ContainerControl).ActiveControl IsNot Nothing
+                active = CType(active, ContainerControl).ActiveControl
+            End While
+            While active IsNot Nothing AndAlso active IsNot form
+                For Each binding As Binding In active.DataBindings
+                    If binding.DataSource Is bindingSource Then binding.WriteValue()
+                Next
+                active = active.Parent
+            End While
         End Sub
 
 #End Region

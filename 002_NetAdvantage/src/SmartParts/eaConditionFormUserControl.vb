@@ -250,7 +250,7 @@ Namespace SmartParts
 #Region " Validation Code "
 
         ''' <summary>
-        ''' Returns True only when the work item is Inactive, pending edits commit through
+        ''' Returns True only when the work item is Active, pending edits commit through
         ''' EndEditBindingSource, and the validator shows no errors. In delete mode validator errors
         ''' are ignored, so a record with invalid fields can still be deleted.
         ''' </summary>

@@ -231,7 +231,7 @@ Partial Public Class eaMobileDisposeWorkWith
 
     <Deklarit.Practices.CompositeUI.LocalCommandHandler("FillAll")> _
     Public Sub FillAll(ByVal sender As Object, ByVal e As System.EventArgs)
-        If Me.m_Controller.WorkItem.Status = Microsoft.Practices.CompositeUI.WorkItemStatus.Inactive Then
+        If Me.m_Controller.WorkItem.Status = Microsoft.Practices.CompositeUI.WorkItemStatus.Active Then
             ' Paging is switched off for one full fill, and the previous setting is restored
             ' afterwards.
             Dim fillbypage As Boolean = Me.userControlDataGrideaMobileDispose.DataGrid.FillByPage
@@ -243,14 +243,14 @@ Partial Public Class eaMobileDisposeWorkWith
 
     <Deklarit.Practices.CompositeUI.LocalCommandHandler("Refresh")> _
     Public Sub RefreshHandler(ByVal sender As Object, ByVal e As System.EventArgs)
-        If Me.m_Controller.WorkItem.Status = Microsoft.Practices.CompositeUI.WorkItemStatus.Inactive Then
+        If Me.m_Controller.WorkItem.Status = Microsoft.Practices.CompositeUI.WorkItemStatus.Active Then
             FillData()
         End If
     End Sub
 
     <Deklarit.Practices.CompositeUI.LocalCommandHandler("Insert")> _
     Public Sub InsertHandler(ByVal sender As Object, ByVal e As System.EventArgs)
-        If Me.m_Controller.WorkItem.Status = Microsoft.Practices.CompositeUI.WorkItemStatus.Inactive Then
+        If Me.m_Controller.WorkItem.Status = Microsoft.Practices.CompositeUI.WorkItemStatus.Active Then
             ' Passes the filter row, which is Nothing when the list is not filtered.
             Me.m_Controller.Insert(m_FillByRow)
         End If
@@ -290,7 +290,7 @@ Partial Public Class eaMobileDisposeWorkWith
 
     <Deklarit.Practices.CompositeUI.LocalCommandHandler("ExportExcel")> _
     Public Sub ExportExcelHandler(ByVal sender As Object, ByVal e As System.EventArgs)
-        If Me.m_Controller.WorkItem.Status = Microsoft.Practices.CompositeUI.WorkItemStatus.Inactive Then
+        If Me.m_Controller.WorkItem.Status = Microsoft.Practices.CompositeUI.WorkItemStatus.Active Then
             Dim Dialog As SaveFileDialog
             Dialog = New SaveFileDialog
             Dialog.DefaultExt = "xls"
@@ -315,14 +315,14 @@ Partial Public Class eaMobileDisposeWorkWith
             Me.ultraPrintPreviewDialog1.Text = ""
         End If
 
-        If Me.m_Controller.WorkItem.Status = Microsoft.Practices.CompositeUI.WorkItemStatus.Inactive Then
+        If Me.m_Controller.WorkItem.Status = Microsoft.Practices.CompositeUI.WorkItemStatus.Active Then
             Me.ultraPrintPreviewDialog1.ShowDialog(Me)
         End If
     End Sub
 
     <Deklarit.Practices.CompositeUI.LocalCommandHandler("Select")> _
     Public Sub SelectHandler(ByVal sender As Object, ByVal e As System.EventArgs)
-        If Me.m_Controller.WorkItem.Status = Microsoft.Practices.CompositeUI.WorkItemStatus.Inactive Then
+        If Me.m_Controller.WorkItem.Status = Microsoft.Practices.CompositeUI.WorkItemStatus.Active Then
             ' Setting the parent form's DialogResult closes it when it is shown modally, and
             ' callers read SelectedRow afterwards. The row is Nothing if none is current.
             Me.m_RowSelected = CurrentDataRow()
@@ -344,9 +344,9 @@ Partial Public Class eaMobileDisposeWorkWith
 
 
     Private Function InValidState() As Boolean
-        ' True only when the work item is Inactive and a row is current, and the row commands need
+        ' True only when the work item is Active and a row is current, and the row commands need
         ' both.
-        Return (Me.m_Controller.WorkItem.Status = Microsoft.Practices.CompositeUI.WorkItemStatus.Inactive AndAlso Not Me.CurrentDataRow Is Nothing)
+        Return (Me.m_Controller.WorkItem.Status = Microsoft.Practices.CompositeUI.WorkItemStatus.Active AndAlso Not Me.CurrentDataRow Is Nothing)
     End Function
 
 
