@@ -1,0 +1,546 @@
+#Region " Imports "
+
+Option Strict On
+Option Explicit On 
+
+Imports System
+Imports System.Data
+Imports System.Data.Common
+Imports System.Reflection
+Imports System.Collections
+
+Imports Deklarit.Utils
+
+
+#End Region
+
+''' <summary>
+''' Data Adapter class for the sAssetTypeStringReturn data provider: the asset type of one ID with
+''' its category description. Rows are read where AssetTypeID equals intAssetTypeID. Only reading is
+''' supported: Update always throws.
+''' </summary>
+Public Class sAssetTypeStringReturnDataAdapter
+    Implements IDataAdapter, IsAssetTypeStringReturnDataAdapter
+
+
+#Region " Attributes "
+
+    Private sAssetTypeStringReturnSet As ZenlaRix.sAssetTypeStringReturnDataSet
+
+    Private daCurrentTransaction As System.Data.IDbTransaction
+    Private filterCondition As String
+    Private filterString As String
+    Private orderString As String
+    Private reverseOrderString As String
+    Private orderArray As ArrayList
+    ''' <summary>
+    ''' In the order of the Attribute enum: GetAttributeName and OrderAttribute index this array by
+    ''' the enum value.
+    ''' </summary>
+    Private Shared attributeNames() As String = { _
+                                    "TM1.[AssetTypeID]", _
+                                    "TM1.[AssetTypeDescription]", _
+                                    "TM1.[AssetTypeModel]", _
+                                    "T2.[AssetCategoryDescription]", _
+                                    "TM1.[AssetManufacturerID]"}
+
+    Private fillDataParameters() As DbParameter
+    Private roweaAssetType As sAssetTypeStringReturnDataSet.eaAssetTypeRow
+    Private m_RecordCount As Int32
+    Private m_TopRowCount As Int32
+    Private scmdbuf As String
+    Private m_WhereString As String
+    Private sWhereSep As String
+    Private AV8intAsse As Integer
+    Private m__AssetTypeIDIsNull As Boolean
+    Private m_AssetTypeID As Long
+    Private m__AssetTypeDescriptionIsNull As Boolean
+    Private m_AssetTypeDescription As String
+    Private m__AssetTypeModelIsNull As Boolean
+    Private m_AssetTypeModel As String
+    Private m__AssetCategoryDescriptionIsNull As Boolean
+    Private m_AssetCategoryDescription As String
+    Private m__AssetManufacturerIDIsNull As Boolean
+    Private m_AssetManufacturerID As Integer
+
+    Dim dsDefault As Deklarit.Data.DataStore
+    Dim resourceManager As System.Resources.ResourceManager
+    Dim resourceManagerTables As System.Resources.ResourceManager
+    Dim connDefault As Deklarit.Data.ReadWriteConnection
+    Dim cmeaAssetTypeSelect1 As Deklarit.Data.ReadWriteCommand
+    Dim eaAssetTypeSelect1 As System.Data.IDataReader
+    Dim cmeaAssetTypeSelect2 As Deklarit.Data.ReadWriteCommand
+    Dim eaAssetTypeSelect2 As System.Data.IDataReader
+
+#End Region
+
+
+#Region " Properties and methods "
+
+    Public Sub New()
+        ' Every Fill, FillPage and GetRecordCount uses this single data store. Cleanup disposes it.
+        dsDefault = New Deklarit.Data.DataStore(New Deklarit.Data.SqlServer2005Handler(), "System.Data.SqlClient", ZenlaRix.Configuration.ConnectionString, DeklaritTransaction.TransactionSlotName)
+
+        Init_order_Eaassettype()
+        orderString = GetOrderString(Order, True)
+        reverseOrderString = GetOrderString(Order, False)
+
+    End Sub
+
+    Public Property Transaction() As IDbTransaction
+        Get
+            Transaction = Me.daCurrentTransaction
+        End Get
+        Set(ByVal Value As IDbTransaction)
+            Me.daCurrentTransaction = Value
+        End Set
+    End Property
+
+    Public Property Order() As ArrayList
+        Get
+            Order = Me.orderArray
+        End Get
+        Set(ByVal Value As ArrayList)
+            Me.orderArray = Value
+        End Set
+    End Property
+
+    ''' <summary>
+    ''' Builds the ORDER BY clause from Order; with AscendingOrder False the direction of every
+    ''' column is flipped. An empty list gives "".
+    ''' </summary>
+    Public Shared Function GetOrderString(ByVal ListOrder As ArrayList, ByVal AscendingOrder As Boolean) As String
+        Dim strOrder As String = ""
+        Dim strSep As String = ""
+        If ListOrder.Count > 0 Then
+            strSep = " ORDER BY "
+        End If
+
+        Dim currentOrder As OrderAttribute
+        For Each currentOrder In ListOrder
+            If currentOrder.OrderAttributeAscending = AscendingOrder Then
+                strOrder = strOrder & strSep & " " & currentOrder.OrderAttributeString
+            Else
+                strOrder = strOrder & strSep & " " & currentOrder.OrderAttributeString & " DESC"
+            End If
+            strSep = ", "
+        Next currentOrder
+
+        Return strOrder
+    End Function
+
+    Public Property MissingMappingAction As MissingMappingAction Implements System.Data.IDataAdapter.MissingMappingAction
+        Get
+            Return System.Data.MissingMappingAction.Passthrough
+        End Get
+        Set(value As MissingMappingAction)
+
+        End Set
+    End Property
+
+    Public Property MissingSchemaAction As MissingSchemaAction Implements System.Data.IDataAdapter.MissingSchemaAction
+        Get
+            Return System.Data.MissingSchemaAction.Ignore
+        End Get
+        Set(value As MissingSchemaAction)
+
+        End Set
+    End Property
+
+    Public ReadOnly Property TableMappings As ITableMappingCollection Implements System.Data.IDataAdapter.TableMappings
+        Get
+            Dim mappingCollection = New DataTableMappingCollection()
+            Return mappingCollection
+        End Get
+    End Property
+
+    Public Overridable Function FillSchema(dataSet As DataSet, schemaType As SchemaType) As DataTable() Implements System.Data.IDataAdapter.FillSchema
+        Dim tableArray(dataSet.Tables.Count - 1) As DataTable
+        dataSet.Tables.CopyTo(tableArray, 0)
+        Return tableArray
+    End Function
+
+    ''' <summary>
+    ''' This adapter only reads. Writing back through Update is not supported.
+    ''' </summary>
+    Public Overridable Function Update(dataSet As DataSet) As Integer Implements System.Data.IDataAdapter.Update
+        Throw New InvalidOperationException
+    End Function
+
+    ''' <summary>
+    ''' Created once; SetFillParameters keeps the values of the last call with criteria, which the
+    ''' Fill and FillPage overloads without criteria read back.
+    ''' </summary>
+    Public Overridable Function GetFillParameters() As IDataParameter() Implements System.Data.IDataAdapter.GetFillParameters
+        If fillDataParameters Is Nothing Then
+
+            Dim dbProvider As DbProviderFactory = DbProviderFactories.GetFactory("System.Data.SqlClient")
+            Dim paramintAssetTypeID As DbParameter
+            paramintAssetTypeID = dbProvider.CreateParameter()
+            paramintAssetTypeID.ParameterName = "intAssetTypeID"
+            paramintAssetTypeID.DbType = DbType.Int32
+
+            fillDataParameters = {paramintAssetTypeID}
+
+        End If
+
+        Return fillDataParameters
+    End Function
+
+    Private Sub SetFillParameters(ByVal intAssetTypeID As Integer)
+        GetFillParameters()
+        fillDataParameters(0).Value = intAssetTypeID
+    End Sub
+
+    ''' <summary>
+    ''' Always returns 0, not the number of rows loaded.
+    ''' </summary>
+    Public Overridable Function Fill(ByVal dataSet As sAssetTypeStringReturnDataSet, ByVal intAssetTypeID As Integer) As Integer Implements IsAssetTypeStringReturnDataAdapter.Fill
+        ' Initialize runs before the connection is taken: it may pick up the thread's transaction.
+        Initialize()
+        connDefault = dsDefault.GetReadWriteConnection(daCurrentTransaction)
+        Me.sAssetTypeStringReturnSet = dataSet
+        SetFillParameters(intAssetTypeID)
+
+        AV8intAsse = intAssetTypeID
+
+        orderString = GetOrderString(Order, True)
+        reverseOrderString = GetOrderString(Order, False)
+
+        Try
+
+            executePrivate(0, -1)
+
+
+        Finally
+
+            Me.Cleanup()
+
+        End Try
+
+        Return 0
+
+    End Function
+
+    Public Overridable Function FillPage(ByVal dataSet As sAssetTypeStringReturnDataSet, ByVal intAssetTypeID As Integer, ByVal startRow As Integer, ByVal maxRows As Integer) As Integer Implements IsAssetTypeStringReturnDataAdapter.FillPage
+        Initialize()
+        connDefault = dsDefault.GetReadWriteConnection(daCurrentTransaction)
+        Me.sAssetTypeStringReturnSet = dataSet
+        SetFillParameters(intAssetTypeID)
+
+        AV8intAsse = intAssetTypeID
+
+        orderString = GetOrderString(Order, True)
+        reverseOrderString = GetOrderString(Order, False)
+
+        Try
+
+            executePrivate(startRow, maxRows)
+
+
+        Finally
+
+            Me.Cleanup()
+
+        End Try
+
+        Return 0
+
+    End Function
+
+    ''' <summary>
+    ''' The count uses the same conditions as Fill, without Filter.
+    ''' </summary>
+    Public Overridable Function GetRecordCount(ByVal intAssetTypeID As Integer) As Integer Implements IsAssetTypeStringReturnDataAdapter.GetRecordCount
+        Dim intReturnValue As Integer
+
+        Try
+            SetFillParameters(intAssetTypeID)
+            intReturnValue = GetInternalRecordCount(intAssetTypeID)
+
+        Finally
+
+            Me.Cleanup()
+
+        End Try
+
+        Return intReturnValue
+    End Function
+
+    Private Function GetInternalRecordCount(ByVal intAssetTypeID As Integer) As Integer
+
+        connDefault = dsDefault.GetReadWriteConnection(daCurrentTransaction)
+        Dim whereString As String = " WHERE (T1.[AssetTypeID] = @intAssetTypeID)"
+
+        scmdbuf = "SELECT COUNT(*) FROM ([eaAssetType] T1 INNER JOIN [eaAssetCategory] T2 ON T2.[AssetCategoryID] = T1.[AssetCategoryID])" & whereString & "  "
+        cmeaAssetTypeSelect1 = connDefault.GetCommand(scmdbuf, False)
+
+        If cmeaAssetTypeSelect1.IDbCommand.Parameters.Count = 0 Then
+            cmeaAssetTypeSelect1.IDbCommand.Parameters.Add(dsDefault.GetDbParameter("@intAssetTypeID", System.Data.DbType.Int32))
+        End If
+
+        cmeaAssetTypeSelect1.SetParameter(0, intAssetTypeID)
+        cmeaAssetTypeSelect1.ErrorMask = cmeaAssetTypeSelect1.ErrorMask Or Deklarit.Data.ErrorMask.NoDataFound
+        eaAssetTypeSelect1 = cmeaAssetTypeSelect1.FetchData()
+
+        If eaAssetTypeSelect1.IsDBNull(0) Then
+            m_RecordCount = 0
+        Else
+            m_RecordCount = eaAssetTypeSelect1.GetInt32(0)
+        End If
+
+        eaAssetTypeSelect1.Close()
+
+        Return m_RecordCount
+
+    End Function
+
+    ''' <summary>
+    ''' A DataSet that is not a sAssetTypeStringReturnDataSet is filled through a temporary typed set and then
+    ''' merged in.
+    ''' </summary>
+    Public Overridable Function Fill(ByVal dataSet As DataSet) As Integer Implements System.Data.IDataAdapter.Fill, IsAssetTypeStringReturnDataAdapter.Fill
+        Me.sAssetTypeStringReturnSet = TryCast(dataSet, sAssetTypeStringReturnDataSet)
+        If Not sAssetTypeStringReturnSet Is Nothing Then
+            Return Fill(sAssetTypeStringReturnSet)
+        Else
+            sAssetTypeStringReturnSet = New sAssetTypeStringReturnDataSet
+            Fill(sAssetTypeStringReturnSet)
+            dataSet.Merge(CType(sAssetTypeStringReturnSet, DataSet))
+            Return 0
+        End If
+
+    End Function
+
+    Public Overridable Function FillPage(ByVal dataSet As DataSet, ByVal startRow As Integer, ByVal maxRows As Integer) As Integer Implements IsAssetTypeStringReturnDataAdapter.FillPage
+        Me.sAssetTypeStringReturnSet = TryCast(dataSet, sAssetTypeStringReturnDataSet)
+        If Not sAssetTypeStringReturnSet Is Nothing Then
+            Return FillPage(sAssetTypeStringReturnSet, startRow, maxRows)
+        Else
+            sAssetTypeStringReturnSet = New sAssetTypeStringReturnDataSet
+            FillPage(sAssetTypeStringReturnSet, startRow, maxRows)
+            dataSet.Merge(CType(sAssetTypeStringReturnSet, DataSet))
+            Return 0
+        End If
+
+    End Function
+
+    ''' <summary>
+    ''' Reads the criteria of the last call that had them; with none before, it throws
+    ''' ArgumentException.
+    ''' </summary>
+    Public Overridable Function Fill(ByVal dataSet As sAssetTypeStringReturnDataSet) As Integer Implements IsAssetTypeStringReturnDataAdapter.Fill
+        If (Not Me.fillDataParameters Is Nothing) Then
+            Fill(dataSet, Int32.Parse(Me.fillDataParameters(0).Value.ToString))
+        Else
+            Throw New ArgumentException
+        End If
+        Return 0
+    End Function
+
+    Public Overridable Function FillPage(ByVal dataSet As sAssetTypeStringReturnDataSet, ByVal startRow As Integer, ByVal maxRows As Integer) As Integer Implements IsAssetTypeStringReturnDataAdapter.FillPage
+        If (Not Me.fillDataParameters Is Nothing) Then
+            FillPage(dataSet, Int32.Parse(Me.fillDataParameters(0).Value.ToString), startRow, maxRows)
+        Else
+            Throw New ArgumentException
+        End If
+        Return 0
+    End Function
+
+    ''' <summary>
+    ''' Expects Fill or FillPage to have set connDefault, sAssetTypeStringReturnSet and the criteria
+    ''' first. A negative maxRows reads every row, startRow 0 takes the first maxRows rows, and any
+    ''' other startRow skips the keys of the first startRow rows.
+    ''' </summary>
+    Public Sub executePrivate(ByVal startRow As Integer, ByVal maxRows As Integer)
+
+        ' The text from Filter is put straight between WHERE and the conditions.
+        m_WhereString = " WHERE " & filterString & "  (TM1.[AssetTypeID] = @intAssetTypeID)"
+
+        If maxRows < 0 Then scmdbuf = "SELECT TM1.[AssetTypeID], TM1.[AssetTypeDescription], TM1.[AssetTypeModel], T2.[AssetCategoryDescription], TM1.[AssetManufacturerID] FROM ([eaAssetType] TM1 INNER JOIN [eaAssetCategory] T2 ON T2.[AssetCategoryID] = TM1.[AssetCategoryID])" & _
+                m_WhereString & "" & _
+                 orderString & " "
+        If maxRows >= 0 Then
+            If startRow = 0 Then
+                scmdbuf = "SELECT TOP " & maxRows.ToString & "  TM1.[AssetTypeID], TM1.[AssetTypeDescription], TM1.[AssetTypeModel], T2.[AssetCategoryDescription], TM1.[AssetManufacturerID] FROM ([eaAssetType] TM1 INNER JOIN [eaAssetCategory] T2 ON T2.[AssetCategoryID] = TM1.[AssetCategoryID])" & _
+                      m_WhereString & "" & _
+                      orderString & ""
+            Else
+                If (m_WhereString.TrimEnd(" "c) = "".TrimEnd(" "c)) Then
+                    sWhereSep = " WHERE "
+                Else
+                    sWhereSep = " AND "
+                End If
+                Dim lCntAux2 As Integer
+                lCntAux2 = GetInternalRecordCount(AV8intAsse)
+                ' Number of rows left for this page; with none, the dataset is left unchanged.
+                m_TopRowCount = CType(IIf((lCntAux2 >= (startRow + maxRows)), maxRows, IIf((lCntAux2 >= startRow), lCntAux2 - startRow, 0)), Integer)
+                If m_TopRowCount = 0 Then Exit Sub
+                scmdbuf = "SELECT TM1.[AssetTypeID], TM1.[AssetTypeDescription], TM1.[AssetTypeModel], T2.[AssetCategoryDescription], TM1.[AssetManufacturerID] FROM ([eaAssetType] TM1 INNER JOIN [eaAssetCategory] T2 ON T2.[AssetCategoryID] = TM1.[AssetCategoryID])" & _
+                " WHERE TM1.[AssetTypeID] IN ( SELECT TOP " & maxRows.ToString & " TM1.[AssetTypeID]  FROM ([eaAssetType] TM1 INNER JOIN [eaAssetCategory] T2 ON T2.[AssetCategoryID] = TM1.[AssetCategoryID])" & _
+                      m_WhereString & "" & _
+                     sWhereSep & "TM1.[AssetTypeID] NOT IN ( SELECT TOP " & startRow.ToString & " TM1.[AssetTypeID]  FROM ([eaAssetType] TM1 INNER JOIN [eaAssetCategory] T2 ON T2.[AssetCategoryID] = TM1.[AssetCategoryID])" & _
+                      m_WhereString & "" & _
+                       orderString & ")" & _
+                      orderString & ")" & _
+                      orderString & ""
+            End If
+        End If
+
+        cmeaAssetTypeSelect2 = connDefault.GetCommand(scmdbuf, False)
+
+        If cmeaAssetTypeSelect2.IDbCommand.Parameters.Count = 0 Then
+            cmeaAssetTypeSelect2.IDbCommand.Parameters.Add(dsDefault.GetDbParameter("@intAssetTypeID", System.Data.DbType.Int32))
+        End If
+
+        cmeaAssetTypeSelect2.SetParameter(0, AV8intAsse)
+        cmeaAssetTypeSelect2.ErrorMask = cmeaAssetTypeSelect2.ErrorMask Or Deklarit.Data.ErrorMask.NoDataFound
+        eaAssetTypeSelect2 = cmeaAssetTypeSelect2.FetchData()
+
+        Dim cicloFill As Integer = 0
+
+        ' With maxRows -1 the counter never equals it, so every row is read.
+        While cmeaAssetTypeSelect2.HasMoreRows AndAlso (cicloFill <> maxRows)
+
+            m_AssetTypeID = dsDefault.Db.GetInt64(eaAssetTypeSelect2, 0, m__AssetTypeIDIsNull)
+            m_AssetTypeDescription = dsDefault.Db.GetString(eaAssetTypeSelect2, 1, m__AssetTypeDescriptionIsNull)
+            m_AssetTypeModel = dsDefault.Db.GetString(eaAssetTypeSelect2, 2, m__AssetTypeModelIsNull)
+            m_AssetCategoryDescription = dsDefault.Db.GetString(eaAssetTypeSelect2, 3, m__AssetCategoryDescriptionIsNull)
+            m_AssetManufacturerID = dsDefault.Db.GetInt32(eaAssetTypeSelect2, 4, m__AssetManufacturerIDIsNull)
+
+            roweaAssetType = sAssetTypeStringReturnSet.eaAssetType.NeweaAssetTypeRow
+
+            ' A database null is stored as DBNull instead of the default value read into the m_ fields.
+            roweaAssetType("AssetTypeID") = IIf(m__AssetTypeIDIsNull, Convert.DBNull, m_AssetTypeID)
+            roweaAssetType("AssetTypeDescription") = IIf(m__AssetTypeDescriptionIsNull, Convert.DBNull, m_AssetTypeDescription)
+            roweaAssetType("AssetTypeModel") = IIf(m__AssetTypeModelIsNull, Convert.DBNull, m_AssetTypeModel)
+            roweaAssetType("AssetCategoryDescription") = IIf(m__AssetCategoryDescriptionIsNull, Convert.DBNull, m_AssetCategoryDescription)
+            roweaAssetType("AssetManufacturerID") = IIf(m__AssetManufacturerIDIsNull, Convert.DBNull, m_AssetManufacturerID)
+
+            AddRowEaassettype()
+            cicloFill += 1
+            cmeaAssetTypeSelect2.HasMoreRows = eaAssetTypeSelect2.Read()
+        End While
+
+
+        eaAssetTypeSelect2.Close()
+
+        Cleanup()
+
+    End Sub
+
+
+    Protected Sub Cleanup()
+
+        dsDefault.Dispose()
+
+    End Sub
+
+    ' add row to the table eaAssetType
+    Private Sub AddRowEaassettype()
+
+        sAssetTypeStringReturnSet.eaAssetType.AddeaAssetTypeRow(roweaAssetType)
+        ' Marks the row as Unchanged, so the loaded rows are not reported as new in the dataset's
+        ' changes.
+        roweaAssetType.AcceptChanges()
+
+    End Sub
+
+    ''' <summary>
+    ''' The value is put into the WHERE clause of every later Fill and FillPage, before the
+    ''' conditions of this provider.
+    ''' </summary>
+    Public Property [Filter]() As String Implements IsAssetTypeStringReturnDataAdapter.Filter
+        Get
+            [Filter] = Me.filterCondition
+        End Get
+        Set(ByVal Value As String)
+            Me.filterCondition = Value
+            Me.filterString = Deklarit.Data.QueryHelper.AddFilterString(Me.filterCondition)
+        End Set
+    End Property
+
+    Private Sub Init_order_Eaassettype()
+
+        Order = New ArrayList
+
+    End Sub
+
+    ''' <summary>
+    ''' Converts the enum value to an index into attributeNames, so the enum and the array must keep
+    ''' the same order.
+    ''' </summary>
+    Public Shared Function GetAttributeName(ByVal attribute As Attribute) As String
+        Return attributeNames(CInt(attribute))
+    End Function
+
+#End Region
+
+    Public Enum Attribute
+        AssetTypeID
+
+        AssetTypeDescription
+
+        AssetTypeModel
+
+        AssetCategoryDescription
+
+        AssetManufacturerID
+
+    End Enum
+
+    Public Class OrderAttribute
+        Public OrderAttributeName As Attribute
+        Public OrderAttributeAscending As Boolean
+        Public OrderAttributeString As String
+
+        Public Sub New(ByVal orderAttributeName As Attribute, ByVal orderAttributeAscending As Boolean)
+            Me.OrderAttributeName = orderAttributeName
+            Me.OrderAttributeAscending = orderAttributeAscending
+            Me.OrderAttributeString = sAssetTypeStringReturnDataAdapter.attributeNames(Me.OrderAttributeName)
+        End Sub
+
+        Public Sub New(ByVal orderAttributeName As Attribute)
+            Me.OrderAttributeName = orderAttributeName
+            Me.OrderAttributeAscending = True
+            Me.OrderAttributeString = sAssetTypeStringReturnDataAdapter.attributeNames(Me.OrderAttributeName)
+        End Sub
+
+    End Class
+
+    ''' <summary>
+    ''' Clears the state left by earlier calls so that one Fill does not see values from another.
+    ''' </summary>
+    Private Sub Initialize()
+        resourceManager = Deklarit.Utils.ResourceManager.Instance
+        resourceManagerTables = New System.Resources.ResourceManager("Tables", System.Reflection.Assembly.GetExecutingAssembly)
+
+        AV8intAsse = 0
+        scmdbuf = ""
+        m_WhereString = ""
+
+        m_RecordCount = 0
+        sWhereSep = ""
+
+        m_TopRowCount = 0
+
+        m__AssetTypeIDIsNull = False
+        m_AssetTypeID = 0
+        m__AssetTypeDescriptionIsNull = False
+        m_AssetTypeDescription = ""
+        m__AssetTypeModelIsNull = False
+        m_AssetTypeModel = ""
+        m__AssetCategoryDescriptionIsNull = False
+        m_AssetCategoryDescription = ""
+        m__AssetManufacturerIDIsNull = False
+        m_AssetManufacturerID = 0
+
+        ' When no transaction was set, the transaction stored in the thread's named data slot is
+        ' used. If the slot holds nothing, the query runs without one.
+        If Transaction Is Nothing Then
+            Transaction = CType(System.Threading.Thread.GetData(System.Threading.Thread.GetNamedDataSlot(DeklaritTransaction.TransactionSlotName)), System.Data.IDbTransaction)
+        End If
+
+    End Sub
+
+End Class
