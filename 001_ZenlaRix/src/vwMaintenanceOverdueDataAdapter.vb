@@ -1,0 +1,554 @@
+#Region " Imports "
+
+Option Strict On
+Option Explicit On 
+
+Imports System
+Imports System.Data
+Imports System.Data.Common
+Imports System.Reflection
+Imports System.Collections
+
+Imports Deklarit.Utils
+
+
+#End Region
+
+''' <summary>
+''' Data Adapter class for the vwMaintenanceOverdue data provider: the checked out assets whose due
+''' back date has passed, with their location, site, condition, department, type and category. Only
+''' the rows where (TM1.[AssetIsCheckedOut] = 1) AND (TM1.[AssetDueBackDate] < GETDATE()) are read.
+''' Only reading is supported: Update always throws.
+''' </summary>
+Public Class vwMaintenanceOverdueDataAdapter
+    Implements IDataAdapter, IvwMaintenanceOverdueDataAdapter
+
+
+#Region " Attributes "
+
+    Private vwMaintenanceOverdueSet As ZenlaRix.vwMaintenanceOverdueDataSet
+
+    Private daCurrentTransaction As System.Data.IDbTransaction
+    Private filterCondition As String
+    Private filterString As String
+    Private orderString As String
+    Private reverseOrderString As String
+    Private orderArray As ArrayList
+    ''' <summary>
+    ''' In the order of the Attribute enum: GetAttributeName and OrderAttribute index this array by
+    ''' the enum value.
+    ''' </summary>
+    Private Shared attributeNames() As String = { _
+                                    "TM1.[AssetID]", _
+                                    "T2.[LocationName]", _
+                                    "T3.[SiteName]", _
+                                    "TM1.[AssetSerialNo]", _
+                                    "T4.[DepartmentName]", _
+                                    "T7.[AssetCategoryDescription]", _
+                                    "TM1.[AssetNo]", _
+                                    "T6.[AssetTypeName]", _
+                                    "T5.[ConditionDescription]", _
+                                    "TM1.[AssetIsCheckedOut]", _
+                                    "TM1.[AssetDueBackDate]", _
+                                    "TM1.[AssetIsDisposed]"}
+
+    Private fillDataParameters() As DbParameter
+    Private roweaAsset As vwMaintenanceOverdueDataSet.eaAssetRow
+    Private m_RecordCount As Int32
+    Private m_TopRowCount As Int32
+    Private scmdbuf As String
+    Private m_WhereString As String
+    Private sWhereSep As String
+    Private m__AssetIDIsNull As Boolean
+    Private m_AssetID As Long
+    Private m__LocationNameIsNull As Boolean
+    Private m_LocationName As String
+    Private m__SiteNameIsNull As Boolean
+    Private m_SiteName As String
+    Private m__AssetSerialNoIsNull As Boolean
+    Private m_AssetSerialNo As String
+    Private m__DepartmentNameIsNull As Boolean
+    Private m_DepartmentName As String
+    Private m__AssetCategoryDescriptionIsNull As Boolean
+    Private m_AssetCategoryDescription As String
+    Private m__AssetNoIsNull As Boolean
+    Private m_AssetNo As String
+    Private m__AssetTypeNameIsNull As Boolean
+    Private m_AssetTypeName As String
+    Private m__ConditionDescriptionIsNull As Boolean
+    Private m_ConditionDescription As String
+    Private m__AssetIsCheckedOutIsNull As Boolean
+    Private m_AssetIsCheckedOut As Boolean
+    Private m__AssetDueBackDateIsNull As Boolean
+    Private m_AssetDueBackDate As DateTime
+    Private m__AssetIsDisposedIsNull As Boolean
+    Private m_AssetIsDisposed As Boolean
+
+    Dim dsDefault As Deklarit.Data.DataStore
+    Dim resourceManager As System.Resources.ResourceManager
+    Dim resourceManagerTables As System.Resources.ResourceManager
+    Dim connDefault As Deklarit.Data.ReadWriteConnection
+    Dim cmeaAssetSelect1 As Deklarit.Data.ReadWriteCommand
+    Dim eaAssetSelect1 As System.Data.IDataReader
+    Dim cmeaAssetSelect2 As Deklarit.Data.ReadWriteCommand
+    Dim eaAssetSelect2 As System.Data.IDataReader
+
+#End Region
+
+
+#Region " Properties and methods "
+
+    Public Sub New()
+        ' Every Fill, FillPage and GetRecordCount uses this single data store. Cleanup disposes it.
+        dsDefault = New Deklarit.Data.DataStore(New Deklarit.Data.SqlServer2005Handler(), "System.Data.SqlClient", ZenlaRix.Configuration.ConnectionString, DeklaritTransaction.TransactionSlotName)
+
+        Init_order_Eaasset()
+        orderString = GetOrderString(Order, True)
+        reverseOrderString = GetOrderString(Order, False)
+
+    End Sub
+
+    Public Property Transaction() As IDbTransaction
+        Get
+            Transaction = Me.daCurrentTransaction
+        End Get
+        Set(ByVal Value As IDbTransaction)
+            Me.daCurrentTransaction = Value
+        End Set
+    End Property
+
+    Public Property Order() As ArrayList
+        Get
+            Order = Me.orderArray
+        End Get
+        Set(ByVal Value As ArrayList)
+            Me.orderArray = Value
+        End Set
+    End Property
+
+    ''' <summary>
+    ''' Builds the ORDER BY clause from Order; with AscendingOrder False the direction of every
+    ''' column is flipped. An empty list gives "".
+    ''' </summary>
+    Public Shared Function GetOrderString(ByVal ListOrder As ArrayList, ByVal AscendingOrder As Boolean) As String
+        Dim strOrder As String = ""
+        Dim strSep As String = ""
+        If ListOrder.Count > 0 Then
+            strSep = " ORDER BY "
+        End If
+
+        Dim currentOrder As OrderAttribute
+        For Each currentOrder In ListOrder
+            If currentOrder.OrderAttributeAscending = AscendingOrder Then
+                strOrder = strOrder & strSep & " " & currentOrder.OrderAttributeString
+            Else
+                strOrder = strOrder & strSep & " " & currentOrder.OrderAttributeString & " DESC"
+            End If
+            strSep = ", "
+        Next currentOrder
+
+        Return strOrder
+    End Function
+
+    Public Property MissingMappingAction As MissingMappingAction Implements System.Data.IDataAdapter.MissingMappingAction
+        Get
+            Return System.Data.MissingMappingAction.Passthrough
+        End Get
+        Set(value As MissingMappingAction)
+
+        End Set
+    End Property
+
+    Public Property MissingSchemaAction As MissingSchemaAction Implements System.Data.IDataAdapter.MissingSchemaAction
+        Get
+            Return System.Data.MissingSchemaAction.Ignore
+        End Get
+        Set(value As MissingSchemaAction)
+
+        End Set
+    End Property
+
+    Public ReadOnly Property TableMappings As ITableMappingCollection Implements System.Data.IDataAdapter.TableMappings
+        Get
+            Dim mappingCollection = New DataTableMappingCollection()
+            Return mappingCollection
+        End Get
+    End Property
+
+    Public Overridable Function FillSchema(dataSet As DataSet, schemaType As SchemaType) As DataTable() Implements System.Data.IDataAdapter.FillSchema
+        Dim tableArray(dataSet.Tables.Count - 1) As DataTable
+        dataSet.Tables.CopyTo(tableArray, 0)
+        Return tableArray
+    End Function
+
+    ''' <summary>
+    ''' This adapter only reads. Writing back through Update is not supported.
+    ''' </summary>
+    Public Overridable Function Update(dataSet As DataSet) As Integer Implements System.Data.IDataAdapter.Update
+        Throw New InvalidOperationException
+    End Function
+
+    Public Overridable Function GetFillParameters() As IDataParameter() Implements System.Data.IDataAdapter.GetFillParameters
+        If fillDataParameters Is Nothing Then
+
+            fillDataParameters = New DbParameter() {}
+
+        End If
+
+        Return fillDataParameters
+    End Function
+
+    ''' <summary>
+    ''' Always returns 0, not the number of rows loaded.
+    ''' </summary>
+    Public Overridable Function Fill(ByVal dataSet As vwMaintenanceOverdueDataSet) As Integer Implements IvwMaintenanceOverdueDataAdapter.Fill
+        ' Initialize runs before the connection is taken: it may pick up the thread's transaction.
+        Initialize()
+        connDefault = dsDefault.GetReadWriteConnection(daCurrentTransaction)
+        Me.vwMaintenanceOverdueSet = dataSet
+
+        orderString = GetOrderString(Order, True)
+        reverseOrderString = GetOrderString(Order, False)
+
+        Try
+
+            executePrivate(0, -1)
+
+
+        Finally
+
+            Me.Cleanup()
+
+        End Try
+
+        Return 0
+
+    End Function
+
+    Public Overridable Function FillPage(ByVal dataSet As vwMaintenanceOverdueDataSet, ByVal startRow As Integer, ByVal maxRows As Integer) As Integer Implements IvwMaintenanceOverdueDataAdapter.FillPage
+        Initialize()
+        connDefault = dsDefault.GetReadWriteConnection(daCurrentTransaction)
+        Me.vwMaintenanceOverdueSet = dataSet
+
+        orderString = GetOrderString(Order, True)
+        reverseOrderString = GetOrderString(Order, False)
+
+        Try
+
+            executePrivate(startRow, maxRows)
+
+
+        Finally
+
+            Me.Cleanup()
+
+        End Try
+
+        Return 0
+
+    End Function
+
+    ''' <summary>
+    ''' The count uses the same conditions as Fill, without Filter.
+    ''' </summary>
+    Public Overridable Function GetRecordCount() As Integer Implements IvwMaintenanceOverdueDataAdapter.GetRecordCount
+        Dim intReturnValue As Integer
+
+        Try
+            intReturnValue = GetInternalRecordCount()
+
+        Finally
+
+            Me.Cleanup()
+
+        End Try
+
+        Return intReturnValue
+    End Function
+
+    Private Function GetInternalRecordCount() As Integer
+
+        connDefault = dsDefault.GetReadWriteConnection(daCurrentTransaction)
+        Dim whereString As String = " WHERE (T1.[AssetIsCheckedOut] = 1) AND (T1.[AssetDueBackDate] < GETDATE())"
+
+        scmdbuf = "SELECT COUNT(*) FROM (((((([eaAsset] T1 INNER JOIN [eaLocation] T2 ON T2.[LocationID] = T1.[LocationID]) INNER JOIN [eaSite] T3 ON T3.[SiteID] = T2.[SiteID]) INNER JOIN [xDepartment] T4 ON T4.[DepartmentID] = T1.[DepartmentID]) INNER JOIN [eaCondition] T5 ON T5.[ConditionID] = T1.[ConditionID]) INNER JOIN [eaAssetType] T6 ON T6.[AssetTypeID] = T1.[AssetTypeID]) INNER JOIN [eaAssetCategory] T7 ON T7.[AssetCategoryID] = T6.[AssetCategoryID])" & whereString & "  "
+        cmeaAssetSelect1 = connDefault.GetCommand(scmdbuf, False)
+
+        cmeaAssetSelect1.ErrorMask = cmeaAssetSelect1.ErrorMask Or Deklarit.Data.ErrorMask.NoDataFound
+        eaAssetSelect1 = cmeaAssetSelect1.FetchData()
+
+        If eaAssetSelect1.IsDBNull(0) Then
+            m_RecordCount = 0
+        Else
+            m_RecordCount = eaAssetSelect1.GetInt32(0)
+        End If
+
+        eaAssetSelect1.Close()
+
+        Return m_RecordCount
+
+    End Function
+
+    ''' <summary>
+    ''' A DataSet that is not a vwMaintenanceOverdueDataSet is filled through a temporary typed set and then
+    ''' merged in.
+    ''' </summary>
+    Public Overridable Function Fill(ByVal dataSet As DataSet) As Integer Implements System.Data.IDataAdapter.Fill, IvwMaintenanceOverdueDataAdapter.Fill
+        Me.vwMaintenanceOverdueSet = TryCast(dataSet, vwMaintenanceOverdueDataSet)
+        If Not vwMaintenanceOverdueSet Is Nothing Then
+            Return Fill(vwMaintenanceOverdueSet)
+        Else
+            vwMaintenanceOverdueSet = New vwMaintenanceOverdueDataSet
+            Fill(vwMaintenanceOverdueSet)
+            dataSet.Merge(CType(vwMaintenanceOverdueSet, DataSet))
+            Return 0
+        End If
+
+    End Function
+
+    Public Overridable Function FillPage(ByVal dataSet As DataSet, ByVal startRow As Integer, ByVal maxRows As Integer) As Integer Implements IvwMaintenanceOverdueDataAdapter.FillPage
+        Me.vwMaintenanceOverdueSet = TryCast(dataSet, vwMaintenanceOverdueDataSet)
+        If Not vwMaintenanceOverdueSet Is Nothing Then
+            Return FillPage(vwMaintenanceOverdueSet, startRow, maxRows)
+        Else
+            vwMaintenanceOverdueSet = New vwMaintenanceOverdueDataSet
+            FillPage(vwMaintenanceOverdueSet, startRow, maxRows)
+            dataSet.Merge(CType(vwMaintenanceOverdueSet, DataSet))
+            Return 0
+        End If
+
+    End Function
+
+    ''' <summary>
+    ''' Expects Fill or FillPage to have set connDefault, vwMaintenanceOverdueSet and the criteria
+    ''' first. A negative maxRows reads every row, startRow 0 takes the first maxRows rows, and any
+    ''' other startRow skips the keys of the first startRow rows.
+    ''' </summary>
+    Public Sub executePrivate(ByVal startRow As Integer, ByVal maxRows As Integer)
+
+        ' The text from Filter is put straight between WHERE and the conditions.
+        m_WhereString = " WHERE " & filterString & "  (TM1.[AssetIsCheckedOut] = 1) AND (TM1.[AssetDueBackDate] < GETDATE())"
+
+        If maxRows < 0 Then scmdbuf = "SELECT TM1.[AssetID], T2.[LocationName], T3.[SiteName], TM1.[AssetSerialNo], T4.[DepartmentName], T7.[AssetCategoryDescription], TM1.[AssetNo], T6.[AssetTypeName], T5.[ConditionDescription], TM1.[AssetIsCheckedOut], TM1.[AssetDueBackDate], TM1.[AssetIsDisposed] FROM (((((([eaAsset] TM1 INNER JOIN [eaLocation] T2 ON T2.[LocationID] = TM1.[LocationID]) INNER JOIN [eaSite] T3 ON T3.[SiteID] = T2.[SiteID]) INNER JOIN [xDepartment] T4 ON T4.[DepartmentID] = TM1.[DepartmentID]) INNER JOIN [eaCondition] T5 ON T5.[ConditionID] = TM1.[ConditionID]) INNER JOIN [eaAssetType] T6 ON T6.[AssetTypeID] = TM1.[AssetTypeID]) INNER JOIN [eaAssetCategory] T7 ON T7.[AssetCategoryID] = T6.[AssetCategoryID])" & _
+                m_WhereString & "" & _
+                 orderString & " "
+        If maxRows >= 0 Then
+            If startRow = 0 Then
+                scmdbuf = "SELECT TOP " & maxRows.ToString & "  TM1.[AssetID], T2.[LocationName], T3.[SiteName], TM1.[AssetSerialNo], T4.[DepartmentName], T7.[AssetCategoryDescription], TM1.[AssetNo], T6.[AssetTypeName], T5.[ConditionDescription], TM1.[AssetIsCheckedOut], TM1.[AssetDueBackDate], TM1.[AssetIsDisposed] FROM (((((([eaAsset] TM1 INNER JOIN [eaLocation] T2 ON T2.[LocationID] = TM1.[LocationID]) INNER JOIN [eaSite] T3 ON T3.[SiteID] = T2.[SiteID]) INNER JOIN [xDepartment] T4 ON T4.[DepartmentID] = TM1.[DepartmentID]) INNER JOIN [eaCondition] T5 ON T5.[ConditionID] = TM1.[ConditionID]) INNER JOIN [eaAssetType] T6 ON T6.[AssetTypeID] = TM1.[AssetTypeID]) INNER JOIN [eaAssetCategory] T7 ON T7.[AssetCategoryID] = T6.[AssetCategoryID])" & _
+                      m_WhereString & "" & _
+                      orderString & ""
+            Else
+                If (m_WhereString.TrimEnd(" "c) = "".TrimEnd(" "c)) Then
+                    sWhereSep = " WHERE "
+                Else
+                    sWhereSep = " AND "
+                End If
+                Dim lCntAux2 As Integer
+                lCntAux2 = GetInternalRecordCount()
+                ' Number of rows left for this page; with none, the dataset is left unchanged.
+                m_TopRowCount = CType(IIf((lCntAux2 >= (startRow + maxRows)), maxRows, IIf((lCntAux2 >= startRow), lCntAux2 - startRow, 0)), Integer)
+                If m_TopRowCount = 0 Then Exit Sub
+                scmdbuf = "SELECT TM1.[AssetID], T2.[LocationName], T3.[SiteName], TM1.[AssetSerialNo], T4.[DepartmentName], T7.[AssetCategoryDescription], TM1.[AssetNo], T6.[AssetTypeName], T5.[ConditionDescription], TM1.[AssetIsCheckedOut], TM1.[AssetDueBackDate], TM1.[AssetIsDisposed] FROM (((((([eaAsset] TM1 INNER JOIN [eaLocation] T2 ON T2.[LocationID] = TM1.[LocationID]) INNER JOIN [eaSite] T3 ON T3.[SiteID] = T2.[SiteID]) INNER JOIN [xDepartment] T4 ON T4.[DepartmentID] = TM1.[DepartmentID]) INNER JOIN [eaCondition] T5 ON T5.[ConditionID] = TM1.[ConditionID]) INNER JOIN [eaAssetType] T6 ON T6.[AssetTypeID] = TM1.[AssetTypeID]) INNER JOIN [eaAssetCategory] T7 ON T7.[AssetCategoryID] = T6.[AssetCategoryID])" & _
+                " WHERE TM1.[AssetID] IN ( SELECT TOP " & maxRows.ToString & " TM1.[AssetID]  FROM (((((([eaAsset] TM1 INNER JOIN [eaLocation] T2 ON T2.[LocationID] = TM1.[LocationID]) INNER JOIN [eaSite] T3 ON T3.[SiteID] = T2.[SiteID]) INNER JOIN [xDepartment] T4 ON T4.[DepartmentID] = TM1.[DepartmentID]) INNER JOIN [eaCondition] T5 ON T5.[ConditionID] = TM1.[ConditionID]) INNER JOIN [eaAssetType] T6 ON T6.[AssetTypeID] = TM1.[AssetTypeID]) INNER JOIN [eaAssetCategory] T7 ON T7.[AssetCategoryID] = T6.[AssetCategoryID])" & _
+                      m_WhereString & "" & _
+                     sWhereSep & "TM1.[AssetID] NOT IN ( SELECT TOP " & startRow.ToString & " TM1.[AssetID]  FROM (((((([eaAsset] TM1 INNER JOIN [eaLocation] T2 ON T2.[LocationID] = TM1.[LocationID]) INNER JOIN [eaSite] T3 ON T3.[SiteID] = T2.[SiteID]) INNER JOIN [xDepartment] T4 ON T4.[DepartmentID] = TM1.[DepartmentID]) INNER JOIN [eaCondition] T5 ON T5.[ConditionID] = TM1.[ConditionID]) INNER JOIN [eaAssetType] T6 ON T6.[AssetTypeID] = TM1.[AssetTypeID]) INNER JOIN [eaAssetCategory] T7 ON T7.[AssetCategoryID] = T6.[AssetCategoryID])" & _
+                      m_WhereString & "" & _
+                       orderString & ")" & _
+                      orderString & ")" & _
+                      orderString & ""
+            End If
+        End If
+
+        cmeaAssetSelect2 = connDefault.GetCommand(scmdbuf, False)
+
+        cmeaAssetSelect2.ErrorMask = cmeaAssetSelect2.ErrorMask Or Deklarit.Data.ErrorMask.NoDataFound
+        eaAssetSelect2 = cmeaAssetSelect2.FetchData()
+
+        Dim cicloFill As Integer = 0
+
+        ' With maxRows -1 the counter never equals it, so every row is read.
+        While cmeaAssetSelect2.HasMoreRows AndAlso (cicloFill <> maxRows)
+
+            m_AssetID = dsDefault.Db.GetInt64(eaAssetSelect2, 0, m__AssetIDIsNull)
+            m_LocationName = dsDefault.Db.GetString(eaAssetSelect2, 1, m__LocationNameIsNull)
+            m_SiteName = dsDefault.Db.GetString(eaAssetSelect2, 2, m__SiteNameIsNull)
+            m_AssetSerialNo = dsDefault.Db.GetString(eaAssetSelect2, 3, m__AssetSerialNoIsNull)
+            m_DepartmentName = dsDefault.Db.GetString(eaAssetSelect2, 4, m__DepartmentNameIsNull)
+            m_AssetCategoryDescription = dsDefault.Db.GetString(eaAssetSelect2, 5, m__AssetCategoryDescriptionIsNull)
+            m_AssetNo = dsDefault.Db.GetString(eaAssetSelect2, 6, m__AssetNoIsNull)
+            m_AssetTypeName = dsDefault.Db.GetString(eaAssetSelect2, 7, m__AssetTypeNameIsNull)
+            m_ConditionDescription = dsDefault.Db.GetString(eaAssetSelect2, 8, m__ConditionDescriptionIsNull)
+            m_AssetIsCheckedOut = dsDefault.Db.GetBoolean(eaAssetSelect2, 9, m__AssetIsCheckedOutIsNull)
+            m_AssetDueBackDate = dsDefault.Db.GetDateTime(eaAssetSelect2, 10, m__AssetDueBackDateIsNull)
+            m_AssetIsDisposed = dsDefault.Db.GetBoolean(eaAssetSelect2, 11, m__AssetIsDisposedIsNull)
+
+            roweaAsset = vwMaintenanceOverdueSet.eaAsset.NeweaAssetRow
+
+            ' A database null is stored as DBNull instead of the default value read into the m_ fields.
+            roweaAsset("AssetID") = IIf(m__AssetIDIsNull, Convert.DBNull, m_AssetID)
+            roweaAsset("LocationName") = IIf(m__LocationNameIsNull, Convert.DBNull, m_LocationName)
+            roweaAsset("SiteName") = IIf(m__SiteNameIsNull, Convert.DBNull, m_SiteName)
+            roweaAsset("AssetSerialNo") = IIf(m__AssetSerialNoIsNull, Convert.DBNull, m_AssetSerialNo)
+            roweaAsset("DepartmentName") = IIf(m__DepartmentNameIsNull, Convert.DBNull, m_DepartmentName)
+            roweaAsset("AssetCategoryDescription") = IIf(m__AssetCategoryDescriptionIsNull, Convert.DBNull, m_AssetCategoryDescription)
+            roweaAsset("AssetNo") = IIf(m__AssetNoIsNull, Convert.DBNull, m_AssetNo)
+            roweaAsset("AssetTypeName") = IIf(m__AssetTypeNameIsNull, Convert.DBNull, m_AssetTypeName)
+            roweaAsset("ConditionDescription") = IIf(m__ConditionDescriptionIsNull, Convert.DBNull, m_ConditionDescription)
+            roweaAsset("AssetIsCheckedOut") = IIf(m__AssetIsCheckedOutIsNull, Convert.DBNull, m_AssetIsCheckedOut)
+            roweaAsset("AssetDueBackDate") = IIf(m__AssetDueBackDateIsNull, Convert.DBNull, m_AssetDueBackDate)
+            roweaAsset("AssetIsDisposed") = IIf(m__AssetIsDisposedIsNull, Convert.DBNull, m_AssetIsDisposed)
+
+            AddRowEaasset()
+            cicloFill += 1
+            cmeaAssetSelect2.HasMoreRows = eaAssetSelect2.Read()
+        End While
+
+
+        eaAssetSelect2.Close()
+
+        Cleanup()
+
+    End Sub
+
+
+    Protected Sub Cleanup()
+
+        dsDefault.Dispose()
+
+    End Sub
+
+    ' add row to the table eaAsset
+    Private Sub AddRowEaasset()
+
+        vwMaintenanceOverdueSet.eaAsset.AddeaAssetRow(roweaAsset)
+        ' Marks the row as Unchanged, so the loaded rows are not reported as new in the dataset's
+        ' changes.
+        roweaAsset.AcceptChanges()
+
+    End Sub
+
+    ''' <summary>
+    ''' The value is put into the WHERE clause of every later Fill and FillPage, before the
+    ''' conditions of this provider.
+    ''' </summary>
+    Public Property [Filter]() As String Implements IvwMaintenanceOverdueDataAdapter.Filter
+        Get
+            [Filter] = Me.filterCondition
+        End Get
+        Set(ByVal Value As String)
+            Me.filterCondition = Value
+            Me.filterString = Deklarit.Data.QueryHelper.AddFilterString(Me.filterCondition)
+        End Set
+    End Property
+
+    Private Sub Init_order_Eaasset()
+
+        Order = New ArrayList
+
+    End Sub
+
+    ''' <summary>
+    ''' Converts the enum value to an index into attributeNames, so the enum and the array must keep
+    ''' the same order.
+    ''' </summary>
+    Public Shared Function GetAttributeName(ByVal attribute As Attribute) As String
+        Return attributeNames(CInt(attribute))
+    End Function
+
+#End Region
+
+    Public Enum Attribute
+        AssetID
+
+        LocationName
+
+        SiteName
+
+        AssetSerialNo
+
+        DepartmentName
+
+        AssetCategoryDescription
+
+        AssetNo
+
+        AssetTypeName
+
+        ConditionDescription
+
+        AssetIsCheckedOut
+
+        AssetDueBackDate
+
+        AssetIsDisposed
+
+    End Enum
+
+    Public Class OrderAttribute
+        Public OrderAttributeName As Attribute
+        Public OrderAttributeAscending As Boolean
+        Public OrderAttributeString As String
+
+        Public Sub New(ByVal orderAttributeName As Attribute, ByVal orderAttributeAscending As Boolean)
+            Me.OrderAttributeName = orderAttributeName
+            Me.OrderAttributeAscending = orderAttributeAscending
+            Me.OrderAttributeString = vwMaintenanceOverdueDataAdapter.attributeNames(Me.OrderAttributeName)
+        End Sub
+
+        Public Sub New(ByVal orderAttributeName As Attribute)
+            Me.OrderAttributeName = orderAttributeName
+            Me.OrderAttributeAscending = True
+            Me.OrderAttributeString = vwMaintenanceOverdueDataAdapter.attributeNames(Me.OrderAttributeName)
+        End Sub
+
+    End Class
+
+    ''' <summary>
+    ''' Clears the state left by earlier calls so that one Fill does not see values from another.
+    ''' </summary>
+    Private Sub Initialize()
+        resourceManager = Deklarit.Utils.ResourceManager.Instance
+        resourceManagerTables = New System.Resources.ResourceManager("Tables", System.Reflection.Assembly.GetExecutingAssembly)
+
+        scmdbuf = ""
+        m_WhereString = ""
+
+        m_RecordCount = 0
+        sWhereSep = ""
+
+        m_TopRowCount = 0
+
+        m__AssetIDIsNull = False
+        m_AssetID = 0
+        m__LocationNameIsNull = False
+        m_LocationName = ""
+        m__SiteNameIsNull = False
+        m_SiteName = ""
+        m__AssetSerialNoIsNull = False
+        m_AssetSerialNo = ""
+        m__DepartmentNameIsNull = False
+        m_DepartmentName = ""
+        m__AssetCategoryDescriptionIsNull = False
+        m_AssetCategoryDescription = ""
+        m__AssetNoIsNull = False
+        m_AssetNo = ""
+        m__AssetTypeNameIsNull = False
+        m_AssetTypeName = ""
+        m__ConditionDescriptionIsNull = False
+        m_ConditionDescription = ""
+        m__AssetIsCheckedOutIsNull = False
+        m_AssetIsCheckedOut = False
+        m__AssetDueBackDateIsNull = False
+        m_AssetDueBackDate = DateTime.MinValue
+        m__AssetIsDisposedIsNull = False
+        m_AssetIsDisposed = False
+
+        ' When no transaction was set, the transaction stored in the thread's named data slot is
+        ' used. If the slot holds nothing, the query runs without one.
+        If Transaction Is Nothing Then
+            Transaction = CType(System.Threading.Thread.GetData(System.Threading.Thread.GetNamedDataSlot(DeklaritTransaction.TransactionSlotName)), System.Data.IDbTransaction)
+        End If
+
+    End Sub
+
+End Class

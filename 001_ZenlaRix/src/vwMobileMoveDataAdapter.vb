@@ -1,0 +1,547 @@
+#Region " Imports "
+
+Option Strict On
+Option Explicit On 
+
+Imports System
+Imports System.Data
+Imports System.Data.Common
+Imports System.Reflection
+Imports System.Collections
+
+Imports Deklarit.Utils
+
+
+#End Region
+
+''' <summary>
+''' Data Adapter class for the vwMobileMove data provider: the moves scanned on the handheld, by
+''' asset number. Rows are read where eaMobileMoveAssetNo contains strAssetNo (an empty text matches
+''' every row). Only reading is supported: Update always throws.
+''' </summary>
+Public Class vwMobileMoveDataAdapter
+    Implements IDataAdapter, IvwMobileMoveDataAdapter
+
+
+#Region " Attributes "
+
+    Private vwMobileMoveSet As ZenlaRix.vwMobileMoveDataSet
+
+    Private daCurrentTransaction As System.Data.IDbTransaction
+    Private filterCondition As String
+    Private filterString As String
+    Private orderString As String
+    Private reverseOrderString As String
+    Private orderArray As ArrayList
+    ''' <summary>
+    ''' In the order of the Attribute enum: GetAttributeName and OrderAttribute index this array by
+    ''' the enum value.
+    ''' </summary>
+    Private Shared attributeNames() As String = { _
+                                    "TM1.[eaMobileMoveID]", _
+                                    "TM1.[eaMobileMoveAssetNo]", _
+                                    "TM1.[eaMobileMoveSiteCode]", _
+                                    "TM1.[eaMobileMoveLocationCode]"}
+
+    Private fillDataParameters() As DbParameter
+    Private roweaMobileMove As vwMobileMoveDataSet.eaMobileMoveRow
+    Private m_RecordCount As Int32
+    Private m_TopRowCount As Int32
+    Private scmdbuf As String
+    Private m_WhereString As String
+    Private sWhereSep As String
+    Private AV8strAsse As String
+    Private lV8strAsse As String
+    Private m__eaMobileMoveIDIsNull As Boolean
+    Private m_eaMobileMoveID As Long
+    Private m__eaMobileMoveAssetNoIsNull As Boolean
+    Private m_eaMobileMoveAssetNo As String
+    Private m__eaMobileMoveSiteCodeIsNull As Boolean
+    Private m_eaMobileMoveSiteCode As String
+    Private m__eaMobileMoveLocationCodeIsNull As Boolean
+    Private m_eaMobileMoveLocationCode As String
+
+    Dim dsDefault As Deklarit.Data.DataStore
+    Dim resourceManager As System.Resources.ResourceManager
+    Dim resourceManagerTables As System.Resources.ResourceManager
+    Dim connDefault As Deklarit.Data.ReadWriteConnection
+    Dim cmeaMobileMoveSelect1 As Deklarit.Data.ReadWriteCommand
+    Dim eaMobileMoveSelect1 As System.Data.IDataReader
+    Dim cmeaMobileMoveSelect2 As Deklarit.Data.ReadWriteCommand
+    Dim eaMobileMoveSelect2 As System.Data.IDataReader
+
+#End Region
+
+
+#Region " Properties and methods "
+
+    Public Sub New()
+        ' Every Fill, FillPage and GetRecordCount uses this single data store. Cleanup disposes it.
+        dsDefault = New Deklarit.Data.DataStore(New Deklarit.Data.SqlServer2005Handler(), "System.Data.SqlClient", ZenlaRix.Configuration.ConnectionString, DeklaritTransaction.TransactionSlotName)
+
+        Init_order_Eamobilemove()
+        orderString = GetOrderString(Order, True)
+        reverseOrderString = GetOrderString(Order, False)
+
+    End Sub
+
+    Public Property Transaction() As IDbTransaction
+        Get
+            Transaction = Me.daCurrentTransaction
+        End Get
+        Set(ByVal Value As IDbTransaction)
+            Me.daCurrentTransaction = Value
+        End Set
+    End Property
+
+    Public Property Order() As ArrayList
+        Get
+            Order = Me.orderArray
+        End Get
+        Set(ByVal Value As ArrayList)
+            Me.orderArray = Value
+        End Set
+    End Property
+
+    ''' <summary>
+    ''' Builds the ORDER BY clause from Order; with AscendingOrder False the direction of every
+    ''' column is flipped. An empty list gives "".
+    ''' </summary>
+    Public Shared Function GetOrderString(ByVal ListOrder As ArrayList, ByVal AscendingOrder As Boolean) As String
+        Dim strOrder As String = ""
+        Dim strSep As String = ""
+        If ListOrder.Count > 0 Then
+            strSep = " ORDER BY "
+        End If
+
+        Dim currentOrder As OrderAttribute
+        For Each currentOrder In ListOrder
+            If currentOrder.OrderAttributeAscending = AscendingOrder Then
+                strOrder = strOrder & strSep & " " & currentOrder.OrderAttributeString
+            Else
+                strOrder = strOrder & strSep & " " & currentOrder.OrderAttributeString & " DESC"
+            End If
+            strSep = ", "
+        Next currentOrder
+
+        Return strOrder
+    End Function
+
+    Public Property MissingMappingAction As MissingMappingAction Implements System.Data.IDataAdapter.MissingMappingAction
+        Get
+            Return System.Data.MissingMappingAction.Passthrough
+        End Get
+        Set(value As MissingMappingAction)
+
+        End Set
+    End Property
+
+    Public Property MissingSchemaAction As MissingSchemaAction Implements System.Data.IDataAdapter.MissingSchemaAction
+        Get
+            Return System.Data.MissingSchemaAction.Ignore
+        End Get
+        Set(value As MissingSchemaAction)
+
+        End Set
+    End Property
+
+    Public ReadOnly Property TableMappings As ITableMappingCollection Implements System.Data.IDataAdapter.TableMappings
+        Get
+            Dim mappingCollection = New DataTableMappingCollection()
+            Return mappingCollection
+        End Get
+    End Property
+
+    Public Overridable Function FillSchema(dataSet As DataSet, schemaType As SchemaType) As DataTable() Implements System.Data.IDataAdapter.FillSchema
+        Dim tableArray(dataSet.Tables.Count - 1) As DataTable
+        dataSet.Tables.CopyTo(tableArray, 0)
+        Return tableArray
+    End Function
+
+    ''' <summary>
+    ''' This adapter only reads. Writing back through Update is not supported.
+    ''' </summary>
+    Public Overridable Function Update(dataSet As DataSet) As Integer Implements System.Data.IDataAdapter.Update
+        Throw New InvalidOperationException
+    End Function
+
+    ''' <summary>
+    ''' Created once; SetFillParameters keeps the values of the last call with criteria, which the
+    ''' Fill and FillPage overloads without criteria read back.
+    ''' </summary>
+    Public Overridable Function GetFillParameters() As IDataParameter() Implements System.Data.IDataAdapter.GetFillParameters
+        If fillDataParameters Is Nothing Then
+
+            Dim dbProvider As DbProviderFactory = DbProviderFactories.GetFactory("System.Data.SqlClient")
+            Dim paramstrAssetNo As DbParameter
+            paramstrAssetNo = dbProvider.CreateParameter()
+            paramstrAssetNo.ParameterName = "strAssetNo"
+            paramstrAssetNo.DbType = DbType.String
+
+            fillDataParameters = {paramstrAssetNo}
+
+        End If
+
+        Return fillDataParameters
+    End Function
+
+    Private Sub SetFillParameters(ByVal strAssetNo As String)
+        GetFillParameters()
+        fillDataParameters(0).Value = strAssetNo
+    End Sub
+
+    ''' <summary>
+    ''' Always returns 0, not the number of rows loaded.
+    ''' </summary>
+    Public Overridable Function Fill(ByVal dataSet As vwMobileMoveDataSet, ByVal strAssetNo As String) As Integer Implements IvwMobileMoveDataAdapter.Fill
+        ' Initialize runs before the connection is taken: it may pick up the thread's transaction.
+        Initialize()
+        connDefault = dsDefault.GetReadWriteConnection(daCurrentTransaction)
+        Me.vwMobileMoveSet = dataSet
+        SetFillParameters(strAssetNo)
+
+        AV8strAsse = strAssetNo
+
+        orderString = GetOrderString(Order, True)
+        reverseOrderString = GetOrderString(Order, False)
+
+        Try
+
+            executePrivate(0, -1)
+
+
+        Finally
+
+            Me.Cleanup()
+
+        End Try
+
+        Return 0
+
+    End Function
+
+    Public Overridable Function FillPage(ByVal dataSet As vwMobileMoveDataSet, ByVal strAssetNo As String, ByVal startRow As Integer, ByVal maxRows As Integer) As Integer Implements IvwMobileMoveDataAdapter.FillPage
+        Initialize()
+        connDefault = dsDefault.GetReadWriteConnection(daCurrentTransaction)
+        Me.vwMobileMoveSet = dataSet
+        SetFillParameters(strAssetNo)
+
+        AV8strAsse = strAssetNo
+
+        orderString = GetOrderString(Order, True)
+        reverseOrderString = GetOrderString(Order, False)
+
+        Try
+
+            executePrivate(startRow, maxRows)
+
+
+        Finally
+
+            Me.Cleanup()
+
+        End Try
+
+        Return 0
+
+    End Function
+
+    ''' <summary>
+    ''' The count uses the same conditions as Fill, without Filter.
+    ''' </summary>
+    Public Overridable Function GetRecordCount(ByVal strAssetNo As String) As Integer Implements IvwMobileMoveDataAdapter.GetRecordCount
+        Dim intReturnValue As Integer
+
+        Try
+            SetFillParameters(strAssetNo)
+            intReturnValue = GetInternalRecordCount(strAssetNo)
+
+        Finally
+
+            Me.Cleanup()
+
+        End Try
+
+        Return intReturnValue
+    End Function
+
+    Private Function GetInternalRecordCount(ByVal strAssetNo As String) As Integer
+
+        connDefault = dsDefault.GetReadWriteConnection(daCurrentTransaction)
+        Dim whereString As String = " WHERE ([eaMobileMoveAssetNo] like '%' + @strAssetNo + '%')"
+
+        scmdbuf = "SELECT COUNT(*) FROM [eaMobileMove]" & whereString & "  "
+        cmeaMobileMoveSelect1 = connDefault.GetCommand(scmdbuf, False)
+
+        If cmeaMobileMoveSelect1.IDbCommand.Parameters.Count = 0 Then
+            cmeaMobileMoveSelect1.IDbCommand.Parameters.Add(dsDefault.GetDbParameter("@strAssetNo", System.Data.DbType.String, 50))
+        End If
+
+        ' Trailing blanks go and the value is padded to the parameter size with '%': inside
+        ' LIKE '%' + @p + '%' the padding matches anything, so an empty value matches every row.
+        lV8strAsse = StringUtil.PadRight(StringUtil.RTrim(strAssetNo), 50, "%")
+
+        cmeaMobileMoveSelect1.SetParameter(0, lV8strAsse)
+        cmeaMobileMoveSelect1.ErrorMask = cmeaMobileMoveSelect1.ErrorMask Or Deklarit.Data.ErrorMask.NoDataFound
+        eaMobileMoveSelect1 = cmeaMobileMoveSelect1.FetchData()
+
+        If eaMobileMoveSelect1.IsDBNull(0) Then
+            m_RecordCount = 0
+        Else
+            m_RecordCount = eaMobileMoveSelect1.GetInt32(0)
+        End If
+
+        eaMobileMoveSelect1.Close()
+
+        Return m_RecordCount
+
+    End Function
+
+    ''' <summary>
+    ''' A DataSet that is not a vwMobileMoveDataSet is filled through a temporary typed set and then
+    ''' merged in.
+    ''' </summary>
+    Public Overridable Function Fill(ByVal dataSet As DataSet) As Integer Implements System.Data.IDataAdapter.Fill, IvwMobileMoveDataAdapter.Fill
+        Me.vwMobileMoveSet = TryCast(dataSet, vwMobileMoveDataSet)
+        If Not vwMobileMoveSet Is Nothing Then
+            Return Fill(vwMobileMoveSet)
+        Else
+            vwMobileMoveSet = New vwMobileMoveDataSet
+            Fill(vwMobileMoveSet)
+            dataSet.Merge(CType(vwMobileMoveSet, DataSet))
+            Return 0
+        End If
+
+    End Function
+
+    Public Overridable Function FillPage(ByVal dataSet As DataSet, ByVal startRow As Integer, ByVal maxRows As Integer) As Integer Implements IvwMobileMoveDataAdapter.FillPage
+        Me.vwMobileMoveSet = TryCast(dataSet, vwMobileMoveDataSet)
+        If Not vwMobileMoveSet Is Nothing Then
+            Return FillPage(vwMobileMoveSet, startRow, maxRows)
+        Else
+            vwMobileMoveSet = New vwMobileMoveDataSet
+            FillPage(vwMobileMoveSet, startRow, maxRows)
+            dataSet.Merge(CType(vwMobileMoveSet, DataSet))
+            Return 0
+        End If
+
+    End Function
+
+    ''' <summary>
+    ''' Reads the criteria of the last call that had them; with none before, it throws
+    ''' ArgumentException.
+    ''' </summary>
+    Public Overridable Function Fill(ByVal dataSet As vwMobileMoveDataSet) As Integer Implements IvwMobileMoveDataAdapter.Fill
+        If (Not Me.fillDataParameters Is Nothing) Then
+            Fill(dataSet, Me.fillDataParameters(0).Value.ToString)
+        Else
+            Throw New ArgumentException
+        End If
+        Return 0
+    End Function
+
+    Public Overridable Function FillPage(ByVal dataSet As vwMobileMoveDataSet, ByVal startRow As Integer, ByVal maxRows As Integer) As Integer Implements IvwMobileMoveDataAdapter.FillPage
+        If (Not Me.fillDataParameters Is Nothing) Then
+            FillPage(dataSet, Me.fillDataParameters(0).Value.ToString, startRow, maxRows)
+        Else
+            Throw New ArgumentException
+        End If
+        Return 0
+    End Function
+
+    ''' <summary>
+    ''' Expects Fill or FillPage to have set connDefault, vwMobileMoveSet and the criteria first. A
+    ''' negative maxRows reads every row, startRow 0 takes the first maxRows rows, and any other
+    ''' startRow skips the keys of the first startRow rows.
+    ''' </summary>
+    Public Sub executePrivate(ByVal startRow As Integer, ByVal maxRows As Integer)
+
+        ' The text from Filter is put straight between WHERE and the conditions.
+        m_WhereString = " WHERE " & filterString & "  (TM1.[eaMobileMoveAssetNo] like '%' + @strAssetNo + '%')"
+
+        If maxRows < 0 Then scmdbuf = "SELECT TM1.[eaMobileMoveID], TM1.[eaMobileMoveAssetNo], TM1.[eaMobileMoveSiteCode], TM1.[eaMobileMoveLocationCode] FROM [eaMobileMove] TM1" & _
+                m_WhereString & "" & _
+                 orderString & " "
+        If maxRows >= 0 Then
+            If startRow = 0 Then
+                scmdbuf = "SELECT TOP " & maxRows.ToString & "  TM1.[eaMobileMoveID], TM1.[eaMobileMoveAssetNo], TM1.[eaMobileMoveSiteCode], TM1.[eaMobileMoveLocationCode] FROM [eaMobileMove] TM1" & _
+                      m_WhereString & "" & _
+                      orderString & ""
+            Else
+                If (m_WhereString.TrimEnd(" "c) = "".TrimEnd(" "c)) Then
+                    sWhereSep = " WHERE "
+                Else
+                    sWhereSep = " AND "
+                End If
+                Dim lCntAux2 As Integer
+                lCntAux2 = GetInternalRecordCount(AV8strAsse)
+                ' Number of rows left for this page; with none, the dataset is left unchanged.
+                m_TopRowCount = CType(IIf((lCntAux2 >= (startRow + maxRows)), maxRows, IIf((lCntAux2 >= startRow), lCntAux2 - startRow, 0)), Integer)
+                If m_TopRowCount = 0 Then Exit Sub
+                scmdbuf = "SELECT TM1.[eaMobileMoveID], TM1.[eaMobileMoveAssetNo], TM1.[eaMobileMoveSiteCode], TM1.[eaMobileMoveLocationCode] FROM [eaMobileMove] TM1" & _
+                " WHERE TM1.[eaMobileMoveID] IN ( SELECT TOP " & maxRows.ToString & " TM1.[eaMobileMoveID]  FROM [eaMobileMove] TM1" & _
+                      m_WhereString & "" & _
+                     sWhereSep & "TM1.[eaMobileMoveID] NOT IN ( SELECT TOP " & startRow.ToString & " TM1.[eaMobileMoveID]  FROM [eaMobileMove] TM1" & _
+                      m_WhereString & "" & _
+                       orderString & ")" & _
+                      orderString & ")" & _
+                      orderString & ""
+            End If
+        End If
+
+        cmeaMobileMoveSelect2 = connDefault.GetCommand(scmdbuf, False)
+
+        If cmeaMobileMoveSelect2.IDbCommand.Parameters.Count = 0 Then
+            cmeaMobileMoveSelect2.IDbCommand.Parameters.Add(dsDefault.GetDbParameter("@strAssetNo", System.Data.DbType.String, 50))
+        End If
+
+        ' Trailing blanks go and the value is padded to the parameter size with '%': inside
+        ' LIKE '%' + @p + '%' the padding matches anything, so an empty value matches every row.
+        lV8strAsse = StringUtil.PadRight(StringUtil.RTrim(AV8strAsse), 50, "%")
+
+        cmeaMobileMoveSelect2.SetParameter(0, lV8strAsse)
+        cmeaMobileMoveSelect2.ErrorMask = cmeaMobileMoveSelect2.ErrorMask Or Deklarit.Data.ErrorMask.NoDataFound
+        eaMobileMoveSelect2 = cmeaMobileMoveSelect2.FetchData()
+
+        Dim cicloFill As Integer = 0
+
+        ' With maxRows -1 the counter never equals it, so every row is read.
+        While cmeaMobileMoveSelect2.HasMoreRows AndAlso (cicloFill <> maxRows)
+
+            m_eaMobileMoveID = dsDefault.Db.GetInt64(eaMobileMoveSelect2, 0, m__eaMobileMoveIDIsNull)
+            m_eaMobileMoveAssetNo = dsDefault.Db.GetString(eaMobileMoveSelect2, 1, m__eaMobileMoveAssetNoIsNull)
+            m_eaMobileMoveSiteCode = dsDefault.Db.GetString(eaMobileMoveSelect2, 2, m__eaMobileMoveSiteCodeIsNull)
+            m_eaMobileMoveLocationCode = dsDefault.Db.GetString(eaMobileMoveSelect2, 3, m__eaMobileMoveLocationCodeIsNull)
+
+            roweaMobileMove = vwMobileMoveSet.eaMobileMove.NeweaMobileMoveRow
+
+            ' A database null is stored as DBNull instead of the default value read into the m_ fields.
+            roweaMobileMove("eaMobileMoveID") = IIf(m__eaMobileMoveIDIsNull, Convert.DBNull, m_eaMobileMoveID)
+            roweaMobileMove("eaMobileMoveAssetNo") = IIf(m__eaMobileMoveAssetNoIsNull, Convert.DBNull, m_eaMobileMoveAssetNo)
+            roweaMobileMove("eaMobileMoveSiteCode") = IIf(m__eaMobileMoveSiteCodeIsNull, Convert.DBNull, m_eaMobileMoveSiteCode)
+            roweaMobileMove("eaMobileMoveLocationCode") = IIf(m__eaMobileMoveLocationCodeIsNull, Convert.DBNull, m_eaMobileMoveLocationCode)
+
+            AddRowEamobilemove()
+            cicloFill += 1
+            cmeaMobileMoveSelect2.HasMoreRows = eaMobileMoveSelect2.Read()
+        End While
+
+
+        eaMobileMoveSelect2.Close()
+
+        Cleanup()
+
+    End Sub
+
+
+    Protected Sub Cleanup()
+
+        dsDefault.Dispose()
+
+    End Sub
+
+    ' add row to the table eaMobileMove
+    Private Sub AddRowEamobilemove()
+
+        vwMobileMoveSet.eaMobileMove.AddeaMobileMoveRow(roweaMobileMove)
+        ' Marks the row as Unchanged, so the loaded rows are not reported as new in the dataset's
+        ' changes.
+        roweaMobileMove.AcceptChanges()
+
+    End Sub
+
+    ''' <summary>
+    ''' The value is put into the WHERE clause of every later Fill and FillPage, before the
+    ''' conditions of this provider.
+    ''' </summary>
+    Public Property [Filter]() As String Implements IvwMobileMoveDataAdapter.Filter
+        Get
+            [Filter] = Me.filterCondition
+        End Get
+        Set(ByVal Value As String)
+            Me.filterCondition = Value
+            Me.filterString = Deklarit.Data.QueryHelper.AddFilterString(Me.filterCondition)
+        End Set
+    End Property
+
+    Private Sub Init_order_Eamobilemove()
+
+        Order = New ArrayList
+
+    End Sub
+
+    ''' <summary>
+    ''' Converts the enum value to an index into attributeNames, so the enum and the array must keep
+    ''' the same order.
+    ''' </summary>
+    Public Shared Function GetAttributeName(ByVal attribute As Attribute) As String
+        Return attributeNames(CInt(attribute))
+    End Function
+
+#End Region
+
+    Public Enum Attribute
+        eaMobileMoveID
+
+        eaMobileMoveAssetNo
+
+        eaMobileMoveSiteCode
+
+        eaMobileMoveLocationCode
+
+    End Enum
+
+    Public Class OrderAttribute
+        Public OrderAttributeName As Attribute
+        Public OrderAttributeAscending As Boolean
+        Public OrderAttributeString As String
+
+        Public Sub New(ByVal orderAttributeName As Attribute, ByVal orderAttributeAscending As Boolean)
+            Me.OrderAttributeName = orderAttributeName
+            Me.OrderAttributeAscending = orderAttributeAscending
+            Me.OrderAttributeString = vwMobileMoveDataAdapter.attributeNames(Me.OrderAttributeName)
+        End Sub
+
+        Public Sub New(ByVal orderAttributeName As Attribute)
+            Me.OrderAttributeName = orderAttributeName
+            Me.OrderAttributeAscending = True
+            Me.OrderAttributeString = vwMobileMoveDataAdapter.attributeNames(Me.OrderAttributeName)
+        End Sub
+
+    End Class
+
+    ''' <summary>
+    ''' Clears the state left by earlier calls so that one Fill does not see values from another.
+    ''' </summary>
+    Private Sub Initialize()
+        resourceManager = Deklarit.Utils.ResourceManager.Instance
+        resourceManagerTables = New System.Resources.ResourceManager("Tables", System.Reflection.Assembly.GetExecutingAssembly)
+
+        AV8strAsse = ""
+        scmdbuf = ""
+        m_WhereString = ""
+        lV8strAsse = ""
+
+        m_RecordCount = 0
+        sWhereSep = ""
+
+        m_TopRowCount = 0
+
+        m__eaMobileMoveIDIsNull = False
+        m_eaMobileMoveID = 0
+        m__eaMobileMoveAssetNoIsNull = False
+        m_eaMobileMoveAssetNo = ""
+        m__eaMobileMoveSiteCodeIsNull = False
+        m_eaMobileMoveSiteCode = ""
+        m__eaMobileMoveLocationCodeIsNull = False
+        m_eaMobileMoveLocationCode = ""
+
+        ' When no transaction was set, the transaction stored in the thread's named data slot is
+        ' used. If the slot holds nothing, the query runs without one.
+        If Transaction Is Nothing Then
+            Transaction = CType(System.Threading.Thread.GetData(System.Threading.Thread.GetNamedDataSlot(DeklaritTransaction.TransactionSlotName)), System.Data.IDbTransaction)
+        End If
+
+    End Sub
+
+End Class

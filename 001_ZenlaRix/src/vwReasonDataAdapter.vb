@@ -1,0 +1,538 @@
+#Region " Imports "
+
+Option Strict On
+Option Explicit On 
+
+Imports System
+Imports System.Data
+Imports System.Data.Common
+Imports System.Reflection
+Imports System.Collections
+
+Imports Deklarit.Utils
+
+
+#End Region
+
+''' <summary>
+''' Data Adapter class for the vwReason data provider: reasons by description. Rows are read where
+''' ReasonDescription contains strReasonDescription (an empty text matches every row). Only reading
+''' is supported: Update always throws.
+''' </summary>
+Public Class vwReasonDataAdapter
+    Implements IDataAdapter, IvwReasonDataAdapter
+
+
+#Region " Attributes "
+
+    Private vwReasonSet As ZenlaRix.vwReasonDataSet
+
+    Private daCurrentTransaction As System.Data.IDbTransaction
+    Private filterCondition As String
+    Private filterString As String
+    Private orderString As String
+    Private reverseOrderString As String
+    Private orderArray As ArrayList
+    ''' <summary>
+    ''' In the order of the Attribute enum: GetAttributeName and OrderAttribute index this array by
+    ''' the enum value.
+    ''' </summary>
+    Private Shared attributeNames() As String = { _
+                                    "TM1.[ReasonID]", _
+                                    "TM1.[ReasonDescription]", _
+                                    "TM1.[ReasonNo]"}
+
+    Private fillDataParameters() As DbParameter
+    Private roweaReason As vwReasonDataSet.eaReasonRow
+    Private m_RecordCount As Int32
+    Private m_TopRowCount As Int32
+    Private scmdbuf As String
+    Private m_WhereString As String
+    Private sWhereSep As String
+    Private AV8strReas As String
+    Private lV8strReas As String
+    Private m__ReasonIDIsNull As Boolean
+    Private m_ReasonID As Long
+    Private m__ReasonDescriptionIsNull As Boolean
+    Private m_ReasonDescription As String
+    Private m__ReasonNoIsNull As Boolean
+    Private m_ReasonNo As Integer
+
+    Dim dsDefault As Deklarit.Data.DataStore
+    Dim resourceManager As System.Resources.ResourceManager
+    Dim resourceManagerTables As System.Resources.ResourceManager
+    Dim connDefault As Deklarit.Data.ReadWriteConnection
+    Dim cmeaReasonSelect1 As Deklarit.Data.ReadWriteCommand
+    Dim eaReasonSelect1 As System.Data.IDataReader
+    Dim cmeaReasonSelect2 As Deklarit.Data.ReadWriteCommand
+    Dim eaReasonSelect2 As System.Data.IDataReader
+
+#End Region
+
+
+#Region " Properties and methods "
+
+    Public Sub New()
+        ' Every Fill, FillPage and GetRecordCount uses this single data store. Cleanup disposes it.
+        dsDefault = New Deklarit.Data.DataStore(New Deklarit.Data.SqlServer2005Handler(), "System.Data.SqlClient", ZenlaRix.Configuration.ConnectionString, DeklaritTransaction.TransactionSlotName)
+
+        Init_order_Eareason()
+        orderString = GetOrderString(Order, True)
+        reverseOrderString = GetOrderString(Order, False)
+
+    End Sub
+
+    Public Property Transaction() As IDbTransaction
+        Get
+            Transaction = Me.daCurrentTransaction
+        End Get
+        Set(ByVal Value As IDbTransaction)
+            Me.daCurrentTransaction = Value
+        End Set
+    End Property
+
+    Public Property Order() As ArrayList
+        Get
+            Order = Me.orderArray
+        End Get
+        Set(ByVal Value As ArrayList)
+            Me.orderArray = Value
+        End Set
+    End Property
+
+    ''' <summary>
+    ''' Builds the ORDER BY clause from Order; with AscendingOrder False the direction of every
+    ''' column is flipped. An empty list gives "".
+    ''' </summary>
+    Public Shared Function GetOrderString(ByVal ListOrder As ArrayList, ByVal AscendingOrder As Boolean) As String
+        Dim strOrder As String = ""
+        Dim strSep As String = ""
+        If ListOrder.Count > 0 Then
+            strSep = " ORDER BY "
+        End If
+
+        Dim currentOrder As OrderAttribute
+        For Each currentOrder In ListOrder
+            If currentOrder.OrderAttributeAscending = AscendingOrder Then
+                strOrder = strOrder & strSep & " " & currentOrder.OrderAttributeString
+            Else
+                strOrder = strOrder & strSep & " " & currentOrder.OrderAttributeString & " DESC"
+            End If
+            strSep = ", "
+        Next currentOrder
+
+        Return strOrder
+    End Function
+
+    Public Property MissingMappingAction As MissingMappingAction Implements System.Data.IDataAdapter.MissingMappingAction
+        Get
+            Return System.Data.MissingMappingAction.Passthrough
+        End Get
+        Set(value As MissingMappingAction)
+
+        End Set
+    End Property
+
+    Public Property MissingSchemaAction As MissingSchemaAction Implements System.Data.IDataAdapter.MissingSchemaAction
+        Get
+            Return System.Data.MissingSchemaAction.Ignore
+        End Get
+        Set(value As MissingSchemaAction)
+
+        End Set
+    End Property
+
+    Public ReadOnly Property TableMappings As ITableMappingCollection Implements System.Data.IDataAdapter.TableMappings
+        Get
+            Dim mappingCollection = New DataTableMappingCollection()
+            Return mappingCollection
+        End Get
+    End Property
+
+    Public Overridable Function FillSchema(dataSet As DataSet, schemaType As SchemaType) As DataTable() Implements System.Data.IDataAdapter.FillSchema
+        Dim tableArray(dataSet.Tables.Count - 1) As DataTable
+        dataSet.Tables.CopyTo(tableArray, 0)
+        Return tableArray
+    End Function
+
+    ''' <summary>
+    ''' This adapter only reads. Writing back through Update is not supported.
+    ''' </summary>
+    Public Overridable Function Update(dataSet As DataSet) As Integer Implements System.Data.IDataAdapter.Update
+        Throw New InvalidOperationException
+    End Function
+
+    ''' <summary>
+    ''' Created once; SetFillParameters keeps the values of the last call with criteria, which the
+    ''' Fill and FillPage overloads without criteria read back.
+    ''' </summary>
+    Public Overridable Function GetFillParameters() As IDataParameter() Implements System.Data.IDataAdapter.GetFillParameters
+        If fillDataParameters Is Nothing Then
+
+            Dim dbProvider As DbProviderFactory = DbProviderFactories.GetFactory("System.Data.SqlClient")
+            Dim paramstrReasonDescription As DbParameter
+            paramstrReasonDescription = dbProvider.CreateParameter()
+            paramstrReasonDescription.ParameterName = "strReasonDescription"
+            paramstrReasonDescription.DbType = DbType.String
+
+            fillDataParameters = {paramstrReasonDescription}
+
+        End If
+
+        Return fillDataParameters
+    End Function
+
+    Private Sub SetFillParameters(ByVal strReasonDescription As String)
+        GetFillParameters()
+        fillDataParameters(0).Value = strReasonDescription
+    End Sub
+
+    ''' <summary>
+    ''' Always returns 0, not the number of rows loaded.
+    ''' </summary>
+    Public Overridable Function Fill(ByVal dataSet As vwReasonDataSet, ByVal strReasonDescription As String) As Integer Implements IvwReasonDataAdapter.Fill
+        ' Initialize runs before the connection is taken: it may pick up the thread's transaction.
+        Initialize()
+        connDefault = dsDefault.GetReadWriteConnection(daCurrentTransaction)
+        Me.vwReasonSet = dataSet
+        SetFillParameters(strReasonDescription)
+
+        AV8strReas = strReasonDescription
+
+        orderString = GetOrderString(Order, True)
+        reverseOrderString = GetOrderString(Order, False)
+
+        Try
+
+            executePrivate(0, -1)
+
+
+        Finally
+
+            Me.Cleanup()
+
+        End Try
+
+        Return 0
+
+    End Function
+
+    Public Overridable Function FillPage(ByVal dataSet As vwReasonDataSet, ByVal strReasonDescription As String, ByVal startRow As Integer, ByVal maxRows As Integer) As Integer Implements IvwReasonDataAdapter.FillPage
+        Initialize()
+        connDefault = dsDefault.GetReadWriteConnection(daCurrentTransaction)
+        Me.vwReasonSet = dataSet
+        SetFillParameters(strReasonDescription)
+
+        AV8strReas = strReasonDescription
+
+        orderString = GetOrderString(Order, True)
+        reverseOrderString = GetOrderString(Order, False)
+
+        Try
+
+            executePrivate(startRow, maxRows)
+
+
+        Finally
+
+            Me.Cleanup()
+
+        End Try
+
+        Return 0
+
+    End Function
+
+    ''' <summary>
+    ''' The count uses the same conditions as Fill, without Filter.
+    ''' </summary>
+    Public Overridable Function GetRecordCount(ByVal strReasonDescription As String) As Integer Implements IvwReasonDataAdapter.GetRecordCount
+        Dim intReturnValue As Integer
+
+        Try
+            SetFillParameters(strReasonDescription)
+            intReturnValue = GetInternalRecordCount(strReasonDescription)
+
+        Finally
+
+            Me.Cleanup()
+
+        End Try
+
+        Return intReturnValue
+    End Function
+
+    Private Function GetInternalRecordCount(ByVal strReasonDescription As String) As Integer
+
+        connDefault = dsDefault.GetReadWriteConnection(daCurrentTransaction)
+        Dim whereString As String = " WHERE ([ReasonDescription] like '%' + @strReasonDescription + '%')"
+
+        scmdbuf = "SELECT COUNT(*) FROM [eaReason]" & whereString & "  "
+        cmeaReasonSelect1 = connDefault.GetCommand(scmdbuf, False)
+
+        If cmeaReasonSelect1.IDbCommand.Parameters.Count = 0 Then
+            cmeaReasonSelect1.IDbCommand.Parameters.Add(dsDefault.GetDbParameter("@strReasonDescription", System.Data.DbType.String, 50))
+        End If
+
+        ' Trailing blanks go and the value is padded to the parameter size with '%': inside
+        ' LIKE '%' + @p + '%' the padding matches anything, so an empty value matches every row.
+        lV8strReas = StringUtil.PadRight(StringUtil.RTrim(strReasonDescription), 50, "%")
+
+        cmeaReasonSelect1.SetParameter(0, lV8strReas)
+        cmeaReasonSelect1.ErrorMask = cmeaReasonSelect1.ErrorMask Or Deklarit.Data.ErrorMask.NoDataFound
+        eaReasonSelect1 = cmeaReasonSelect1.FetchData()
+
+        If eaReasonSelect1.IsDBNull(0) Then
+            m_RecordCount = 0
+        Else
+            m_RecordCount = eaReasonSelect1.GetInt32(0)
+        End If
+
+        eaReasonSelect1.Close()
+
+        Return m_RecordCount
+
+    End Function
+
+    ''' <summary>
+    ''' A DataSet that is not a vwReasonDataSet is filled through a temporary typed set and then
+    ''' merged in.
+    ''' </summary>
+    Public Overridable Function Fill(ByVal dataSet As DataSet) As Integer Implements System.Data.IDataAdapter.Fill, IvwReasonDataAdapter.Fill
+        Me.vwReasonSet = TryCast(dataSet, vwReasonDataSet)
+        If Not vwReasonSet Is Nothing Then
+            Return Fill(vwReasonSet)
+        Else
+            vwReasonSet = New vwReasonDataSet
+            Fill(vwReasonSet)
+            dataSet.Merge(CType(vwReasonSet, DataSet))
+            Return 0
+        End If
+
+    End Function
+
+    Public Overridable Function FillPage(ByVal dataSet As DataSet, ByVal startRow As Integer, ByVal maxRows As Integer) As Integer Implements IvwReasonDataAdapter.FillPage
+        Me.vwReasonSet = TryCast(dataSet, vwReasonDataSet)
+        If Not vwReasonSet Is Nothing Then
+            Return FillPage(vwReasonSet, startRow, maxRows)
+        Else
+            vwReasonSet = New vwReasonDataSet
+            FillPage(vwReasonSet, startRow, maxRows)
+            dataSet.Merge(CType(vwReasonSet, DataSet))
+            Return 0
+        End If
+
+    End Function
+
+    ''' <summary>
+    ''' Reads the criteria of the last call that had them; with none before, it throws
+    ''' ArgumentException.
+    ''' </summary>
+    Public Overridable Function Fill(ByVal dataSet As vwReasonDataSet) As Integer Implements IvwReasonDataAdapter.Fill
+        If (Not Me.fillDataParameters Is Nothing) Then
+            Fill(dataSet, Me.fillDataParameters(0).Value.ToString)
+        Else
+            Throw New ArgumentException
+        End If
+        Return 0
+    End Function
+
+    Public Overridable Function FillPage(ByVal dataSet As vwReasonDataSet, ByVal startRow As Integer, ByVal maxRows As Integer) As Integer Implements IvwReasonDataAdapter.FillPage
+        If (Not Me.fillDataParameters Is Nothing) Then
+            FillPage(dataSet, Me.fillDataParameters(0).Value.ToString, startRow, maxRows)
+        Else
+            Throw New ArgumentException
+        End If
+        Return 0
+    End Function
+
+    ''' <summary>
+    ''' Expects Fill or FillPage to have set connDefault, vwReasonSet and the criteria first. A
+    ''' negative maxRows reads every row, startRow 0 takes the first maxRows rows, and any other
+    ''' startRow skips the keys of the first startRow rows.
+    ''' </summary>
+    Public Sub executePrivate(ByVal startRow As Integer, ByVal maxRows As Integer)
+
+        ' The text from Filter is put straight between WHERE and the conditions.
+        m_WhereString = " WHERE " & filterString & "  (TM1.[ReasonDescription] like '%' + @strReasonDescription + '%')"
+
+        If maxRows < 0 Then scmdbuf = "SELECT TM1.[ReasonID], TM1.[ReasonDescription], TM1.[ReasonNo] FROM [eaReason] TM1" & _
+                m_WhereString & "" & _
+                 orderString & " "
+        If maxRows >= 0 Then
+            If startRow = 0 Then
+                scmdbuf = "SELECT TOP " & maxRows.ToString & "  TM1.[ReasonID], TM1.[ReasonDescription], TM1.[ReasonNo] FROM [eaReason] TM1" & _
+                      m_WhereString & "" & _
+                      orderString & ""
+            Else
+                If (m_WhereString.TrimEnd(" "c) = "".TrimEnd(" "c)) Then
+                    sWhereSep = " WHERE "
+                Else
+                    sWhereSep = " AND "
+                End If
+                Dim lCntAux2 As Integer
+                lCntAux2 = GetInternalRecordCount(AV8strReas)
+                ' Number of rows left for this page; with none, the dataset is left unchanged.
+                m_TopRowCount = CType(IIf((lCntAux2 >= (startRow + maxRows)), maxRows, IIf((lCntAux2 >= startRow), lCntAux2 - startRow, 0)), Integer)
+                If m_TopRowCount = 0 Then Exit Sub
+                scmdbuf = "SELECT TM1.[ReasonID], TM1.[ReasonDescription], TM1.[ReasonNo] FROM [eaReason] TM1" & _
+                " WHERE TM1.[ReasonID] IN ( SELECT TOP " & maxRows.ToString & " TM1.[ReasonID]  FROM [eaReason] TM1" & _
+                      m_WhereString & "" & _
+                     sWhereSep & "TM1.[ReasonID] NOT IN ( SELECT TOP " & startRow.ToString & " TM1.[ReasonID]  FROM [eaReason] TM1" & _
+                      m_WhereString & "" & _
+                       orderString & ")" & _
+                      orderString & ")" & _
+                      orderString & ""
+            End If
+        End If
+
+        cmeaReasonSelect2 = connDefault.GetCommand(scmdbuf, False)
+
+        If cmeaReasonSelect2.IDbCommand.Parameters.Count = 0 Then
+            cmeaReasonSelect2.IDbCommand.Parameters.Add(dsDefault.GetDbParameter("@strReasonDescription", System.Data.DbType.String, 50))
+        End If
+
+        ' Trailing blanks go and the value is padded to the parameter size with '%': inside
+        ' LIKE '%' + @p + '%' the padding matches anything, so an empty value matches every row.
+        lV8strReas = StringUtil.PadRight(StringUtil.RTrim(AV8strReas), 50, "%")
+
+        cmeaReasonSelect2.SetParameter(0, lV8strReas)
+        cmeaReasonSelect2.ErrorMask = cmeaReasonSelect2.ErrorMask Or Deklarit.Data.ErrorMask.NoDataFound
+        eaReasonSelect2 = cmeaReasonSelect2.FetchData()
+
+        Dim cicloFill As Integer = 0
+
+        ' With maxRows -1 the counter never equals it, so every row is read.
+        While cmeaReasonSelect2.HasMoreRows AndAlso (cicloFill <> maxRows)
+
+            m_ReasonID = dsDefault.Db.GetInt64(eaReasonSelect2, 0, m__ReasonIDIsNull)
+            m_ReasonDescription = dsDefault.Db.GetString(eaReasonSelect2, 1, m__ReasonDescriptionIsNull)
+            m_ReasonNo = dsDefault.Db.GetInt32(eaReasonSelect2, 2, m__ReasonNoIsNull)
+
+            roweaReason = vwReasonSet.eaReason.NeweaReasonRow
+
+            ' A database null is stored as DBNull instead of the default value read into the m_ fields.
+            roweaReason("ReasonID") = IIf(m__ReasonIDIsNull, Convert.DBNull, m_ReasonID)
+            roweaReason("ReasonDescription") = IIf(m__ReasonDescriptionIsNull, Convert.DBNull, m_ReasonDescription)
+            roweaReason("ReasonNo") = IIf(m__ReasonNoIsNull, Convert.DBNull, m_ReasonNo)
+
+            AddRowEareason()
+            cicloFill += 1
+            cmeaReasonSelect2.HasMoreRows = eaReasonSelect2.Read()
+        End While
+
+
+        eaReasonSelect2.Close()
+
+        Cleanup()
+
+    End Sub
+
+
+    Protected Sub Cleanup()
+
+        dsDefault.Dispose()
+
+    End Sub
+
+    ' add row to the table eaReason
+    Private Sub AddRowEareason()
+
+        vwReasonSet.eaReason.AddeaReasonRow(roweaReason)
+        ' Marks the row as Unchanged, so the loaded rows are not reported as new in the dataset's
+        ' changes.
+        roweaReason.AcceptChanges()
+
+    End Sub
+
+    ''' <summary>
+    ''' The value is put into the WHERE clause of every later Fill and FillPage, before the
+    ''' conditions of this provider.
+    ''' </summary>
+    Public Property [Filter]() As String Implements IvwReasonDataAdapter.Filter
+        Get
+            [Filter] = Me.filterCondition
+        End Get
+        Set(ByVal Value As String)
+            Me.filterCondition = Value
+            Me.filterString = Deklarit.Data.QueryHelper.AddFilterString(Me.filterCondition)
+        End Set
+    End Property
+
+    Private Sub Init_order_Eareason()
+
+        Order = New ArrayList
+
+    End Sub
+
+    ''' <summary>
+    ''' Converts the enum value to an index into attributeNames, so the enum and the array must keep
+    ''' the same order.
+    ''' </summary>
+    Public Shared Function GetAttributeName(ByVal attribute As Attribute) As String
+        Return attributeNames(CInt(attribute))
+    End Function
+
+#End Region
+
+    Public Enum Attribute
+        ReasonID
+
+        ReasonDescription
+
+        ReasonNo
+
+    End Enum
+
+    Public Class OrderAttribute
+        Public OrderAttributeName As Attribute
+        Public OrderAttributeAscending As Boolean
+        Public OrderAttributeString As String
+
+        Public Sub New(ByVal orderAttributeName As Attribute, ByVal orderAttributeAscending As Boolean)
+            Me.OrderAttributeName = orderAttributeName
+            Me.OrderAttributeAscending = orderAttributeAscending
+            Me.OrderAttributeString = vwReasonDataAdapter.attributeNames(Me.OrderAttributeName)
+        End Sub
+
+        Public Sub New(ByVal orderAttributeName As Attribute)
+            Me.OrderAttributeName = orderAttributeName
+            Me.OrderAttributeAscending = True
+            Me.OrderAttributeString = vwReasonDataAdapter.attributeNames(Me.OrderAttributeName)
+        End Sub
+
+    End Class
+
+    ''' <summary>
+    ''' Clears the state left by earlier calls so that one Fill does not see values from another.
+    ''' </summary>
+    Private Sub Initialize()
+        resourceManager = Deklarit.Utils.ResourceManager.Instance
+        resourceManagerTables = New System.Resources.ResourceManager("Tables", System.Reflection.Assembly.GetExecutingAssembly)
+
+        AV8strReas = ""
+        scmdbuf = ""
+        m_WhereString = ""
+        lV8strReas = ""
+
+        m_RecordCount = 0
+        sWhereSep = ""
+
+        m_TopRowCount = 0
+
+        m__ReasonIDIsNull = False
+        m_ReasonID = 0
+        m__ReasonDescriptionIsNull = False
+        m_ReasonDescription = ""
+        m__ReasonNoIsNull = False
+        m_ReasonNo = 0
+
+        ' When no transaction was set, the transaction stored in the thread's named data slot is
+        ' used. If the slot holds nothing, the query runs without one.
+        If Transaction Is Nothing Then
+            Transaction = CType(System.Threading.Thread.GetData(System.Threading.Thread.GetNamedDataSlot(DeklaritTransaction.TransactionSlotName)), System.Data.IDbTransaction)
+        End If
+
+    End Sub
+
+End Class

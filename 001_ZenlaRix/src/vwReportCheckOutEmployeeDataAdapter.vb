@@ -1,0 +1,491 @@
+#Region " Imports "
+
+Option Strict On
+Option Explicit On 
+
+Imports System
+Imports System.Data
+Imports System.Data.Common
+Imports System.Reflection
+Imports System.Collections
+
+Imports Deklarit.Utils
+
+
+#End Region
+
+''' <summary>
+''' Data Adapter class for the vwReportCheckOutEmployee data provider: the current transactions of
+''' the checked out assets whose contact is an employee (a contact of company 1). Only the rows
+''' where (TM1.[TransactionIsCurrent] = 1) AND (T2.[AssetIsCheckedOut] = 1) AND (T4.[CompanyID] = 1)
+''' are read. Only reading is supported: Update always throws.
+''' </summary>
+Public Class vwReportCheckOutEmployeeDataAdapter
+    Implements IDataAdapter, IvwReportCheckOutEmployeeDataAdapter
+
+
+#Region " Attributes "
+
+    Private vwReportCheckOutEmployeeSet As ZenlaRix.vwReportCheckOutEmployeeDataSet
+
+    Private daCurrentTransaction As System.Data.IDbTransaction
+    Private filterCondition As String
+    Private filterString As String
+    Private orderString As String
+    Private reverseOrderString As String
+    Private orderArray As ArrayList
+    ''' <summary>
+    ''' In the order of the Attribute enum: GetAttributeName and OrderAttribute index this array by
+    ''' the enum value.
+    ''' </summary>
+    Private Shared attributeNames() As String = { _
+                                    "T2.[AssetNo]", _
+                                    "T3.[AssetTypeDescription]", _
+                                    "TM1.[TransactionDate]", _
+                                    "T2.[AssetDueBackDate]", _
+                                    "TM1.[TransactionComments]"}
+
+    Private fillDataParameters() As DbParameter
+    Private roweaTransaction As vwReportCheckOutEmployeeDataSet.eaTransactionRow
+    Private m_RecordCount As Int32
+    Private m_TopRowCount As Int32
+    Private scmdbuf As String
+    Private m_WhereString As String
+    Private sWhereSep As String
+    Private m__AssetNoIsNull As Boolean
+    Private m_AssetNo As String
+    Private m__AssetTypeDescriptionIsNull As Boolean
+    Private m_AssetTypeDescription As String
+    Private m__TransactionDateIsNull As Boolean
+    Private m_TransactionDate As DateTime
+    Private m__AssetDueBackDateIsNull As Boolean
+    Private m_AssetDueBackDate As DateTime
+    Private m__TransactionCommentsIsNull As Boolean
+    Private m_TransactionComments As String
+
+    Dim dsDefault As Deklarit.Data.DataStore
+    Dim resourceManager As System.Resources.ResourceManager
+    Dim resourceManagerTables As System.Resources.ResourceManager
+    Dim connDefault As Deklarit.Data.ReadWriteConnection
+    Dim cmeaTransactionSelect1 As Deklarit.Data.ReadWriteCommand
+    Dim eaTransactionSelect1 As System.Data.IDataReader
+    Dim cmeaTransactionSelect2 As Deklarit.Data.ReadWriteCommand
+    Dim eaTransactionSelect2 As System.Data.IDataReader
+
+#End Region
+
+
+#Region " Properties and methods "
+
+    Public Sub New()
+        ' Every Fill, FillPage and GetRecordCount uses this single data store. Cleanup disposes it.
+        dsDefault = New Deklarit.Data.DataStore(New Deklarit.Data.SqlServer2005Handler(), "System.Data.SqlClient", ZenlaRix.Configuration.ConnectionString, DeklaritTransaction.TransactionSlotName)
+
+        Init_order_Eatransaction()
+        orderString = GetOrderString(Order, True)
+        reverseOrderString = GetOrderString(Order, False)
+
+    End Sub
+
+    Public Property Transaction() As IDbTransaction
+        Get
+            Transaction = Me.daCurrentTransaction
+        End Get
+        Set(ByVal Value As IDbTransaction)
+            Me.daCurrentTransaction = Value
+        End Set
+    End Property
+
+    Public Property Order() As ArrayList
+        Get
+            Order = Me.orderArray
+        End Get
+        Set(ByVal Value As ArrayList)
+            Me.orderArray = Value
+        End Set
+    End Property
+
+    ''' <summary>
+    ''' Builds the ORDER BY clause from Order; with AscendingOrder False the direction of every
+    ''' column is flipped. An empty list gives "".
+    ''' </summary>
+    Public Shared Function GetOrderString(ByVal ListOrder As ArrayList, ByVal AscendingOrder As Boolean) As String
+        Dim strOrder As String = ""
+        Dim strSep As String = ""
+        If ListOrder.Count > 0 Then
+            strSep = " ORDER BY "
+        End If
+
+        Dim currentOrder As OrderAttribute
+        For Each currentOrder In ListOrder
+            If currentOrder.OrderAttributeAscending = AscendingOrder Then
+                strOrder = strOrder & strSep & " " & currentOrder.OrderAttributeString
+            Else
+                strOrder = strOrder & strSep & " " & currentOrder.OrderAttributeString & " DESC"
+            End If
+            strSep = ", "
+        Next currentOrder
+
+        Return strOrder
+    End Function
+
+    Public Property MissingMappingAction As MissingMappingAction Implements System.Data.IDataAdapter.MissingMappingAction
+        Get
+            Return System.Data.MissingMappingAction.Passthrough
+        End Get
+        Set(value As MissingMappingAction)
+
+        End Set
+    End Property
+
+    Public Property MissingSchemaAction As MissingSchemaAction Implements System.Data.IDataAdapter.MissingSchemaAction
+        Get
+            Return System.Data.MissingSchemaAction.Ignore
+        End Get
+        Set(value As MissingSchemaAction)
+
+        End Set
+    End Property
+
+    Public ReadOnly Property TableMappings As ITableMappingCollection Implements System.Data.IDataAdapter.TableMappings
+        Get
+            Dim mappingCollection = New DataTableMappingCollection()
+            Return mappingCollection
+        End Get
+    End Property
+
+    Public Overridable Function FillSchema(dataSet As DataSet, schemaType As SchemaType) As DataTable() Implements System.Data.IDataAdapter.FillSchema
+        Dim tableArray(dataSet.Tables.Count - 1) As DataTable
+        dataSet.Tables.CopyTo(tableArray, 0)
+        Return tableArray
+    End Function
+
+    ''' <summary>
+    ''' This adapter only reads. Writing back through Update is not supported.
+    ''' </summary>
+    Public Overridable Function Update(dataSet As DataSet) As Integer Implements System.Data.IDataAdapter.Update
+        Throw New InvalidOperationException
+    End Function
+
+    Public Overridable Function GetFillParameters() As IDataParameter() Implements System.Data.IDataAdapter.GetFillParameters
+        If fillDataParameters Is Nothing Then
+
+            fillDataParameters = New DbParameter() {}
+
+        End If
+
+        Return fillDataParameters
+    End Function
+
+    ''' <summary>
+    ''' Always returns 0, not the number of rows loaded.
+    ''' </summary>
+    Public Overridable Function Fill(ByVal dataSet As vwReportCheckOutEmployeeDataSet) As Integer Implements IvwReportCheckOutEmployeeDataAdapter.Fill
+        ' Initialize runs before the connection is taken: it may pick up the thread's transaction.
+        Initialize()
+        connDefault = dsDefault.GetReadWriteConnection(daCurrentTransaction)
+        Me.vwReportCheckOutEmployeeSet = dataSet
+
+        orderString = GetOrderString(Order, True)
+        reverseOrderString = GetOrderString(Order, False)
+
+        Try
+
+            executePrivate(0, -1)
+
+
+        Finally
+
+            Me.Cleanup()
+
+        End Try
+
+        Return 0
+
+    End Function
+
+    Public Overridable Function FillPage(ByVal dataSet As vwReportCheckOutEmployeeDataSet, ByVal startRow As Integer, ByVal maxRows As Integer) As Integer Implements IvwReportCheckOutEmployeeDataAdapter.FillPage
+        Initialize()
+        connDefault = dsDefault.GetReadWriteConnection(daCurrentTransaction)
+        Me.vwReportCheckOutEmployeeSet = dataSet
+
+        orderString = GetOrderString(Order, True)
+        reverseOrderString = GetOrderString(Order, False)
+
+        Try
+
+            executePrivate(startRow, maxRows)
+
+
+        Finally
+
+            Me.Cleanup()
+
+        End Try
+
+        Return 0
+
+    End Function
+
+    ''' <summary>
+    ''' The count uses the same conditions as Fill, without Filter.
+    ''' </summary>
+    Public Overridable Function GetRecordCount() As Integer Implements IvwReportCheckOutEmployeeDataAdapter.GetRecordCount
+        Dim intReturnValue As Integer
+
+        Try
+            intReturnValue = GetInternalRecordCount()
+
+        Finally
+
+            Me.Cleanup()
+
+        End Try
+
+        Return intReturnValue
+    End Function
+
+    Private Function GetInternalRecordCount() As Integer
+
+        connDefault = dsDefault.GetReadWriteConnection(daCurrentTransaction)
+        Dim whereString As String = " WHERE (T1.[TransactionIsCurrent] = 1) AND (T2.[AssetIsCheckedOut] = 1) AND (T4.[CompanyID] = 1)"
+
+        scmdbuf = "SELECT COUNT(*) FROM ((([eaTransaction] T1 INNER JOIN [eaAsset] T2 ON T2.[AssetID] = T1.[AssetID]) INNER JOIN [eaAssetType] T3 ON T3.[AssetTypeID] = T2.[AssetTypeID]) INNER JOIN [xContacts] T4 ON T4.[ContactID] = T1.[ContactID])" & whereString & "  "
+        cmeaTransactionSelect1 = connDefault.GetCommand(scmdbuf, False)
+
+        cmeaTransactionSelect1.ErrorMask = cmeaTransactionSelect1.ErrorMask Or Deklarit.Data.ErrorMask.NoDataFound
+        eaTransactionSelect1 = cmeaTransactionSelect1.FetchData()
+
+        If eaTransactionSelect1.IsDBNull(0) Then
+            m_RecordCount = 0
+        Else
+            m_RecordCount = eaTransactionSelect1.GetInt32(0)
+        End If
+
+        eaTransactionSelect1.Close()
+
+        Return m_RecordCount
+
+    End Function
+
+    ''' <summary>
+    ''' A DataSet that is not a vwReportCheckOutEmployeeDataSet is filled through a temporary typed set and then
+    ''' merged in.
+    ''' </summary>
+    Public Overridable Function Fill(ByVal dataSet As DataSet) As Integer Implements System.Data.IDataAdapter.Fill, IvwReportCheckOutEmployeeDataAdapter.Fill
+        Me.vwReportCheckOutEmployeeSet = TryCast(dataSet, vwReportCheckOutEmployeeDataSet)
+        If Not vwReportCheckOutEmployeeSet Is Nothing Then
+            Return Fill(vwReportCheckOutEmployeeSet)
+        Else
+            vwReportCheckOutEmployeeSet = New vwReportCheckOutEmployeeDataSet
+            Fill(vwReportCheckOutEmployeeSet)
+            dataSet.Merge(CType(vwReportCheckOutEmployeeSet, DataSet))
+            Return 0
+        End If
+
+    End Function
+
+    Public Overridable Function FillPage(ByVal dataSet As DataSet, ByVal startRow As Integer, ByVal maxRows As Integer) As Integer Implements IvwReportCheckOutEmployeeDataAdapter.FillPage
+        Me.vwReportCheckOutEmployeeSet = TryCast(dataSet, vwReportCheckOutEmployeeDataSet)
+        If Not vwReportCheckOutEmployeeSet Is Nothing Then
+            Return FillPage(vwReportCheckOutEmployeeSet, startRow, maxRows)
+        Else
+            vwReportCheckOutEmployeeSet = New vwReportCheckOutEmployeeDataSet
+            FillPage(vwReportCheckOutEmployeeSet, startRow, maxRows)
+            dataSet.Merge(CType(vwReportCheckOutEmployeeSet, DataSet))
+            Return 0
+        End If
+
+    End Function
+
+    ''' <summary>
+    ''' Expects Fill or FillPage to have set connDefault, vwReportCheckOutEmployeeSet and the
+    ''' criteria first. A negative maxRows reads every row, startRow 0 takes the first maxRows rows,
+    ''' and any other startRow skips the keys of the first startRow rows.
+    ''' </summary>
+    Public Sub executePrivate(ByVal startRow As Integer, ByVal maxRows As Integer)
+
+        ' The text from Filter is put straight between WHERE and the conditions.
+        m_WhereString = " WHERE " & filterString & "  (TM1.[TransactionIsCurrent] = 1) AND (T2.[AssetIsCheckedOut] = 1) AND (T4.[CompanyID] = 1)"
+
+        If maxRows < 0 Then scmdbuf = "SELECT T2.[AssetNo], T3.[AssetTypeDescription], TM1.[TransactionDate], T2.[AssetDueBackDate], TM1.[TransactionComments] FROM ((([eaTransaction] TM1 INNER JOIN [eaAsset] T2 ON T2.[AssetID] = TM1.[AssetID]) INNER JOIN [eaAssetType] T3 ON T3.[AssetTypeID] = T2.[AssetTypeID]) INNER JOIN [xContacts] T4 ON T4.[ContactID] = TM1.[ContactID])" & _
+                m_WhereString & "" & _
+                 orderString & " "
+        If maxRows >= 0 Then
+            If startRow = 0 Then
+                scmdbuf = "SELECT TOP " & maxRows.ToString & "  T2.[AssetNo], T3.[AssetTypeDescription], TM1.[TransactionDate], T2.[AssetDueBackDate], TM1.[TransactionComments] FROM ((([eaTransaction] TM1 INNER JOIN [eaAsset] T2 ON T2.[AssetID] = TM1.[AssetID]) INNER JOIN [eaAssetType] T3 ON T3.[AssetTypeID] = T2.[AssetTypeID]) INNER JOIN [xContacts] T4 ON T4.[ContactID] = TM1.[ContactID])" & _
+                      m_WhereString & "" & _
+                      orderString & ""
+            Else
+                If (m_WhereString.TrimEnd(" "c) = "".TrimEnd(" "c)) Then
+                    sWhereSep = " WHERE "
+                Else
+                    sWhereSep = " AND "
+                End If
+                Dim lCntAux2 As Integer
+                lCntAux2 = GetInternalRecordCount()
+                ' Number of rows left for this page; with none, the dataset is left unchanged.
+                m_TopRowCount = CType(IIf((lCntAux2 >= (startRow + maxRows)), maxRows, IIf((lCntAux2 >= startRow), lCntAux2 - startRow, 0)), Integer)
+                If m_TopRowCount = 0 Then Exit Sub
+                scmdbuf = "SELECT T2.[AssetNo], T3.[AssetTypeDescription], TM1.[TransactionDate], T2.[AssetDueBackDate], TM1.[TransactionComments] FROM ((([eaTransaction] TM1 INNER JOIN [eaAsset] T2 ON T2.[AssetID] = TM1.[AssetID]) INNER JOIN [eaAssetType] T3 ON T3.[AssetTypeID] = T2.[AssetTypeID]) INNER JOIN [xContacts] T4 ON T4.[ContactID] = TM1.[ContactID])" & _
+                " WHERE TM1.[TransactionID] IN ( SELECT TOP " & maxRows.ToString & " TM1.[TransactionID]  FROM ((([eaTransaction] TM1 INNER JOIN [eaAsset] T2 ON T2.[AssetID] = TM1.[AssetID]) INNER JOIN [eaAssetType] T3 ON T3.[AssetTypeID] = T2.[AssetTypeID]) INNER JOIN [xContacts] T4 ON T4.[ContactID] = TM1.[ContactID])" & _
+                      m_WhereString & "" & _
+                     sWhereSep & "TM1.[TransactionID] NOT IN ( SELECT TOP " & startRow.ToString & " TM1.[TransactionID]  FROM ((([eaTransaction] TM1 INNER JOIN [eaAsset] T2 ON T2.[AssetID] = TM1.[AssetID]) INNER JOIN [eaAssetType] T3 ON T3.[AssetTypeID] = T2.[AssetTypeID]) INNER JOIN [xContacts] T4 ON T4.[ContactID] = TM1.[ContactID])" & _
+                      m_WhereString & "" & _
+                       orderString & ")" & _
+                      orderString & ")" & _
+                      orderString & ""
+            End If
+        End If
+
+        cmeaTransactionSelect2 = connDefault.GetCommand(scmdbuf, False)
+
+        cmeaTransactionSelect2.ErrorMask = cmeaTransactionSelect2.ErrorMask Or Deklarit.Data.ErrorMask.NoDataFound
+        eaTransactionSelect2 = cmeaTransactionSelect2.FetchData()
+
+        Dim cicloFill As Integer = 0
+
+        ' With maxRows -1 the counter never equals it, so every row is read.
+        While cmeaTransactionSelect2.HasMoreRows AndAlso (cicloFill <> maxRows)
+
+            m_AssetNo = dsDefault.Db.GetString(eaTransactionSelect2, 0, m__AssetNoIsNull)
+            m_AssetTypeDescription = dsDefault.Db.GetString(eaTransactionSelect2, 1, m__AssetTypeDescriptionIsNull)
+            m_TransactionDate = dsDefault.Db.GetDateTime(eaTransactionSelect2, 2, m__TransactionDateIsNull)
+            m_AssetDueBackDate = dsDefault.Db.GetDateTime(eaTransactionSelect2, 3, m__AssetDueBackDateIsNull)
+            m_TransactionComments = dsDefault.Db.GetString(eaTransactionSelect2, 4, m__TransactionCommentsIsNull)
+
+            roweaTransaction = vwReportCheckOutEmployeeSet.eaTransaction.NeweaTransactionRow
+
+            ' A database null is stored as DBNull instead of the default value read into the m_ fields.
+            roweaTransaction("AssetNo") = IIf(m__AssetNoIsNull, Convert.DBNull, m_AssetNo)
+            roweaTransaction("AssetTypeDescription") = IIf(m__AssetTypeDescriptionIsNull, Convert.DBNull, m_AssetTypeDescription)
+            roweaTransaction("TransactionDate") = IIf(m__TransactionDateIsNull, Convert.DBNull, m_TransactionDate)
+            roweaTransaction("AssetDueBackDate") = IIf(m__AssetDueBackDateIsNull, Convert.DBNull, m_AssetDueBackDate)
+            roweaTransaction("TransactionComments") = IIf(m__TransactionCommentsIsNull, Convert.DBNull, m_TransactionComments)
+
+            AddRowEatransaction()
+            cicloFill += 1
+            cmeaTransactionSelect2.HasMoreRows = eaTransactionSelect2.Read()
+        End While
+
+
+        eaTransactionSelect2.Close()
+
+        Cleanup()
+
+    End Sub
+
+
+    Protected Sub Cleanup()
+
+        dsDefault.Dispose()
+
+    End Sub
+
+    ' add row to the table eaTransaction
+    Private Sub AddRowEatransaction()
+
+        vwReportCheckOutEmployeeSet.eaTransaction.AddeaTransactionRow(roweaTransaction)
+        ' Marks the row as Unchanged, so the loaded rows are not reported as new in the dataset's
+        ' changes.
+        roweaTransaction.AcceptChanges()
+
+    End Sub
+
+    ''' <summary>
+    ''' The value is put into the WHERE clause of every later Fill and FillPage, before the
+    ''' conditions of this provider.
+    ''' </summary>
+    Public Property [Filter]() As String Implements IvwReportCheckOutEmployeeDataAdapter.Filter
+        Get
+            [Filter] = Me.filterCondition
+        End Get
+        Set(ByVal Value As String)
+            Me.filterCondition = Value
+            Me.filterString = Deklarit.Data.QueryHelper.AddFilterString(Me.filterCondition)
+        End Set
+    End Property
+
+    Private Sub Init_order_Eatransaction()
+
+        Order = New ArrayList
+
+    End Sub
+
+    ''' <summary>
+    ''' Converts the enum value to an index into attributeNames, so the enum and the array must keep
+    ''' the same order.
+    ''' </summary>
+    Public Shared Function GetAttributeName(ByVal attribute As Attribute) As String
+        Return attributeNames(CInt(attribute))
+    End Function
+
+#End Region
+
+    Public Enum Attribute
+        AssetNo
+
+        AssetTypeDescription
+
+        TransactionDate
+
+        AssetDueBackDate
+
+        TransactionComments
+
+    End Enum
+
+    Public Class OrderAttribute
+        Public OrderAttributeName As Attribute
+        Public OrderAttributeAscending As Boolean
+        Public OrderAttributeString As String
+
+        Public Sub New(ByVal orderAttributeName As Attribute, ByVal orderAttributeAscending As Boolean)
+            Me.OrderAttributeName = orderAttributeName
+            Me.OrderAttributeAscending = orderAttributeAscending
+            Me.OrderAttributeString = vwReportCheckOutEmployeeDataAdapter.attributeNames(Me.OrderAttributeName)
+        End Sub
+
+        Public Sub New(ByVal orderAttributeName As Attribute)
+            Me.OrderAttributeName = orderAttributeName
+            Me.OrderAttributeAscending = True
+            Me.OrderAttributeString = vwReportCheckOutEmployeeDataAdapter.attributeNames(Me.OrderAttributeName)
+        End Sub
+
+    End Class
+
+    ''' <summary>
+    ''' Clears the state left by earlier calls so that one Fill does not see values from another.
+    ''' </summary>
+    Private Sub Initialize()
+        resourceManager = Deklarit.Utils.ResourceManager.Instance
+        resourceManagerTables = New System.Resources.ResourceManager("Tables", System.Reflection.Assembly.GetExecutingAssembly)
+
+        scmdbuf = ""
+        m_WhereString = ""
+
+        m_RecordCount = 0
+        sWhereSep = ""
+
+        m_TopRowCount = 0
+
+        m__AssetNoIsNull = False
+        m_AssetNo = ""
+        m__AssetTypeDescriptionIsNull = False
+        m_AssetTypeDescription = ""
+        m__TransactionDateIsNull = False
+        m_TransactionDate = DateTime.MinValue
+        m__AssetDueBackDateIsNull = False
+        m_AssetDueBackDate = DateTime.MinValue
+        m__TransactionCommentsIsNull = False
+        m_TransactionComments = ""
+
+        ' When no transaction was set, the transaction stored in the thread's named data slot is
+        ' used. If the slot holds nothing, the query runs without one.
+        If Transaction Is Nothing Then
+            Transaction = CType(System.Threading.Thread.GetData(System.Threading.Thread.GetNamedDataSlot(DeklaritTransaction.TransactionSlotName)), System.Data.IDbTransaction)
+        End If
+
+    End Sub
+
+End Class

@@ -1,0 +1,573 @@
+#Region " Imports "
+
+Option Strict On
+Option Explicit On 
+
+Imports System
+Imports System.Data
+Imports System.Data.Common
+Imports System.Reflection
+Imports System.Collections
+
+Imports Deklarit.Utils
+
+
+#End Region
+
+''' <summary>
+''' Data Adapter class for the vwTransactionAllTypes data provider: the transactions of one asset,
+''' of every type, with the name of the user, the reason and the type description. Rows are read
+''' where AssetID equals intAssetID. Only reading is supported: Update always throws.
+''' </summary>
+Public Class vwTransactionAllTypesDataAdapter
+    Implements IDataAdapter, IvwTransactionAllTypesDataAdapter
+
+
+#Region " Attributes "
+
+    Private vwTransactionAllTypesSet As ZenlaRix.vwTransactionAllTypesDataSet
+
+    Private daCurrentTransaction As System.Data.IDbTransaction
+    Private filterCondition As String
+    Private filterString As String
+    Private orderString As String
+    Private reverseOrderString As String
+    Private orderArray As ArrayList
+    ''' <summary>
+    ''' In the order of the Attribute enum: GetAttributeName and OrderAttribute index this array by
+    ''' the enum value.
+    ''' </summary>
+    Private Shared attributeNames() As String = { _
+                                    "TM1.[TransactionDate]", _
+                                    "TM1.[TransactionLocationToID]", _
+                                    "TM1.[TransactionLocationFromID]", _
+                                    "TM1.[AssetID]", _
+                                    "T2.[UserName]", _
+                                    "TM1.[TransactionComments]", _
+                                    "T3.[ReasonDescription]", _
+                                    "T4.[TransactionTypeDescription]"}
+
+    Private fillDataParameters() As DbParameter
+    Private roweaTransaction As vwTransactionAllTypesDataSet.eaTransactionRow
+    Private m_RecordCount As Int32
+    Private m_TopRowCount As Int32
+    Private scmdbuf As String
+    Private m_WhereString As String
+    Private sWhereSep As String
+    Private AV8intAsse As Integer
+    Private m__TransactionDateIsNull As Boolean
+    Private m_TransactionDate As DateTime
+    Private m__TransactionLocationToIDIsNull As Boolean
+    Private m_TransactionLocationToID As Long
+    Private m__TransactionLocationFromIDIsNull As Boolean
+    Private m_TransactionLocationFromID As Long
+    Private m__AssetIDIsNull As Boolean
+    Private m_AssetID As Long
+    Private m__UserNameIsNull As Boolean
+    Private m_UserName As String
+    Private m__TransactionCommentsIsNull As Boolean
+    Private m_TransactionComments As String
+    Private m__ReasonDescriptionIsNull As Boolean
+    Private m_ReasonDescription As String
+    Private m__TransactionTypeDescriptionIsNull As Boolean
+    Private m_TransactionTypeDescription As String
+
+    Dim dsDefault As Deklarit.Data.DataStore
+    Dim resourceManager As System.Resources.ResourceManager
+    Dim resourceManagerTables As System.Resources.ResourceManager
+    Dim connDefault As Deklarit.Data.ReadWriteConnection
+    Dim cmeaTransactionSelect1 As Deklarit.Data.ReadWriteCommand
+    Dim eaTransactionSelect1 As System.Data.IDataReader
+    Dim cmeaTransactionSelect2 As Deklarit.Data.ReadWriteCommand
+    Dim eaTransactionSelect2 As System.Data.IDataReader
+
+#End Region
+
+
+#Region " Properties and methods "
+
+    Public Sub New()
+        ' Every Fill, FillPage and GetRecordCount uses this single data store. Cleanup disposes it.
+        dsDefault = New Deklarit.Data.DataStore(New Deklarit.Data.SqlServer2005Handler(), "System.Data.SqlClient", ZenlaRix.Configuration.ConnectionString, DeklaritTransaction.TransactionSlotName)
+
+        Init_order_Eatransaction()
+        orderString = GetOrderString(Order, True)
+        reverseOrderString = GetOrderString(Order, False)
+
+    End Sub
+
+    Public Property Transaction() As IDbTransaction
+        Get
+            Transaction = Me.daCurrentTransaction
+        End Get
+        Set(ByVal Value As IDbTransaction)
+            Me.daCurrentTransaction = Value
+        End Set
+    End Property
+
+    Public Property Order() As ArrayList
+        Get
+            Order = Me.orderArray
+        End Get
+        Set(ByVal Value As ArrayList)
+            Me.orderArray = Value
+        End Set
+    End Property
+
+    ''' <summary>
+    ''' Builds the ORDER BY clause from Order; with AscendingOrder False the direction of every
+    ''' column is flipped. An empty list gives "".
+    ''' </summary>
+    Public Shared Function GetOrderString(ByVal ListOrder As ArrayList, ByVal AscendingOrder As Boolean) As String
+        Dim strOrder As String = ""
+        Dim strSep As String = ""
+        If ListOrder.Count > 0 Then
+            strSep = " ORDER BY "
+        End If
+
+        Dim currentOrder As OrderAttribute
+        For Each currentOrder In ListOrder
+            If currentOrder.OrderAttributeAscending = AscendingOrder Then
+                strOrder = strOrder & strSep & " " & currentOrder.OrderAttributeString
+            Else
+                strOrder = strOrder & strSep & " " & currentOrder.OrderAttributeString & " DESC"
+            End If
+            strSep = ", "
+        Next currentOrder
+
+        Return strOrder
+    End Function
+
+    Public Property MissingMappingAction As MissingMappingAction Implements System.Data.IDataAdapter.MissingMappingAction
+        Get
+            Return System.Data.MissingMappingAction.Passthrough
+        End Get
+        Set(value As MissingMappingAction)
+
+        End Set
+    End Property
+
+    Public Property MissingSchemaAction As MissingSchemaAction Implements System.Data.IDataAdapter.MissingSchemaAction
+        Get
+            Return System.Data.MissingSchemaAction.Ignore
+        End Get
+        Set(value As MissingSchemaAction)
+
+        End Set
+    End Property
+
+    Public ReadOnly Property TableMappings As ITableMappingCollection Implements System.Data.IDataAdapter.TableMappings
+        Get
+            Dim mappingCollection = New DataTableMappingCollection()
+            Return mappingCollection
+        End Get
+    End Property
+
+    Public Overridable Function FillSchema(dataSet As DataSet, schemaType As SchemaType) As DataTable() Implements System.Data.IDataAdapter.FillSchema
+        Dim tableArray(dataSet.Tables.Count - 1) As DataTable
+        dataSet.Tables.CopyTo(tableArray, 0)
+        Return tableArray
+    End Function
+
+    ''' <summary>
+    ''' This adapter only reads. Writing back through Update is not supported.
+    ''' </summary>
+    Public Overridable Function Update(dataSet As DataSet) As Integer Implements System.Data.IDataAdapter.Update
+        Throw New InvalidOperationException
+    End Function
+
+    ''' <summary>
+    ''' Created once; SetFillParameters keeps the values of the last call with criteria, which the
+    ''' Fill and FillPage overloads without criteria read back.
+    ''' </summary>
+    Public Overridable Function GetFillParameters() As IDataParameter() Implements System.Data.IDataAdapter.GetFillParameters
+        If fillDataParameters Is Nothing Then
+
+            Dim dbProvider As DbProviderFactory = DbProviderFactories.GetFactory("System.Data.SqlClient")
+            Dim paramintAssetID As DbParameter
+            paramintAssetID = dbProvider.CreateParameter()
+            paramintAssetID.ParameterName = "intAssetID"
+            paramintAssetID.DbType = DbType.Int32
+
+            fillDataParameters = {paramintAssetID}
+
+        End If
+
+        Return fillDataParameters
+    End Function
+
+    Private Sub SetFillParameters(ByVal intAssetID As Integer)
+        GetFillParameters()
+        fillDataParameters(0).Value = intAssetID
+    End Sub
+
+    ''' <summary>
+    ''' Always returns 0, not the number of rows loaded.
+    ''' </summary>
+    Public Overridable Function Fill(ByVal dataSet As vwTransactionAllTypesDataSet, ByVal intAssetID As Integer) As Integer Implements IvwTransactionAllTypesDataAdapter.Fill
+        ' Initialize runs before the connection is taken: it may pick up the thread's transaction.
+        Initialize()
+        connDefault = dsDefault.GetReadWriteConnection(daCurrentTransaction)
+        Me.vwTransactionAllTypesSet = dataSet
+        SetFillParameters(intAssetID)
+
+        AV8intAsse = intAssetID
+
+        orderString = GetOrderString(Order, True)
+        reverseOrderString = GetOrderString(Order, False)
+
+        Try
+
+            executePrivate(0, -1)
+
+
+        Finally
+
+            Me.Cleanup()
+
+        End Try
+
+        Return 0
+
+    End Function
+
+    Public Overridable Function FillPage(ByVal dataSet As vwTransactionAllTypesDataSet, ByVal intAssetID As Integer, ByVal startRow As Integer, ByVal maxRows As Integer) As Integer Implements IvwTransactionAllTypesDataAdapter.FillPage
+        Initialize()
+        connDefault = dsDefault.GetReadWriteConnection(daCurrentTransaction)
+        Me.vwTransactionAllTypesSet = dataSet
+        SetFillParameters(intAssetID)
+
+        AV8intAsse = intAssetID
+
+        orderString = GetOrderString(Order, True)
+        reverseOrderString = GetOrderString(Order, False)
+
+        Try
+
+            executePrivate(startRow, maxRows)
+
+
+        Finally
+
+            Me.Cleanup()
+
+        End Try
+
+        Return 0
+
+    End Function
+
+    ''' <summary>
+    ''' The count uses the same conditions as Fill, without Filter.
+    ''' </summary>
+    Public Overridable Function GetRecordCount(ByVal intAssetID As Integer) As Integer Implements IvwTransactionAllTypesDataAdapter.GetRecordCount
+        Dim intReturnValue As Integer
+
+        Try
+            SetFillParameters(intAssetID)
+            intReturnValue = GetInternalRecordCount(intAssetID)
+
+        Finally
+
+            Me.Cleanup()
+
+        End Try
+
+        Return intReturnValue
+    End Function
+
+    Private Function GetInternalRecordCount(ByVal intAssetID As Integer) As Integer
+
+        connDefault = dsDefault.GetReadWriteConnection(daCurrentTransaction)
+        Dim whereString As String = " WHERE (T1.[AssetID] = @intAssetID)"
+
+        scmdbuf = "SELECT COUNT(*) FROM ((([eaTransaction] T1 INNER JOIN [xUsers] T2 ON T2.[UserID] = T1.[UserID]) INNER JOIN [eaReason] T3 ON T3.[ReasonID] = T1.[ReasonID]) INNER JOIN [eaTransactionTypes] T4 ON T4.[TransactionTypeID] = T1.[TransactionTypeID])" & whereString & "  "
+        cmeaTransactionSelect1 = connDefault.GetCommand(scmdbuf, False)
+
+        If cmeaTransactionSelect1.IDbCommand.Parameters.Count = 0 Then
+            cmeaTransactionSelect1.IDbCommand.Parameters.Add(dsDefault.GetDbParameter("@intAssetID", System.Data.DbType.Int32))
+        End If
+
+        cmeaTransactionSelect1.SetParameter(0, intAssetID)
+        cmeaTransactionSelect1.ErrorMask = cmeaTransactionSelect1.ErrorMask Or Deklarit.Data.ErrorMask.NoDataFound
+        eaTransactionSelect1 = cmeaTransactionSelect1.FetchData()
+
+        If eaTransactionSelect1.IsDBNull(0) Then
+            m_RecordCount = 0
+        Else
+            m_RecordCount = eaTransactionSelect1.GetInt32(0)
+        End If
+
+        eaTransactionSelect1.Close()
+
+        Return m_RecordCount
+
+    End Function
+
+    ''' <summary>
+    ''' A DataSet that is not a vwTransactionAllTypesDataSet is filled through a temporary typed set and then
+    ''' merged in.
+    ''' </summary>
+    Public Overridable Function Fill(ByVal dataSet As DataSet) As Integer Implements System.Data.IDataAdapter.Fill, IvwTransactionAllTypesDataAdapter.Fill
+        Me.vwTransactionAllTypesSet = TryCast(dataSet, vwTransactionAllTypesDataSet)
+        If Not vwTransactionAllTypesSet Is Nothing Then
+            Return Fill(vwTransactionAllTypesSet)
+        Else
+            vwTransactionAllTypesSet = New vwTransactionAllTypesDataSet
+            Fill(vwTransactionAllTypesSet)
+            dataSet.Merge(CType(vwTransactionAllTypesSet, DataSet))
+            Return 0
+        End If
+
+    End Function
+
+    Public Overridable Function FillPage(ByVal dataSet As DataSet, ByVal startRow As Integer, ByVal maxRows As Integer) As Integer Implements IvwTransactionAllTypesDataAdapter.FillPage
+        Me.vwTransactionAllTypesSet = TryCast(dataSet, vwTransactionAllTypesDataSet)
+        If Not vwTransactionAllTypesSet Is Nothing Then
+            Return FillPage(vwTransactionAllTypesSet, startRow, maxRows)
+        Else
+            vwTransactionAllTypesSet = New vwTransactionAllTypesDataSet
+            FillPage(vwTransactionAllTypesSet, startRow, maxRows)
+            dataSet.Merge(CType(vwTransactionAllTypesSet, DataSet))
+            Return 0
+        End If
+
+    End Function
+
+    ''' <summary>
+    ''' Reads the criteria of the last call that had them; with none before, it throws
+    ''' ArgumentException.
+    ''' </summary>
+    Public Overridable Function Fill(ByVal dataSet As vwTransactionAllTypesDataSet) As Integer Implements IvwTransactionAllTypesDataAdapter.Fill
+        If (Not Me.fillDataParameters Is Nothing) Then
+            Fill(dataSet, Int32.Parse(Me.fillDataParameters(0).Value.ToString))
+        Else
+            Throw New ArgumentException
+        End If
+        Return 0
+    End Function
+
+    Public Overridable Function FillPage(ByVal dataSet As vwTransactionAllTypesDataSet, ByVal startRow As Integer, ByVal maxRows As Integer) As Integer Implements IvwTransactionAllTypesDataAdapter.FillPage
+        If (Not Me.fillDataParameters Is Nothing) Then
+            FillPage(dataSet, Int32.Parse(Me.fillDataParameters(0).Value.ToString), startRow, maxRows)
+        Else
+            Throw New ArgumentException
+        End If
+        Return 0
+    End Function
+
+    ''' <summary>
+    ''' Expects Fill or FillPage to have set connDefault, vwTransactionAllTypesSet and the criteria
+    ''' first. A negative maxRows reads every row, startRow 0 takes the first maxRows rows, and any
+    ''' other startRow skips the keys of the first startRow rows.
+    ''' </summary>
+    Public Sub executePrivate(ByVal startRow As Integer, ByVal maxRows As Integer)
+
+        ' The text from Filter is put straight between WHERE and the conditions.
+        m_WhereString = " WHERE " & filterString & "  (TM1.[AssetID] = @intAssetID)"
+
+        If maxRows < 0 Then scmdbuf = "SELECT TM1.[TransactionDate], TM1.[TransactionLocationToID], TM1.[TransactionLocationFromID], TM1.[AssetID], T2.[UserName], TM1.[TransactionComments], T3.[ReasonDescription], T4.[TransactionTypeDescription] FROM ((([eaTransaction] TM1 INNER JOIN [xUsers] T2 ON T2.[UserID] = TM1.[UserID]) INNER JOIN [eaReason] T3 ON T3.[ReasonID] = TM1.[ReasonID]) INNER JOIN [eaTransactionTypes] T4 ON T4.[TransactionTypeID] = TM1.[TransactionTypeID])" & _
+                m_WhereString & "" & _
+                 orderString & " "
+        If maxRows >= 0 Then
+            If startRow = 0 Then
+                scmdbuf = "SELECT TOP " & maxRows.ToString & "  TM1.[TransactionDate], TM1.[TransactionLocationToID], TM1.[TransactionLocationFromID], TM1.[AssetID], T2.[UserName], TM1.[TransactionComments], T3.[ReasonDescription], T4.[TransactionTypeDescription] FROM ((([eaTransaction] TM1 INNER JOIN [xUsers] T2 ON T2.[UserID] = TM1.[UserID]) INNER JOIN [eaReason] T3 ON T3.[ReasonID] = TM1.[ReasonID]) INNER JOIN [eaTransactionTypes] T4 ON T4.[TransactionTypeID] = TM1.[TransactionTypeID])" & _
+                      m_WhereString & "" & _
+                      orderString & ""
+            Else
+                If (m_WhereString.TrimEnd(" "c) = "".TrimEnd(" "c)) Then
+                    sWhereSep = " WHERE "
+                Else
+                    sWhereSep = " AND "
+                End If
+                Dim lCntAux2 As Integer
+                lCntAux2 = GetInternalRecordCount(AV8intAsse)
+                ' Number of rows left for this page; with none, the dataset is left unchanged.
+                m_TopRowCount = CType(IIf((lCntAux2 >= (startRow + maxRows)), maxRows, IIf((lCntAux2 >= startRow), lCntAux2 - startRow, 0)), Integer)
+                If m_TopRowCount = 0 Then Exit Sub
+                scmdbuf = "SELECT TM1.[TransactionDate], TM1.[TransactionLocationToID], TM1.[TransactionLocationFromID], TM1.[AssetID], T2.[UserName], TM1.[TransactionComments], T3.[ReasonDescription], T4.[TransactionTypeDescription] FROM ((([eaTransaction] TM1 INNER JOIN [xUsers] T2 ON T2.[UserID] = TM1.[UserID]) INNER JOIN [eaReason] T3 ON T3.[ReasonID] = TM1.[ReasonID]) INNER JOIN [eaTransactionTypes] T4 ON T4.[TransactionTypeID] = TM1.[TransactionTypeID])" & _
+                " WHERE TM1.[TransactionID] IN ( SELECT TOP " & maxRows.ToString & " TM1.[TransactionID]  FROM ((([eaTransaction] TM1 INNER JOIN [xUsers] T2 ON T2.[UserID] = TM1.[UserID]) INNER JOIN [eaReason] T3 ON T3.[ReasonID] = TM1.[ReasonID]) INNER JOIN [eaTransactionTypes] T4 ON T4.[TransactionTypeID] = TM1.[TransactionTypeID])" & _
+                      m_WhereString & "" & _
+                     sWhereSep & "TM1.[TransactionID] NOT IN ( SELECT TOP " & startRow.ToString & " TM1.[TransactionID]  FROM ((([eaTransaction] TM1 INNER JOIN [xUsers] T2 ON T2.[UserID] = TM1.[UserID]) INNER JOIN [eaReason] T3 ON T3.[ReasonID] = TM1.[ReasonID]) INNER JOIN [eaTransactionTypes] T4 ON T4.[TransactionTypeID] = TM1.[TransactionTypeID])" & _
+                      m_WhereString & "" & _
+                       orderString & ")" & _
+                      orderString & ")" & _
+                      orderString & ""
+            End If
+        End If
+
+        cmeaTransactionSelect2 = connDefault.GetCommand(scmdbuf, False)
+
+        If cmeaTransactionSelect2.IDbCommand.Parameters.Count = 0 Then
+            cmeaTransactionSelect2.IDbCommand.Parameters.Add(dsDefault.GetDbParameter("@intAssetID", System.Data.DbType.Int32))
+        End If
+
+        cmeaTransactionSelect2.SetParameter(0, AV8intAsse)
+        cmeaTransactionSelect2.ErrorMask = cmeaTransactionSelect2.ErrorMask Or Deklarit.Data.ErrorMask.NoDataFound
+        eaTransactionSelect2 = cmeaTransactionSelect2.FetchData()
+
+        Dim cicloFill As Integer = 0
+
+        ' With maxRows -1 the counter never equals it, so every row is read.
+        While cmeaTransactionSelect2.HasMoreRows AndAlso (cicloFill <> maxRows)
+
+            m_TransactionDate = dsDefault.Db.GetDateTime(eaTransactionSelect2, 0, m__TransactionDateIsNull)
+            m_TransactionLocationToID = dsDefault.Db.GetInt64(eaTransactionSelect2, 1, m__TransactionLocationToIDIsNull)
+            m_TransactionLocationFromID = dsDefault.Db.GetInt64(eaTransactionSelect2, 2, m__TransactionLocationFromIDIsNull)
+            m_AssetID = dsDefault.Db.GetInt64(eaTransactionSelect2, 3, m__AssetIDIsNull)
+            m_UserName = dsDefault.Db.GetString(eaTransactionSelect2, 4, m__UserNameIsNull)
+            m_TransactionComments = dsDefault.Db.GetString(eaTransactionSelect2, 5, m__TransactionCommentsIsNull)
+            m_ReasonDescription = dsDefault.Db.GetString(eaTransactionSelect2, 6, m__ReasonDescriptionIsNull)
+            m_TransactionTypeDescription = dsDefault.Db.GetString(eaTransactionSelect2, 7, m__TransactionTypeDescriptionIsNull)
+
+            roweaTransaction = vwTransactionAllTypesSet.eaTransaction.NeweaTransactionRow
+
+            ' A database null is stored as DBNull instead of the default value read into the m_ fields.
+            roweaTransaction("TransactionDate") = IIf(m__TransactionDateIsNull, Convert.DBNull, m_TransactionDate)
+            roweaTransaction("TransactionLocationToID") = IIf(m__TransactionLocationToIDIsNull, Convert.DBNull, m_TransactionLocationToID)
+            roweaTransaction("TransactionLocationFromID") = IIf(m__TransactionLocationFromIDIsNull, Convert.DBNull, m_TransactionLocationFromID)
+            roweaTransaction("AssetID") = IIf(m__AssetIDIsNull, Convert.DBNull, m_AssetID)
+            roweaTransaction("UserName") = IIf(m__UserNameIsNull, Convert.DBNull, m_UserName)
+            roweaTransaction("TransactionComments") = IIf(m__TransactionCommentsIsNull, Convert.DBNull, m_TransactionComments)
+            roweaTransaction("ReasonDescription") = IIf(m__ReasonDescriptionIsNull, Convert.DBNull, m_ReasonDescription)
+            roweaTransaction("TransactionTypeDescription") = IIf(m__TransactionTypeDescriptionIsNull, Convert.DBNull, m_TransactionTypeDescription)
+
+            AddRowEatransaction()
+            cicloFill += 1
+            cmeaTransactionSelect2.HasMoreRows = eaTransactionSelect2.Read()
+        End While
+
+
+        eaTransactionSelect2.Close()
+
+        Cleanup()
+
+    End Sub
+
+
+    Protected Sub Cleanup()
+
+        dsDefault.Dispose()
+
+    End Sub
+
+    ' add row to the table eaTransaction
+    Private Sub AddRowEatransaction()
+
+        vwTransactionAllTypesSet.eaTransaction.AddeaTransactionRow(roweaTransaction)
+        ' Marks the row as Unchanged, so the loaded rows are not reported as new in the dataset's
+        ' changes.
+        roweaTransaction.AcceptChanges()
+
+    End Sub
+
+    ''' <summary>
+    ''' The value is put into the WHERE clause of every later Fill and FillPage, before the
+    ''' conditions of this provider.
+    ''' </summary>
+    Public Property [Filter]() As String Implements IvwTransactionAllTypesDataAdapter.Filter
+        Get
+            [Filter] = Me.filterCondition
+        End Get
+        Set(ByVal Value As String)
+            Me.filterCondition = Value
+            Me.filterString = Deklarit.Data.QueryHelper.AddFilterString(Me.filterCondition)
+        End Set
+    End Property
+
+    Private Sub Init_order_Eatransaction()
+
+        Order = New ArrayList
+
+    End Sub
+
+    ''' <summary>
+    ''' Converts the enum value to an index into attributeNames, so the enum and the array must keep
+    ''' the same order.
+    ''' </summary>
+    Public Shared Function GetAttributeName(ByVal attribute As Attribute) As String
+        Return attributeNames(CInt(attribute))
+    End Function
+
+#End Region
+
+    Public Enum Attribute
+        TransactionDate
+
+        TransactionLocationToID
+
+        TransactionLocationFromID
+
+        AssetID
+
+        UserName
+
+        TransactionComments
+
+        ReasonDescription
+
+        TransactionTypeDescription
+
+    End Enum
+
+    Public Class OrderAttribute
+        Public OrderAttributeName As Attribute
+        Public OrderAttributeAscending As Boolean
+        Public OrderAttributeString As String
+
+        Public Sub New(ByVal orderAttributeName As Attribute, ByVal orderAttributeAscending As Boolean)
+            Me.OrderAttributeName = orderAttributeName
+            Me.OrderAttributeAscending = orderAttributeAscending
+            Me.OrderAttributeString = vwTransactionAllTypesDataAdapter.attributeNames(Me.OrderAttributeName)
+        End Sub
+
+        Public Sub New(ByVal orderAttributeName As Attribute)
+            Me.OrderAttributeName = orderAttributeName
+            Me.OrderAttributeAscending = True
+            Me.OrderAttributeString = vwTransactionAllTypesDataAdapter.attributeNames(Me.OrderAttributeName)
+        End Sub
+
+    End Class
+
+    ''' <summary>
+    ''' Clears the state left by earlier calls so that one Fill does not see values from another.
+    ''' </summary>
+    Private Sub Initialize()
+        resourceManager = Deklarit.Utils.ResourceManager.Instance
+        resourceManagerTables = New System.Resources.ResourceManager("Tables", System.Reflection.Assembly.GetExecutingAssembly)
+
+        AV8intAsse = 0
+        scmdbuf = ""
+        m_WhereString = ""
+
+        m_RecordCount = 0
+        sWhereSep = ""
+
+        m_TopRowCount = 0
+
+        m__TransactionDateIsNull = False
+        m_TransactionDate = DateTime.MinValue
+        m__TransactionLocationToIDIsNull = False
+        m_TransactionLocationToID = 0
+        m__TransactionLocationFromIDIsNull = False
+        m_TransactionLocationFromID = 0
+        m__AssetIDIsNull = False
+        m_AssetID = 0
+        m__UserNameIsNull = False
+        m_UserName = ""
+        m__TransactionCommentsIsNull = False
+        m_TransactionComments = ""
+        m__ReasonDescriptionIsNull = False
+        m_ReasonDescription = ""
+        m__TransactionTypeDescriptionIsNull = False
+        m_TransactionTypeDescription = ""
+
+        ' When no transaction was set, the transaction stored in the thread's named data slot is
+        ' used. If the slot holds nothing, the query runs without one.
+        If Transaction Is Nothing Then
+            Transaction = CType(System.Threading.Thread.GetData(System.Threading.Thread.GetNamedDataSlot(DeklaritTransaction.TransactionSlotName)), System.Data.IDbTransaction)
+        End If
+
+    End Sub
+
+End Class
