@@ -2,7 +2,8 @@ Imports Xunit
 Imports ZenlaRix
 
 ''' <summary>
-''' The data providers on the database made from Schema.sql (the "Data" collection's fixture).
+''' The data providers, reached as the client reaches them (ZenlaRix.DataAdapterFactory), on the
+''' database made from Schema.sql (the "Data" collection's fixture).
 ''' </summary>
 <Collection("Data")> _
 Public Class ProviderDataTests
@@ -24,7 +25,7 @@ Public Class ProviderDataTests
         NewReason("Stolen", 3)
 
         Dim reasons As New vwReasonDataSet()
-        Call New vwReasonDataAdapter().Fill(reasons, text)
+        ZenlaRix.DataAdapterFactory.GetvwReasonDataAdapter().Fill(reasons, text)
         Dim descriptions As New List(Of String)
         For Each row As vwReasonDataSet.eaReasonRow In reasons.eaReason
             descriptions.Add(row.ReasonDescription)
@@ -33,7 +34,7 @@ Public Class ProviderDataTests
         expected.Sort()
         descriptions.Sort()
         Assert.Equal(expected, descriptions)
-        Assert.Equal(2, New vwReasonDataAdapter().GetRecordCount(text))
+        Assert.Equal(2, ZenlaRix.DataAdapterFactory.GetvwReasonDataAdapter().GetRecordCount(text))
     End Sub
 
 End Class
