@@ -1,0 +1,368 @@
+Imports System.ComponentModel
+Imports Microsoft.Practices.CompositeUI.SmartParts
+Imports Microsoft.Practices.ObjectBuilder
+Imports Deklarit.Practices.CompositeUI.NetAdvantage.Services
+Imports Microsoft.Practices.CompositeUI
+Imports Deklarit.Practices.CompositeUI
+Imports Deklarit.Practices.CompositeUI.Services
+Imports Deklarit.Practices.CompositeUI.BuilderStrategies
+Imports Deklarit.Resources
+
+
+Namespace SmartParts
+<SmartPart()> _
+Partial Public Class vwCommsContactsUserControl
+    Implements ISmartPartInfoProvider, IFilteredView
+
+#Region " Declarations "
+
+#End Region
+
+#Region "Initialization "
+
+    ''' <summary>
+    ''' Holds the title and description. SetSmartPartInfoInformation rewrites them, and ShowMessage
+    ''' uses the description as its caption.
+    ''' </summary>
+    Private smartPartInfo1 As SmartPartInfo
+
+    Public Sub New()
+        MyBase.New()
+
+        'This call is required by the Windows Form Designer.
+        InitializeComponent()
+
+        'Add any initialization after the InitializeComponent() call
+        smartPartInfo1 = New SmartPartInfo(Resources.Providerfor & " " & _
+                                            StringResources.vwCommsContactsDescription, _
+                                            Resources.WorkWithTitle & " " & _
+                                            StringResources.vwCommsContactsDescription)
+        ' GetSmartPartInfo reads from this provider, so it must exist before the host asks for
+        ' info.
+        infoProvider = New SmartPartInfoProvider
+        infoProvider.Items.Add(smartPartInfo1)
+
+        ' The grid exists only after InitializeComponent, so the handler can be attached here but
+        ' not earlier.
+        AddHandler userControlDataGridvwCommsContacts.DataGrid.AfterRowActivate, AddressOf Me.DataGrid_AfterRowActivate
+
+    End Sub
+
+#End Region
+
+#Region "Provider for"
+
+    ''' <summary>
+    ''' Delegates to the provider that holds smartPartInfo1, so title changes made later are
+    ''' returned here too.
+    ''' </summary>
+    Public Function GetSmartPartInfo(ByVal smartPartInfoType As Type) As ISmartPartInfo Implements ISmartPartInfoProvider.GetSmartPartInfo
+        Return infoProvider.GetSmartPartInfo(smartPartInfoType)
+    End Function
+
+    Private infoProvider As SmartPartInfoProvider
+
+#End Region
+
+#Region "Controller"
+
+    ''' <summary>
+    ''' ObjectBuilder injects a new controller when the part is built. Every command handler
+    ''' dereferences m_Controller, so none may run before that.
+    ''' </summary>
+    <CreateNew()> _
+    Public Property Controller() As Controllers.vwCommsContactsController
+        Get
+            Return m_Controller
+        End Get
+        Set(ByVal Value As Controllers.vwCommsContactsController)
+            m_Controller = Value
+        End Set
+    End Property
+    Private m_Controller As Controllers.vwCommsContactsController
+
+#End Region
+
+#Region "Events"
+
+    ''' <summary>
+    ''' Runs after build-up, so m_Controller is already injected. Selected-rows requests made to the
+    ''' work item are then answered from this grid.
+    ''' </summary>
+    <OnBuiltUp()> _
+    Public Sub AddSelectedRowProviderService()
+        Dim service As UltraGridSelectedRowsProviderService(Of ZenlaRix.vwCommsContactsDataSet) = _
+                New UltraGridSelectedRowsProviderService(Of ZenlaRix.vwCommsContactsDataSet)(Me.userControlDataGridvwCommsContacts.DataGrid)
+        m_Controller.WorkItem.Services.Add(GetType(ISelectedRowsProviderService), service)
+    End Sub
+
+#End Region
+
+#Region "Form management"
+
+    'Power up options
+    Public WriteOnly Property WorkWithMode() As Deklarit.Practices.CompositeUI.WorkWithMode Implements IFilteredView.WorkWithMode
+        Set(ByVal Value As Deklarit.Practices.CompositeUI.WorkWithMode)
+            m_WorkWithMode = Value
+            ' Keeps the title in step with the mode. Both this property and FillByRow must be set
+            ' before Load, which reads them.
+            Me.SetSmartPartInfoInformation()
+        End Set
+    End Property
+    Private m_WorkWithMode As Deklarit.Practices.CompositeUI.WorkWithMode
+
+    Public WriteOnly Property FillMethod() As String Implements IFilteredView.FillMethod
+        Set(ByVal Value As String)
+            m_FillByMethod = Value
+        End Set
+    End Property
+
+    Private m_FillByMethod As String = ""
+
+    Public WriteOnly Property FillByRow() As DataRow Implements IFilteredView.FillByRow
+        Set(ByVal Value As DataRow)
+            m_FillByRow = Value
+            Me.SetSmartPartInfoInformation()
+        End Set
+    End Property
+
+    Private m_FillByRow As DataRow
+
+    ''' <summary>
+    ''' Set only by SelectHandler. It stays Nothing until a row has been selected.
+    ''' </summary>
+    Public ReadOnly Property SelectedRow() As DataRow Implements IFilteredView.SelectedRow
+        Get
+            Return m_RowSelected
+        End Get
+    End Property
+
+    Private m_RowSelected As DataRow
+
+
+#End Region
+
+#Region "Select Mode Information"
+
+    ''' <summary>
+    ''' For example, in Select mode the title becomes the Select resource text followed by "
+    ''' vwCommsContacts ". The description always copies the title.
+    ''' </summary>
+    Private Sub SetSmartPartInfoInformation()
+        If Me.m_WorkWithMode = Deklarit.Practices.CompositeUI.WorkWithMode.Select Then
+            smartPartInfo1.Title = [String].Format("{0} vwCommsContacts ", Resources.Select)
+        Else
+            smartPartInfo1.Title = [String].Format("{0} vwCommsContacts ", Resources.Workwith)
+        End If
+        smartPartInfo1.Description = smartPartInfo1.Title
+    End Sub
+
+#End Region
+
+#Region "Load"
+
+    ''' <summary>
+    ''' Double-click wiring is decided once, here. Changing WorkWithMode after Load does not rewire
+    ''' it.
+    ''' </summary>
+    Private Sub vwCommsContactsUserControl_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+
+        ' Select Mode
+        If Me.m_WorkWithMode = Deklarit.Practices.CompositeUI.WorkWithMode.Select Then
+            ' Catch double click event raised from grid
+            AddHandler Me.userControlDataGridvwCommsContacts.DataGrid.DoubleClick, AddressOf Me.Select_Click
+        Else
+            AddHandler userControlDataGridvwCommsContacts.DataGrid.DoubleClickRow, New Infragistics.Win.UltraWinGrid.DoubleClickRowEventHandler(AddressOf DataGrid_DoubleClickRow)
+        End If
+
+        ' The grid is read-only: no delete, edit or add. Only filtering, group-by and
+        ' single-column sorting stay available.
+        Me.userControlDataGridvwCommsContacts.DataGrid.DisplayLayout.Override.AllowDelete = Infragistics.Win.DefaultableBoolean.False
+        Me.userControlDataGridvwCommsContacts.DataGrid.DisplayLayout.Override.AllowUpdate = Infragistics.Win.DefaultableBoolean.False
+        Me.userControlDataGridvwCommsContacts.DataGrid.DisplayLayout.Override.AllowAddNew = Infragistics.Win.UltraWinGrid.AllowAddNew.No
+        Me.userControlDataGridvwCommsContacts.DataGrid.DisplayLayout.Override.AllowRowFiltering = Infragistics.Win.DefaultableBoolean.True
+        Me.userControlDataGridvwCommsContacts.DataGrid.DisplayLayout.ViewStyleBand = Infragistics.Win.UltraWinGrid.ViewStyleBand.OutlookGroupBy
+        Me.userControlDataGridvwCommsContacts.DataGrid.DisplayLayout.Override.HeaderClickAction = Infragistics.Win.UltraWinGrid.HeaderClickAction.SortSingle
+        Me.LoadDefault()
+        ' The provider takes no parameters, so the first page loads at once. FillAll turns paging
+        ' off for one fill only.
+        Me.userControlDataGridvwCommsContacts.DataGrid.FillByPage = True
+        Me.FillData()
+    End Sub
+
+    Private Sub LoadDefault()
+
+    End Sub
+#End Region
+
+#Region "Command Hendlers"
+
+#Region "User Interface - Buttons, menus"
+
+    Private Sub Select_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        SelectHandler(sender, e)
+    End Sub
+
+
+    ''' <summary>
+    ''' Only Deklarit.Exception is caught and shown. Any other exception reaches the caller.
+    ''' </summary>
+    Public Overridable Sub FillData()
+        Try
+            Me.userControlDataGridvwCommsContacts.Fill()
+
+            ' The work item must be a vwCommsContactsWorkWithWorkItem, or this cast throws. The data
+            ' set is handed over only after a successful fill.
+            CType(m_Controller.WorkItem, WorkItems.vwCommsContactsWorkWithWorkItem).DataSet = Me.userControlDataGridvwCommsContacts.DataView.Table.DataSet
+
+        Catch ex As Deklarit.Exception
+            Me.ShowMessage(ex.Message)
+        End Try
+    End Sub
+
+    ' Pops out a message to the user
+    Private Sub ShowMessage(ByVal msg As String)
+        System.Windows.Forms.MessageBox.Show(msg, smartPartInfo1.Description, MessageBoxButtons.OK, MessageBoxIcon.Information)
+    End Sub
+
+    'Selects all the contents when the numeric edit control receives the focus
+    Private Sub numericEditor_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Dim numericEditor As Infragistics.Win.UltraWinEditors.UltraNumericEditor = CType(sender, Infragistics.Win.UltraWinEditors.UltraNumericEditor)
+        numericEditor.SelectAll()
+    End Sub
+
+    'The provider takes no parameters
+    Private Function GetParameterRow() As DataRow
+        Return Nothing
+    End Function
+
+    Public Shared Function GetParameterDataTable() As DataTable
+        Return Nothing
+    End Function
+
+
+    Private Sub DataGrid_DoubleClickRow(ByVal sender As System.Object, ByVal e As Infragistics.Win.UltraWinGrid.DoubleClickRowEventArgs)
+    End Sub
+
+    Private Sub DefaultAction()
+    End Sub
+
+    Private Sub DataGrid_SetFocus()
+        ' Guards against an empty grid before activating the first row.
+        If userControlDataGridvwCommsContacts.DataGrid.Rows.Count > 0 AndAlso Not Me.userControlDataGridvwCommsContacts.DataGrid.Rows(0) Is Nothing Then
+            userControlDataGridvwCommsContacts.DataGrid.Rows(0).Activate()
+        End If
+    End Sub
+
+#End Region
+
+#Region "Events Handlers from Services"
+
+    ''' <summary>
+    ''' Unlike the command handlers, this does not check that the work item is active.
+    ''' </summary>
+    Public Sub RefreshGrid(ByVal sender As Object, ByVal args As ComponentEventArgs)
+        Me.FillData()
+    End Sub
+
+#End Region
+
+#Region "Context Menu/ToolBar Handlers"
+
+    <LocalCommandHandler("FillAll")> Public Sub FillAll(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        ' Commands are ignored unless the work item is active.
+        If m_Controller.WorkItem.Status = WorkItemStatus.Active Then
+            ' Paging is switched off for one fill so that every row loads, then the previous
+            ' setting is put back.
+            Dim oldFillByPage As Boolean = Me.userControlDataGridvwCommsContacts.DataGrid.FillByPage
+            Me.userControlDataGridvwCommsContacts.DataGrid.FillByPage = False
+            Me.FillData()
+            Me.userControlDataGridvwCommsContacts.DataGrid.FillByPage = oldFillByPage
+        End If
+
+    End Sub
+
+    <LocalCommandHandler("Refresh")> Public Sub RefreshHandler(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        If m_Controller.WorkItem.Status = WorkItemStatus.Active Then
+            Me.FillData()
+        End If
+    End Sub
+
+    <LocalCommandHandler("ExportExcel")> Public Sub ExportExcelHandler(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        If m_Controller.WorkItem.Status = WorkItemStatus.Active Then
+            Dim saveFileDialog As New SaveFileDialog
+            saveFileDialog.DefaultExt = "xls"
+            saveFileDialog.Filter = "Excel file (*.xls)|*.xls"
+            If saveFileDialog.ShowDialog = System.Windows.Forms.DialogResult.OK Then
+                Dim excelExporter As New Infragistics.Win.UltraWinGrid.ExcelExport.UltraGridExcelExporter
+                excelExporter.Export(Me.userControlDataGridvwCommsContacts.DataGrid, saveFileDialog.FileName)
+                ' Opens the saved file with the program associated with .xls.
+                System.Diagnostics.Process.Start(saveFileDialog.FileName)
+
+            End If
+        End If
+    End Sub
+
+    <LocalCommandHandler("Print")> Public Sub PrintHandler(ByVal sender As System.Object, ByVal e As System.EventArgs)
+
+        ' The print document is attached on first use and reused afterwards. This runs even when
+        ' the work item is not active.
+        If IsNothing(Me.ultraPrintPreviewDialog1.Document) Then
+
+            Me.ultraPrintPreviewDialog1.Document = Me.ultraGridPrintDocument1
+            Me.ultraPrintPreviewDialog1.Name = "ultraPrintPreviewDialog1"
+            Me.ultraPrintPreviewDialog1.Document.DocumentName = ""
+            Me.ultraPrintPreviewDialog1.Text = ""
+
+
+        End If
+
+
+        If m_Controller.WorkItem.Status = WorkItemStatus.Active Then
+            Me.ultraPrintPreviewDialog1.ShowDialog(Me)
+        End If
+    End Sub
+
+#End Region
+
+#Region "SELECT MODE ONLY"
+
+    'Select
+    <LocalCommandHandler("Select")> Public Sub SelectHandler(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        If m_Controller.WorkItem.Status = WorkItemStatus.Active Then
+            ' The row is captured before DialogResult is set, because setting it closes a modal
+            ' parent form. If no row is current, SelectedRow is Nothing while the result is still
+            ' OK.
+            m_RowSelected = CurrentDataRow
+            Me.ParentForm.DialogResult = System.Windows.Forms.DialogResult.OK
+        End If
+    End Sub
+
+    'Modify buttons, menus, cmdbars, statusbar when the grid changes its selection
+    Private Sub DataGrid_AfterRowActivate(ByVal sender As Object, ByVal e As System.EventArgs)
+        If Not CurrentDataRow Is Nothing Then
+        End If
+    End Sub
+
+    Private Function InValidState() As Boolean
+        Return (m_Controller.WorkItem.Status = WorkItemStatus.Active AndAlso Not CurrentDataRow Is Nothing)
+    End Function
+
+    'Returns the Current DataRow from the grid
+    Private ReadOnly Property CurrentDataRow() As DataRow
+        Get
+            ' -1 means the grid has no current row.
+            If Me.userControlDataGridvwCommsContacts.DataGrid.CurrentRowIndex = -1 Then
+                Return Nothing
+            Else
+                ' The index is applied to the DataView, so it counts rows in the view's order.
+                Return Me.userControlDataGridvwCommsContacts.DataView.Item(Me.userControlDataGridvwCommsContacts.DataGrid.CurrentRowIndex).Row
+            End If
+        End Get
+    End Property
+
+#End Region
+
+#End Region
+End Class
+End Namespace
