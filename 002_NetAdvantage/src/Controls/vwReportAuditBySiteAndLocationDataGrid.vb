@@ -1,0 +1,67 @@
+Imports System.ComponentModel
+
+Namespace Controls
+
+''' <summary>
+''' The list grid of the vwReportAuditBySiteAndLocation data provider. It reads the provider's rows
+''' through the provider's adapter, with the parameters that the user control sets from its filter
+''' fields: all of them, or a page at a time up to the record count when the grid fills by page.
+''' </summary>
+Public Class vwReportAuditBySiteAndLocationDataGrid
+    Inherits Deklarit.Controls.DeklaritDataGrid
+
+#Region "Data Provider Parameters"
+
+    Private m_ParameterstrLocationName As String = ""
+
+    <Category("DeKlarit Data Provider Parameters")> _
+    Public Property ParameterstrLocationName() As String
+        Get
+            Return m_ParameterstrLocationName
+        End Get
+        Set(ByVal Value As String)
+            m_ParameterstrLocationName = Value
+        End Set
+    End Property
+
+    Private m_ParameterstrSiteName As String = ""
+
+    <Category("DeKlarit Data Provider Parameters")> _
+    Public Property ParameterstrSiteName() As String
+        Get
+            Return m_ParameterstrSiteName
+        End Get
+        Set(ByVal Value As String)
+            m_ParameterstrSiteName = Value
+        End Set
+    End Property
+
+#End Region
+
+#Region "Fill"
+
+    Protected Overrides Function CreateDataSet() As DataSet
+        Return New ZenlaRix.vwReportAuditBySiteAndLocationDataSet()
+    End Function
+
+    ''' <summary>
+    ''' maxRows below 0 loads every row, otherwise maxRows rows from startRow.
+    ''' </summary>
+    Protected Overrides Sub FillData(ByVal dataSet As DataSet, ByVal startRow As Integer, ByVal maxRows As Integer)
+        Dim adapter As ZenlaRix.IvwReportAuditBySiteAndLocationDataAdapter = ZenlaRix.DataAdapterFactory.GetvwReportAuditBySiteAndLocationDataAdapter()
+        If maxRows < 0 Then
+            adapter.Fill(CType(dataSet, ZenlaRix.vwReportAuditBySiteAndLocationDataSet), m_ParameterstrLocationName, m_ParameterstrSiteName)
+        Else
+            adapter.FillPage(CType(dataSet, ZenlaRix.vwReportAuditBySiteAndLocationDataSet), m_ParameterstrLocationName, m_ParameterstrSiteName, startRow, maxRows)
+        End If
+    End Sub
+
+    Protected Overrides Function GetRecordCount() As Integer
+        Return ZenlaRix.DataAdapterFactory.GetvwReportAuditBySiteAndLocationDataAdapter().GetRecordCount(m_ParameterstrLocationName, m_ParameterstrSiteName)
+    End Function
+
+#End Region
+
+End Class
+
+End Namespace

@@ -1,0 +1,55 @@
+Imports System.ComponentModel
+
+Namespace Controls
+
+''' <summary>
+''' The list grid of the vwSalute data provider. It reads the provider's rows through the provider's
+''' adapter, with the parameters that the user control sets from its filter fields: all of them, or
+''' a page at a time up to the record count when the grid fills by page.
+''' </summary>
+Public Class vwSaluteDataGrid
+    Inherits Deklarit.Controls.DeklaritDataGrid
+
+#Region "Data Provider Parameters"
+
+    Private m_ParameterstrSalute As String = ""
+
+    <Category("DeKlarit Data Provider Parameters")> _
+    Public Property ParameterstrSalute() As String
+        Get
+            Return m_ParameterstrSalute
+        End Get
+        Set(ByVal Value As String)
+            m_ParameterstrSalute = Value
+        End Set
+    End Property
+
+#End Region
+
+#Region "Fill"
+
+    Protected Overrides Function CreateDataSet() As DataSet
+        Return New ZenlaRix.vwSaluteDataSet()
+    End Function
+
+    ''' <summary>
+    ''' maxRows below 0 loads every row, otherwise maxRows rows from startRow.
+    ''' </summary>
+    Protected Overrides Sub FillData(ByVal dataSet As DataSet, ByVal startRow As Integer, ByVal maxRows As Integer)
+        Dim adapter As ZenlaRix.IvwSaluteDataAdapter = ZenlaRix.DataAdapterFactory.GetvwSaluteDataAdapter()
+        If maxRows < 0 Then
+            adapter.Fill(CType(dataSet, ZenlaRix.vwSaluteDataSet), m_ParameterstrSalute)
+        Else
+            adapter.FillPage(CType(dataSet, ZenlaRix.vwSaluteDataSet), m_ParameterstrSalute, startRow, maxRows)
+        End If
+    End Sub
+
+    Protected Overrides Function GetRecordCount() As Integer
+        Return ZenlaRix.DataAdapterFactory.GetvwSaluteDataAdapter().GetRecordCount(m_ParameterstrSalute)
+    End Function
+
+#End Region
+
+End Class
+
+End Namespace

@@ -1,0 +1,67 @@
+Imports System.ComponentModel
+
+Namespace Controls
+
+''' <summary>
+''' The list grid of the vwTransactionByType data provider. It reads the provider's rows through the
+''' provider's adapter, with the parameters that the user control sets from its filter fields: all
+''' of them, or a page at a time up to the record count when the grid fills by page.
+''' </summary>
+Public Class vwTransactionByTypeDataGrid
+    Inherits Deklarit.Controls.DeklaritDataGrid
+
+#Region "Data Provider Parameters"
+
+    Private m_ParameterintTransactionTypeID As Integer = 0
+
+    <Category("DeKlarit Data Provider Parameters")> _
+    Public Property ParameterintTransactionTypeID() As Integer
+        Get
+            Return m_ParameterintTransactionTypeID
+        End Get
+        Set(ByVal Value As Integer)
+            m_ParameterintTransactionTypeID = Value
+        End Set
+    End Property
+
+    Private m_ParameterintAssetID As Integer = 0
+
+    <Category("DeKlarit Data Provider Parameters")> _
+    Public Property ParameterintAssetID() As Integer
+        Get
+            Return m_ParameterintAssetID
+        End Get
+        Set(ByVal Value As Integer)
+            m_ParameterintAssetID = Value
+        End Set
+    End Property
+
+#End Region
+
+#Region "Fill"
+
+    Protected Overrides Function CreateDataSet() As DataSet
+        Return New ZenlaRix.vwTransactionByTypeDataSet()
+    End Function
+
+    ''' <summary>
+    ''' maxRows below 0 loads every row, otherwise maxRows rows from startRow.
+    ''' </summary>
+    Protected Overrides Sub FillData(ByVal dataSet As DataSet, ByVal startRow As Integer, ByVal maxRows As Integer)
+        Dim adapter As ZenlaRix.IvwTransactionByTypeDataAdapter = ZenlaRix.DataAdapterFactory.GetvwTransactionByTypeDataAdapter()
+        If maxRows < 0 Then
+            adapter.Fill(CType(dataSet, ZenlaRix.vwTransactionByTypeDataSet), m_ParameterintTransactionTypeID, m_ParameterintAssetID)
+        Else
+            adapter.FillPage(CType(dataSet, ZenlaRix.vwTransactionByTypeDataSet), m_ParameterintTransactionTypeID, m_ParameterintAssetID, startRow, maxRows)
+        End If
+    End Sub
+
+    Protected Overrides Function GetRecordCount() As Integer
+        Return ZenlaRix.DataAdapterFactory.GetvwTransactionByTypeDataAdapter().GetRecordCount(m_ParameterintTransactionTypeID, m_ParameterintAssetID)
+    End Function
+
+#End Region
+
+End Class
+
+End Namespace

@@ -1,0 +1,210 @@
+Imports System.ComponentModel
+Imports NetAdvantage.Controls
+Imports DeKlarit.Win
+Imports Infragistics.Win
+
+Namespace SmartParts
+
+    Partial Public Class vwReportCustomersUserDataGrid
+        Inherits System.Windows.Forms.UserControl
+
+        'vwReportCustomersUserDataGrid overrides dispose to clean up the component list.
+        Protected Overloads Overrides Sub Dispose(ByVal disposing As Boolean)
+            If disposing Then
+                If Not (components Is Nothing) Then
+                    components.Dispose()
+                End If
+            End If
+            MyBase.Dispose(disposing)
+        End Sub
+
+        'Required by the Windows Form Designer
+        Private components As System.ComponentModel.IContainer
+
+        'NOTE: The following procedure is required by the Windows Form Designer
+        'It can be modified using the Windows Form Designer.  
+        'Do not modify it using the code editor.
+		Private userControlDataGridvwReportCustomers As NetAdvantage.Controls.vwReportCustomersDataGrid
+        <System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponent()
+			Me.userControlDataGridvwReportCustomers = New NetAdvantage.Controls.vwReportCustomersDataGrid()
+			CType(Me.userControlDataGridvwReportCustomers, System.ComponentModel.ISupportInitialize).BeginInit()
+			Dim vwReportCustomersChildBand1 As Infragistics.Win.UltraWinGrid.UltraGridBand = New Infragistics.Win.UltraWinGrid.UltraGridBand("xAddresses", -1)
+			Dim UltraGridColumn1 As Infragistics.Win.UltraWinGrid.UltraGridColumn = New Infragistics.Win.UltraWinGrid.UltraGridColumn("CompanyID")
+			Dim UltraGridColumn2 As Infragistics.Win.UltraWinGrid.UltraGridColumn = New Infragistics.Win.UltraWinGrid.UltraGridColumn("CompanyCode")
+			Dim UltraGridColumn3 As Infragistics.Win.UltraWinGrid.UltraGridColumn = New Infragistics.Win.UltraWinGrid.UltraGridColumn("CompanyName")
+			Dim UltraGridColumn4 As Infragistics.Win.UltraWinGrid.UltraGridColumn = New Infragistics.Win.UltraWinGrid.UltraGridColumn("CompanyABN")
+			Dim UltraGridColumn5 As Infragistics.Win.UltraWinGrid.UltraGridColumn = New Infragistics.Win.UltraWinGrid.UltraGridColumn("CompanyDate")
+			Dim UltraGridColumn6 As Infragistics.Win.UltraWinGrid.UltraGridColumn = New Infragistics.Win.UltraWinGrid.UltraGridColumn("CompanyIsActive")
+			Dim UltraGridColumn7 As Infragistics.Win.UltraWinGrid.UltraGridColumn = New Infragistics.Win.UltraWinGrid.UltraGridColumn("CompanyNote")
+			Dim UltraGridColumn8 As Infragistics.Win.UltraWinGrid.UltraGridColumn = New Infragistics.Win.UltraWinGrid.UltraGridColumn("CompanyTypeName")
+			Dim UltraGridColumn9 As Infragistics.Win.UltraWinGrid.UltraGridColumn = New Infragistics.Win.UltraWinGrid.UltraGridColumn("CompanyWebsite")
+			Dim UltraGridColumn10 As Infragistics.Win.UltraWinGrid.UltraGridColumn = New Infragistics.Win.UltraWinGrid.UltraGridColumn("AddressLine1")
+			Dim UltraGridColumn11 As Infragistics.Win.UltraWinGrid.UltraGridColumn = New Infragistics.Win.UltraWinGrid.UltraGridColumn("AddressLine2")
+			Dim UltraGridColumn12 As Infragistics.Win.UltraWinGrid.UltraGridColumn = New Infragistics.Win.UltraWinGrid.UltraGridColumn("SuburbName")
+			Dim UltraGridColumn13 As Infragistics.Win.UltraWinGrid.UltraGridColumn = New Infragistics.Win.UltraWinGrid.UltraGridColumn("PostcodeNumber")
+			Dim UltraGridColumn14 As Infragistics.Win.UltraWinGrid.UltraGridColumn = New Infragistics.Win.UltraWinGrid.UltraGridColumn("StateName")
+			Dim UltraGridColumn15 As Infragistics.Win.UltraWinGrid.UltraGridColumn = New Infragistics.Win.UltraWinGrid.UltraGridColumn("CountryName")
+			Me.SuspendLayout()
+			Dim Appearance1 As Infragistics.Win.Appearance = New Infragistics.Win.Appearance()
+			UltraGridColumn1.CellActivation = Infragistics.Win.UltraWinGrid.Activation.NoEdit
+			UltraGridColumn1.ButtonDisplayStyle = Infragistics.Win.UltraWinGrid.ButtonDisplayStyle.OnCellActivate
+			UltraGridColumn1.Header.Caption = StringResources.vwReportCustomersCompanyIDDescription
+			UltraGridColumn1.Width = 99
+			Appearance1.TextHAlign = Infragistics.Win.HAlign.Right
+			UltraGridColumn1.MaskInput = "{LOC}-nnnnnnnnnnnn"
+			UltraGridColumn1.PromptChar = Global.Microsoft.VisualBasic.ChrW(32)
+			UltraGridColumn1.Format = ""
+			UltraGridColumn1.CellAppearance = Appearance1
+			Dim Appearance2 As Infragistics.Win.Appearance = New Infragistics.Win.Appearance()
+			UltraGridColumn2.CellActivation = Infragistics.Win.UltraWinGrid.Activation.NoEdit
+			UltraGridColumn2.ButtonDisplayStyle = Infragistics.Win.UltraWinGrid.ButtonDisplayStyle.OnCellActivate
+			UltraGridColumn2.Header.Caption = StringResources.vwReportCustomersCompanyCodeDescription
+			UltraGridColumn2.Width = 296
+			UltraGridColumn2.Format = ""
+			UltraGridColumn2.CellAppearance = Appearance2
+			Dim Appearance3 As Infragistics.Win.Appearance = New Infragistics.Win.Appearance()
+			UltraGridColumn3.CellActivation = Infragistics.Win.UltraWinGrid.Activation.NoEdit
+			UltraGridColumn3.ButtonDisplayStyle = Infragistics.Win.UltraWinGrid.ButtonDisplayStyle.OnCellActivate
+			UltraGridColumn3.Header.Caption = StringResources.vwReportCustomersCompanyNameDescription
+			UltraGridColumn3.Width = 296
+			UltraGridColumn3.Format = ""
+			UltraGridColumn3.CellAppearance = Appearance3
+			Dim Appearance4 As Infragistics.Win.Appearance = New Infragistics.Win.Appearance()
+			UltraGridColumn4.CellActivation = Infragistics.Win.UltraWinGrid.Activation.NoEdit
+			UltraGridColumn4.ButtonDisplayStyle = Infragistics.Win.UltraWinGrid.ButtonDisplayStyle.OnCellActivate
+			UltraGridColumn4.Header.Caption = StringResources.vwReportCustomersCompanyABNDescription
+			UltraGridColumn4.Width = 296
+			UltraGridColumn4.Format = ""
+			UltraGridColumn4.CellAppearance = Appearance4
+			Dim Appearance5 As Infragistics.Win.Appearance = New Infragistics.Win.Appearance()
+			UltraGridColumn5.CellActivation = Infragistics.Win.UltraWinGrid.Activation.NoEdit
+			UltraGridColumn5.ButtonDisplayStyle = Infragistics.Win.UltraWinGrid.ButtonDisplayStyle.OnCellActivate
+			UltraGridColumn5.Header.Caption = StringResources.vwReportCustomersCompanyDateDescription
+			UltraGridColumn5.Width = 149
+			UltraGridColumn5.MaxValue = System.DateTime.MaxValue
+			UltraGridColumn5.MinValue = System.DateTime.MinValue
+			UltraGridColumn5.Format = "d"
+			UltraGridColumn5.CellAppearance = Appearance5
+			Dim Appearance6 As Infragistics.Win.Appearance = New Infragistics.Win.Appearance()
+			UltraGridColumn6.CellActivation = Infragistics.Win.UltraWinGrid.Activation.NoEdit
+			UltraGridColumn6.ButtonDisplayStyle = Infragistics.Win.UltraWinGrid.ButtonDisplayStyle.OnCellActivate
+			UltraGridColumn6.Header.Caption = StringResources.vwReportCustomersCompanyIsActiveDescription
+			UltraGridColumn6.Width = 135
+			UltraGridColumn6.Format = ""
+			UltraGridColumn6.CellAppearance = Appearance6
+			Dim Appearance7 As Infragistics.Win.Appearance = New Infragistics.Win.Appearance()
+			UltraGridColumn7.CellActivation = Infragistics.Win.UltraWinGrid.Activation.NoEdit
+			UltraGridColumn7.ButtonDisplayStyle = Infragistics.Win.UltraWinGrid.ButtonDisplayStyle.OnCellActivate
+			UltraGridColumn7.Header.Caption = StringResources.vwReportCustomersCompanyNoteDescription
+			UltraGridColumn7.Width = 296
+			UltraGridColumn7.Format = ""
+			UltraGridColumn7.CellAppearance = Appearance7
+			Dim Appearance8 As Infragistics.Win.Appearance = New Infragistics.Win.Appearance()
+			UltraGridColumn8.CellActivation = Infragistics.Win.UltraWinGrid.Activation.NoEdit
+			UltraGridColumn8.ButtonDisplayStyle = Infragistics.Win.UltraWinGrid.ButtonDisplayStyle.OnCellActivate
+			UltraGridColumn8.Header.Caption = StringResources.vwReportCustomersCompanyTypeNameDescription
+			UltraGridColumn8.Width = 296
+			UltraGridColumn8.Format = ""
+			UltraGridColumn8.CellAppearance = Appearance8
+			Dim Appearance9 As Infragistics.Win.Appearance = New Infragistics.Win.Appearance()
+			UltraGridColumn9.CellActivation = Infragistics.Win.UltraWinGrid.Activation.NoEdit
+			UltraGridColumn9.ButtonDisplayStyle = Infragistics.Win.UltraWinGrid.ButtonDisplayStyle.OnCellActivate
+			UltraGridColumn9.Header.Caption = StringResources.vwReportCustomersCompanyWebsiteDescription
+			UltraGridColumn9.Width = 296
+			UltraGridColumn9.Format = ""
+			UltraGridColumn9.CellAppearance = Appearance9
+			Dim Appearance10 As Infragistics.Win.Appearance = New Infragistics.Win.Appearance()
+			UltraGridColumn10.CellActivation = Infragistics.Win.UltraWinGrid.Activation.NoEdit
+			UltraGridColumn10.ButtonDisplayStyle = Infragistics.Win.UltraWinGrid.ButtonDisplayStyle.OnCellActivate
+			UltraGridColumn10.Header.Caption = StringResources.vwReportCustomersAddressLine1Description
+			UltraGridColumn10.Width = 296
+			UltraGridColumn10.Format = ""
+			UltraGridColumn10.CellAppearance = Appearance10
+			Dim Appearance11 As Infragistics.Win.Appearance = New Infragistics.Win.Appearance()
+			UltraGridColumn11.CellActivation = Infragistics.Win.UltraWinGrid.Activation.NoEdit
+			UltraGridColumn11.ButtonDisplayStyle = Infragistics.Win.UltraWinGrid.ButtonDisplayStyle.OnCellActivate
+			UltraGridColumn11.Header.Caption = StringResources.vwReportCustomersAddressLine2Description
+			UltraGridColumn11.Width = 296
+			UltraGridColumn11.Format = ""
+			UltraGridColumn11.CellAppearance = Appearance11
+			Dim Appearance12 As Infragistics.Win.Appearance = New Infragistics.Win.Appearance()
+			UltraGridColumn12.CellActivation = Infragistics.Win.UltraWinGrid.Activation.NoEdit
+			UltraGridColumn12.ButtonDisplayStyle = Infragistics.Win.UltraWinGrid.ButtonDisplayStyle.OnCellActivate
+			UltraGridColumn12.Header.Caption = StringResources.vwReportCustomersSuburbNameDescription
+			UltraGridColumn12.Width = 296
+			UltraGridColumn12.Format = ""
+			UltraGridColumn12.CellAppearance = Appearance12
+			Dim Appearance13 As Infragistics.Win.Appearance = New Infragistics.Win.Appearance()
+			UltraGridColumn13.CellActivation = Infragistics.Win.UltraWinGrid.Activation.NoEdit
+			UltraGridColumn13.ButtonDisplayStyle = Infragistics.Win.UltraWinGrid.ButtonDisplayStyle.OnCellActivate
+			UltraGridColumn13.Header.Caption = StringResources.vwReportCustomersPostcodeNumberDescription
+			UltraGridColumn13.Width = 296
+			UltraGridColumn13.Format = ""
+			UltraGridColumn13.CellAppearance = Appearance13
+			Dim Appearance14 As Infragistics.Win.Appearance = New Infragistics.Win.Appearance()
+			UltraGridColumn14.CellActivation = Infragistics.Win.UltraWinGrid.Activation.NoEdit
+			UltraGridColumn14.ButtonDisplayStyle = Infragistics.Win.UltraWinGrid.ButtonDisplayStyle.OnCellActivate
+			UltraGridColumn14.Header.Caption = StringResources.vwReportCustomersStateNameDescription
+			UltraGridColumn14.Width = 296
+			UltraGridColumn14.Format = ""
+			UltraGridColumn14.CellAppearance = Appearance14
+			Dim Appearance15 As Infragistics.Win.Appearance = New Infragistics.Win.Appearance()
+			UltraGridColumn15.CellActivation = Infragistics.Win.UltraWinGrid.Activation.NoEdit
+			UltraGridColumn15.ButtonDisplayStyle = Infragistics.Win.UltraWinGrid.ButtonDisplayStyle.OnCellActivate
+			UltraGridColumn15.Header.Caption = StringResources.vwReportCustomersCountryNameDescription
+			UltraGridColumn15.Width = 296
+			UltraGridColumn15.Format = ""
+			UltraGridColumn15.CellAppearance = Appearance15
+			vwReportCustomersChildBand1.Columns.Add(UltraGridColumn1)
+			UltraGridColumn1.Header.VisiblePosition = 0
+			vwReportCustomersChildBand1.Columns.Add(UltraGridColumn2)
+			UltraGridColumn2.Header.VisiblePosition = 1
+			vwReportCustomersChildBand1.Columns.Add(UltraGridColumn3)
+			UltraGridColumn3.Header.VisiblePosition = 2
+			vwReportCustomersChildBand1.Columns.Add(UltraGridColumn4)
+			UltraGridColumn4.Header.VisiblePosition = 3
+			vwReportCustomersChildBand1.Columns.Add(UltraGridColumn5)
+			UltraGridColumn5.Header.VisiblePosition = 4
+			vwReportCustomersChildBand1.Columns.Add(UltraGridColumn6)
+			UltraGridColumn6.Header.VisiblePosition = 5
+			vwReportCustomersChildBand1.Columns.Add(UltraGridColumn7)
+			UltraGridColumn7.Header.VisiblePosition = 6
+			vwReportCustomersChildBand1.Columns.Add(UltraGridColumn8)
+			UltraGridColumn8.Header.VisiblePosition = 7
+			vwReportCustomersChildBand1.Columns.Add(UltraGridColumn9)
+			UltraGridColumn9.Header.VisiblePosition = 8
+			vwReportCustomersChildBand1.Columns.Add(UltraGridColumn10)
+			UltraGridColumn10.Header.VisiblePosition = 9
+			vwReportCustomersChildBand1.Columns.Add(UltraGridColumn11)
+			UltraGridColumn11.Header.VisiblePosition = 10
+			vwReportCustomersChildBand1.Columns.Add(UltraGridColumn12)
+			UltraGridColumn12.Header.VisiblePosition = 11
+			vwReportCustomersChildBand1.Columns.Add(UltraGridColumn13)
+			UltraGridColumn13.Header.VisiblePosition = 12
+			vwReportCustomersChildBand1.Columns.Add(UltraGridColumn14)
+			UltraGridColumn14.Header.VisiblePosition = 13
+			vwReportCustomersChildBand1.Columns.Add(UltraGridColumn15)
+			UltraGridColumn15.Header.VisiblePosition = 14
+			Me.userControlDataGridvwReportCustomers.Visible = True
+			Me.userControlDataGridvwReportCustomers.Location = New System.Drawing.Point(0, 0)
+			Me.userControlDataGridvwReportCustomers.Name = "userControlDataGridvwReportCustomers"
+			Me.userControlDataGridvwReportCustomers.Tag = "xAddresses"
+			Me.userControlDataGridvwReportCustomers.Size = New System.Drawing.Size(512, 324)
+			Me.userControlDataGridvwReportCustomers.DisplayLayout.BorderStyle = Infragistics.Win.UIElementBorderStyle.None
+			Me.userControlDataGridvwReportCustomers.Dock = System.Windows.Forms.DockStyle.Fill
+			Me.userControlDataGridvwReportCustomers.FillAtStartup = False
+			Me.userControlDataGridvwReportCustomers.DisplayLayout.Appearance.TextHAlign = Infragistics.Win.HAlign.Left
+			AddHandler Me.userControlDataGridvwReportCustomers.InitializeRow, AddressOf Me.vwReportCustomersUserDataGrid_InitializeRow
+			Me.userControlDataGridvwReportCustomers.DisplayLayout.BandsSerializer.Add(vwReportCustomersChildBand1)
+			Me.Controls.AddRange(New System.Windows.Forms.Control() {Me.userControlDataGridvwReportCustomers})
+			Me.Name = "vwReportCustomersUserDataGrid"
+			Me.Size = New System.Drawing.Size(512, 324)
+			AddHandler Me.Load, AddressOf Me.vwReportCustomersUserDataGrid_Load
+			CType(Me.userControlDataGridvwReportCustomers, System.ComponentModel.ISupportInitialize).EndInit()
+			Me.ResumeLayout(False)
+
+		End Sub
+
+    End Class
+
+End Namespace

@@ -1,0 +1,78 @@
+Imports System.ComponentModel
+Imports NetAdvantage.Controls
+Imports DeKlarit.Win
+Imports Infragistics.Win
+
+Namespace SmartParts
+
+    Partial Public Class vwSuburbsUserDataGrid
+        Inherits System.Windows.Forms.UserControl
+
+        'vwSuburbsUserDataGrid overrides dispose to clean up the component list.
+        Protected Overloads Overrides Sub Dispose(ByVal disposing As Boolean)
+            If disposing Then
+                If Not (components Is Nothing) Then
+                    components.Dispose()
+                End If
+            End If
+            MyBase.Dispose(disposing)
+        End Sub
+
+        'Required by the Windows Form Designer
+        Private components As System.ComponentModel.IContainer
+
+        'NOTE: The following procedure is required by the Windows Form Designer
+        'It can be modified using the Windows Form Designer.  
+        'Do not modify it using the code editor.
+		Private userControlDataGridvwSuburbs As NetAdvantage.Controls.vwSuburbsDataGrid
+        <System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponent()
+			Me.userControlDataGridvwSuburbs = New NetAdvantage.Controls.vwSuburbsDataGrid()
+			CType(Me.userControlDataGridvwSuburbs, System.ComponentModel.ISupportInitialize).BeginInit()
+			Dim vwSuburbsChildBand1 As Infragistics.Win.UltraWinGrid.UltraGridBand = New Infragistics.Win.UltraWinGrid.UltraGridBand("xSuburbs", -1)
+			Dim UltraGridColumn1 As Infragistics.Win.UltraWinGrid.UltraGridColumn = New Infragistics.Win.UltraWinGrid.UltraGridColumn("SuburbID")
+			Dim UltraGridColumn2 As Infragistics.Win.UltraWinGrid.UltraGridColumn = New Infragistics.Win.UltraWinGrid.UltraGridColumn("SuburbName")
+			Me.SuspendLayout()
+			Dim Appearance1 As Infragistics.Win.Appearance = New Infragistics.Win.Appearance()
+			UltraGridColumn1.CellActivation = Infragistics.Win.UltraWinGrid.Activation.NoEdit
+			UltraGridColumn1.ButtonDisplayStyle = Infragistics.Win.UltraWinGrid.ButtonDisplayStyle.OnCellActivate
+			UltraGridColumn1.Header.Caption = StringResources.vwSuburbsSuburbIDDescription
+			UltraGridColumn1.Width = 99
+			Appearance1.TextHAlign = Infragistics.Win.HAlign.Right
+			UltraGridColumn1.MaskInput = "{LOC}-nnnnnnnnnnnn"
+			UltraGridColumn1.PromptChar = Global.Microsoft.VisualBasic.ChrW(32)
+			UltraGridColumn1.Format = ""
+			UltraGridColumn1.CellAppearance = Appearance1
+			Dim Appearance2 As Infragistics.Win.Appearance = New Infragistics.Win.Appearance()
+			UltraGridColumn2.CellActivation = Infragistics.Win.UltraWinGrid.Activation.NoEdit
+			UltraGridColumn2.ButtonDisplayStyle = Infragistics.Win.UltraWinGrid.ButtonDisplayStyle.OnCellActivate
+			UltraGridColumn2.Header.Caption = StringResources.vwSuburbsSuburbNameDescription
+			UltraGridColumn2.Width = 296
+			UltraGridColumn2.Format = ""
+			UltraGridColumn2.CellAppearance = Appearance2
+			vwSuburbsChildBand1.Columns.Add(UltraGridColumn1)
+			UltraGridColumn1.Header.VisiblePosition = 0
+			vwSuburbsChildBand1.Columns.Add(UltraGridColumn2)
+			UltraGridColumn2.Header.VisiblePosition = 1
+			Me.userControlDataGridvwSuburbs.Visible = True
+			Me.userControlDataGridvwSuburbs.Location = New System.Drawing.Point(0, 0)
+			Me.userControlDataGridvwSuburbs.Name = "userControlDataGridvwSuburbs"
+			Me.userControlDataGridvwSuburbs.Tag = "xSuburbs"
+			Me.userControlDataGridvwSuburbs.Size = New System.Drawing.Size(512, 324)
+			Me.userControlDataGridvwSuburbs.DisplayLayout.BorderStyle = Infragistics.Win.UIElementBorderStyle.None
+			Me.userControlDataGridvwSuburbs.Dock = System.Windows.Forms.DockStyle.Fill
+			Me.userControlDataGridvwSuburbs.FillAtStartup = False
+			Me.userControlDataGridvwSuburbs.DisplayLayout.Appearance.TextHAlign = Infragistics.Win.HAlign.Left
+			AddHandler Me.userControlDataGridvwSuburbs.InitializeRow, AddressOf Me.vwSuburbsUserDataGrid_InitializeRow
+			Me.userControlDataGridvwSuburbs.DisplayLayout.BandsSerializer.Add(vwSuburbsChildBand1)
+			Me.Controls.AddRange(New System.Windows.Forms.Control() {Me.userControlDataGridvwSuburbs})
+			Me.Name = "vwSuburbsUserDataGrid"
+			Me.Size = New System.Drawing.Size(512, 324)
+			AddHandler Me.Load, AddressOf Me.vwSuburbsUserDataGrid_Load
+			CType(Me.userControlDataGridvwSuburbs, System.ComponentModel.ISupportInitialize).EndInit()
+			Me.ResumeLayout(False)
+
+		End Sub
+
+    End Class
+
+End Namespace
