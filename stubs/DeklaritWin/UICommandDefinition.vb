@@ -53,8 +53,8 @@ Namespace Deklarit.Practices.CompositeUI
             Me.New(name, text, parentPath, CInt(position), False, True, DeklaritMode.None)
         End Sub
 
-        ''' <summary>A command gated by a permission expression.</summary>
-        Public Sub New(ByVal name As String, ByVal text As String, ByVal parentPath As String, ByVal imageIndex As Integer, ByVal shortcutKeys As Nullable(Of Keys), ByVal permissionName As String)
+        ''' <summary>A command gated by a permission expression (the shortcut may be left out).</summary>
+        Public Sub New(ByVal name As String, ByVal text As String, ByVal parentPath As String, ByVal imageIndex As Integer, Optional ByVal shortcutKeys As Nullable(Of Keys) = Nothing, Optional ByVal permissionName As String = "")
             Me.New(name, text, parentPath)
             m_IsGroup = False
             m_ImageIndex = imageIndex
