@@ -293,12 +293,12 @@ Public Class xContactAttachmentFormUserControl
     End Sub
 
     ''' <summary>
-    ''' Returns True only when the WorkItem is Inactive, the pending edit commits, and the validator
+    ''' Returns True only when the WorkItem is Active, the pending edit commits, and the validator
     ''' reports no errors. In delete mode validation errors are ignored, so an invalid record can
     ''' still be deleted.
     ''' </summary>
     Private Function InValidState() As Boolean
-        If m_Controller.WorkItem.Status = Microsoft.Practices.CompositeUI.WorkItemStatus.Inactive Then
+        If m_Controller.WorkItem.Status = Microsoft.Practices.CompositeUI.WorkItemStatus.Active Then
             If GenericFormClass.EndEditBindingSource(Me.bindingSourcexAttachment, m_Controller.WorkItem, Me) Then
                 ' Same as IsDelete OrElse Not HasErrors.
                 Return Not (Not m_BaseMethods.IsDelete AndAlso Me.errorProviderValidator1.HasErrors)
@@ -353,10 +353,10 @@ Public Class xContactAttachmentFormUserControl
 
     Private Sub UpdateValuesxContactAttachmentTypeAttachmentTypeID(ByVal result As DataRow)
         If Not result Is Nothing Then
-            ' Writes to the row directly. ResetCurrentItem then pushes the new value back into the
-            ' bound editor.
+            ' Writes to the row directly. ResetBindings then pushes the new value back into the
+            ' bound editor (on Mono ResetCurrentItem refreshes none).
             CType(Me.bindingSourcexAttachment.Current, DataRowView).Row("AttachmentTypeID") = result("AttachmentTypeID")
-            Me.bindingSourcexAttachment.ResetCurrentItem()
+            Me.bindingSourcexAttachment.ResetBindings(False)
         End If
     End Sub
 
@@ -375,7 +375,7 @@ Public Class xContactAttachmentFormUserControl
     Private Sub UpdateValuesxContactsContactID(ByVal result As DataRow)
         If Not result Is Nothing Then
             CType(Me.bindingSourcexAttachment.Current, DataRowView).Row("ContactID") = result("ContactID")
-            Me.bindingSourcexAttachment.ResetCurrentItem()
+            Me.bindingSourcexAttachment.ResetBindings(False)
         End If
     End Sub
 

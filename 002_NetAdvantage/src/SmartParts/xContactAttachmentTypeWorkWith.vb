@@ -242,8 +242,8 @@ Namespace SmartParts
 
         <LocalCommandHandler("FillAll")> _
             Public Sub FillAll(ByVal sender As Object, ByVal e As System.EventArgs)
-            ' As with the other commands, nothing happens unless the work item is Inactive.
-            If m_Controller.WorkItem.Status = Microsoft.Practices.CompositeUI.WorkItemStatus.Inactive Then
+            ' As with the other commands, nothing happens unless the work item is Active.
+            If m_Controller.WorkItem.Status = Microsoft.Practices.CompositeUI.WorkItemStatus.Active Then
                 ' Paging is switched off only for this fill, then restored to the previous
                 ' setting. For example, a 60-row page becomes the full list once.
                 Dim tmpFillByPage As Boolean = Me.userControlDataGridxContactAttachmentType.DataGrid.FillByPage
@@ -255,14 +255,14 @@ Namespace SmartParts
 
         <LocalCommandHandler("Refresh")> _
             Public Sub RefreshHandler(ByVal sender As Object, ByVal e As System.EventArgs)
-            If m_Controller.WorkItem.Status = Microsoft.Practices.CompositeUI.WorkItemStatus.Inactive Then
+            If m_Controller.WorkItem.Status = Microsoft.Practices.CompositeUI.WorkItemStatus.Active Then
                 FillData()
             End If
         End Sub
 
         <LocalCommandHandler("Insert")> _
             Public Sub InsertHandler(ByVal sender As Object, ByVal e As System.EventArgs)
-            If m_Controller.WorkItem.Status = Microsoft.Practices.CompositeUI.WorkItemStatus.Inactive Then
+            If m_Controller.WorkItem.Status = Microsoft.Practices.CompositeUI.WorkItemStatus.Active Then
                 m_Controller.Insert(m_FillByRow)
             End If
         End Sub
@@ -289,7 +289,7 @@ Namespace SmartParts
 
         <LocalCommandHandler("ExportExcel")> _
             Public Sub ExportExcelHandler(ByVal sender As Object, ByVal e As System.EventArgs)
-            If m_Controller.WorkItem.Status = Microsoft.Practices.CompositeUI.WorkItemStatus.Inactive Then
+            If m_Controller.WorkItem.Status = Microsoft.Practices.CompositeUI.WorkItemStatus.Active Then
                 'define the save file dialog
                 Dim fileDialog As FileDialog
                 fileDialog = New SaveFileDialog
@@ -319,7 +319,7 @@ Namespace SmartParts
                 ultraPrintPreviewDialog1.Document.DocumentName = ""
                 ultraPrintPreviewDialog1.Text = ""
             End If
-            If m_Controller.WorkItem.Status = Microsoft.Practices.CompositeUI.WorkItemStatus.Inactive Then
+            If m_Controller.WorkItem.Status = Microsoft.Practices.CompositeUI.WorkItemStatus.Active Then
                 ultraPrintPreviewDialog1.ShowDialog(Me)
             End If
         End Sub
@@ -327,7 +327,7 @@ Namespace SmartParts
 
         <LocalCommandHandler("Select")> _
         Public Sub SelectHandler(ByVal sender As Object, ByVal e As System.EventArgs)
-            If m_Controller.WorkItem.Status = Microsoft.Practices.CompositeUI.WorkItemStatus.Inactive Then
+            If m_Controller.WorkItem.Status = Microsoft.Practices.CompositeUI.WorkItemStatus.Active Then
                 ' SelectedRow is Nothing if no row was current. Setting DialogResult closes the
                 ' modal parent form, so this part must be hosted on a form.
                 m_RowSelected = CurrentDataRow
@@ -349,11 +349,11 @@ Namespace SmartParts
 
 #Region "Helper Methods"
         ''' <summary>
-        ''' True only when the work item is Inactive and a current row exists. Update, Delete, View
+        ''' True only when the work item is Active and a current row exists. Update, Delete, View
         ''' and Copy require both.
         ''' </summary>
         Private Function InValidState() As Boolean
-            Return m_Controller.WorkItem.Status = Microsoft.Practices.CompositeUI.WorkItemStatus.Inactive AndAlso CurrentDataRow IsNot Nothing
+            Return m_Controller.WorkItem.Status = Microsoft.Practices.CompositeUI.WorkItemStatus.Active AndAlso CurrentDataRow IsNot Nothing
         End Function
 
         Private ReadOnly Property CurrentDataRow() As System.Data.DataRow

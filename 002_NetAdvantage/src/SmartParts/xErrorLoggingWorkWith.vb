@@ -261,9 +261,9 @@ Namespace SmartParts
         End Sub
         <LocalCommandHandler("FillAll")> _
         Public Sub FillAll(ByVal sender As Object, ByVal e As EventArgs)
-            ' Commands act only while the work item status is Inactive; otherwise they are
+            ' Commands act only while the work item status is Active; otherwise they are
             ' ignored.
-            If m_Controller.WorkItem.Status = WorkItemStatus.Inactive Then
+            If m_Controller.WorkItem.Status = WorkItemStatus.Active Then
 
                 ' Ensure FillByPage property is off to Fill All.
                 Dim bFillByPage As Boolean = userControlDataGridxErrorLogging.DataGrid.FillByPage
@@ -279,14 +279,14 @@ Namespace SmartParts
 
         <LocalCommandHandler("Refresh")> _
         Public Sub RefreshHandler(ByVal sender As Object, ByVal e As EventArgs)
-            If m_Controller.WorkItem.Status = WorkItemStatus.Inactive Then
+            If m_Controller.WorkItem.Status = WorkItemStatus.Active Then
                 FillData()
             End If
         End Sub
 
         <LocalCommandHandler("Insert")> _
         Public Sub InsertHandler(ByVal sender As Object, ByVal e As EventArgs)
-            If m_Controller.WorkItem.Status = WorkItemStatus.Inactive Then
+            If m_Controller.WorkItem.Status = WorkItemStatus.Active Then
                 ' Passes the filter row, which is Nothing when the screen was opened without a
                 ' filter.
                 m_Controller.Insert(Me.m_FillByRow)
@@ -324,7 +324,7 @@ Namespace SmartParts
         ' Op# 3081 20060222 Begin
         <LocalCommandHandler("ExportExcel")> _
         Public Sub ExportExcelHandler(ByVal sender As Object, ByVal e As EventArgs)
-            If m_Controller.WorkItem.Status = WorkItemStatus.Inactive Then
+            If m_Controller.WorkItem.Status = WorkItemStatus.Active Then
                 Dim dlgSave As New SaveFileDialog
                 dlgSave.DefaultExt = "xls"
                 dlgSave.Filter = "Excel file (*.xls)|*.xls"
@@ -351,7 +351,7 @@ Namespace SmartParts
                 ultraPrintPreviewDialog1.Text = ""
             End If
 
-            If m_Controller.WorkItem.Status = WorkItemStatus.Inactive Then
+            If m_Controller.WorkItem.Status = WorkItemStatus.Active Then
                 ultraPrintPreviewDialog1.ShowDialog(Me)
             End If
         End Sub
@@ -361,7 +361,7 @@ Namespace SmartParts
 
         <LocalCommandHandler("Select")> _
         Public Sub SelectHandler(ByVal sender As Object, ByVal e As EventArgs)
-            If m_Controller.WorkItem.Status = WorkItemStatus.Inactive Then
+            If m_Controller.WorkItem.Status = WorkItemStatus.Active Then
                 m_RowSelected = CurrentDataRow
                 ' Closes the hosting modal form; the caller then reads SelectedRow. ParentForm
                 ' must not be Nothing.
@@ -381,10 +381,10 @@ Namespace SmartParts
 
 #Region " Private Methods "
         ''' <summary>
-        ''' True only when the status is Inactive and a current row exists.
+        ''' True only when the status is Active and a current row exists.
         ''' </summary>
         Private Function InValidState() As Boolean
-            Return m_Controller.WorkItem.Status = WorkItemStatus.Inactive AndAlso CurrentDataRow IsNot Nothing
+            Return m_Controller.WorkItem.Status = WorkItemStatus.Active AndAlso CurrentDataRow IsNot Nothing
         End Function
 
         Private ReadOnly Property CurrentDataRow() As DataRow

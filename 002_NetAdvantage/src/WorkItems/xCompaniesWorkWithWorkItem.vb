@@ -1,0 +1,42 @@
+Imports Deklarit.Practices.CompositeUI
+Imports Deklarit.Practices.CompositeUI.WorkItems
+Imports NetAdvantage.SmartParts
+
+Namespace WorkItems
+''' <summary>
+''' Work-with screen for xCompanies. Every permission string names an entity, so a rename means
+''' updating each string.
+''' </summary>
+Public Class xCompaniesWorkWithWorkItem
+    Inherits WorkWithWorkItemBase(Of xCompaniesWorkWith)
+
+#Region "Constructor"
+
+    Public Sub New()
+        MyBase.New("xCompanies")
+
+        ' "Tasks", "Export" and "Relationships" are the parents here. Copy is gated by Insert
+        ' because it creates a record. Each relationship entry needs Select on the related entity
+        ' and opens its list filtered by the current row (eaAssetType, xAddresses and xContacts).
+        Me.UICommandDefinitionContainer.Add(New UICommandDefinition() {
+            New UICommandDefinition("Tasks", Deklarit.Resources.Resources.Tasks, MyBase.Site, True),
+            New UICommandDefinition("View", Deklarit.Resources.Resources.toolDisplay, MyBase.Site & ".Tasks", 15, Nothing, "xCompanies.Select;!xCompanies.Update"),
+            New UICommandDefinition("Insert", Deklarit.Resources.Resources.toolInsert, MyBase.Site & ".Tasks", 0, System.Windows.Forms.Keys.Insert, "xCompanies.Insert"),
+            New UICommandDefinition("Update", Deklarit.Resources.Resources.toolUpdate, MyBase.Site & ".Tasks", 1, Nothing, "xCompanies.Update"),
+            New UICommandDefinition("Delete", Deklarit.Resources.Resources.toolDelete, MyBase.Site & ".Tasks", 2, System.Windows.Forms.Keys.Delete, "xCompanies.Delete"),
+            New UICommandDefinition("Copy", Deklarit.Resources.Resources.toolCopy, MyBase.Site & ".Tasks", 12, Nothing, "xCompanies.Insert"),
+            New UICommandDefinition("Refresh", Deklarit.Resources.Resources.toolRefresh, MyBase.Site & ".Tasks", 3, System.Windows.Forms.Keys.F5, "xCompanies.Select"),
+            New UICommandDefinition("FillAll", Deklarit.Resources.Resources.toolLoadAll, MyBase.Site & ".Tasks", 9, System.Windows.Forms.Keys.F6, "xCompanies.Select"),
+            New UICommandDefinition("Print", Deklarit.Resources.Resources.toolPrint, MyBase.Site & ".Tasks", 5, System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.P, "xCompanies.Select"),
+            New UICommandDefinition("Export", Deklarit.Resources.Resources.toolExport, MyBase.Site),
+            New UICommandDefinition("ExportExcel", Deklarit.Resources.Resources.toolExportExcel, MyBase.Site & ".Export", 8, Nothing, "xCompanies.Select"),
+            New UICommandDefinition("eaAssetType", "eaAssetType", MyBase.Site & ".Relationships", 11, Nothing, "eaAssetType.Select"),
+            New UICommandDefinition("xAddresses", "xAddresses", MyBase.Site & ".Relationships", 11, Nothing, "xAddresses.Select"),
+            New UICommandDefinition("xContacts", "xContacts", MyBase.Site & ".Relationships", 11, Nothing, "xContacts.Select"),
+            New UICommandDefinition("Relationships", Deklarit.Resources.Resources.toolRelations, MyBase.Site)})
+    End Sub
+
+#End Region
+
+End Class
+End Namespace

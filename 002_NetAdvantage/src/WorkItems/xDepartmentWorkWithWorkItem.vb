@@ -1,0 +1,41 @@
+Imports Deklarit.Practices.CompositeUI
+Imports Deklarit.Practices.CompositeUI.WorkItems
+Imports NetAdvantage.SmartParts
+
+Namespace WorkItems
+''' <summary>
+''' Work-with screen for xDepartment. Every permission string names an entity, so a rename means
+''' updating each string.
+''' </summary>
+Public Class xDepartmentWorkWithWorkItem
+    Inherits WorkWithWorkItemBase(Of xDepartmentWorkWith)
+
+#Region "Constructor"
+
+    Public Sub New()
+        MyBase.New("xDepartment")
+
+        ' "Tasks", "Export" and "Relationships" are the parents here. Copy is gated by Insert
+        ' because it creates a record. Each relationship entry needs Select on the related entity
+        ' and opens its list filtered by the current row (eaAsset and xContacts).
+        Me.UICommandDefinitionContainer.Add(New UICommandDefinition() {
+            New UICommandDefinition("Tasks", Deklarit.Resources.Resources.Tasks, MyBase.Site, True),
+            New UICommandDefinition("View", Deklarit.Resources.Resources.toolDisplay, MyBase.Site & ".Tasks", 15, Nothing, "xDepartment.Select;!xDepartment.Update"),
+            New UICommandDefinition("Insert", Deklarit.Resources.Resources.toolInsert, MyBase.Site & ".Tasks", 0, System.Windows.Forms.Keys.Insert, "xDepartment.Insert"),
+            New UICommandDefinition("Update", Deklarit.Resources.Resources.toolUpdate, MyBase.Site & ".Tasks", 1, Nothing, "xDepartment.Update"),
+            New UICommandDefinition("Delete", Deklarit.Resources.Resources.toolDelete, MyBase.Site & ".Tasks", 2, System.Windows.Forms.Keys.Delete, "xDepartment.Delete"),
+            New UICommandDefinition("Copy", Deklarit.Resources.Resources.toolCopy, MyBase.Site & ".Tasks", 12, Nothing, "xDepartment.Insert"),
+            New UICommandDefinition("Refresh", Deklarit.Resources.Resources.toolRefresh, MyBase.Site & ".Tasks", 3, System.Windows.Forms.Keys.F5, "xDepartment.Select"),
+            New UICommandDefinition("FillAll", Deklarit.Resources.Resources.toolLoadAll, MyBase.Site & ".Tasks", 9, System.Windows.Forms.Keys.F6, "xDepartment.Select"),
+            New UICommandDefinition("Print", Deklarit.Resources.Resources.toolPrint, MyBase.Site & ".Tasks", 5, System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.P, "xDepartment.Select"),
+            New UICommandDefinition("Export", Deklarit.Resources.Resources.toolExport, MyBase.Site),
+            New UICommandDefinition("ExportExcel", Deklarit.Resources.Resources.toolExportExcel, MyBase.Site & ".Export", 8, Nothing, "xDepartment.Select"),
+            New UICommandDefinition("eaAsset", "eaAsset", MyBase.Site & ".Relationships", 11, Nothing, "eaAsset.Select"),
+            New UICommandDefinition("xContacts", "xContacts", MyBase.Site & ".Relationships", 11, Nothing, "xContacts.Select"),
+            New UICommandDefinition("Relationships", Deklarit.Resources.Resources.toolRelations, MyBase.Site)})
+    End Sub
+
+#End Region
+
+End Class
+End Namespace

@@ -1,0 +1,48 @@
+Option Explicit On
+Imports Deklarit.Practices.CompositeUI.WorkItems
+Imports Deklarit.Practices.CompositeUI
+Imports NetAdvantage.SmartParts
+
+Namespace WorkItems
+''' <summary>
+''' Selection list for xPostcodes: the xPostcodes work-with list shown in a dialog, returning the chosen row.
+''' </summary>
+Public Class xPostcodesSelectionListWorkItem
+    Inherits SelectionListWorkItemBase
+
+    ''' <summary>
+    ''' The default path builds a new work-with control and always adds the CRUD commands.
+    ''' </summary>
+    Public Sub New()
+        Me.New(New NetAdvantage.SmartParts.xPostcodesWorkWith, True)
+    End Sub
+
+    Public Sub New(ByVal filteredView As System.Windows.Forms.Control, ByVal addCRUDCommands As Boolean)
+        ' No unfiltered view is given on this path, so Nothing goes to the base for it.
+        Me.New(filteredView, Nothing, addCRUDCommands)
+    End Sub
+
+    Public Sub New(ByVal filteredView As System.Windows.Forms.Control, ByVal unfilteredView As System.Windows.Forms.Control, ByVal addCrudCommands As Boolean)
+        MyBase.New(filteredView, unfilteredView)
+
+        If addCrudCommands Then
+            ' The relationship entries sit under ".Relationships" and need Select on the related
+            ' entity, not on xPostcodes. With False, none of these are added.
+            MyBase.UICommandDefinitionContainer.Add(New UICommandDefinition() {
+                    New UICommandDefinition("View", Deklarit.Resources.Resources.toolDisplay, MyBase.Site & ".Tasks", 15, Nothing, "xPostcodes.Select;!xPostcodes.Update"),
+                    New UICommandDefinition("Insert", Deklarit.Resources.Resources.toolInsert, MyBase.Site & ".Tasks", 0, System.Windows.Forms.Keys.Insert, "xPostcodes.Insert"),
+                    New UICommandDefinition("Update", Deklarit.Resources.Resources.toolUpdate, MyBase.Site & ".Tasks", 1, Nothing, "xPostcodes.Update"),
+                    New UICommandDefinition("Delete", Deklarit.Resources.Resources.toolDelete, MyBase.Site & ".Tasks", 2, System.Windows.Forms.Keys.Delete, "xPostcodes.Delete"),
+                    New UICommandDefinition("Copy", Deklarit.Resources.Resources.toolCopy, MyBase.Site & ".Tasks", 12, Nothing, "xPostcodes.Insert"),
+                    New UICommandDefinition("Refresh", Deklarit.Resources.Resources.toolRefresh, MyBase.Site & ".Tasks", 3, System.Windows.Forms.Keys.F5, "xPostcodes.Select"),
+                    New UICommandDefinition("FillAll", Deklarit.Resources.Resources.toolLoadAll, MyBase.Site & ".Tasks", 9, System.Windows.Forms.Keys.F6, "xPostcodes.Select"),
+                    New UICommandDefinition("Print", Deklarit.Resources.Resources.toolPrint, MyBase.Site & ".Tasks", 5, System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.P, "xPostcodes.Select"),
+                    New UICommandDefinition("Export", Deklarit.Resources.Resources.toolExport, MyBase.Site),
+                    New UICommandDefinition("ExportExcel", Deklarit.Resources.Resources.toolExportExcel, MyBase.Site & ".Export", 8, Nothing, "xPostcodes.Select"),
+                    New UICommandDefinition("xAddresses", "xAddresses", MyBase.Site & ".Relationships", 11, Nothing, "xAddresses.Select"),
+                    New UICommandDefinition("Relationships", Deklarit.Resources.Resources.toolRelations, MyBase.Site)})
+        End If
+    End Sub
+
+End Class
+End Namespace

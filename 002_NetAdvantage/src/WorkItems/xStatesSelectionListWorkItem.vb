@@ -1,0 +1,48 @@
+Option Explicit On
+Imports Deklarit.Practices.CompositeUI.WorkItems
+Imports Deklarit.Practices.CompositeUI
+Imports NetAdvantage.SmartParts
+
+Namespace WorkItems
+''' <summary>
+''' Selection list for xStates: the xStates work-with list shown in a dialog, returning the chosen row.
+''' </summary>
+Public Class xStatesSelectionListWorkItem
+    Inherits SelectionListWorkItemBase
+
+    ''' <summary>
+    ''' The default path builds a new work-with control and always adds the CRUD commands.
+    ''' </summary>
+    Public Sub New()
+        Me.New(New NetAdvantage.SmartParts.xStatesWorkWith, True)
+    End Sub
+
+    Public Sub New(ByVal filteredView As System.Windows.Forms.Control, ByVal addCRUDCommands As Boolean)
+        ' No unfiltered view is given on this path, so Nothing goes to the base for it.
+        Me.New(filteredView, Nothing, addCRUDCommands)
+    End Sub
+
+    Public Sub New(ByVal filteredView As System.Windows.Forms.Control, ByVal unfilteredView As System.Windows.Forms.Control, ByVal addCrudCommands As Boolean)
+        MyBase.New(filteredView, unfilteredView)
+
+        If addCrudCommands Then
+            ' The relationship entries sit under ".Relationships" and need Select on the related
+            ' entity, not on xStates. With False, none of these are added.
+            MyBase.UICommandDefinitionContainer.Add(New UICommandDefinition() {
+                    New UICommandDefinition("View", Deklarit.Resources.Resources.toolDisplay, MyBase.Site & ".Tasks", 15, Nothing, "xStates.Select;!xStates.Update"),
+                    New UICommandDefinition("Insert", Deklarit.Resources.Resources.toolInsert, MyBase.Site & ".Tasks", 0, System.Windows.Forms.Keys.Insert, "xStates.Insert"),
+                    New UICommandDefinition("Update", Deklarit.Resources.Resources.toolUpdate, MyBase.Site & ".Tasks", 1, Nothing, "xStates.Update"),
+                    New UICommandDefinition("Delete", Deklarit.Resources.Resources.toolDelete, MyBase.Site & ".Tasks", 2, System.Windows.Forms.Keys.Delete, "xStates.Delete"),
+                    New UICommandDefinition("Copy", Deklarit.Resources.Resources.toolCopy, MyBase.Site & ".Tasks", 12, Nothing, "xStates.Insert"),
+                    New UICommandDefinition("Refresh", Deklarit.Resources.Resources.toolRefresh, MyBase.Site & ".Tasks", 3, System.Windows.Forms.Keys.F5, "xStates.Select"),
+                    New UICommandDefinition("FillAll", Deklarit.Resources.Resources.toolLoadAll, MyBase.Site & ".Tasks", 9, System.Windows.Forms.Keys.F6, "xStates.Select"),
+                    New UICommandDefinition("Print", Deklarit.Resources.Resources.toolPrint, MyBase.Site & ".Tasks", 5, System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.P, "xStates.Select"),
+                    New UICommandDefinition("Export", Deklarit.Resources.Resources.toolExport, MyBase.Site),
+                    New UICommandDefinition("ExportExcel", Deklarit.Resources.Resources.toolExportExcel, MyBase.Site & ".Export", 8, Nothing, "xStates.Select"),
+                    New UICommandDefinition("xAddresses", "xAddresses", MyBase.Site & ".Relationships", 11, Nothing, "xAddresses.Select"),
+                    New UICommandDefinition("Relationships", Deklarit.Resources.Resources.toolRelations, MyBase.Site)})
+        End If
+    End Sub
+
+End Class
+End Namespace
