@@ -312,8 +312,7 @@ Namespace SmartParts
         Private Sub UpdateValuesxAddressTypesAddressTypeID(ByVal result As DataRow)
             If Not result Is Nothing Then
                 CType(Me.bindingSourcexAddresses.Current, DataRowView).Row("AddressTypeID") = result("AddressTypeID")
-                ' Every bound editor reads the record again (on Mono ResetCurrentItem refreshes none).
-                Me.bindingSourcexAddresses.ResetBindings(False)
+                Me.bindingSourcexAddresses.ResetCurrentItem()
             End If
         End Sub
 
@@ -327,8 +326,7 @@ Namespace SmartParts
         Private Sub UpdateValuesxSuburbsSuburbID(ByVal result As DataRow)
             If Not result Is Nothing Then
                 CType(Me.bindingSourcexAddresses.Current, DataRowView).Row("SuburbID") = result("SuburbID")
-                ' Every bound editor reads the record again (on Mono ResetCurrentItem refreshes none).
-                Me.bindingSourcexAddresses.ResetBindings(False)
+                Me.bindingSourcexAddresses.ResetCurrentItem()
             End If
         End Sub
 
@@ -342,8 +340,7 @@ Namespace SmartParts
         Private Sub UpdateValuesxStatesStateID(ByVal result As DataRow)
             If Not result Is Nothing Then
                 CType(Me.bindingSourcexAddresses.Current, DataRowView).Row("StateID") = result("StateID")
-                ' Every bound editor reads the record again (on Mono ResetCurrentItem refreshes none).
-                Me.bindingSourcexAddresses.ResetBindings(False)
+                Me.bindingSourcexAddresses.ResetCurrentItem()
             End If
         End Sub
 
@@ -357,8 +354,7 @@ Namespace SmartParts
         Private Sub UpdateValuesxPostcodesPostcodeID(ByVal result As DataRow)
             If Not result Is Nothing Then
                 CType(Me.bindingSourcexAddresses.Current, DataRowView).Row("PostcodeID") = result("PostcodeID")
-                ' Every bound editor reads the record again (on Mono ResetCurrentItem refreshes none).
-                Me.bindingSourcexAddresses.ResetBindings(False)
+                Me.bindingSourcexAddresses.ResetCurrentItem()
             End If
         End Sub
 
@@ -372,8 +368,7 @@ Namespace SmartParts
         Private Sub UpdateValuesxCountriesCountryID(ByVal result As DataRow)
             If Not result Is Nothing Then
                 CType(Me.bindingSourcexAddresses.Current, DataRowView).Row("CountryID") = result("CountryID")
-                ' Every bound editor reads the record again (on Mono ResetCurrentItem refreshes none).
-                Me.bindingSourcexAddresses.ResetBindings(False)
+                Me.bindingSourcexAddresses.ResetCurrentItem()
             End If
         End Sub
 
@@ -387,8 +382,7 @@ Namespace SmartParts
         Private Sub UpdateValuesxCompaniesCompanyID(ByVal result As DataRow)
             If Not result Is Nothing Then
                 CType(Me.bindingSourcexAddresses.Current, DataRowView).Row("CompanyID") = result("CompanyID")
-                ' Every bound editor reads the record again (on Mono ResetCurrentItem refreshes none).
-                Me.bindingSourcexAddresses.ResetBindings(False)
+                Me.bindingSourcexAddresses.ResetCurrentItem()
             End If
         End Sub
 

@@ -347,8 +347,7 @@ Namespace SmartParts
         Private Sub UpdateValuesxCompanyTypesCompanyTypeID(ByVal result As DataRow)
             If Not result Is Nothing Then
                 CType(Me.bindingSourcexCompanies.Current, DataRowView).Row("CompanyTypeID") = result("CompanyTypeID")
-                ' Every bound editor reads the record again (on Mono ResetCurrentItem refreshes none).
-                Me.bindingSourcexCompanies.ResetBindings(False)
+                Me.bindingSourcexCompanies.ResetCurrentItem()
             End If
         End Sub
 

@@ -353,10 +353,10 @@ Public Class xContactAttachmentFormUserControl
 
     Private Sub UpdateValuesxContactAttachmentTypeAttachmentTypeID(ByVal result As DataRow)
         If Not result Is Nothing Then
-            ' Writes to the row directly. ResetBindings then pushes the new value back into the
-            ' bound editor (on Mono ResetCurrentItem refreshes none).
+            ' Writes to the row directly. ResetCurrentItem then pushes the new value back into the
+            ' bound editor.
             CType(Me.bindingSourcexAttachment.Current, DataRowView).Row("AttachmentTypeID") = result("AttachmentTypeID")
-            Me.bindingSourcexAttachment.ResetBindings(False)
+            Me.bindingSourcexAttachment.ResetCurrentItem()
         End If
     End Sub
 
@@ -375,7 +375,7 @@ Public Class xContactAttachmentFormUserControl
     Private Sub UpdateValuesxContactsContactID(ByVal result As DataRow)
         If Not result Is Nothing Then
             CType(Me.bindingSourcexAttachment.Current, DataRowView).Row("ContactID") = result("ContactID")
-            Me.bindingSourcexAttachment.ResetBindings(False)
+            Me.bindingSourcexAttachment.ResetCurrentItem()
         End If
     End Sub
 

@@ -365,8 +365,7 @@ Namespace SmartParts
         Private Sub UpdateValuesxSalutationSalutationID(ByVal result As DataRow)
             If Not result Is Nothing Then
                 CType(Me.bindingSourcexContacts.Current, DataRowView).Row("SalutationID") = result("SalutationID")
-                ' Every bound editor reads the record again (on Mono ResetCurrentItem refreshes none).
-                Me.bindingSourcexContacts.ResetBindings(False)
+                Me.bindingSourcexContacts.ResetCurrentItem()
             End If
         End Sub
 
@@ -380,8 +379,7 @@ Namespace SmartParts
         Private Sub UpdateValuesxCompaniesCompanyID(ByVal result As DataRow)
             If Not result Is Nothing Then
                 CType(Me.bindingSourcexContacts.Current, DataRowView).Row("CompanyID") = result("CompanyID")
-                ' Every bound editor reads the record again (on Mono ResetCurrentItem refreshes none).
-                Me.bindingSourcexContacts.ResetBindings(False)
+                Me.bindingSourcexContacts.ResetCurrentItem()
             End If
         End Sub
 
@@ -395,8 +393,7 @@ Namespace SmartParts
         Private Sub UpdateValuesxDepartmentDepartmentID(ByVal result As DataRow)
             If Not result Is Nothing Then
                 CType(Me.bindingSourcexContacts.Current, DataRowView).Row("DepartmentID") = result("DepartmentID")
-                ' Every bound editor reads the record again (on Mono ResetCurrentItem refreshes none).
-                Me.bindingSourcexContacts.ResetBindings(False)
+                Me.bindingSourcexContacts.ResetCurrentItem()
             End If
         End Sub
 

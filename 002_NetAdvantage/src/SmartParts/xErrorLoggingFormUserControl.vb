@@ -307,8 +307,7 @@ Namespace SmartParts
         Private Sub UpdateValuesxUsersUserID(ByVal result As DataRow)
             If Not result Is Nothing Then
                 CType(Me.bindingSourcexErrorLogging.Current, DataRowView).Row("UserID") = result("UserID")
-                ' Every bound editor reads the record again (on Mono ResetCurrentItem refreshes none).
-                Me.bindingSourcexErrorLogging.ResetBindings(False)
+                Me.bindingSourcexErrorLogging.ResetCurrentItem()
             End If
         End Sub
 

@@ -333,8 +333,7 @@ Namespace SmartParts
         Private Sub UpdateValuesxPrivilegesPrivilegeID(ByVal result As DataRow)
             If Not result Is Nothing Then
                 CType(Me.bindingSourcexUsers.Current, DataRowView).Row("PrivilegeID") = result("PrivilegeID")
-                ' Every bound editor reads the record again (on Mono ResetCurrentItem refreshes none).
-                Me.bindingSourcexUsers.ResetBindings(False)
+                Me.bindingSourcexUsers.ResetCurrentItem()
             End If
         End Sub
 
