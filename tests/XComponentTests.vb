@@ -1,0 +1,81 @@
+Imports System.Windows.Forms
+Imports Xunit
+Imports ZenlaRix
+Imports Microsoft.Practices.CompositeUI
+Imports Microsoft.Practices.CompositeUI.WinForms
+Imports Deklarit.Practices.CompositeUI
+Imports Deklarit.Practices.CompositeUI.BuilderStrategies
+Imports NetAdvantage.WorkItems
+Imports NetAdvantage.SmartParts
+
+''' <summary>
+''' The x business components as the program joins them: a list opened in the "main" workspace of a
+''' root work item (as MainController's commands open it), its edit form opened for a new record as
+''' the list's Insert opens it (without the dialog), and the list's Relationships entries.
+''' </summary>
+<Collection("Data")> _
+Public Class XComponentTests
+    Implements IDisposable
+
+    Private ReadOnly m_Shell As New Form()
+    Private ReadOnly m_Root As New WorkItem()
+
+    Public Sub New()
+        Dim workspace As New TabWorkspace()
+        workspace.Dock = DockStyle.Fill
+        m_Shell.Controls.Add(workspace)
+        m_Root.Workspaces.Add(workspace, "main")
+        m_Root.Run()
+        m_Shell.Show()
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        m_Root.Terminate()
+        m_Shell.Dispose()
+    End Sub
+
+    Private Shared Function UniqueName(ByVal prefix As String) As String
+        Return prefix & Guid.NewGuid().ToString("N").Substring(0, 12)
+    End Function
+
+    ''' <summary>The editor of a column on a form (its Tag is the column's name).</summary>
+    Private Shared Function Field(ByVal parent As Control, ByVal column As String) As Control
+        For Each child As Control In parent.Controls
+            If TypeOf child.Tag Is String AndAlso CStr(child.Tag) = column Then Return child
+            Dim found As Control = Field(child, column)
+            If found IsNot Nothing Then Return found
+        Next
+        Return Nothing
+    End Function
+
+    <Fact()> _
+    Public Sub TheFormSavesANewStatusThatItsListThenShows()
+        Dim name As String = UniqueName("Status ")
+        Dim list As xStatusWorkWithWorkItem = m_Root.Items.AddNew(Of xStatusWorkWithWorkItem)("ZenlaRix.xStatus")
+        list.Show(list.Workspaces("main"))
+        Application.DoEvents()
+
+        ' The form work item and its form, initialized for a new record and shown as the list's
+        ' Insert shows them (here in a window of its own, not a dialog); the user types and saves.
+        Dim formItem As xStatusWorkItem = list.Items.AddNew(Of xStatusWorkItem)()
+        Dim form As xStatusFormUserControl = DirectCast(formItem.RootForm.UserControl, xStatusFormUserControl)
+        form.Initialize(DeklaritMode.Insert, Nothing, False)
+        Using window As New Form()
+            window.Controls.Add(form)
+            window.Show()
+            formItem.Activate()
+            Field(form, "StatusName").Text = name
+            LocalCommands.Execute(formItem, "Save")
+        End Using
+
+        Dim shown As DataRow() = DirectCast(list.DataSet, xStatusDataSet).xStatus.Select("StatusName = '" & name & "'")
+        Dim saved As New xStatusDataSet()
+        Call New xStatusDataAdapter().Fill(saved)
+        For Each status As xStatusDataSet.xStatusRow In saved.xStatus.Select("StatusName = '" & name & "'")
+            status.Delete()
+        Next
+        Call New xStatusDataAdapter().Update(saved)
+        Assert.Single(shown)
+    End Sub
+
+End Class
