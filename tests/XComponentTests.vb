@@ -64,7 +64,8 @@ Public Class XComponentTests
             window.Controls.Add(form)
             window.Show()
             formItem.Activate()
-            Field(form, "StatusName").Text = name
+            form.ActiveControl = Field(form, "StatusName")
+            form.ActiveControl.Text = name
             LocalCommands.Execute(formItem, "Save")
         End Using
 
