@@ -1,0 +1,149 @@
+Imports System.Windows.Forms
+Imports Xunit
+Imports ZenlaRix
+Imports Microsoft.Practices.CompositeUI
+Imports Microsoft.Practices.CompositeUI.WinForms
+Imports Deklarit.Practices.CompositeUI
+Imports Deklarit.Practices.CompositeUI.BuilderStrategies
+Imports NetAdvantage.SmartParts
+Imports NetAdvantage.WorkItems
+
+''' <summary>
+''' The ea components as the program joins them: a root work item whose "main" workspace, in a
+''' shown window, hosts the lists; forms and controllers on the database.
+''' </summary>
+<Collection("Data")> _
+Public Class EaComponentTests
+    Implements IDisposable
+
+    Private ReadOnly m_Root As New WorkItem()
+    Private ReadOnly m_Window As New Form()
+
+    Public Sub New()
+        Dim workspace As New TabWorkspace() With {.Dock = DockStyle.Fill}
+        m_Window.Controls.Add(workspace)
+        m_Root.Workspaces.Add(workspace, "main")
+        m_Root.Run()
+        m_Window.Show()
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        m_Root.Terminate()
+        m_Window.Dispose()
+    End Sub
+
+    Private Shared Function NewSite() As eaSiteDataSet.eaSiteRow
+        Dim sites As New eaSiteDataSet()
+        Dim site As eaSiteDataSet.eaSiteRow = sites.eaSite.NeweaSiteRow()
+        site.SiteName = "Site " & Guid.NewGuid().ToString("N").Substring(0, 12)
+        site.SiteDescription = "Site of the ea tests"
+        site.SiteNotes = ""
+        site.SiteIsActive = True
+        sites.eaSite.AddeaSiteRow(site)
+        Call New eaSiteDataAdapter().Update(sites)
+        Return site
+    End Function
+
+    ''' <summary>The field of a form bound to column (its Tag).</summary>
+    Private Shared Function Field(ByVal parent As Control, ByVal column As String) As Control
+        For Each child As Control In parent.Controls
+            If column.Equals(child.Tag) Then Return child
+            Dim found As Control = Field(child, column)
+            If found IsNot Nothing Then Return found
+        Next
+        Return Nothing
+    End Function
+
+    ''' <summary>Enters value in the field of column, as the user does.</summary>
+    Private Shared Sub Type(ByVal form As Control, ByVal column As String, ByVal value As Object)
+        Dim editor As Control = Field(form, column)
+        editor.Focus()
+        If TypeOf editor Is Infragistics.Win.UltraWinEditors.UltraCheckEditor Then
+            CType(editor, Infragistics.Win.UltraWinEditors.UltraCheckEditor).Checked = CBool(value)
+        Else
+            editor.Text = CStr(value)
+        End If
+    End Sub
+
+    <Fact()> _
+    Public Sub ALocationSavedThroughItsFormShowsInItsSitesList()
+        Dim site As eaSiteDataSet.eaSiteRow = NewSite()
+        Dim locations As eaLocationWorkWithWorkItem = m_Root.Items.AddNew(Of eaLocationWorkWithWorkItem)()
+        locations.Show(m_Root.Workspaces("main"), "FillBySiteID", site)
+        Application.DoEvents()
+        Assert.Equal(0, locations.DataSet.Tables("eaLocation").Rows.Count)
+
+        ' As the list's Insert command opens the form: a new record with the site's keys, in a window.
+        Dim formWorkItem As eaLocationWorkItem = locations.Items.AddNew(Of eaLocationWorkItem)()
+        Dim form As eaLocationFormUserControl = CType(formWorkItem.RootForm.UserControl, eaLocationFormUserControl)
+        form.Initialize(DeklaritMode.Insert, site, False)
+        Using dialog As New Form()
+            dialog.Controls.Add(form)
+            dialog.Show()
+            Assert.False(Field(form, "SiteID").Visible)
+            Type(form, "LocationName", "Store Room")
+            Type(form, "LocationDescription", "Ground floor")
+            Type(form, "LocationNotes", "")
+            Type(form, "LocationIsActive", True)
+            formWorkItem.Activate()
+            LocalCommands.Execute(formWorkItem, "Save")
+            dialog.Controls.Remove(form)
+        End Using
+
+        Assert.Equal(DeklaritMode.Update, form.Mode)
+        Dim shown As DataRow() = locations.DataSet.Tables("eaLocation").Select()
+        Assert.Equal(1, shown.Length)
+        Assert.Equal("Store Room", shown(0)("LocationName"))
+        Assert.Equal(site.SiteID, shown(0)("SiteID"))
+    End Sub
+
+    <Fact()> _
+    Public Sub FieldsAreReadOnlyInViewAndDeleteOnly()
+        Dim form As New eaSiteFormUserControl()
+        Dim sites As New eaSiteDataSet()
+        For Each mode As DeklaritMode In New DeklaritMode() {DeklaritMode.Insert, DeklaritMode.Update, DeklaritMode.Select, DeklaritMode.Delete}
+            Dim baseMethods As New GenericFormClass("Site", "eaSite", "eaSite", mode, sites, sites.eaSite.Columns, form.Controls, New ArrayList, True)
+            baseMethods.FormLoadStyle()
+            Assert.Equal(mode = DeklaritMode.Insert, baseMethods.IsInsert())
+            Assert.Equal(mode = DeklaritMode.Update, baseMethods.IsUpdate())
+            Assert.Equal(mode = DeklaritMode.Delete, baseMethods.IsDelete())
+            Dim shownOnly As Boolean = mode = DeklaritMode.Select OrElse mode = DeklaritMode.Delete
+            Assert.Equal(shownOnly, CType(baseMethods.GetControl("SiteName"), Infragistics.Win.UltraWinEditors.UltraTextEditor).ReadOnly)
+            Assert.Equal(Not shownOnly, baseMethods.GetControl("SiteIsActive").Enabled)
+        Next
+        form.Dispose()
+    End Sub
+
+    <Fact()> _
+    Public Sub TheLocationsRelationshipOfASiteListsThatSitesLocationsOnly()
+        Dim site As eaSiteDataSet.eaSiteRow = NewSite()
+        Dim other As eaSiteDataSet.eaSiteRow = NewSite()
+        For Each owner As eaSiteDataSet.eaSiteRow In New eaSiteDataSet.eaSiteRow() {site, other}
+            Dim rows As New eaLocationDataSet()
+            Dim room As eaLocationDataSet.eaLocationRow = rows.eaLocation.NeweaLocationRow()
+            room.LocationName = "Room of " & owner.SiteName
+            room.LocationDescription = ""
+            room.LocationNotes = ""
+            room.LocationIsActive = True
+            room.SiteID = owner.SiteID
+            rows.eaLocation.AddeaLocationRow(room)
+            Call New eaLocationDataAdapter().Update(rows)
+        Next
+        Dim sites As eaSiteWorkWithWorkItem = m_Root.Items.AddNew(Of eaSiteWorkWithWorkItem)()
+        sites.Show(m_Root.Workspaces("main"))
+        Application.DoEvents()
+
+        ' The list's current row, then Relationships > eaLocation.
+        sites.SmartPart.Controller.CurrentRow = site
+        sites.Activate()
+        LocalCommands.Execute(sites, "eaLocation")
+        Application.DoEvents()
+
+        Dim related As eaLocationWorkWithWorkItem = m_Root.Items.Get(Of eaLocationWorkWithWorkItem)("ZenlaRix.eaLocationFillBySiteID")
+        Dim shown As DataRow() = related.DataSet.Tables("eaLocation").Select()
+        Assert.Equal(1, shown.Length)
+        Assert.Equal("Room of " & site.SiteName, shown(0)("LocationName"))
+        Assert.Same(related.SmartPart, m_Root.Workspaces("main").ActiveSmartPart)
+    End Sub
+
+End Class
