@@ -79,4 +79,50 @@ Public Class XComponentTests
         Assert.Single(shown)
     End Sub
 
+    ''' <summary>A new privilege with users named name 1 ... name count; returns its key.</summary>
+    Private Shared Function NewPrivilege(ByVal name As String, ByVal users As Integer) As Long
+        Dim privileges As New xPrivilegesDataSet()
+        privileges.xPrivileges.AddxPrivilegesRow(name, 1)
+        Call New xPrivilegesDataAdapter().Update(privileges)
+        Dim privilegeID As Long = privileges.xPrivileges(0).PrivilegeID
+        Dim userRows As New xUsersDataSet()
+        For i As Integer = 1 To users
+            Dim user As xUsersDataSet.xUsersRow = userRows.xUsers.NewxUsersRow()
+            user.UserName = name & " " & i
+            user.UserIsActive = True
+            user.PrivilegeID = privilegeID
+            userRows.xUsers.AddxUsersRow(user)
+        Next
+        Call New xUsersDataAdapter().Update(userRows)
+        Return privilegeID
+    End Function
+
+    <Fact()> _
+    Public Sub ThePrivilegesUsersEntryListsTheUsersOfTheCurrentPrivilegeOnly()
+        Dim administrators As Long = NewPrivilege(UniqueName("Administrator "), 2)
+        Dim guests As Long = NewPrivilege(UniqueName("Guest "), 1)
+        Dim list As xPrivilegesWorkWithWorkItem = m_Root.Items.AddNew(Of xPrivilegesWorkWithWorkItem)("ZenlaRix.xPrivileges")
+        list.Show(list.Workspaces("main"))
+        Application.DoEvents()
+        LocalCommands.Execute(list, "FillAll")
+        Dim grid As xPrivilegesUserDataGrid = DirectCast(list.SmartPart.Controls.Find("userControlDataGridxPrivileges", True)(0), xPrivilegesUserDataGrid)
+
+        For Each privilegeID As Long In New Long() {administrators, guests}
+            For Each row As Infragistics.Win.UltraWinGrid.UltraGridRow In grid.DataGrid.Rows
+                If CLng(DirectCast(row.ListObject, DataRowView)("PrivilegeID")) = privilegeID Then row.Activate()
+            Next
+            LocalCommands.Execute(list, "xUsers")
+
+            ' One users list, named for its fill method, shows the users of the current row's
+            ' privilege in the main workspace, filled again for each row.
+            Dim users As xUsersWorkWithWorkItem = m_Root.Items.Get(Of xUsersWorkWithWorkItem)("ZenlaRix.xUsersFillByPrivilegeID")
+            Dim shown As xUsersDataSet.xUsersDataTable = DirectCast(users.DataSet, xUsersDataSet).xUsers
+            Assert.Equal(If(privilegeID = administrators, 2, 1), shown.Count)
+            For Each user As xUsersDataSet.xUsersRow In shown
+                Assert.Equal(privilegeID, user.PrivilegeID)
+            Next
+            Assert.Contains(users.SmartPart, m_Root.Workspaces("main").SmartParts)
+        Next
+    End Sub
+
 End Class
