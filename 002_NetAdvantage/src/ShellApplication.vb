@@ -11,10 +11,19 @@ Imports Deklarit.Practices.CompositeUI.Services
 Public Class ShellApplication
     Inherits FormShellApplication(Of MainWorkItem, ShellForm)
 
+    ''' <summary>
+    ''' An exception that reaches the message loop (an event handler's, such as opening an
+    ''' exported file where no program opens it) is shown with its message and the program goes on.
+    ''' </summary>
     <STAThread()> _
     Public Shared Sub Main()
         Application.EnableVisualStyles()
+        AddHandler Application.ThreadException, AddressOf OnThreadException
         Call New ShellApplication().Run()
+    End Sub
+
+    Private Shared Sub OnThreadException(ByVal sender As Object, ByVal e As System.Threading.ThreadExceptionEventArgs)
+        MessageBox.Show(e.Exception.Message, Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Error)
     End Sub
 
     ''' <summary>
