@@ -146,4 +146,50 @@ Public Class EaComponentTests
         Assert.Same(related.SmartPart, m_Root.Workspaces("main").ActiveSmartPart)
     End Sub
 
+    <Fact()> _
+    Public Sub AFormsViewEntryShowsTheCurrentSitesLocationsInADialog()
+        Dim site As eaSiteDataSet.eaSiteRow = NewSite()
+        Dim rows As New eaLocationDataSet()
+        Dim room As eaLocationDataSet.eaLocationRow = rows.eaLocation.NeweaLocationRow()
+        room.LocationName = "Room of " & site.SiteName
+        room.LocationDescription = ""
+        room.LocationNotes = ""
+        room.LocationIsActive = True
+        room.SiteID = site.SiteID
+        rows.eaLocation.AddeaLocationRow(room)
+        Call New eaLocationDataAdapter().Update(rows)
+
+        ' The site's form as the list's Edit opens it, then its tool bar's View > eaLocation; the
+        ' dialog is read and closed once shown.
+        Dim formWorkItem As eaSiteWorkItem = m_Root.Items.AddNew(Of eaSiteWorkItem)()
+        Call New eaSiteDataAdapter().Fill(CType(formWorkItem.DataSet, eaSiteDataSet), site.SiteID)
+        Dim form As eaSiteFormUserControl = CType(formWorkItem.RootForm.UserControl, eaSiteFormUserControl)
+        form.Initialize(DeklaritMode.Update, site, False)
+        Dim shown As DataRow() = Nothing
+        Dim onIdle As EventHandler = Sub(sender As Object, e As EventArgs)
+                                         For Each list As eaLocationSelectionListWorkItem In formWorkItem.Items.FindByType(Of eaLocationSelectionListWorkItem)()
+                                             If list.DataSet Is Nothing Then Continue For
+                                             shown = list.DataSet.Tables("eaLocation").Select()
+                                             For Each view As eaLocationWorkWith In list.Items.FindByType(Of eaLocationWorkWith)()
+                                                 view.FindForm().Close()
+                                             Next
+                                         Next
+                                     End Sub
+        Using window As New Form()
+            window.Controls.Add(form)
+            window.Show()
+            formWorkItem.Activate()
+            AddHandler Application.Idle, onIdle
+            Try
+                LocalCommands.Execute(formWorkItem, "VieweaLocation")
+            Finally
+                RemoveHandler Application.Idle, onIdle
+                window.Controls.Remove(form)
+            End Try
+        End Using
+
+        Assert.Equal(1, shown.Length)
+        Assert.Equal("Room of " & site.SiteName, shown(0)("LocationName"))
+    End Sub
+
 End Class

@@ -67,7 +67,8 @@ Namespace Deklarit.Practices.CompositeUI.WorkItems
 
             Dim view As IFilteredView = TryCast(viewControl, IFilteredView)
             If view IsNot Nothing Then
-                view.WorkWithMode = If(selection, WorkWithMode.Selection, WorkWithMode.WorkWith)
+                ' A list shown by a selection list work item is in Select mode, browsed or not.
+                view.WorkWithMode = WorkWithMode.Select
                 view.FillMethod = If(fillMethod, "")
                 view.FillByRow = row
             End If
