@@ -115,6 +115,37 @@ Public Class EaComponentTests
     End Sub
 
     <Fact()> _
+    Public Sub SaveAndNewSavesTheSiteAndLeavesAnEmptyNextRecordThatSavesASecondSite()
+        Dim formWorkItem As eaSiteWorkItem = m_Root.Items.AddNew(Of eaSiteWorkItem)()
+        Dim form As eaSiteFormUserControl = CType(formWorkItem.RootForm.UserControl, eaSiteFormUserControl)
+        form.Initialize(DeklaritMode.Insert, Nothing, False)
+        Dim saved As New List(Of eaSiteDataSet.eaSiteRow)
+        Using dialog As New Form()
+            dialog.Controls.Add(form)
+            dialog.Show()
+            For Each command As String In New String() {"SaveAndNew", "Save"}
+                ' Save and new leaves the next record empty, in a new data set.
+                Dim sites As eaSiteDataSet = CType(formWorkItem.DataSet, eaSiteDataSet)
+                Assert.Equal("", Field(form, "SiteName").Text)
+                Type(form, "SiteName", "Depot " & Guid.NewGuid().ToString("N").Substring(0, 12))
+                Type(form, "SiteDescription", "Depot of the ea tests")
+                Type(form, "SiteNotes", "")
+                Type(form, "SiteIsActive", True)
+                formWorkItem.Activate()
+                LocalCommands.Execute(formWorkItem, command)
+                saved.Add(sites.eaSite(0))
+            Next
+            dialog.Controls.Remove(form)
+        End Using
+
+        For Each site As eaSiteDataSet.eaSiteRow In saved
+            Dim stored As New eaSiteDataSet()
+            Assert.True(New eaSiteDataAdapter().FillBySiteID(stored, site.SiteID))
+            Assert.Equal(site.SiteName, stored.eaSite(0).SiteName)
+        Next
+    End Sub
+
+    <Fact()> _
     Public Sub TheLocationsRelationshipOfASiteListsThatSitesLocationsOnly()
         Dim site As eaSiteDataSet.eaSiteRow = NewSite()
         Dim other As eaSiteDataSet.eaSiteRow = NewSite()

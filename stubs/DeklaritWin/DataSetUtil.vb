@@ -1,6 +1,6 @@
 ' Stand-in for the generator vendor's data set helpers (Deklarit.Practices.CompositeUI.DataSetUtil):
-' the root table of a typed data set, an empty new row in it, and the copy of a parent record's key
-' values into a new child row.
+' the root table of a typed data set, an empty new row in it (whose required columns wait for their
+' values until the record is saved), and the copy of a parent record's key values into a new child row.
 Namespace Deklarit.Practices.CompositeUI
 
     Public NotInheritable Class DataSetUtil
@@ -18,13 +18,41 @@ Namespace Deklarit.Practices.CompositeUI
             Return Nothing
         End Function
 
-        ''' <summary>Adds a new row, with the columns' default values, to the root table.</summary>
+        ''' <summary>Marks a root column that AddEmptyRow lets wait for its value.</summary>
+        Private Const AwaitsValueKey As String = "DataSetUtil.AwaitsValue"
+
+        ''' <summary>
+        ''' Adds a new row, with the columns' default values, to the root table: the next record that a
+        ''' form binds. As in the row that a form's binding source adds for a new record, the columns
+        ''' that don't allow nulls and have no default stay empty: they allow nulls while the row
+        ''' waits for their values, until RequireAwaitedValues.
+        ''' </summary>
         Public Shared Function AddEmptyRow(ByVal dataSet As DataSet) As DataRow
             Dim table As DataTable = GetRootTable(dataSet)
             Dim row As DataRow = table.NewRow()
+            For Each column As DataColumn In table.Columns
+                If Not column.AllowDBNull AndAlso row.IsNull(column) Then
+                    column.AllowDBNull = True
+                    column.ExtendedProperties(AwaitsValueKey) = True
+                End If
+            Next
             table.Rows.Add(row)
             Return row
         End Function
+
+        ''' <summary>
+        ''' Makes the root columns that AddEmptyRow let wait for their values refuse nulls again, before
+        ''' the record is saved: while a row leaves one of them empty, this throws the column's error
+        ''' (it has null values) and the column keeps waiting.
+        ''' </summary>
+        Public Shared Sub RequireAwaitedValues(ByVal dataSet As DataSet)
+            For Each column As DataColumn In GetRootTable(dataSet).Columns
+                If column.ExtendedProperties.Contains(AwaitsValueKey) Then
+                    column.AllowDBNull = False
+                    column.ExtendedProperties.Remove(AwaitsValueKey)
+                End If
+            Next
+        End Sub
 
         ''' <summary>
         ''' Copies into row the key values of foreignKeys (the parent record: the columns of its

@@ -18,7 +18,10 @@ Namespace Deklarit.Practices.CompositeUI.Controllers
         ''' <summary>Saves the record that userControl edits; True when it was saved.</summary>
         Public Function Update(ByVal userControl As Object) As Boolean
             Dim owner As Control = TryCast(userControl, Control)
+            Dim formWorkItem As FormWorkItemBase = TryCast(WorkItem, FormWorkItemBase)
             Try
+                ' A record that Save and new started refuses a required column left empty here.
+                If formWorkItem IsNot Nothing Then DataSetUtil.RequireAwaitedValues(formWorkItem.DataSet)
                 DoUpdate()
             Catch ex As System.Exception
                 MessageBox.Show(owner, ex.Message, If(owner IsNot Nothing, owner.Text, ""), MessageBoxButtons.OK, MessageBoxIcon.Warning)
@@ -27,7 +30,6 @@ Namespace Deklarit.Practices.CompositeUI.Controllers
 
             ' A deleted record leaves no row to resume the form's binding on.
             Dim formControl As IBusinessComponentUserControl = TryCast(userControl, IBusinessComponentUserControl)
-            Dim formWorkItem As FormWorkItemBase = TryCast(WorkItem, FormWorkItemBase)
             Dim saved As DataTable = If(formWorkItem IsNot Nothing, DataSetUtil.GetRootTable(formWorkItem.DataSet), Nothing)
             If formControl IsNot Nothing AndAlso (saved Is Nothing OrElse saved.Rows.Count > 0) Then formControl.ResumeBindingPostUpdate()
 
