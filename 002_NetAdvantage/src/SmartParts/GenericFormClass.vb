@@ -216,6 +216,8 @@ Namespace SmartParts
             If item Is Nothing OrElse row Is Nothing OrElse item.GetContextMenu() Is Nothing Then Return
             Dim column As DataColumn = GetColumn(GetEditor(item.GetContextMenu().SourceControl))
             If column Is Nothing Then Return
+            ' Row's own column: after Save and new, row is in another data set than the form's columns.
+            column = row.Table.Columns(column.ColumnName)
             If column.AllowDBNull Then
                 row(column) = DBNull.Value
             ElseIf column.DataType Is GetType(String) Then
@@ -248,7 +250,7 @@ Namespace SmartParts
             Dim editor As Control = GetEditor(TryCast(sender, Control))
             Dim column As DataColumn = GetColumn(editor)
             If column Is Nothing OrElse row Is Nothing OrElse row.RowState = DataRowState.Deleted OrElse row.RowState = DataRowState.Detached Then Return
-            toolTip.SetToolTip(editor, row(column).ToString())
+            toolTip.SetToolTip(editor, row(column.ColumnName).ToString())
         End Sub
 
 #End Region
