@@ -28,7 +28,7 @@ End Class
 
 ''' <summary>
 ''' The data layer's adapters on the database: a location (identity key) under a site (foreign
-''' key), and the site data provider. Each test makes its own rows, named uniquely.
+''' key), the site data provider, and the depreciations of one class. Each test makes its own rows, named uniquely.
 ''' </summary>
 <Collection("Data")> _
 Public Class DataTests
@@ -183,6 +183,53 @@ Public Class DataTests
             paged.Add(row.SiteID)
         Next
         Assert.Equal(New Long() {ids(2), ids(3)}, paged)
+    End Sub
+
+    ''' <summary>
+    ''' Inserts one row whose @Name the statement names, and returns its identity.
+    ''' </summary>
+    Private Shared Function InsertRow(ByVal insert As String, ByVal name As String) As Long
+        Using connection As IDbConnection = Deklarit.Data.DataStore.OpenConnection(Configuration.ConnectionString)
+            Using command As IDbCommand = connection.CreateCommand()
+                command.CommandText = insert & "; SELECT last_insert_rowid()"
+                Dim parameter As IDbDataParameter = command.CreateParameter()
+                parameter.ParameterName = "@Name"
+                parameter.Value = name
+                command.Parameters.Add(parameter)
+                Return CLng(command.ExecuteScalar())
+            End Using
+        End Using
+    End Function
+
+    Private Shared Sub NewDepreciation(ByVal assetID As Long, ByVal depreciationClassID As Long, ByVal purchaseOrder As String)
+        Dim depreciations As New eaDepreciationDataSet()
+        Dim depreciation As eaDepreciationDataSet.eaDepreciationRow = depreciations.eaDepreciation.NeweaDepreciationRow()
+        depreciation.DepreciationPurchaseOrder = purchaseOrder
+        depreciation.DepreciationPurchaseDate = New Date(2024, 3, 5)
+        depreciation.DepreciationPurchaseCost = 1200D
+        depreciation.DepreciationSalvageValue = 200D
+        depreciation.DepreciationPeriod = 36
+        depreciation.DepreciationCurrentValue = 1200D
+        depreciation.AssetID = assetID
+        depreciation("DepreciationClassID") = depreciationClassID
+        depreciations.eaDepreciation.AddeaDepreciationRow(depreciation)
+        Call New eaDepreciationDataAdapter().Update(depreciations)
+    End Sub
+
+    <Fact()> _
+    Public Sub FillByDepreciationClassIDLoadsOnlyThatClassesDepreciations()
+        Dim assetID As Long = InsertRow("INSERT INTO [eaAsset] ([AssetNo]) VALUES (@Name)", UniqueName("Asset "))
+        Dim straightLine As Long = InsertRow("INSERT INTO [eaDepreciationClass] ([DepreciationClassName]) VALUES (@Name)", UniqueName("Class "))
+        Dim reducingBalance As Long = InsertRow("INSERT INTO [eaDepreciationClass] ([DepreciationClassName]) VALUES (@Name)", UniqueName("Class "))
+        Dim purchaseOrder As String = UniqueName("PO ")
+        NewDepreciation(assetID, straightLine, purchaseOrder)
+        NewDepreciation(assetID, reducingBalance, UniqueName("PO "))
+
+        Dim loaded As New eaDepreciationDataSet()
+        Call New eaDepreciationDataAdapter().FillByDepreciationClassID(loaded, straightLine)
+        Assert.Equal(1, loaded.eaDepreciation.Count)
+        Assert.Equal(purchaseOrder, loaded.eaDepreciation(0).DepreciationPurchaseOrder)
+        Assert.Equal(straightLine, loaded.eaDepreciation(0)("DepreciationClassID"))
     End Sub
 
 End Class

@@ -28,6 +28,10 @@ Public Interface IeaDepreciationDataAdapter
      Function FillPageByAssetID(ByVal dataSet As eaDepreciationDataSet, ByVal assetID As Int64, ByVal startRow As Integer, ByVal maxRows As Integer) As Integer
               Function FillByAssetID(ByVal dataSet As eaDepreciationDataSet, ByVal assetID As Int64) As Integer
 
+     Function GetRecordCountByDepreciationClassID(ByVal depreciationClassID As Int64) As Integer
+     Function FillPageByDepreciationClassID(ByVal dataSet As eaDepreciationDataSet, ByVal depreciationClassID As Int64, ByVal startRow As Integer, ByVal maxRows As Integer) As Integer
+     Function FillByDepreciationClassID(ByVal dataSet As eaDepreciationDataSet, ByVal depreciationClassID As Int64) As Integer
+
 
      Function FillByDepreciationID(ByVal dataSet As eaDepreciationDataSet, ByVal depreciationID As Int64) As Boolean
 

@@ -317,7 +317,9 @@ CREATE TABLE [eaDepreciation] (
     [DepreciationPeriod] INTEGER,
     [DepreciationCurrentValue] NUMERIC,
     [AssetID] INTEGER,
-    FOREIGN KEY ([AssetID]) REFERENCES [eaAsset] ([AssetID])
+    [DepreciationClassID] INTEGER,
+    FOREIGN KEY ([AssetID]) REFERENCES [eaAsset] ([AssetID]),
+    FOREIGN KEY ([DepreciationClassID]) REFERENCES [eaDepreciationClass] ([DepreciationClassID])
 );
 
 CREATE TABLE [DiscrepancyStatus] (

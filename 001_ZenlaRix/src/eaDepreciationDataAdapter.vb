@@ -32,10 +32,10 @@ Public Class eaDepreciationDataAdapter
     Private roweaDepreciation As eaDepreciationDataSet.eaDepreciationRow
     Private fillDataParameters() As DbParameter
     ''' <summary>
-    ''' The column order here fixes the reader indexes 0 to 9 used in ScanLoadEadepreciation.
+    ''' The column order here fixes the reader indexes 0 to 10 used in ScanLoadEadepreciation.
     ''' Reordering the list without changing those indexes loads values into the wrong columns.
     ''' </summary>
-    Private ReadOnly m_SelectString35 As String = "TM1.[DepreciationID], TM1.[DepreciationPurchaseOrder], TM1.[DepreciationBeginDate], TM1.[DepreciationPurchaseDate], TM1.[DepreciationLastDepreciationDate], TM1.[DepreciationPurchaseCost], TM1.[DepreciationSalvageValue], TM1.[DepreciationPeriod], TM1.[DepreciationCurrentValue], TM1.[AssetID]"
+    Private ReadOnly m_SelectString35 As String = "TM1.[DepreciationID], TM1.[DepreciationPurchaseOrder], TM1.[DepreciationBeginDate], TM1.[DepreciationPurchaseDate], TM1.[DepreciationLastDepreciationDate], TM1.[DepreciationPurchaseCost], TM1.[DepreciationSalvageValue], TM1.[DepreciationPeriod], TM1.[DepreciationCurrentValue], TM1.[AssetID], TM1.[DepreciationClassID]"
 
 
     ' ===== UPDATE / DELETE EVENT DECLARATIONS =====
@@ -94,6 +94,7 @@ Public Class eaDepreciationDataAdapter
     Dim m__DepreciationPeriodOriginal As Object
     Dim m__DepreciationCurrentValueOriginal As Object
     Dim m__AssetIDOriginal As Object
+    Dim m__DepreciationClassIDOriginal As Object
 
 
     ' ===== INITIALISATION CODE =====
@@ -359,6 +360,58 @@ Public Class eaDepreciationDataAdapter
         Return recordCount
     End Function
 
+    Overridable Function FillByDepreciationClassID(ByVal dataSet As eaDepreciationDataSet, ByVal depreciationClassID As Long) As Integer Implements IeaDepreciationDataAdapter.FillByDepreciationClassID
+        Return FillPageByDepreciationClassID(dataSet, depreciationClassID, 0, -1)
+    End Function
+
+    ''' <summary>
+    ''' The depreciations of one class, paged as FillPageByAssetID pages those of one asset.
+    ''' </summary>
+    Overridable Function FillPageByDepreciationClassID(ByVal dataSet As eaDepreciationDataSet, ByVal depreciationClassID As Long, ByVal startRow As Integer, ByVal maxRows As Integer) As Integer Implements IeaDepreciationDataAdapter.FillPageByDepreciationClassID
+
+        InitializeMembers()
+
+        ' Retrieve read/write connection
+        connDefault = dsDefault.GetReadWriteConnection(daCurrentTransaction)
+
+        eaDepreciationSet = dataSet
+        roweaDepreciation = eaDepreciationSet.eaDepreciation.NeweaDepreciationRow()
+        roweaDepreciation.Item("DepreciationClassID") = depreciationClassID
+        Try
+            LoadByDepreciationClassID(startRow, maxRows)
+            dataSet.AcceptChanges()
+        Finally
+            Cleanup()
+        End Try
+
+        Return 0
+    End Function
+
+    Overridable Function GetRecordCountByDepreciationClassID(ByVal depreciationClassID As Long) As Integer Implements IeaDepreciationDataAdapter.GetRecordCountByDepreciationClassID
+        Try
+            InitializeMembers()
+
+            ' Retrieve read/write connection
+            connDefault = dsDefault.GetReadWriteConnection(daCurrentTransaction)
+            cmeaDepreciationSelect1 = connDefault.GetCommand("SELECT COUNT(*) FROM [eaDepreciation] WITH (NOLOCK) WHERE [DepreciationClassID] = @DepreciationClassID ", False)
+            If (cmeaDepreciationSelect1.IDbCommand.Parameters.Count = 0) Then
+                cmeaDepreciationSelect1.IDbCommand.Parameters.Add(dsDefault.GetDbParameter("@DepreciationClassID", DbType.Int64))
+            End If
+
+            cmeaDepreciationSelect1.SetParameter(0, depreciationClassID)
+            eaDepreciationSelect1 = cmeaDepreciationSelect1.FetchData()
+            If eaDepreciationSelect1.IsDBNull(0) Then
+                recordCount = 0
+            Else
+                recordCount = eaDepreciationSelect1.GetInt32(0)
+            End If
+            eaDepreciationSelect1.Close()
+            Return recordCount
+        Finally
+            Cleanup()
+        End Try
+    End Function
+
     ''' -----------------------------------------------------------------------------
     ''' <summary>
     ''' Fills a DataSet with all records
@@ -565,6 +618,7 @@ Public Class eaDepreciationDataAdapter
             m__DepreciationPeriodOriginal = roweaDepreciation.Item("DepreciationPeriod", DataRowVersion.Original)
             m__DepreciationCurrentValueOriginal = roweaDepreciation.Item("DepreciationCurrentValue", DataRowVersion.Original)
             m__AssetIDOriginal = roweaDepreciation.Item("AssetID", DataRowVersion.Original)
+            m__DepreciationClassIDOriginal = roweaDepreciation.Item("DepreciationClassID", DataRowVersion.Original)
         Else
 
             m__DepreciationPurchaseOrderOriginal = roweaDepreciation.Item("DepreciationPurchaseOrder")
@@ -576,6 +630,7 @@ Public Class eaDepreciationDataAdapter
             m__DepreciationPeriodOriginal = roweaDepreciation.Item("DepreciationPeriod")
             m__DepreciationCurrentValueOriginal = roweaDepreciation.Item("DepreciationCurrentValue")
             m__AssetIDOriginal = roweaDepreciation.Item("AssetID")
+            m__DepreciationClassIDOriginal = roweaDepreciation.Item("DepreciationClassID")
         End If
 
         ' Update reads _Gxremove right after this call to choose between Delete and
@@ -611,6 +666,20 @@ Public Class eaDepreciationDataAdapter
                                                    resourceManager.GetString("inex"), _
                                                    resourceManagerTables.GetString("eaAsset")))
         End If
+        rdrTemp.Close()
+        ' A missing depreciation class is refused the same way.
+        cmdTemp = connDefault.GetCommand("SELECT [DepreciationClassID] FROM [eaDepreciationClass] WITH (NOLOCK) WHERE [DepreciationClassID] = @DepreciationClassID ", False)
+        If (cmdTemp.IDbCommand.Parameters.Count = 0) Then
+            cmdTemp.IDbCommand.Parameters.Add(dsDefault.GetDbParameter("@DepreciationClassID", DbType.Int64))
+        End If
+        cmdTemp.SetParameter(0, roweaDepreciation.Item("DepreciationClassID"))
+        rdrTemp = cmdTemp.FetchData()
+        If Not cmdTemp.HasMoreRows Then
+            rdrTemp.Close()
+            Throw New eaDepreciationClassForeignKeyNotFoundException(String.Format(Globalization.CultureInfo.InvariantCulture, _
+                                                   resourceManager.GetString("inex"), _
+                                                   resourceManagerTables.GetString("eaDepreciationClass")))
+        End If
 
         rdrTemp.Close()
         Throw New ForeignKeyNotFoundException(resourceManager.GetString("refinterror"))
@@ -619,7 +688,7 @@ Public Class eaDepreciationDataAdapter
     Private Sub GetByPrimaryKey()
         Dim rdrTemp As IDataReader
         Dim cmdTemp As ReadWriteCommand
-        cmdTemp = connDefault.GetCommand("SELECT [DepreciationID], [DepreciationPurchaseOrder], [DepreciationBeginDate], [DepreciationPurchaseDate], [DepreciationLastDepreciationDate], [DepreciationPurchaseCost], [DepreciationSalvageValue], [DepreciationPeriod], [DepreciationCurrentValue], [AssetID] FROM [eaDepreciation] WITH (NOLOCK) WHERE [DepreciationID] = @DepreciationID ", False)
+        cmdTemp = connDefault.GetCommand("SELECT [DepreciationID], [DepreciationPurchaseOrder], [DepreciationBeginDate], [DepreciationPurchaseDate], [DepreciationLastDepreciationDate], [DepreciationPurchaseCost], [DepreciationSalvageValue], [DepreciationPeriod], [DepreciationCurrentValue], [AssetID], [DepreciationClassID] FROM [eaDepreciation] WITH (NOLOCK) WHERE [DepreciationID] = @DepreciationID ", False)
 
         If (cmdTemp.IDbCommand.Parameters.Count = 0) Then
             cmdTemp.IDbCommand.Parameters.Add(dsDefault.GetDbParameter("@DepreciationID", DbType.Int64))
@@ -641,6 +710,7 @@ Public Class eaDepreciationDataAdapter
             roweaDepreciation.Item("DepreciationPeriod") = dsDefault.Db.GetInt32(rdrTemp, 7)
             roweaDepreciation.Item("DepreciationCurrentValue") = dsDefault.Db.GetDecimal(rdrTemp, 8)
             roweaDepreciation.Item("AssetID") = dsDefault.Db.GetInt64(rdrTemp, 9)
+            roweaDepreciation.Item("DepreciationClassID") = dsDefault.Db.GetInt64(rdrTemp, 10)
 
             sMode35 = Gx_mode
             Gx_mode = StatementType.Select
@@ -660,7 +730,7 @@ Public Class eaDepreciationDataAdapter
             ' UPDLOCK keeps the row locked until the transaction ends. No other writer can change
             ' it between this comparison and the UPDATE or DELETE that follows in the same
             ' transaction.
-            cmdTemp = connDefault.GetCommand("SELECT [DepreciationID], [DepreciationPurchaseOrder], [DepreciationBeginDate], [DepreciationPurchaseDate], [DepreciationLastDepreciationDate], [DepreciationPurchaseCost], [DepreciationSalvageValue], [DepreciationPeriod], [DepreciationCurrentValue], [AssetID] FROM [eaDepreciation] WITH (UPDLOCK) WHERE [DepreciationID] = @DepreciationID ", False)
+            cmdTemp = connDefault.GetCommand("SELECT [DepreciationID], [DepreciationPurchaseOrder], [DepreciationBeginDate], [DepreciationPurchaseDate], [DepreciationLastDepreciationDate], [DepreciationPurchaseCost], [DepreciationSalvageValue], [DepreciationPeriod], [DepreciationCurrentValue], [AssetID], [DepreciationClassID] FROM [eaDepreciation] WITH (UPDLOCK) WHERE [DepreciationID] = @DepreciationID ", False)
             If (cmdTemp.IDbCommand.Parameters.Count = 0) Then
                 cmdTemp.IDbCommand.Parameters.Add(dsDefault.GetDbParameter("@DepreciationID", DbType.Int64))
             End If
@@ -688,7 +758,7 @@ Public Class eaDepreciationDataAdapter
             ' compared with Equals on boxed values, so the original must hold the same .NET type
             ' the reader returns (Decimal for currency columns, Integer for the period, Long for
             ' AssetID).
-            If _Condition OrElse Not (m__DepreciationSalvageValueOriginal.Equals(dsDefault.Db.GetDecimal(rdrTemp, 6))) OrElse Not (m__DepreciationPeriodOriginal.Equals(dsDefault.Db.GetInt32(rdrTemp, 7))) OrElse Not (m__DepreciationCurrentValueOriginal.Equals(dsDefault.Db.GetDecimal(rdrTemp, 8))) OrElse Not (m__AssetIDOriginal.Equals(dsDefault.Db.GetInt64(rdrTemp, 9))) Then
+            If _Condition OrElse Not (m__DepreciationSalvageValueOriginal.Equals(dsDefault.Db.GetDecimal(rdrTemp, 6))) OrElse Not (m__DepreciationPeriodOriginal.Equals(dsDefault.Db.GetInt32(rdrTemp, 7))) OrElse Not (m__DepreciationCurrentValueOriginal.Equals(dsDefault.Db.GetDecimal(rdrTemp, 8))) OrElse Not (m__AssetIDOriginal.Equals(dsDefault.Db.GetInt64(rdrTemp, 9))) OrElse Not (m__DepreciationClassIDOriginal.Equals(dsDefault.Db.GetInt64(rdrTemp, 10))) Then
                 rdrTemp.Close()
                 Throw New eaDepreciationDataChangedException(String.Format(Globalization.CultureInfo.InvariantCulture, _
                                                            resourceManager.GetString("waschg"), _
@@ -710,7 +780,7 @@ Public Class eaDepreciationDataAdapter
         Dim cmdTemp As ReadWriteCommand
         ' SCOPE_IDENTITY returns the identity generated by this INSERT in this scope, not one
         ' produced by another session. It is read back into DepreciationID below.
-        cmdTemp = connDefault.GetCommand("INSERT INTO [eaDepreciation] ([DepreciationPurchaseOrder], [DepreciationBeginDate], [DepreciationPurchaseDate], [DepreciationLastDepreciationDate], [DepreciationPurchaseCost], [DepreciationSalvageValue], [DepreciationPeriod], [DepreciationCurrentValue], [AssetID]) VALUES (@DepreciationPurchaseOrder, @DepreciationBeginDate, @DepreciationPurchaseDate, @DepreciationLastDepreciationDate, @DepreciationPurchaseCost, @DepreciationSalvageValue, @DepreciationPeriod, @DepreciationCurrentValue, @AssetID); SELECT SCOPE_IDENTITY()", False)
+        cmdTemp = connDefault.GetCommand("INSERT INTO [eaDepreciation] ([DepreciationPurchaseOrder], [DepreciationBeginDate], [DepreciationPurchaseDate], [DepreciationLastDepreciationDate], [DepreciationPurchaseCost], [DepreciationSalvageValue], [DepreciationPeriod], [DepreciationCurrentValue], [AssetID], [DepreciationClassID]) VALUES (@DepreciationPurchaseOrder, @DepreciationBeginDate, @DepreciationPurchaseDate, @DepreciationLastDepreciationDate, @DepreciationPurchaseCost, @DepreciationSalvageValue, @DepreciationPeriod, @DepreciationCurrentValue, @AssetID, @DepreciationClassID); SELECT SCOPE_IDENTITY()", False)
 
         If (cmdTemp.IDbCommand.Parameters.Count = 0) Then
             ' The purchase order parameter is limited to 50 characters. Cost and value columns are
@@ -724,6 +794,7 @@ Public Class eaDepreciationDataAdapter
             cmdTemp.IDbCommand.Parameters.Add(dsDefault.GetDbParameter("@DepreciationPeriod", DbType.Int32))
             cmdTemp.IDbCommand.Parameters.Add(dsDefault.GetDbParameter("@DepreciationCurrentValue", DbType.Currency))
             cmdTemp.IDbCommand.Parameters.Add(dsDefault.GetDbParameter("@AssetID", DbType.Int64))
+            cmdTemp.IDbCommand.Parameters.Add(dsDefault.GetDbParameter("@DepreciationClassID", DbType.Int64))
         End If
 
         ' The duplicate-key and integrity flags are set so that, after FetchData, the code below
@@ -740,6 +811,7 @@ Public Class eaDepreciationDataAdapter
         cmdTemp.SetParameter(6, roweaDepreciation.Item("DepreciationPeriod"))
         cmdTemp.SetParameter(7, roweaDepreciation.Item("DepreciationCurrentValue"))
         cmdTemp.SetParameter(8, roweaDepreciation.Item("AssetID"))
+        cmdTemp.SetParameter(9, roweaDepreciation.Item("DepreciationClassID"))
 
         rdrTemp = cmdTemp.FetchData()
         ' On a key error there is no identity to read, so the reader is only read when the insert
@@ -768,11 +840,11 @@ Public Class eaDepreciationDataAdapter
         AfterConfirmEadepreciation()
 
         Dim cmdUpdateeaDepreciation As ReadWriteCommand
-        cmdUpdateeaDepreciation = connDefault.GetCommand("UPDATE [eaDepreciation] SET [DepreciationPurchaseOrder]=@DepreciationPurchaseOrder, [DepreciationBeginDate]=@DepreciationBeginDate, [DepreciationPurchaseDate]=@DepreciationPurchaseDate, [DepreciationLastDepreciationDate]=@DepreciationLastDepreciationDate, [DepreciationPurchaseCost]=@DepreciationPurchaseCost, [DepreciationSalvageValue]=@DepreciationSalvageValue, [DepreciationPeriod]=@DepreciationPeriod, [DepreciationCurrentValue]=@DepreciationCurrentValue, [AssetID]=@AssetID  WHERE [DepreciationID] = @DepreciationID", False)
+        cmdUpdateeaDepreciation = connDefault.GetCommand("UPDATE [eaDepreciation] SET [DepreciationPurchaseOrder]=@DepreciationPurchaseOrder, [DepreciationBeginDate]=@DepreciationBeginDate, [DepreciationPurchaseDate]=@DepreciationPurchaseDate, [DepreciationLastDepreciationDate]=@DepreciationLastDepreciationDate, [DepreciationPurchaseCost]=@DepreciationPurchaseCost, [DepreciationSalvageValue]=@DepreciationSalvageValue, [DepreciationPeriod]=@DepreciationPeriod, [DepreciationCurrentValue]=@DepreciationCurrentValue, [AssetID]=@AssetID, [DepreciationClassID]=@DepreciationClassID  WHERE [DepreciationID] = @DepreciationID", False)
 
         If (cmdUpdateeaDepreciation.IDbCommand.Parameters.Count = 0) Then
             ' The parameter order must match the SetParameter indexes below: DepreciationID is
-            ' last, at index 9, for the WHERE clause.
+            ' last, at index 10, for the WHERE clause.
             cmdUpdateeaDepreciation.IDbCommand.Parameters.Add(dsDefault.GetDbParameter("@DepreciationPurchaseOrder", DbType.String, 50))
             cmdUpdateeaDepreciation.IDbCommand.Parameters.Add(dsDefault.GetDbParameter("@DepreciationBeginDate", DbType.Date))
             cmdUpdateeaDepreciation.IDbCommand.Parameters.Add(dsDefault.GetDbParameter("@DepreciationPurchaseDate", DbType.Date))
@@ -782,6 +854,7 @@ Public Class eaDepreciationDataAdapter
             cmdUpdateeaDepreciation.IDbCommand.Parameters.Add(dsDefault.GetDbParameter("@DepreciationPeriod", DbType.Int32))
             cmdUpdateeaDepreciation.IDbCommand.Parameters.Add(dsDefault.GetDbParameter("@DepreciationCurrentValue", DbType.Currency))
             cmdUpdateeaDepreciation.IDbCommand.Parameters.Add(dsDefault.GetDbParameter("@AssetID", DbType.Int64))
+            cmdUpdateeaDepreciation.IDbCommand.Parameters.Add(dsDefault.GetDbParameter("@DepreciationClassID", DbType.Int64))
             cmdUpdateeaDepreciation.IDbCommand.Parameters.Add(dsDefault.GetDbParameter("@DepreciationID", DbType.Int64))
         End If
 
@@ -795,7 +868,8 @@ Public Class eaDepreciationDataAdapter
         cmdUpdateeaDepreciation.SetParameter(6, roweaDepreciation.Item("DepreciationPeriod"))
         cmdUpdateeaDepreciation.SetParameter(7, roweaDepreciation.Item("DepreciationCurrentValue"))
         cmdUpdateeaDepreciation.SetParameter(8, roweaDepreciation.Item("AssetID"))
-        cmdUpdateeaDepreciation.SetParameter(9, roweaDepreciation.Item("DepreciationID"))
+        cmdUpdateeaDepreciation.SetParameter(9, roweaDepreciation.Item("DepreciationClassID"))
+        cmdUpdateeaDepreciation.SetParameter(10, roweaDepreciation.Item("DepreciationID"))
         cmdUpdateeaDepreciation.ExecuteStmt()
 
         ' On a foreign key error the integrity check throws, so the Updated event is only raised
@@ -905,6 +979,33 @@ Public Class eaDepreciationDataAdapter
         LoadDataEadepreciation(maxRows)
     End Sub
 
+    Private Sub ScanByDepreciationClassID(ByVal startRow As Integer, ByVal maxRows As Integer)
+        m_WhereString = " WHERE TM1.[DepreciationClassID] = @DepreciationClassID"
+
+        ' The paging rules are the same as in ScanByDepreciationID.
+        If maxRows >= 0 Then
+            If startRow = 0 Then
+                scmdbuf = "SELECT TOP " & maxRows.ToString & "  " & m_SelectString35 & "  FROM [eaDepreciation] TM1 WITH (NOLOCK)" & m_WhereString & " ORDER BY TM1.[DepreciationID]"
+            Else
+                scmdbuf = " SELECT * FROM ( SELECT  " & m_SelectString35 & ", ROW_NUMBER() OVER  (  ORDER BY TM1.[DepreciationID] ) AS DK_PAGENUM   FROM [eaDepreciation] TM1 WITH (NOLOCK) " & m_WhereString & " ) AS DK_PAGE WHERE DK_PAGENUM BETWEEN " & (startRow + 1).ToString & " AND " & (startRow + maxRows).ToString
+            End If
+        Else
+            scmdbuf = "SELECT " & m_SelectString35 & " FROM [eaDepreciation] TM1 WITH (NOLOCK)" & m_WhereString & " ORDER BY TM1.[DepreciationID] "
+        End If
+
+        cmeaDepreciationSelect5 = connDefault.GetCommand(scmdbuf, False)
+        If (cmeaDepreciationSelect5.IDbCommand.Parameters.Count = 0) Then
+            cmeaDepreciationSelect5.IDbCommand.Parameters.Add(dsDefault.GetDbParameter("@DepreciationClassID", DbType.Int64))
+        End If
+
+        cmeaDepreciationSelect5.SetParameter(0, roweaDepreciation.Item("DepreciationClassID"))
+
+        eaDepreciationSelect5 = cmeaDepreciationSelect5.FetchData()
+        RcdFound35 = 0
+        ScanLoadEadepreciation()
+        LoadDataEadepreciation(maxRows)
+    End Sub
+
     ' ===== MAIN MULTIPURPOSE SCAN START METHOD THAT RETRIEVES A PAGE OF DATA =====
 
     Private Sub ScanStartEadepreciation(ByVal startRow As Integer, ByVal maxRows As Integer)
@@ -953,6 +1054,7 @@ Public Class eaDepreciationDataAdapter
             roweaDepreciation.Item("DepreciationPeriod") = dsDefault.Db.GetInt32(eaDepreciationSelect5, 7)
             roweaDepreciation.Item("DepreciationCurrentValue") = dsDefault.Db.GetDecimal(eaDepreciationSelect5, 8)
             roweaDepreciation.Item("AssetID") = dsDefault.Db.GetInt64(eaDepreciationSelect5, 9)
+            roweaDepreciation.Item("DepreciationClassID") = dsDefault.Db.GetInt64(eaDepreciationSelect5, 10)
         End If
     End Sub
 
@@ -1040,6 +1142,18 @@ Public Class eaDepreciationDataAdapter
         End If
     End Sub
 
+    Private Sub LoadByDepreciationClassID(ByVal startRow As Integer, ByVal maxRows As Integer)
+
+        Dim EnforceConstraints As Boolean = eaDepreciationSet.EnforceConstraints
+        eaDepreciationSet.eaDepreciation.BeginLoadData()
+        ScanByDepreciationClassID(startRow, maxRows)
+        eaDepreciationSet.eaDepreciation.EndLoadData()
+        eaDepreciationSet.EnforceConstraints = EnforceConstraints
+        If eaDepreciationSet.eaDepreciation.Count > 0 Then
+            roweaDepreciation = eaDepreciationSet.eaDepreciation(eaDepreciationSet.eaDepreciation.Count - 1)
+        End If
+    End Sub
+
     Private Sub AddRowEadepreciation()
         eaDepreciationSet.eaDepreciation.AddeaDepreciationRow(roweaDepreciation)
     End Sub
@@ -1088,6 +1202,7 @@ Public Class eaDepreciationDataAdapter
         m__DepreciationPeriodOriginal = New [Object]()
         m__DepreciationCurrentValueOriginal = New [Object]()
         m__AssetIDOriginal = New [Object]()
+        m__DepreciationClassIDOriginal = New [Object]()
         _Condition = False
         IsModified = 0
         m_WhereString = ""
@@ -1207,6 +1322,17 @@ Public Class eaDepreciationDataAdapter
         <Security.Permissions.SecurityPermission(Security.Permissions.SecurityAction.Demand, SerializationFormatter:=True)> _
         Protected Sub New(ByVal info As System.Runtime.Serialization.SerializationInfo, ByVal context As System.Runtime.Serialization.StreamingContext)
             MyBase.New(info, context)
+        End Sub
+    End Class
+
+    ''' <summary>
+    ''' Thrown when a saved row's DepreciationClassID has no matching eaDepreciationClass record.
+    ''' </summary>
+    <Serializable()> _
+    Public Class eaDepreciationClassForeignKeyNotFoundException : Inherits Deklarit.ForeignKeyNotFoundException
+
+        Sub New(ByVal message As String)
+            MyBase.New(message)
         End Sub
     End Class
 

@@ -314,6 +314,7 @@ Public Class eaDepreciationDataSet
         Private columnDepreciationPurchaseCost As DataColumn
         Private columnDepreciationSalvageValue As DataColumn
         Private columnAssetID As DataColumn
+        Private columnDepreciationClassID As DataColumn
         Private columnDepreciationPeriod As DataColumn
         Private columnDepreciationCurrentValue As DataColumn
 
@@ -575,6 +576,7 @@ Public Class eaDepreciationDataSet
             Me.columnDepreciationPurchaseCost = MyBase.Columns("DepreciationPurchaseCost")
             Me.columnDepreciationSalvageValue = MyBase.Columns("DepreciationSalvageValue")
             Me.columnAssetID = MyBase.Columns("AssetID")
+            Me.columnDepreciationClassID = MyBase.Columns("DepreciationClassID")
             Me.columnDepreciationPeriod = MyBase.Columns("DepreciationPeriod")
             Me.columnDepreciationCurrentValue = MyBase.Columns("DepreciationCurrentValue")
         End Sub
@@ -780,6 +782,30 @@ Public Class eaDepreciationDataSet
             Me.columnAssetID.ExtendedProperties.Add("Deklarit.IsPassword", "false")
             Me.columnAssetID.ExtendedProperties.Add("Deklarit.InternalName", "AssetID")
             MyBase.Columns.Add(Me.columnAssetID)
+            Me.columnDepreciationClassID = New DataColumn("DepreciationClassID", GetType(Long), "", System.Data.MappingType.Element)
+            Me.columnDepreciationClassID.AllowDBNull = False
+            Me.columnDepreciationClassID.Caption = "Depreciation Class ID"
+            Me.columnDepreciationClassID.DefaultValue = System.Convert.DBNull
+
+            Me.columnDepreciationClassID.ExtendedProperties.Add("Deklarit.IsDescription", "false")
+            Me.columnDepreciationClassID.ExtendedProperties.Add("Deklarit.IsVisibleOnForm", "true")
+            Me.columnDepreciationClassID.ExtendedProperties.Add("Deklarit.IsVisibleOnWorkWith", "true")
+            Me.columnDepreciationClassID.ExtendedProperties.Add("Deklarit.WinGridFormat", "")
+            Me.columnDepreciationClassID.ExtendedProperties.Add("Deklarit.WinInputMask", "")
+            Me.columnDepreciationClassID.ExtendedProperties.Add("IsKey", "false")
+            Me.columnDepreciationClassID.ExtendedProperties.Add("ReadOnly", "false")
+            Me.columnDepreciationClassID.ExtendedProperties.Add("DeklaritType", "int")
+            Me.columnDepreciationClassID.ExtendedProperties.Add("Description", "Depreciation Class ID")
+            Me.columnDepreciationClassID.ExtendedProperties.Add("Length", "12")
+            Me.columnDepreciationClassID.ExtendedProperties.Add("Decimals", "0")
+            Me.columnDepreciationClassID.ExtendedProperties.Add("IsDomainAttribute", "true")
+            Me.columnDepreciationClassID.ExtendedProperties.Add("DomainType", "AutoNumberType")
+            Me.columnDepreciationClassID.ExtendedProperties.Add("AllowDBNulls", "false")
+            Me.columnDepreciationClassID.ExtendedProperties.Add("IsInReader", "true")
+            Me.columnDepreciationClassID.ExtendedProperties.Add("Deklarit.Casing", "default")
+            Me.columnDepreciationClassID.ExtendedProperties.Add("Deklarit.IsPassword", "false")
+            Me.columnDepreciationClassID.ExtendedProperties.Add("Deklarit.InternalName", "DepreciationClassID")
+            MyBase.Columns.Add(Me.columnDepreciationClassID)
             Me.columnDepreciationPeriod = New DataColumn("DepreciationPeriod", GetType(Integer), "", System.Data.MappingType.Element)
             Me.columnDepreciationPeriod.AllowDBNull = False
             Me.columnDepreciationPeriod.Caption = "Depreciation Period"

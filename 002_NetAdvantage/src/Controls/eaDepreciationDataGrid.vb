@@ -1,8 +1,8 @@
 Namespace Controls
     ''' <summary>
     ''' The grid of the eaDepreciation list: loads eaDepreciation rows through the eaDepreciation
-    ''' data adapter, all of them (Fill) or those of one asset (FillByAssetID), a page at a time
-    ''' when the list pages.
+    ''' data adapter, all of them (Fill), those of one asset (FillByAssetID) or those of one
+    ''' depreciation class (FillByDepreciationClassID), a page at a time when the list pages.
     ''' </summary>
     Public Class eaDepreciationDataGrid
         Inherits Deklarit.Controls.DeklaritDataGrid
@@ -25,9 +25,7 @@ Namespace Controls
         End Property
 
         ''' <summary>
-        ''' The depreciation class of FillByDepreciationClassID. The eaDepreciation rows hold no
-        ''' depreciation class and their adapter has no such fill method, so
-        ''' FillByDepreciationClassID loads them all.
+        ''' The depreciation class whose rows FillByDepreciationClassID loads.
         ''' </summary>
         Public Property FillByDepreciationClassIDDepreciationClassID() As Long
             Get
@@ -60,6 +58,12 @@ Namespace Controls
                     Else
                         adapter.FillPageByAssetID(typedDataSet, m_FillByAssetIDAssetID, startRow, maxRows)
                     End If
+                Case "FillByDepreciationClassID"
+                    If maxRows < 0 Then
+                        adapter.FillByDepreciationClassID(typedDataSet, m_FillByDepreciationClassIDDepreciationClassID)
+                    Else
+                        adapter.FillPageByDepreciationClassID(typedDataSet, m_FillByDepreciationClassIDDepreciationClassID, startRow, maxRows)
+                    End If
                 Case Else
                     If maxRows < 0 Then
                         adapter.Fill(typedDataSet)
@@ -74,6 +78,8 @@ Namespace Controls
             Select Case FillMethod
                 Case "FillByAssetID"
                     Return adapter.GetRecordCountByAssetID(m_FillByAssetIDAssetID)
+                Case "FillByDepreciationClassID"
+                    Return adapter.GetRecordCountByDepreciationClassID(m_FillByDepreciationClassIDDepreciationClassID)
                 Case Else
                     Return adapter.GetRecordCount()
             End Select
