@@ -97,6 +97,62 @@ Public Class EaComponentTests
         Assert.Equal(site.SiteID, shown(0)("SiteID"))
     End Sub
 
+    ''' <summary>A record of table with only its column name set, saved straight into the database; its key.</summary>
+    Private Shared Function NewRecord(ByVal table As String, ByVal name As String) As Long
+        Using connection As IDbConnection = Deklarit.Data.DataStore.OpenConnection(Configuration.ConnectionString)
+            Using command As IDbCommand = connection.CreateCommand()
+                command.CommandText = "INSERT INTO [" & table & "] ([" & name & "]) VALUES (@name); SELECT last_insert_rowid()"
+                Dim parameter As IDbDataParameter = command.CreateParameter()
+                parameter.ParameterName = "@name"
+                parameter.Value = table & " of the ea tests"
+                command.Parameters.Add(parameter)
+                Return CLng(command.ExecuteScalar())
+            End Using
+        End Using
+    End Function
+
+    <Fact()> _
+    Public Sub AnAssetSavedThroughItsFormWithNoPictureShowsInItsLocationsList()
+        Dim locations As New eaLocationDataSet()
+        locations.eaLocation.AddeaLocationRow("Store Room", "", "", True, NewSite().SiteID)
+        Call New eaLocationDataAdapter().Update(locations)
+        Dim location As eaLocationDataSet.eaLocationRow = locations.eaLocation(0)
+        Dim assets As eaAssetWorkWithWorkItem = m_Root.Items.AddNew(Of eaAssetWorkWithWorkItem)()
+        assets.Show(m_Root.Workspaces("main"), "FillByLocationID", location)
+        Application.DoEvents()
+
+        ' As the list's Insert command opens the form; every field typed, no picture.
+        Dim formWorkItem As eaAssetWorkItem = assets.Items.AddNew(Of eaAssetWorkItem)()
+        Dim form As eaAssetFormUserControl = CType(formWorkItem.RootForm.UserControl, eaAssetFormUserControl)
+        form.Initialize(DeklaritMode.Insert, location, False)
+        Using dialog As New Form()
+            dialog.Controls.Add(form)
+            dialog.Show()
+            For Each column As String In New String() {"AssetNo", "AssetSerialNo", "AssetAdditionalInfo", "AssetUserDefined1", "AssetUserDefined2", "AssetUserDefined3", "AssetUserDefined4", "AssetUserDefined5", "AssetUserDefined6"}
+                Type(form, column, column & " 1")
+            Next
+            For Each column As String In New String() {"AssetUserDefined7", "AssetUserDefined8", "AssetUserDefined9", "AssetUserDefined10", "AssetIsDisposed", "AssetIsMaintained", "AssetIsCheckedOut"}
+                Type(form, column, 1)
+            Next
+            Type(form, "DepartmentID", NewRecord("xDepartment", "DepartmentName"))
+            Type(form, "ConditionID", NewRecord("eaCondition", "ConditionDescription"))
+            Type(form, "AssetTypeID", NewRecord("eaAssetType", "AssetTypeName"))
+            formWorkItem.Activate()
+            Using refused As New Timer() With {.Interval = 2000, .Enabled = True}
+                ' A refused save answers in a message box, closed so that the test goes on and fails.
+                AddHandler refused.Tick, Sub() Application.OpenForms(Application.OpenForms.Count - 1).Close()
+                LocalCommands.Execute(formWorkItem, "Save")
+            End Using
+            dialog.Controls.Remove(form)
+        End Using
+
+        Assert.Equal(DeklaritMode.Update, form.Mode)
+        Dim shown As DataRow() = assets.DataSet.Tables("eaAsset").Select()
+        Assert.Equal(1, shown.Length)
+        Assert.Equal("AssetNo 1", shown(0)("AssetNo"))
+        Assert.True(shown(0).IsNull("AssetPicture"))
+    End Sub
+
     <Fact()> _
     Public Sub FieldsAreReadOnlyInViewAndDeleteOnly()
         Dim form As New eaSiteFormUserControl()
