@@ -207,13 +207,7 @@ Public Class EaComponentTests
         Dim other As eaSiteDataSet.eaSiteRow = NewSite()
         For Each owner As eaSiteDataSet.eaSiteRow In New eaSiteDataSet.eaSiteRow() {site, other}
             Dim rows As New eaLocationDataSet()
-            Dim room As eaLocationDataSet.eaLocationRow = rows.eaLocation.NeweaLocationRow()
-            room.LocationName = "Room of " & owner.SiteName
-            room.LocationDescription = ""
-            room.LocationNotes = ""
-            room.LocationIsActive = True
-            room.SiteID = owner.SiteID
-            rows.eaLocation.AddeaLocationRow(room)
+            rows.eaLocation.AddeaLocationRow("Room of " & owner.SiteName, "", "", True, owner.SiteID)
             Call New eaLocationDataAdapter().Update(rows)
         Next
         Dim sites As eaSiteWorkWithWorkItem = m_Root.Items.AddNew(Of eaSiteWorkWithWorkItem)()
@@ -237,13 +231,7 @@ Public Class EaComponentTests
     Public Sub AFormsViewEntryShowsTheCurrentSitesLocationsInADialog()
         Dim site As eaSiteDataSet.eaSiteRow = NewSite()
         Dim rows As New eaLocationDataSet()
-        Dim room As eaLocationDataSet.eaLocationRow = rows.eaLocation.NeweaLocationRow()
-        room.LocationName = "Room of " & site.SiteName
-        room.LocationDescription = ""
-        room.LocationNotes = ""
-        room.LocationIsActive = True
-        room.SiteID = site.SiteID
-        rows.eaLocation.AddeaLocationRow(room)
+        rows.eaLocation.AddeaLocationRow("Room of " & site.SiteName, "", "", True, site.SiteID)
         Call New eaLocationDataAdapter().Update(rows)
 
         ' The site's form as the list's Edit opens it, then its tool bar's View > eaLocation; the
