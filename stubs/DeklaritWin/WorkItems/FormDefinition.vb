@@ -89,13 +89,25 @@ Namespace Deklarit.Practices.CompositeUI.WorkItems
             If formControl IsNot Nothing Then formControl.Initialize(mode, foreignKeys, isCopy)
 
             Dim currentMode As Func(Of DeklaritMode) = Function() If(formControl IsNot Nothing, formControl.Mode, mode)
+            Dim owner As Form = Form.ActiveForm
             Using dialog As New Form()
                 Dim toolBar As New CommandToolStrip(m_WorkItem, m_Commands, Site, currentMode)
                 dialog.Text = m_Description
-                dialog.StartPosition = FormStartPosition.CenterParent
+                ' With no active form to centre on (no window manager gave the shell the focus) the
+                ' dialog centres on the screen, so one as tall as the working area stays on it.
+                dialog.StartPosition = If(owner IsNot Nothing, FormStartPosition.CenterParent, FormStartPosition.CenterScreen)
                 dialog.ShowInTaskbar = False
                 dialog.MinimizeBox = False
-                dialog.ClientSize = New Size(Math.Max(m_UserControl.Width, 300), Math.Max(m_UserControl.Height, 150) + toolBar.Height)
+                ' The dialog takes the size that the form's layout asks for, with the tool bar, as far
+                ' as the screen's working area allows; the form scrolls to what is beyond it.
+                Dim preferred As Size = m_UserControl.GetPreferredSize(Size.Empty)
+                Dim width As Integer = Math.Max(Math.Max(preferred.Width, toolBar.PreferredSize.Width), 300)
+                Dim height As Integer = Math.Max(preferred.Height, 150) + toolBar.Height
+                Dim area As Rectangle = If(owner IsNot Nothing, Screen.FromControl(owner), Screen.PrimaryScreen).WorkingArea
+                Dim frame As Size = dialog.Size - dialog.ClientSize
+                dialog.ClientSize = New Size(Math.Min(width, area.Width - frame.Width), Math.Min(height, area.Height - frame.Height))
+                Dim scrolling As ScrollableControl = TryCast(m_UserControl, ScrollableControl)
+                If scrolling IsNot Nothing Then scrolling.AutoScrollMinSize = preferred
                 m_UserControl.Dock = DockStyle.Fill
                 dialog.Controls.Add(m_UserControl)
                 dialog.Controls.Add(toolBar)
@@ -105,7 +117,7 @@ Namespace Deklarit.Practices.CompositeUI.WorkItems
                 ' commands act on an active work item.
                 m_WorkItem.Activate()
                 Try
-                    Return dialog.ShowDialog(Form.ActiveForm)
+                    Return dialog.ShowDialog(owner)
                 Finally
                     dialog.Controls.Remove(m_UserControl)
                     dialog.Controls.Remove(toolBar)
