@@ -60,6 +60,8 @@ Public Class EaComponentTests
         editor.Focus()
         If TypeOf editor Is Infragistics.Win.UltraWinEditors.UltraCheckEditor Then
             CType(editor, Infragistics.Win.UltraWinEditors.UltraCheckEditor).Checked = CBool(value)
+        ElseIf TypeOf editor Is Infragistics.Win.UltraWinEditors.UltraDateTimeEditor Then
+            CType(editor, Infragistics.Win.UltraWinEditors.UltraDateTimeEditor).Value = value
         Else
             editor.Text = CStr(value)
         End If
@@ -151,6 +153,41 @@ Public Class EaComponentTests
         Assert.Equal(1, shown.Length)
         Assert.Equal("AssetNo 1", shown(0)("AssetNo"))
         Assert.True(shown(0).IsNull("AssetPicture"))
+    End Sub
+
+    <Fact()> _
+    Public Sub ADepreciationSavedThroughItsFormWithNoPeriodShowsInItsClassList()
+        Dim classes As New eaDepreciationClassDataSet()
+        classes.eaDepreciationClass.AddeaDepreciationClassRow("Straight line", 10, 5, 0, NewRecord("eaDepreciationClassMethod", "DepreciationClassMethodDescription"))
+        Call New eaDepreciationClassDataAdapter().Update(classes)
+        Dim depreciations As eaDepreciationWorkWithWorkItem = m_Root.Items.AddNew(Of eaDepreciationWorkWithWorkItem)()
+        depreciations.Show(m_Root.Workspaces("main"), "FillByDepreciationClassID", classes.eaDepreciationClass(0))
+        Application.DoEvents()
+
+        ' As the class's related list opens the form: no field for the period or current value.
+        Dim formWorkItem As eaDepreciationWorkItem = depreciations.Items.AddNew(Of eaDepreciationWorkItem)()
+        Dim form As eaDepreciationFormUserControl = CType(formWorkItem.RootForm.UserControl, eaDepreciationFormUserControl)
+        form.Initialize(DeklaritMode.Insert, classes.eaDepreciationClass(0), False)
+        Using dialog As New Form()
+            dialog.Controls.Add(form)
+            dialog.Show()
+            Type(form, "DepreciationPurchaseOrder", "PO-1")
+            Type(form, "DepreciationPurchaseDate", New Date(2026, 1, 5))
+            Type(form, "DepreciationPurchaseCost", 1000)
+            Type(form, "DepreciationSalvageValue", 100)
+            Type(form, "AssetID", NewRecord("eaAsset", "AssetNo"))
+            formWorkItem.Activate()
+            Using refused As New Timer() With {.Interval = 2000, .Enabled = True}
+                AddHandler refused.Tick, Sub() Application.OpenForms(Application.OpenForms.Count - 1).Close()
+                LocalCommands.Execute(formWorkItem, "Save")
+            End Using
+            dialog.Controls.Remove(form)
+        End Using
+
+        Assert.Equal(DeklaritMode.Update, form.Mode)
+        Dim shown As DataRow() = depreciations.DataSet.Tables("eaDepreciation").Select()
+        Assert.Equal(1, shown.Length)
+        Assert.Equal("PO-1", shown(0)("DepreciationPurchaseOrder"))
     End Sub
 
     <Fact()> _

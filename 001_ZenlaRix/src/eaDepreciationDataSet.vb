@@ -807,7 +807,7 @@ Public Class eaDepreciationDataSet
             Me.columnDepreciationClassID.ExtendedProperties.Add("Deklarit.InternalName", "DepreciationClassID")
             MyBase.Columns.Add(Me.columnDepreciationClassID)
             Me.columnDepreciationPeriod = New DataColumn("DepreciationPeriod", GetType(Integer), "", System.Data.MappingType.Element)
-            Me.columnDepreciationPeriod.AllowDBNull = False
+            Me.columnDepreciationPeriod.AllowDBNull = True
             Me.columnDepreciationPeriod.Caption = "Depreciation Period"
             Me.columnDepreciationPeriod.DefaultValue = System.Convert.DBNull
 
@@ -829,7 +829,7 @@ Public Class eaDepreciationDataSet
             Me.columnDepreciationPeriod.ExtendedProperties.Add("Deklarit.InternalName", "DepreciationPeriod")
             MyBase.Columns.Add(Me.columnDepreciationPeriod)
             Me.columnDepreciationCurrentValue = New DataColumn("DepreciationCurrentValue", GetType(Decimal), "", System.Data.MappingType.Element)
-            Me.columnDepreciationCurrentValue.AllowDBNull = False
+            Me.columnDepreciationCurrentValue.AllowDBNull = True
             Me.columnDepreciationCurrentValue.Caption = "Depreciation Current Value"
             Me.columnDepreciationCurrentValue.DefaultValue = System.Convert.DBNull
 
