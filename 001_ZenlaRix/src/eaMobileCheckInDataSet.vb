@@ -466,10 +466,10 @@ Imports System.Xml.Schema
             Me.columnMobileCheckInAssetNo.ExtendedProperties.Add("Deklarit.InternalName", "MobileCheckInAssetNo")
             MyBase.Columns.Add(Me.columnMobileCheckInAssetNo)
             Me.columnMobileCheckInScannedDate = New DataColumn("MobileCheckInScannedDate", GetType(System.DateTime), "", MappingType.Element)
-            Me.columnMobileCheckInScannedDate.AllowDBNull = False
+            Me.columnMobileCheckInScannedDate.AllowDBNull = True
             Me.columnMobileCheckInScannedDate.Caption = "Mobile Check In Scanned Date"
-            ' Same rule as the asset number: the scan date has no usable default and must be set
-            ' before the row is added.
+            ' The scan date has no usable default and may be left empty: the form offers no field
+            ' for it and no code fills it.
             Me.columnMobileCheckInScannedDate.DefaultValue = DBNull.Value
             Me.columnMobileCheckInScannedDate.ExtendedProperties.Add("Deklarit.IsDescription", "false")
             Me.columnMobileCheckInScannedDate.ExtendedProperties.Add("Deklarit.IsVisibleOnForm", "true")
