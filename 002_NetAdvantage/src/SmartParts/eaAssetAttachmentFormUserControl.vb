@@ -215,11 +215,11 @@ Public Class eaAssetAttachmentFormUserControl
    End Sub
 
    Public Sub ResumeBindingPostUpdate() Implements Deklarit.Practices.CompositeUI.IBusinessComponentUserControl.ResumeBindingPostUpdate
-      ' Once an insert has been saved, the form switches to Delete mode and reapplies its style,
+      ' Once an insert has been saved, the form switches to Update mode and reapplies its style,
       ' so IsInsert no longer holds for the stored row.
       If Not Me.dseaAssetAttachmentDataSet1.eaAssetAttachment.Rows(0) Is Nothing Then
          If m_BaseMethods.IsInsert() Then
-            m_Mode = DeklaritMode.Delete
+            m_Mode = DeklaritMode.Update
             m_BaseMethods.Mode = m_Mode
             m_BaseMethods.FormLoadStyle()
          End If

@@ -193,10 +193,10 @@ Public Class eaMissingStockFormUserControl
 
     Public Sub ResumeBindingPostUpdate() Implements IBusinessComponentUserControl.ResumeBindingPostUpdate
         If Me.dseaMissingStockDataSet1.eaMissingStock.Rows(0) IsNot Nothing Then
-            ' After a successful insert, the form switches to Select mode so the saved row is not
+            ' After a successful insert, the form switches to Update mode so the saved row is not
             ' treated as a new insert again.
             If m_BaseMethods.IsInsert Then
-                m_Mode = DeklaritMode.[Select]
+                m_Mode = DeklaritMode.Update
                 m_BaseMethods.Mode = m_Mode
                 m_BaseMethods.FormLoadStyle()
             End If

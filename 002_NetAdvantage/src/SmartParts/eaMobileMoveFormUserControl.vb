@@ -198,10 +198,10 @@ Partial Public Class eaMobileMoveFormUserControl
 
     Public Sub ResumeBindingPostUpdate() Implements IBusinessComponentUserControl.ResumeBindingPostUpdate
         If dseaMobileMoveDataSet1.eaMobileMove.Rows.Item(0) IsNot Nothing Then
-            ' After an insert has been saved, the form switches to Select mode and restyles, so
+            ' After an insert has been saved, the form switches to Update mode and restyles, so
             ' the saved record is no longer treated as new.
             If m_BaseMethods.IsInsert() Then
-                m_Mode = DeklaritMode.Select
+                m_Mode = DeklaritMode.Update
                 m_BaseMethods.Mode = m_Mode
                 m_BaseMethods.FormLoadStyle()
             End If
