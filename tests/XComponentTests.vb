@@ -79,6 +79,41 @@ Public Class XComponentTests
         Assert.Single(shown)
     End Sub
 
+    <Fact()> _
+    Public Sub TheFormRefusesANewStatusSavedWithItsNameLeftEmpty()
+        Dim before As New xStatusDataSet()
+        Call New xStatusDataAdapter().Fill(before)
+        Dim list As xStatusWorkWithWorkItem = m_Root.Items.AddNew(Of xStatusWorkWithWorkItem)("ZenlaRix.xStatus")
+        list.Show(list.Workspaces("main"))
+        Application.DoEvents()
+
+        ' As the list's Insert opens the form; the name field has the focus and nothing is typed.
+        Dim formItem As xStatusWorkItem = list.Items.AddNew(Of xStatusWorkItem)()
+        Dim form As xStatusFormUserControl = DirectCast(formItem.RootForm.UserControl, xStatusFormUserControl)
+        form.Initialize(DeklaritMode.Insert, Nothing, False)
+        Dim refusals As Integer = 0
+        Using window As New Form()
+            window.Controls.Add(form)
+            window.Show()
+            formItem.Activate()
+            form.ActiveControl = Field(form, "StatusName")
+            Using refused As New Timer() With {.Interval = 500, .Enabled = True}
+                ' The refusal answers in a message box, closed so that the test goes on.
+                AddHandler refused.Tick, Sub()
+                                             refusals += 1
+                                             Application.OpenForms(Application.OpenForms.Count - 1).Close()
+                                         End Sub
+                LocalCommands.Execute(formItem, "Save")
+            End Using
+        End Using
+
+        Dim after As New xStatusDataSet()
+        Call New xStatusDataAdapter().Fill(after)
+        Assert.Equal(1, refusals)
+        Assert.Equal(before.xStatus.Count, after.xStatus.Count)
+        Assert.Empty(DirectCast(list.DataSet, xStatusDataSet).xStatus.Select("StatusName = '' OR StatusName IS NULL"))
+    End Sub
+
     ''' <summary>A new privilege with users named name 1 ... name count; returns its key.</summary>
     Private Shared Function NewPrivilege(ByVal name As String, ByVal users As Integer) As Long
         Dim privileges As New xPrivilegesDataSet()

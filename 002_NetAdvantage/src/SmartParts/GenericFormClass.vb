@@ -259,9 +259,9 @@ Namespace SmartParts
 
         ''' <summary>
         ''' Commits what the user typed: the field being edited, whose value is not validated yet,
-        ''' writes it to bindingSource, then the edit of bindingSource and of the other binding
-        ''' sources that the form registered in workItem ends. A value the row refuses is shown to
-        ''' the user and gives False.
+        ''' writes it to bindingSource (an empty field over a value that is still null writes
+        ''' nothing), then the edit of bindingSource and of the other binding sources that the form
+        ''' registered in workItem ends. A value the row refuses is shown to the user and gives False.
         ''' </summary>
         Public Shared Function EndEditBindingSource(ByVal bindingSource As BindingSource, ByVal workItem As WorkItem, ByVal form As Control) As Boolean
             Try
@@ -284,7 +284,11 @@ Namespace SmartParts
             End While
             While active IsNot Nothing AndAlso active IsNot form
                 For Each binding As Binding In active.DataBindings
-                    If binding.DataSource Is bindingSource Then binding.WriteValue()
+                    If binding.DataSource IsNot bindingSource Then Continue For
+                    ' An empty field over a value that is still null was not typed in: it stays null.
+                    Dim row As DataRowView = TryCast(bindingSource.Current, DataRowView)
+                    If row IsNot Nothing AndAlso IsDBNull(row(binding.BindingMemberInfo.BindingField)) AndAlso "".Equals(CallByName(active, binding.PropertyName, CallType.Get)) Then Continue For
+                    binding.WriteValue()
                 Next
                 active = active.Parent
             End While
