@@ -128,8 +128,8 @@ Public Class eaAssetAttachmentDataAdapter
     End Property
     
     Public Overridable Function FillSchema(ByVal dataSet As System.Data.DataSet, ByVal schemaType As System.Data.SchemaType) As System.Data.DataTable() Implements System.Data.IDataAdapter.FillSchema
-        Dim tables((dataSet.Tables.Count)) As System.Data.DataTable
-        dataSet.Tables.CopyTo(tables, dataSet.Tables.Count)
+        Dim tables((dataSet.Tables.Count - 1)) As System.Data.DataTable
+        dataSet.Tables.CopyTo(tables, 0)
         Return tables
     End Function
     
@@ -377,7 +377,7 @@ Public Class eaAssetAttachmentDataAdapter
     
     ' Strongly Typed Fill Statement 
     Public Overridable Overloads Function Fill(ByVal dataSet As System.Data.DataSet) As Integer Implements System.Data.IDataAdapter.Fill, IeaAssetAttachmentDataAdapter.Fill
-        eaAssetAttachmentSet = CType(dataSet, eaAssetAttachmentDataSet)
+        eaAssetAttachmentSet = TryCast(dataSet, eaAssetAttachmentDataSet)
         If (Not (eaAssetAttachmentSet) Is Nothing) Then
             Return Fill(eaAssetAttachmentSet)
         Else
@@ -498,8 +498,8 @@ Public Class eaAssetAttachmentDataAdapter
                     End If
                 Loop
                 ' Row states are accepted only after every changed row was written without error.
-                dataSet.AcceptChanges()
                 connDefault.Commit()
+                dataSet.AcceptChanges()
             Catch ex As Exception
                 connDefault.Rollback()
                 Throw ex
@@ -508,6 +508,7 @@ Public Class eaAssetAttachmentDataAdapter
             End Try
             
         Else
+            Cleanup()
             Throw New System.ArgumentException(resourceManager.GetString("nulldset"))
         End If
         Return 0
@@ -661,17 +662,20 @@ Public Class eaAssetAttachmentDataAdapter
         eaAssetAttachmentInsert1.SetParameter(1, roweaAssetAttachment("AssetID"))
         eaAssetAttachmentInsert1.SetParameter(2, roweaAssetAttachment("AttachmentTypeID"))
         Dim eaAssetAttachmentRow61 As System.Data.IDataReader = eaAssetAttachmentInsert1.FetchData
-        ' The new key is read and the reader closed only when the insert succeeded. After an error
+        ' The new key is read only when the insert succeeded. After an error
         ' there is no identity value to read.
         If (Not (eaAssetAttachmentInsert1.ForeignKeyError OrElse eaAssetAttachmentInsert1.DupKey)) Then
             ' The generated key is written back into the caller's row, so after AcceptChanges the
             ' data set holds the database key.
             roweaAssetAttachment.AssetAttachmentID = System.Convert.ToInt64(eaAssetAttachmentRow61.GetDecimal(0))
-            eaAssetAttachmentRow61.Close
         End If
+        eaAssetAttachmentRow61.Close
         
         If (eaAssetAttachmentInsert1.ForeignKeyError) Then
             CheckIntegrityErrorsEaassetattachment()
+        End If
+        If (eaAssetAttachmentInsert1.DupKey) Then
+            Throw New System.Data.ConstraintException(String.Format(System.Globalization.CultureInfo.InvariantCulture, "Duplicate key in {0}", resourceManagerTables.GetString("eaAssetAttachment")))
         End If
         ' Raised inside the transaction before Commit. An exception thrown by a handler rolls back
         ' this row and every other row in the batch.
