@@ -21,6 +21,8 @@ Public Class eaAssetAttachmentDataReader
     End Sub
 
     Private Sub init_reader()
+        ' Release the reader, connection and data store left by an earlier call on this instance.
+        If Not connDefault Is Nothing Then Dispose()
         Initialize()
         ' Every call rebuilds the DataStore, using the same thread slot name that Initialize
         ' reads.
@@ -35,6 +37,7 @@ Public Class eaAssetAttachmentDataReader
     End Sub
 
     Private daCurrentTransaction As IDbTransaction
+    Private m_SlotTransaction As Boolean
     ''' <summary>
     ''' Assign this before calling Open or Delete to run on a specific transaction. When left
     ''' Nothing, the transaction in the thread slot is used.
@@ -45,6 +48,7 @@ Public Class eaAssetAttachmentDataReader
         End Get
         Set(ByVal Value As IDbTransaction)
             daCurrentTransaction = Value
+            m_SlotTransaction = False
         End Set
     End Property
 
@@ -239,7 +243,7 @@ Public Class eaAssetAttachmentDataReader
                 End If
             Finally
                 Try
-                    connDefault.Close()
+                    If Not connDefault Is Nothing Then connDefault.Close()
                 Finally
                     ' Release DeKlarit objects
                     Cleanup()
@@ -254,7 +258,7 @@ Public Class eaAssetAttachmentDataReader
     End Sub
 
     Protected Sub Cleanup()
-        dsDefault.Dispose()
+        If Not dsDefault Is Nothing Then dsDefault.Dispose()
     End Sub
 
 #End Region
@@ -270,12 +274,13 @@ Public Class eaAssetAttachmentDataReader
         scmdbuf = ""
 
         ' Get current transaction from thread local storage if not set
-        If Transaction Is Nothing Then
+        If Transaction Is Nothing OrElse m_SlotTransaction Then
             ' This makes the instance join whatever transaction the calling thread has placed in
             ' the DeKlarit slot. It only does so when no transaction was assigned through the
-            ' property, so an explicit assignment takes precedence. Once found, the transaction
-            ' stays assigned for later calls.
-            Transaction = CType(System.Threading.Thread.GetData(System.Threading.Thread.GetNamedDataSlot(DeklaritTransaction.TransactionSlotName)), IDbTransaction)
+            ' property, so an explicit assignment takes precedence. A transaction taken from the
+            ' slot is looked up again on each call.
+            daCurrentTransaction = CType(System.Threading.Thread.GetData(System.Threading.Thread.GetNamedDataSlot(DeklaritTransaction.TransactionSlotName)), IDbTransaction)
+            m_SlotTransaction = True
         End If
     End Sub
 
