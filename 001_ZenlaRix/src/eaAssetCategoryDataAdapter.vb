@@ -91,8 +91,8 @@ Public Class eaAssetCategoryDataAdapter
     End Get
   End Property
   Public Overridable Function FillSchema(ByVal dataSet As System.Data.DataSet, ByVal schemaType As System.Data.SchemaType) As System.Data.DataTable() Implements System.Data.IDataAdapter.FillSchema
-    Dim dataTables(dataSet.Tables.Count) As DataTable
-    dataSet.Tables.CopyTo(dataTables, dataSet.Tables.Count)
+    Dim dataTables(dataSet.Tables.Count - 1) As DataTable
+    dataSet.Tables.CopyTo(dataTables, 0)
 
     Return dataTables
   End Function
@@ -240,8 +240,8 @@ Public Class eaAssetCategoryDataAdapter
             End If
           End If
         Next
-        dataSet.AcceptChanges()
         connDefault.Commit()
+        dataSet.AcceptChanges()
 
       Catch e As Exception
         connDefault.Rollback()
@@ -253,6 +253,7 @@ Public Class eaAssetCategoryDataAdapter
       End Try
 
     Else
+      Cleanup()
       Throw New System.ArgumentException(resourceManager.GetString("nulldset"))
     End If
 
@@ -361,6 +362,10 @@ Public Class eaAssetCategoryDataAdapter
     childCommand.SetParameter(1, roweaAssetCategory("AssetCategoryIsActive"))
 
     Dim identityReader As IDataReader = childCommand.FetchData()
+    If childCommand.DupKey Then
+      identityReader.Close()
+      Throw New ConstraintException(String.Format(CultureInfo.InvariantCulture, "Duplicate key in {0}", resourceManagerTables.GetString("eaAssetCategory")))
+    End If
     ' SCOPE_IDENTITY() comes back as numeric(38,0), which the reader gives as Decimal; for
     ' example 42D becomes 42L. The new key is written onto the row so the Updated event and the
     ' dataset see it.
