@@ -513,7 +513,7 @@ Public Class eaAssetDataAdapter
 
     Public Overridable Overloads Function Fill(ByVal dataSet As DataSet) As Integer _
         Implements IeaAssetDataAdapter.Fill, IDataAdapter.Fill
-        eaAssetSet = CType(dataSet, eaAssetDataSet)
+        eaAssetSet = TryCast(dataSet, eaAssetDataSet)
         If Not eaAssetSet Is Nothing Then
             Return Fill(eaAssetSet)
         Else
@@ -612,11 +612,11 @@ Public Class eaAssetDataAdapter
                         End If
                     End If
                 Next
-                ' AcceptChanges runs only after every row succeeded, just before the commit.
+                ' AcceptChanges runs only after every row succeeded, just after the commit.
                 ' After a rollback the rows keep their Added, Modified and Deleted states and
                 ' can be sent again.
-                dataSet.AcceptChanges()
                 connDefault.Commit()
+                dataSet.AcceptChanges()
             Catch Ex As Exception
                 connDefault.Rollback()
                 Throw Ex ' If an update exception was thrown by a corrective code, the transaction should be rolled back.
@@ -626,6 +626,7 @@ Public Class eaAssetDataAdapter
         Else
             ' A Nothing dataset ends here with ArgumentException, before any transaction is
             ' begun.
+            Cleanup()
             Throw New ArgumentException(resourceManager.GetString("nulldset"))
         End If
         Return 0
@@ -1009,9 +1010,14 @@ Public Class eaAssetDataAdapter
 
             dr.Close()
         End If
+        If cmdInternal.DupKey Then
+            dr.Close()
+            Throw New ConstraintException(String.Format(CultureInfo.InvariantCulture, "Duplicate key in {0}", resourceManagerTables.GetString("eaAsset")))
+        End If
         ' The database reports only that some reference failed. CheckIntegrityErrorsEaasset
         ' finds which one, and it always ends by throwing.
         If cmdInternal.ForeignKeyError Then
+            dr.Close()
             CheckIntegrityErrorsEaasset()
         End If
         ' eaAssetUpdated fires after the statement but before the commit. A handler that
