@@ -556,11 +556,11 @@ Public Class eaAssetTypeDataAdapter
                         End If
                     End If
                 End While
-                ' AcceptChanges runs only after every row has been saved and just before the
+                ' AcceptChanges runs only after every row has been saved and just after the
                 ' commit. On failure, the dataset keeps its pending changes so the caller can
                 ' retry.
-                dataSet.AcceptChanges()
                 connDefault.Commit()
+                dataSet.AcceptChanges()
             Catch ex As Exception
                 connDefault.Rollback()
                 exceptionThrown = ex
@@ -569,6 +569,7 @@ Public Class eaAssetTypeDataAdapter
                 Me.Cleanup()
             End Try
         Else
+            Me.Cleanup()
             Throw New System.ArgumentException(resourceManager.GetString("nulldset"))
         End If
 
@@ -830,13 +831,16 @@ Public Class eaAssetTypeDataAdapter
             ' Int64 key. The new key is written back into the dataset row only when neither a
             ' foreign key nor a duplicate key error was flagged.
             roweaAssetType.AssetTypeID = System.Convert.ToInt64(localReader.GetDecimal(0))
-            localReader.Close()
         End If
+        localReader.Close()
         If localInsert.ForeignKeyError Then
             ' This helper works out which parent is missing, checking category first and then
             ' company. If both parents exist, it still raises the generic foreign key exception,
             ' because the database reported a foreign key error.
             CheckIntegrityErrorsEaassettype()
+        End If
+        If localInsert.DupKey Then
+            Throw New System.Data.ConstraintException(String.Format(System.Globalization.CultureInfo.InvariantCulture, "Duplicate key in {0}", resourceManagerTables.GetString("eaAssetType")))
         End If
         ' RecordEaassettype has been inserted.
 
