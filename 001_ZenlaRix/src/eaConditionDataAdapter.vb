@@ -224,8 +224,8 @@ Public Class eaConditionDataAdapter
 
   Public Overridable Function FillSchema(ByVal dataSet As System.Data.DataSet, ByVal schemaType As System.Data.SchemaType) As System.Data.DataTable() Implements System.Data.IDataAdapter.FillSchema
     Dim dataTables() As System.Data.DataTable
-    ReDim dataTables(dataSet.Tables.Count)
-    dataSet.Tables.CopyTo(dataTables, dataSet.Tables.Count)
+    ReDim dataTables(dataSet.Tables.Count - 1)
+    dataSet.Tables.CopyTo(dataTables, 0)
     Return dataTables
   End Function
 
@@ -285,13 +285,13 @@ Public Class eaConditionDataAdapter
                                            ByVal conditionID As Long) As Boolean Implements IeaConditionDataAdapter.FillByConditionID
 
     InitializeMembers()
-    connDefault = dsDefault.GetReadWriteConnection(daCurrentTransaction)
-    eaConditionSet = dataSet
-    ' The scan fills this row, keyed by the requested ID, which is added to the table only if the
-    ' query returns it.
-    roweaCondition = eaConditionSet.eaCondition.NeweaConditionRow()
-    roweaCondition.ConditionID = conditionID
     Try
+      connDefault = dsDefault.GetReadWriteConnection(daCurrentTransaction)
+      eaConditionSet = dataSet
+      ' The scan fills this row, keyed by the requested ID, which is added to the table only if the
+      ' query returns it.
+      roweaCondition = eaConditionSet.eaCondition.NeweaConditionRow()
+      roweaCondition.ConditionID = conditionID
       LoadByConditionID(0, -1)
       dataSet.AcceptChanges()
     Finally
@@ -307,8 +307,8 @@ Public Class eaConditionDataAdapter
 
   Public Overridable Function Fill(ByVal dataSet As System.Data.DataSet) As Integer Implements System.Data.IDataAdapter.Fill, IeaConditionDataAdapter.Fill
 
-    ' CType throws InvalidCastException when dataSet is some other DataSet type.
-    eaConditionSet = CType(dataSet, eaConditionDataSet)
+    ' TryCast yields Nothing when dataSet is some other DataSet type, which then takes the merge branch.
+    eaConditionSet = TryCast(dataSet, eaConditionDataSet)
 
     If Not (eaConditionSet Is Nothing) Then
       Return Fill(eaConditionSet)
@@ -324,9 +324,9 @@ Public Class eaConditionDataAdapter
   Public Overridable Function FillPage(ByVal dataSet As eaConditionDataSet, ByVal startRow As Integer, ByVal maxRows As Integer) As Integer Implements IeaConditionDataAdapter.FillPage
    
     InitializeMembers()
-    connDefault = dsDefault.GetReadWriteConnection(daCurrentTransaction)
-    eaConditionSet = dataSet
     Try
+      connDefault = dsDefault.GetReadWriteConnection(daCurrentTransaction)
+      eaConditionSet = dataSet
       LoadChildEacondition(startRow, maxRows)
       dataSet.AcceptChanges()
     Finally
@@ -380,9 +380,14 @@ Public Class eaConditionDataAdapter
 
     InitializeMembers()
 
-    eaConditionSet = CType(dataSet, eaConditionDataSet)
+    Try
+      eaConditionSet = CType(dataSet, eaConditionDataSet)
 
-    connDefault = dsDefault.GetReadWriteConnection(daCurrentTransaction)
+      connDefault = dsDefault.GetReadWriteConnection(daCurrentTransaction)
+    Catch
+      Cleanup()
+      Throw
+    End Try
 
     If Not (eaConditionSet Is Nothing) Then
   
@@ -406,8 +411,8 @@ Public Class eaConditionDataAdapter
 
         ' Reached only when every changed row succeeded. On any exception the transaction is
         ' rolled back and the dataset keeps its pending row states.
-        dataSet.AcceptChanges()
         connDefault.Commit()
+        dataSet.AcceptChanges()
 
       Catch exc As Exception
         connDefault.Rollback()
@@ -418,6 +423,7 @@ Public Class eaConditionDataAdapter
       End Try
 
     Else
+      Cleanup()
       Throw New ArgumentException(resourceManager.GetString("nulldset"))
     End If
 
@@ -544,6 +550,10 @@ Public Class eaConditionDataAdapter
     cmbuf.SetParameter(1, Me.roweaCondition("ConditionIsActive"))
 
     Dim dr As IDataReader = cmbuf.FetchData()
+    If cmbuf.DupKey Then
+      dr.Close()
+      Throw New ConstraintException(String.Format(System.Globalization.CultureInfo.InvariantCulture, "Duplicate key in {0}", resourceManagerTables.GetString("eaCondition")))
+    End If
 
 
     ' SCOPE_IDENTITY() returns a decimal, hence GetDecimal followed by the conversion. The
