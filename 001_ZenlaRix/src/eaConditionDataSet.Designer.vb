@@ -317,7 +317,7 @@ Partial Public Class eaConditionDataSet
             type.Attributes.Add(attribute1)
             Dim attribute2 As New Global.System.Xml.Schema.XmlSchemaAttribute
             attribute2.Name = "tableTypeName"
-            attribute2.FixedValue = "InvoiceDataTable"
+            attribute2.FixedValue = "eaConditionDataTable"
             type.Attributes.Add(attribute2)
             type.Particle = sequence
             Return type
