@@ -28,7 +28,7 @@ End Class
 
 ''' <summary>
 ''' The data layer's adapters on the database: a location (identity key) under a site (foreign
-''' key), the site data provider, and the depreciations of one class. Each test makes its own rows, named uniquely.
+''' key), the site data provider, and the depreciations of one class, which keep that class from being deleted. Each test makes its own rows, named uniquely.
 ''' </summary>
 <Collection("Data")> _
 Public Class DataTests
@@ -230,6 +230,20 @@ Public Class DataTests
         Assert.Equal(1, loaded.eaDepreciation.Count)
         Assert.Equal(purchaseOrder, loaded.eaDepreciation(0).DepreciationPurchaseOrder)
         Assert.Equal(straightLine, loaded.eaDepreciation(0)("DepreciationClassID"))
+    End Sub
+
+    <Fact()> _
+    Public Sub DeletingADepreciationClassInUseThrowsInvalidDeleteAndKeepsTheClass()
+        Dim methodID As Long = InsertRow("INSERT INTO [eaDepreciationClassMethod] ([DepreciationClassMethodDescription]) VALUES (@Name)", UniqueName("Method "))
+        Dim classes As New eaDepreciationClassDataSet()
+        classes.eaDepreciationClass.AddeaDepreciationClassRow(UniqueName("Class "), 10, 5, 0, methodID)
+        Call New eaDepreciationClassDataAdapter().Update(classes)
+        Dim classID As Long = classes.eaDepreciationClass(0).DepreciationClassID
+        NewDepreciation(InsertRow("INSERT INTO [eaAsset] ([AssetNo]) VALUES (@Name)", UniqueName("Asset ")), classID, UniqueName("PO "))
+        classes.eaDepreciationClass(0).Delete()
+
+        Assert.Throws(Of Deklarit.InvalidDeleteException)(Sub() Call New eaDepreciationClassDataAdapter().Update(classes))
+        Assert.True(New eaDepreciationClassDataAdapter().FillByDepreciationClassID(New eaDepreciationClassDataSet(), classID))
     End Sub
 
 End Class

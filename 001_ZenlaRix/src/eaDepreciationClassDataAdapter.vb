@@ -114,8 +114,8 @@ Implements IeaDepreciationClassDataAdapter
 	End Property
 
 	Public Overridable Function FillSchema(ByVal dataSet As System.Data.DataSet, ByVal schemaType As System.Data.SchemaType) As System.Data.DataTable() Implements System.Data.IDataAdapter.FillSchema
-           Dim schemaTable(dataSet.Tables.Count) As DataTable
-           dataSet.Tables.CopyTo(schemaTable, dataSet.Tables.Count)
+           Dim schemaTable(dataSet.Tables.Count - 1) As DataTable
+           dataSet.Tables.CopyTo(schemaTable, 0)
 
 		Return schemaTable
 	End Function
@@ -391,9 +391,9 @@ Implements IeaDepreciationClassDataAdapter
 
                    ' AcceptChanges resets every row to Unchanged and drops deleted rows. A second
                    ' Update on the same dataset therefore writes nothing.
-                   dataSet.AcceptChanges()
-
                    connDefault.Commit()
+
+                   dataSet.AcceptChanges()
 
                Catch e As System.Exception
                    connDefault.Rollback()
@@ -402,6 +402,7 @@ Implements IeaDepreciationClassDataAdapter
                    Cleanup()
                End Try
            Else
+               Cleanup()
                Throw New ArgumentException(resourceManagerErrors.GetString("nulldset"))
            End If
 
@@ -576,9 +577,17 @@ Implements IeaDepreciationClassDataAdapter
                eadepreciationclass.Close()
            End If
 
+           If cmdeaDepreciationClass.DupKey Then
+               If Not eadepreciationclass Is Nothing Then
+                   eadepreciationclass.Close()
+               End If
+               Throw New ConstraintException(String.Format(CultureInfo.InvariantCulture, "Duplicate key in {0}", resourceManagerTables.GetString("eaDepreciationClass")))
+           End If
+
            ' CheckIntegrityErrorsEadepreciationclass always throws. A missing method gives the
            ' method-specific exception, any other foreign-key failure the generic one.
            If cmdeaDepreciationClass.ForeignKeyError Then
+               eadepreciationclass.Close()
                Me.CheckIntegrityErrorsEadepreciationclass()
            End If
 
@@ -640,6 +649,9 @@ Implements IeaDepreciationClassDataAdapter
            cmdeaDepreciationClass.ErrorMask = cmdeaDepreciationClass.ErrorMask Or ErrorMask.ForeignKeyError
            cmdeaDepreciationClass.SetParameter(0, Me.roweaDepreciationClass("DepreciationClassID"))
            cmdeaDepreciationClass.ExecuteStmt()
+           If cmdeaDepreciationClass.ForeignKeyError Then
+               Throw New InvalidDeleteException(String.Format(resourceManagerErrors.GetString("del"), "eaDepreciation"))
+           End If
 
            Me.OneaDepreciationClassUpdated(New eaDepreciationClassEventArgs(Me.roweaDepreciationClass, StatementType.Delete))
 
