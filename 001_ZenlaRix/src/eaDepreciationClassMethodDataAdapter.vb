@@ -53,8 +53,8 @@ Public Class eaDepreciationClassMethodDataAdapter
         End Get
     End Property
     Public Overridable Function FillSchema(ByVal dataSet As DataSet, ByVal schemaType As SchemaType) As DataTable() Implements IDataAdapter.FillSchema
-        Dim dta(dataSet.Tables.Count) As DataTable
-        dataSet.Tables.CopyTo(dta, dataSet.Tables.Count)
+        Dim dta(dataSet.Tables.Count - 1) As DataTable
+        dataSet.Tables.CopyTo(dta, 0)
         Return dta
     End Function
     Public Overridable Function Fill(ByVal dataSet As eaDepreciationClassMethodDataSet, ByVal dataRecord As IDataRecord) As Integer
@@ -274,8 +274,8 @@ Public Class eaDepreciationClassMethodDataAdapter
 
                 ' Clearing the row states here means a second Update on the same dataset finds no
                 ' changed rows and sends nothing.
-                dataSet.AcceptChanges()
                 connDefault.Commit()
+                dataSet.AcceptChanges()
             Catch ex
                 connDefault.Rollback()
                 Throw ex
@@ -283,6 +283,7 @@ Public Class eaDepreciationClassMethodDataAdapter
                 Me.Cleanup()
             End Try
         Else
+            Me.Cleanup()
             Throw New System.ArgumentException(resourceManager.GetString("nulldset"))
         End If
         Return Nothing
