@@ -10,6 +10,7 @@ Imports Deklarit.Data
 Public Class eaDepreciationClassMethodDataReader
 	Implements IDisposable
 	Private daCurrentTransaction As IDbTransaction
+	Private m_SlotTransaction As Boolean
 	Private scmdbuf As String
 	Private m_Disposed As Boolean
 	Private m_Closed As Boolean
@@ -19,6 +20,7 @@ Public Class eaDepreciationClassMethodDataReader
 	Private eaDepreciationClassMethodSelect5 As IDataReader
 
 	Private Sub init_reader()
+		If connDefault IsNot Nothing Then Dispose()
 		Initialize()
 
 		dsDefault = New DataStore(New Deklarit.Data.SqlServer2005Handler(), "System.Data.SqlClient", Configuration.ConnectionString, DeklaritTransaction.TransactionSlotName)
@@ -32,6 +34,7 @@ Public Class eaDepreciationClassMethodDataReader
 		End Get
 		Set(ByVal Value As IDbTransaction)
 			daCurrentTransaction = value
+			m_SlotTransaction = False
 		End Set
 	End Property
 
@@ -73,7 +76,7 @@ Public Class eaDepreciationClassMethodDataReader
 				End If
 			Finally
 				Try
-					connDefault.Close()
+					If connDefault IsNot Nothing Then connDefault.Close()
 				Finally
 
 					Cleanup()
@@ -86,7 +89,7 @@ Public Class eaDepreciationClassMethodDataReader
 	End Sub
 
 	Protected Sub Cleanup()
-		                dsDefault.Dispose()
+		                If dsDefault IsNot Nothing Then dsDefault.Dispose()
 	End Sub
 
 	Private Sub Initialize()
@@ -95,8 +98,9 @@ Public Class eaDepreciationClassMethodDataReader
 		scmdbuf = ""
 
 		' A transaction set explicitly takes precedence over the thread slot.
-		If (Transaction Is Nothing) Then
-			Transaction = CType(System.Threading.Thread.GetData(System.Threading.Thread.GetNamedDataSlot(DeklaritTransaction.TransactionSlotName)), IDbTransaction)
+		If (Transaction Is Nothing) OrElse m_SlotTransaction Then
+			daCurrentTransaction = CType(System.Threading.Thread.GetData(System.Threading.Thread.GetNamedDataSlot(DeklaritTransaction.TransactionSlotName)), IDbTransaction)
+			m_SlotTransaction = True
 		End If
 		
 	End Sub
