@@ -567,8 +567,8 @@ Public Class eaDepreciationDataAdapter
                 ' AcceptChanges is reached only after every row has been written. A failed save
                 ' therefore leaves the row states as they were, and the same data set can be saved
                 ' again.
-                dataSet.AcceptChanges()
                 connDefault.Commit()
+                dataSet.AcceptChanges()
             Catch ex As Exception
                 connDefault.Rollback()
                 Throw ex
@@ -579,6 +579,7 @@ Public Class eaDepreciationDataAdapter
         Else
             ' A null data set, or one that is not an eaDepreciationDataSet, ends here before any
             ' transaction is started.
+            Cleanup()
             Throw New ArgumentException(resourceManager.GetString("nulldset"))
         End If
         Return 0
@@ -821,6 +822,11 @@ Public Class eaDepreciationDataAdapter
             ' stored as the row's key.
             roweaDepreciation.DepreciationID = CType(rdrTemp.GetDecimal(0), Long)
             rdrTemp.Close()
+        ElseIf Not rdrTemp Is Nothing Then
+            rdrTemp.Close()
+        End If
+        If cmdTemp.DupKey Then
+            Throw New ConstraintException(String.Format(System.Globalization.CultureInfo.InvariantCulture, "Duplicate key in {0}", resourceManagerTables.GetString("eaDepreciation")))
         End If
 
         ' CheckIntegrityErrorsEadepreciation never returns normally. It throws
