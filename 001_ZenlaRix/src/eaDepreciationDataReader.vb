@@ -13,6 +13,7 @@ Imports Deklarit.DnaUtl.Collections
 ''' </summary>
 Public Class eaDepreciationDataReader : Implements IDisposable
    Private daCurrentTransaction As IDbTransaction
+   Private m_SlotTransaction As Boolean
    Private scmdbuf As String
    Private m_Disposed As Boolean
    Private m_Closed As Boolean
@@ -27,6 +28,7 @@ Public Class eaDepreciationDataReader : Implements IDisposable
    End Sub
 
    Private Sub init_reader()
+      If Not (connDefault Is Nothing) Then Dispose()
       Initialize()
 
       dsDefault = New DataStore(New Deklarit.Data.SqlServer2005Handler, "System.Data.SqlClient", Configuration.ConnectionString, ZenlaRix.DeklaritTransaction.TransactionSlotName)
@@ -43,6 +45,7 @@ Public Class eaDepreciationDataReader : Implements IDisposable
       End Get
       Set(ByVal Value As IDbTransaction)
          daCurrentTransaction = Value
+         m_SlotTransaction = False
       End Set
    End Property
 
@@ -144,7 +147,7 @@ Public Class eaDepreciationDataReader : Implements IDisposable
             ' The nested Finally blocks still close the connection and dispose the store when
             ' closing the reader throws.
             Try
-               connDefault.Close()
+               If Not (connDefault Is Nothing) Then connDefault.Close()
             Finally
                Cleanup()
             End Try
@@ -158,16 +161,19 @@ Public Class eaDepreciationDataReader : Implements IDisposable
    End Sub
 
    Protected Sub Cleanup()
-      dsDefault.Dispose()
+      If Not (dsDefault Is Nothing) Then dsDefault.Dispose()
    End Sub
 
    Private Sub Initialize()
       m_Disposed = False
       m_Closed = False
       scmdbuf = ""
-      ' With no transaction set, the one stored in the thread's named slot is picked up, so later
-      ' calls join that transaction.
-      If (Transaction Is Nothing) Then Transaction = CType(Thread.GetData(Thread.GetNamedDataSlot(ZenlaRix.DeklaritTransaction.TransactionSlotName)), IDbTransaction)
+      ' With no transaction set, the one stored in the thread's named slot is picked up, looked
+      ' up again on each call.
+      If (Transaction Is Nothing) OrElse m_SlotTransaction Then
+         daCurrentTransaction = CType(Thread.GetData(Thread.GetNamedDataSlot(ZenlaRix.DeklaritTransaction.TransactionSlotName)), IDbTransaction)
+         m_SlotTransaction = True
+      End If
    End Sub
 
 End Class
