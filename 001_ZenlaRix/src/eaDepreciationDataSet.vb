@@ -447,7 +447,7 @@ Public Class eaDepreciationDataSet
             type.Attributes.Add(attribute1)
             Dim attribute2 As XmlSchemaAttribute = New XmlSchemaAttribute
             attribute2.Name = "tableTypeName"
-            attribute2.FixedValue = "InvoiceDataTable"
+            attribute2.FixedValue = "eaDepreciationDataTable"
             type.Attributes.Add(attribute2)
             type.Particle = sequence
             Return type
