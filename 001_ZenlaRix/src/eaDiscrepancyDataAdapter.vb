@@ -557,9 +557,9 @@ Public Class eaDiscrepancyDataAdapter
 
                 ' AcceptChanges runs only after every row has been written. When a row fails,
                 ' the rollback therefore leaves the dataset's pending changes in place.
-                dataSet.AcceptChanges()
-
                 connDefault.Commit()
+
+                dataSet.AcceptChanges()
 
             Catch ex As Exception
                 connDefault.Rollback()
@@ -572,6 +572,7 @@ Public Class eaDiscrepancyDataAdapter
 
         Else
 
+            Me.Cleanup()
             Throw New ArgumentException(resourceManager.GetString("nulldset"))
 
         End If
@@ -862,8 +863,12 @@ Public Class eaDiscrepancyDataAdapter
         If Not (bc.ForeignKeyError OrElse bc.DupKey) Then
 
             roweaDiscrepancy.DiscrepancyID = CLng(rdr.GetDecimal(0))
-            rdr.Close()
 
+        End If
+        rdr.Close()
+
+        If bc.DupKey Then
+            Throw New System.Data.ConstraintException(String.Format(CultureInfo.InvariantCulture, "Duplicate key in {0}", resourceManagerTables.GetString("eaDiscrepancy")))
         End If
 
 
