@@ -18,6 +18,7 @@ Public Class eaDiscrepancyDataReader
 
     ' Current Transaction (M10137)
     Dim daCurrentTransaction As IDbTransaction
+    Dim m_SlotTransaction As Boolean
     Dim scmdbuf As String
     Dim m_Disposed As Boolean ' To avoid calling dispose() twice
     Dim m_Closed As Boolean
@@ -40,6 +41,7 @@ Public Class eaDiscrepancyDataReader
     ''' --- End UserCodeBeforeInitializeReader Section "eaDiscrepancyDataReader" ---
 
     Private Sub init_reader()
+        If Not (dsDefault Is Nothing) Then Dispose()
         ' Initialize must run first so that Transaction is taken from the thread slot before the
         ' connection below is asked for it.
         Initialize()
@@ -63,6 +65,7 @@ Public Class eaDiscrepancyDataReader
             ' Set this before calling Open or Delete to use a given transaction. If it is left
             ' Nothing, Initialize takes the transaction stored in the thread slot.
             daCurrentTransaction = Value
+            m_SlotTransaction = False
         End Set
     End Property
 
@@ -174,7 +177,7 @@ Public Class eaDiscrepancyDataReader
                 ' The nested Finally blocks close the connection and dispose the DataStore even
                 ' when closing the reader throws.
                 Try
-                    connDefault.Close()
+                    If Not (connDefault Is Nothing) Then connDefault.Close()
                 Finally
                     Cleanup()
                 End Try
@@ -197,7 +200,7 @@ Public Class eaDiscrepancyDataReader
 
     Protected Sub Cleanup()
 
-        dsDefault.Dispose()
+        If Not (dsDefault Is Nothing) Then dsDefault.Dispose()
 
     End Sub
 
@@ -212,9 +215,10 @@ Public Class eaDiscrepancyDataReader
         scmdbuf = ""
         ' A transaction that was already set is kept and the thread slot is not read. If the slot
         ' is empty, Transaction stays Nothing and the reader runs without a transaction.
-        If Transaction Is Nothing Then
+        If Transaction Is Nothing OrElse m_SlotTransaction Then
             ' get current transaction (M10137)
-            Transaction = CType(Thread.GetData(Thread.GetNamedDataSlot(DeklaritTransaction.TransactionSlotName)), IDbTransaction)
+            daCurrentTransaction = CType(Thread.GetData(Thread.GetNamedDataSlot(DeklaritTransaction.TransactionSlotName)), IDbTransaction)
+            m_SlotTransaction = True
         End If
 
     End Sub
