@@ -97,8 +97,8 @@ Implements System.Data.IDataAdapter
         End Get
     End Property
     Public Overridable Function FillSchema(ByVal dataSet As System.Data.DataSet, ByVal schemaType As System.Data.SchemaType) As System.Data.DataTable() Implements System.Data.IDataAdapter.FillSchema
-        Dim dataTables(dataSet.Tables.Count) As System.Data.DataTable
-        dataSet.Tables.CopyTo(dataTables, dataSet.Tables.Count)
+        Dim dataTables(dataSet.Tables.Count - 1) As System.Data.DataTable
+        dataSet.Tables.CopyTo(dataTables, 0)
         Return dataTables
     End Function
 
@@ -234,7 +234,7 @@ Implements System.Data.IDataAdapter
 
 
     Public Overloads Overridable Function Fill(ByVal dataSet As System.Data.DataSet) As Integer Implements System.Data.IDataAdapter.Fill, IeaLocationDataAdapter.Fill
-        eaLocationSet = CType(dataSet, ZenlaRix.eaLocationDataSet)
+        eaLocationSet = TryCast(dataSet, ZenlaRix.eaLocationDataSet)
         If Not (eaLocationSet Is Nothing) Then
             Return Fill(eaLocationSet)
         Else
@@ -338,8 +338,8 @@ Implements System.Data.IDataAdapter
 
                 ' This is reached only when every row succeeded. It resets the row states, so
                 ' saving the same set again does not resend these changes.
-                dataSet.AcceptChanges()
                 Me.connDefault.Commit()
+                dataSet.AcceptChanges()
 
             Catch ex As Exception
                 Me.connDefault.Rollback()
@@ -348,6 +348,7 @@ Implements System.Data.IDataAdapter
                 Cleanup()
             End Try
         Else
+            Cleanup()
             Throw New System.ArgumentException(Me.resourceManager.GetString("nulldset"))
         End If
         Return 0
@@ -495,9 +496,14 @@ Implements System.Data.IDataAdapter
             roweaLocation.LocationID = System.Convert.ToInt64(eaLocationInsert.GetDecimal(0))
             eaLocationInsert.Close()
         End If
+        If cmInsert.DupKey Then
+            eaLocationInsert.Close()
+            Throw New System.Data.ConstraintException(String.Format(CultureInfo.InvariantCulture, "Duplicate key in {0}", New Object() {resourceManagerTables.GetString("eaLocation")}))
+        End If
         ' A rejected site reference is turned into a named exception.
         ' CheckIntegrityErrorsEalocation always throws.
         If cmInsert.ForeignKeyError Then
+            eaLocationInsert.Close()
             CheckIntegrityErrorsEalocation()
         End If
         ' Updated is raised while the transaction is still open. Nothing is committed until every
