@@ -16,6 +16,7 @@ Public Class eaLocationDataReader : Implements IDisposable
 
 
     Dim daCurrentTransaction As IDbTransaction
+    Dim m_SlotTransaction As Boolean
 
 #Region "    init_reader"
 
@@ -33,6 +34,7 @@ Public Class eaLocationDataReader : Implements IDisposable
 #End Region
 
     Private Sub init_reader()
+        If connDefault IsNot Nothing Then Dispose()
         Initialize()
         dsDefault = New DataStore(New SqlServer2005Handler(), "System.Data.SqlClient", Configuration.ConnectionString, DeklaritTransaction.TransactionSlotName)
         m_Disposed = False
@@ -47,6 +49,7 @@ Public Class eaLocationDataReader : Implements IDisposable
         End Get
         Set(ByVal Value As IDbTransaction)
             daCurrentTransaction = Value
+            m_SlotTransaction = False
         End Set
     End Property
 
@@ -159,7 +162,9 @@ Public Class eaLocationDataReader : Implements IDisposable
                     'Close() handles open transaction errors
                     'and (if there is no transaction) release
                     'the connection back to the pool.
-                    connDefault.Close()
+                    If connDefault IsNot Nothing Then
+                        connDefault.Close()
+                    End If
 
                 Finally
 
@@ -183,17 +188,20 @@ Public Class eaLocationDataReader : Implements IDisposable
         'Dispose of only the readerstores we created for this report.
         'Allow the calling site to dispose of all other stores.
 
-        dsDefault.Dispose()
+        If dsDefault IsNot Nothing Then
+            dsDefault.Dispose()
+        End If
     End Sub
 
     Private Sub Initialize()
         m_Disposed = False
         m_Closed = False
         scmdbuf = ""
-        If Transaction Is Nothing Then
+        If Transaction Is Nothing OrElse m_SlotTransaction Then
             ' An explicitly set Transaction takes precedence; the ambient one from the thread slot
-            ' is used only when none was set.
-            Transaction = CType(Thread.GetData(Thread.GetNamedDataSlot(DeklaritTransaction.TransactionSlotName)), IDbTransaction)
+            ' is used only when none was set, and looked up again on each call.
+            daCurrentTransaction = CType(Thread.GetData(Thread.GetNamedDataSlot(DeklaritTransaction.TransactionSlotName)), IDbTransaction)
+            m_SlotTransaction = True
         End If
     End Sub
 
