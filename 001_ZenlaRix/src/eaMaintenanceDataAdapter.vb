@@ -385,8 +385,8 @@ Public Class eaMaintenanceDataAdapter
 					End If
 				Next row
 
-				dataSet.AcceptChanges()
 				connDefault.Commit()
+				dataSet.AcceptChanges()
 
 			Catch ex As System.Exception
 				connDefault.Rollback()
@@ -395,6 +395,7 @@ Public Class eaMaintenanceDataAdapter
 				Cleanup()
 			End Try
 		Else
+			Cleanup()
 			Throw New System.ArgumentException(resourceManager.GetString("nulldset"))
 		End If
 		Return 0
@@ -581,10 +582,16 @@ Public Class eaMaintenanceDataAdapter
 			' duplicate-key error was reported.
 			roweaMaintenance.MaintenanceID = CLng(insertCursor.GetDecimal(0))
 			insertCursor.Close()
+		Else
+			insertCursor.Close()
 		End If
 
 		If insertCommand.ForeignKeyError Then
 			CheckIntegrityErrorsEamaintenance()
+		End If
+
+		If insertCommand.DupKey Then
+			Throw New System.Data.ConstraintException(String.Format(CultureInfo.InvariantCulture, "Duplicate key in {0}", resourceManagerTables.GetString("eaMaintenance")))
 		End If
 
 		' Handlers receive the row after the insert, with its database-assigned key.
