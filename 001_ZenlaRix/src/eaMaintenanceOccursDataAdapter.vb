@@ -98,9 +98,9 @@ Public Class eaMaintenanceOccursDataAdapter
 	End Property
 
 	Public Overridable Function FillSchema(ByVal dataSet As System.Data.DataSet, ByVal schemaType As SchemaType) As System.Data.DataTable() Implements System.Data.IDataAdapter.FillSchema
-		Dim dt(dataSet.Tables.Count) As DataTable
+		Dim dt(dataSet.Tables.Count - 1) As DataTable
 
-		dataSet.Tables.CopyTo(dt, dataSet.Tables.Count)
+		dataSet.Tables.CopyTo(dt, 0)
 
 		Return dt
 	End Function
@@ -268,8 +268,8 @@ Public Class eaMaintenanceOccursDataAdapter
 					End If
 
 				Next
-				dataSet.AcceptChanges()
 				connDefault.Commit()
+				dataSet.AcceptChanges()
 			Catch ex As Exception
 				connDefault.Rollback()
 				Throw (ex)
@@ -277,6 +277,7 @@ Public Class eaMaintenanceOccursDataAdapter
 				Cleanup()
 			End Try
 		Else
+			Cleanup()
 			Throw New ArgumentException(resourceManager.GetString("nulldset"))
 		End If
 		Return 0
@@ -431,6 +432,10 @@ Public Class eaMaintenanceOccursDataAdapter
 		cmt1.SetParameter(6, roweaMaintenanceOccurs("MaintenanceOccursUseMonthMethod1"))
 		cmt1.SetParameter(7, roweaMaintenanceOccurs("MaintenanceOccursTabSelected"))
 		Dim identityReader1 As System.Data.IDataReader = cmt1.FetchData()
+		If cmt1.DupKey Then
+			identityReader1.Close()
+			Throw New System.Data.ConstraintException(String.Format(CultureInfo.InvariantCulture, "Duplicate key in {0}", resourceManagerTables.GetString("eaMaintenanceOccurs")))
+		End If
 		' SCOPE_IDENTITY() returns a numeric value, read as Decimal and converted to Long. The new
 		' key is written back into the dataset row so callers and the Updated event see it.
 		roweaMaintenanceOccurs.MaintenanceOccursID = Convert.ToInt64(identityReader1.GetDecimal(0))
