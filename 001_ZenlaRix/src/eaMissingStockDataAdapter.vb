@@ -159,8 +159,8 @@ Public Class eaMissingStockDataAdapter
     ''' Required by the IDataAdapter interface
     ''' </summary>
     Public Overridable Function FillSchema(ByVal dataSet As System.Data.DataSet, ByVal schemaType As System.Data.SchemaType) As System.Data.DataTable() Implements System.Data.IDataAdapter.FillSchema
-        Dim dt(dataSet.Tables.Count) As DataTable
-        dataSet.Tables.CopyTo(dt, dataSet.Tables.Count)
+        Dim dt(dataSet.Tables.Count - 1) As DataTable
+        dataSet.Tables.CopyTo(dt, 0)
         Return dt
     End Function
 
@@ -359,7 +359,7 @@ Public Class eaMissingStockDataAdapter
     ''' </summary>
     Public Overridable Function Fill(ByVal dataSet As System.Data.DataSet) As Integer Implements System.Data.IDataAdapter.Fill, IeaMissingStockDataAdapter.Fill
         ' Set DataSet
-        eaMissingStockSet = CType(dataSet, eaMissingStockDataSet)
+        eaMissingStockSet = TryCast(dataSet, eaMissingStockDataSet)
 
         ' Cast to the appropriate DataSet and do Fill.
         If Not eaMissingStockSet Is Nothing Then
@@ -499,10 +499,10 @@ Public Class eaMissingStockDataAdapter
                     End If
                 Next
 
+                connDefault.Commit()
+
                 ' Accept changes made to DataSets
                 dataSet.AcceptChanges()
-
-                connDefault.Commit()
             Catch e As Exception
                 connDefault.Rollback()
                 Throw e
@@ -513,6 +513,7 @@ Public Class eaMissingStockDataAdapter
         Else
             ' This is reached only when dataSet is Nothing; a DataSet of another type already
             ' failed the cast above.
+            Cleanup()
             Throw New ArgumentException(resourceManager.GetString("nulldset"))
         End If
         Return 0
