@@ -14,6 +14,7 @@ Imports Deklarit.Data
 Public Class eaMissingStockDataReader
 	Implements IDisposable
 	Dim daCurrentTransaction As System.Data.IDbTransaction
+	Dim m_SlotTransaction As Boolean
 	Dim scmdbuf As String
 	Dim m_Disposed As Boolean
 	Dim m_Closed As Boolean
@@ -24,6 +25,7 @@ Public Class eaMissingStockDataReader
 	Dim eaMissingStockSelect6 As IDataReader
 	Dim cmeaMissingStockDelete2 As ReadWriteCommand
 	Private Sub init_reader()
+		If Not connDefault Is Nothing Then Dispose()
 		Initialize
 		dsDefault = New DataStore(New SqlServer2005Handler, "System.Data.SqlClient", Configuration.ConnectionString, DeklaritTransaction.TransactionSlotName)
 		m_Disposed = False
@@ -37,6 +39,7 @@ Public Class eaMissingStockDataReader
     Public Property Transaction() As IDbTransaction
         Set(ByVal Value As IDbTransaction)
             daCurrentTransaction = Value
+            m_SlotTransaction = False
         End Set
         Get
             Return daCurrentTransaction
@@ -133,9 +136,9 @@ Public Class eaMissingStockDataReader
 				' The nested Finally blocks still close the connection and dispose the store when
 				' closing the reader throws.
 				Try
-					connDefault.Close
+					If Not connDefault Is Nothing Then connDefault.Close
 				Finally
-					Cleanup()
+					If Not dsDefault Is Nothing Then Cleanup()
 				End Try
 			End Try
 		End If
@@ -155,8 +158,9 @@ Public Class eaMissingStockDataReader
 		m_Closed = False
 		scmdbuf = ""
 		  ' The thread's ambient transaction is picked up only when none was set explicitly.
-		  If (Transaction Is Nothing) Then
-			  Transaction = System.Threading.Thread.GetData(System.Threading.Thread.GetNamedDataSlot(DeklaritTransaction.TransactionSlotName))
+		  If (Transaction Is Nothing) OrElse m_SlotTransaction Then
+			  daCurrentTransaction = System.Threading.Thread.GetData(System.Threading.Thread.GetNamedDataSlot(DeklaritTransaction.TransactionSlotName))
+			  m_SlotTransaction = True
 		  End If
 		
 	End Sub
