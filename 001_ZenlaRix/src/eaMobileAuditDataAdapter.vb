@@ -159,13 +159,13 @@ Public Class eaMobileAuditDataAdapter
 
     Public Overridable Function FillByMobileAuditID(ByVal dataSet As eaMobileAuditDataSet, ByVal mobileAuditID As System.Int64) As Boolean Implements IeaMobileAuditDataAdapter.FillByMobileAuditID
         InitializeMembers()
+        Try
         connDefault   = dsDefault.GetReadWriteConnection(daCurrentTransaction)
         eaMobileAuditSet = dataSet 
         ' This row is not yet in the table. It carries the key into the scan, which fills it
         ' and adds it when a match is found.
         roweaMobileAudit = eaMobileAuditSet.eaMobileAudit.NeweaMobileAuditRow()
         roweaMobileAudit.MobileAuditID = mobileAuditID
-        Try
             LoadByMobileAuditID(0, -1)
             dataSet.AcceptChanges()
         Finally
@@ -203,9 +203,9 @@ Public Class eaMobileAuditDataAdapter
     ''' </summary>
     Public Overridable Function FillPage(ByVal dataSet As eaMobileAuditDataSet, ByVal startRow As Integer, ByVal maxRows As Integer) As Integer Implements IeaMobileAuditDataAdapter.FillPage
         InitializeMembers()
+        Try
         connDefault = dsDefault.GetReadWriteConnection(daCurrentTransaction)
         eaMobileAuditSet = dataSet
-        Try
             LoadChildEamobileaudit(startRow, maxRows)
             dataSet.AcceptChanges()
         Finally
@@ -274,6 +274,7 @@ Public Class eaMobileAuditDataAdapter
     ''' </summary>
     Public Overridable Function Update(dataSet As DataSet) As Integer Implements IDataAdapter.Update, IeaMobileAuditDataAdapter.Update
         InitializeMembers()
+        Try
         eaMobileAuditSet = DirectCast(dataSet, eaMobileAuditDataSet)
         connDefault      = dsDefault.GetReadWriteConnection(daCurrentTransaction)
 
@@ -303,19 +304,20 @@ Public Class eaMobileAuditDataAdapter
                         End If
                     End If
                 Next row
-                ' AcceptChanges runs before Commit. Added rows become Unchanged and keep their
+                ' AcceptChanges runs after Commit. Added rows become Unchanged and keep their
                 ' new identity values, and Deleted rows leave the tables.
-                dataSet.AcceptChanges()
                 connDefault.Commit()
+                dataSet.AcceptChanges()
             Catch ex As Exception
                 connDefault.Rollback()
                 Throw ex
-            Finally
-                Cleanup()
             End Try
         Else
             Throw New System.ArgumentException(resourceManager.GetString("nulldset"))
         End If
+        Finally
+            Cleanup()
+        End Try
         return 0
     End Function
 
@@ -450,6 +452,10 @@ Public Class eaMobileAuditDataAdapter
         cmeaMobileAuditInsert.SetParameter(3, roweaMobileAudit("MobileAuditLocationCode"))
         
         Dim eaMobileAuditInsert As IDataReader = cmeaMobileAuditInsert.FetchData() 
+        If cmeaMobileAuditInsert.DupKey Then
+            eaMobileAuditInsert.Close()
+            Throw New System.Data.ConstraintException(String.Format(CultureInfo.InvariantCulture, "Duplicate key in {0}", resourceManagerTables.GetString("eaMobileAudit")))
+        End If
         ' The new key is written back so the Updated event and the caller see it.
         roweaMobileAudit.MobileAuditID = Convert.ToInt64(eaMobileAuditInsert.GetDecimal(0))
         eaMobileAuditInsert.Close() 
