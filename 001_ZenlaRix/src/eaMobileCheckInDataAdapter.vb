@@ -98,8 +98,8 @@ Public Class eaMobileCheckInDataAdapter
 	End Property
 
 	Public Overridable Function FillSchema(ByVal dataSet As System.Data.DataSet, ByVal schemaType As System.Data.SchemaType) As System.Data.DataTable() Implements System.Data.IDataAdapter.FillSchema
-		Dim tables(dataSet.Tables.Count) As System.Data.DataTable
-		dataSet.Tables.CopyTo(tables, dataSet.Tables.Count)
+		Dim tables(dataSet.Tables.Count - 1) As System.Data.DataTable
+		dataSet.Tables.CopyTo(tables, 0)
 		Return tables
 	End Function
 
@@ -166,7 +166,7 @@ Public Class eaMobileCheckInDataAdapter
 	End Function
 
 	Public Overridable Function Fill(ByVal dataSet As System.Data.DataSet) As Integer Implements System.Data.IDataAdapter.Fill, IeaMobileCheckInDataAdapter.Fill
-		eaMobileCheckInSet = CType(dataSet, eaMobileCheckInDataSet)
+		eaMobileCheckInSet = TryCast(dataSet, eaMobileCheckInDataSet)
 
 		If Not eaMobileCheckInSet Is Nothing Then
 			Return Fill(eaMobileCheckInSet)
@@ -233,8 +233,9 @@ Public Class eaMobileCheckInDataAdapter
 
 	Public Overridable Function Update(ByVal dataSet As System.Data.DataSet) As Integer Implements System.Data.IDataAdapter.Update, IeaMobileCheckInDataAdapter.Update
 
+		Dim typedSet As eaMobileCheckInDataSet = CType(dataSet, eaMobileCheckInDataSet)
 		InitializeMembers()
-		eaMobileCheckInSet = CType(dataSet, eaMobileCheckInDataSet)
+		eaMobileCheckInSet = typedSet
 		connDefault = dsDefault.GetReadWriteConnection(Me.daCurrentTransaction)
 		if Not eaMobileCheckInSet Is Nothing Then
 			Try
@@ -262,8 +263,8 @@ Public Class eaMobileCheckInDataAdapter
 
 				' Runs only after every row has been written, so a failing row leaves all
 				' pending changes in the dataset for a retry.
-				dataSet.AcceptChanges()
 				connDefault.Commit()
+				dataSet.AcceptChanges()
 			Catch e as Exception
 				connDefault.Rollback()
 				Throw e
@@ -272,6 +273,7 @@ Public Class eaMobileCheckInDataAdapter
 			End Try
 
 		Else
+			Cleanup()
 			Throw new System.ArgumentException(messageResourceManager.GetString("nulldset"))
 		End If
 		Return 0
