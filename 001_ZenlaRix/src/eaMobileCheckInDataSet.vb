@@ -358,7 +358,7 @@ Imports System.Xml.Schema
             type.Attributes.Add(attribute1)
             Dim attribute2 As XmlSchemaAttribute = New XmlSchemaAttribute
             attribute2.Name = "tableTypeName"
-            attribute2.FixedValue = "InvoiceDataTable"
+            attribute2.FixedValue = "eaMobileCheckInDataTable"
             type.Attributes.Add(attribute2)
             type.Particle = sequence
             Return type
