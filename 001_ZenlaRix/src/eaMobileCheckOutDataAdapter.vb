@@ -246,8 +246,8 @@ Public Class eaMobileCheckOutDataAdapter
 
     Public Overloads Overridable Function FillSchema(ByVal dataSet As DataSet, ByVal schemaType As System.Data.SchemaType) As DataTable() Implements System.Data.IDataAdapter.FillSchema
         ' Add a table to the schema dataset given
-        Dim schemaTable(dataSet.Tables.Count) As DataTable
-        dataSet.Tables.CopyTo(schemaTable, dataSet.Tables.Count)
+        Dim schemaTable(dataSet.Tables.Count - 1) As DataTable
+        dataSet.Tables.CopyTo(schemaTable, 0)
         Return schemaTable
     End Function
 #End Region
@@ -498,8 +498,8 @@ Public Class eaMobileCheckOutDataAdapter
     ''' <returns>The number of row filled in (-1 if not applicable).</returns>
     Public Overloads Overridable Function Fill(ByVal dataSet As DataSet) As Integer Implements IDataAdapter.Fill, IeaMobileCheckOutDataAdapter.Fill
 
-        ' CType throws InvalidCastException when dataSet is a DataSet of another type.
-        Me.eaMobileCheckOutSet = CType(dataSet, eaMobileCheckOutDataSet)
+        ' TryCast gives Nothing when dataSet is a DataSet of another type; it is then filled by a merge.
+        Me.eaMobileCheckOutSet = TryCast(dataSet, eaMobileCheckOutDataSet)
         If Not (Me.eaMobileCheckOutSet Is Nothing) Then
             ' Fill from dataset to eaMobileCheckOutSet
             Return Fill(Me.eaMobileCheckOutSet)
@@ -656,9 +656,9 @@ Public Class eaMobileCheckOutDataAdapter
                     End If
                 Next
                 ' Accepts changes only after every changed row has run without an exception.
-                ' Commit follows, so the row states are reset before the database commits.
-                dataSet.AcceptChanges()
+                ' Commit comes first, so the row states are reset only after the database commits.
                 connDefault.Commit()
+                dataSet.AcceptChanges()
             Catch e As Exception
                 ' Any failure on any row undoes all rows of this call and rethrows. The dataset
                 ' keeps its pending changes.
@@ -668,6 +668,7 @@ Public Class eaMobileCheckOutDataAdapter
                 Cleanup()
             End Try
         Else
+            Cleanup()
             Throw New ArgumentException(Me.resourceManager.GetString("nulldset"))
         End If
         Return 0
@@ -918,8 +919,8 @@ Public Class eaMobileCheckOutDataAdapter
             'Start: Get MobileCheckOutID value
             Me.roweaMobileCheckOut.MobileCheckOutID = Convert.ToInt64(drEamobilecheckoutInsert.GetDecimal(0))
             'End: Get MobileCheckOutID value
-            drEamobilecheckoutInsert.Close()
         End If
+        drEamobilecheckoutInsert.Close()
 
         ' A failed reference on insert always ends in an exception from
         ' CheckIntegrityErrorsEamobilecheckout.
