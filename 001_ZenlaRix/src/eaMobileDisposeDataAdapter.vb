@@ -299,8 +299,8 @@ Public Class eaMobileDisposeDataAdapter
 						End If
 					End If
 				Next
-				dataSet.AcceptChanges()
 				connDefault.Commit
+				dataSet.AcceptChanges()
 			Catch ex As Exception
 				connDefault.Rollback
 				Throw ex
@@ -308,6 +308,7 @@ Public Class eaMobileDisposeDataAdapter
 				Cleanup
 			End Try
 		Else
+			Cleanup
 			Throw New System.ArgumentException(resourceManager.GetString("nulldset"))
 		End If
 		Return 0
@@ -464,13 +465,16 @@ Public Class eaMobileDisposeDataAdapter
 			' SCOPE_IDENTITY returns a decimal, hence GetDecimal and CLng; the new key is written
 			' back into the row only when the insert raised no key error.
 			roweaMobileDispose.MobileDisposeID = CLng(eaMobileDisposeInsertReader.GetDecimal(0))
-			eaMobileDisposeInsertReader.Close()
 		End If
+		eaMobileDisposeInsertReader.Close()
 
 		' CheckIntegrityErrorsEamobiledispose always throws, so a foreign key failure never
 		' reaches the Updated event.
 		If eaMobileDisposeInsertCmd.ForeignKeyError Then
 			CheckIntegrityErrorsEamobiledispose()
+		End If
+		If eaMobileDisposeInsertCmd.DupKey Then
+			Throw New System.Data.ConstraintException(String.Format(CultureInfo.InvariantCulture, "Duplicate key in {0}", resourceManagerTables.GetString("eaMobileDispose")))
 		End If
 
 		' Raised inside the open transaction, before commit, so the row carries the new
@@ -523,6 +527,9 @@ Public Class eaMobileDisposeDataAdapter
 		eaMobileDisposedlc.ErrorMask = eaMobileDisposedlc.ErrorMask Or Deklarit.Data.ErrorMask.Foreignkey
 		eaMobileDisposedlc.SetParameter(0,roweaMobileDispose("MobileDisposeID"))
 		eaMobileDisposedlc.ExecuteStmt()
+		If eaMobileDisposedlc.ForeignKeyError Then
+			Throw New ForeignKeyNotFoundException(resourceManager.GetString("refinterror"))
+		End If
 		OneaMobileDisposeUpdated(New eaMobileDisposeEventArgs(roweaMobileDispose, StatementType.Delete))
 		roweaMobileDispose.Delete()
 		' The mode is saved and restored around EndLevelEamobiledispose so that it sees Delete
