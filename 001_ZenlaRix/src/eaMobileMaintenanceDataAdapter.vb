@@ -277,8 +277,8 @@ Public Class eaMobileMaintenanceDataAdapter
     End Property
 
     Public Overridable Function FillSchema(ByVal dataSet As System.Data.DataSet, ByVal schemaType As System.Data.SchemaType) As System.Data.DataTable() Implements System.Data.IDataAdapter.FillSchema
-        Dim sTable As System.Data.DataTable() = New System.Data.DataTable(dataSet.Tables.Count) {}
-        dataSet.Tables.CopyTo(sTable, dataSet.Tables.Count)
+        Dim sTable As System.Data.DataTable() = New System.Data.DataTable(dataSet.Tables.Count - 1) {}
+        dataSet.Tables.CopyTo(sTable, 0)
         Return sTable
     End Function
 
@@ -346,13 +346,13 @@ Public Class eaMobileMaintenanceDataAdapter
     ''' </summary>
     Public Overridable Function FillByMobileMaintenanceID(ByVal dataSet As eaMobileMaintenanceDataSet, ByVal mobileMaintenanceID As Int64) As Boolean Implements IeaMobileMaintenanceDataAdapter.FillByMobileMaintenanceID
         InitializeMembers()
+        Try
         connDefault = dsDefault.GetReadWriteConnection(daCurrentTransaction)
         eaMobileMaintenanceSet = dataSet
         ' This unattached row only carries the key into the scan, which reads it as the query
         ' parameter. It is overwritten by the loaded values before it is added.
         roweaMobileMaintenance = eaMobileMaintenanceSet.eaMobileMaintenance.NeweaMobileMaintenanceRow()
         roweaMobileMaintenance.MobileMaintenanceID = mobileMaintenanceID
-        Try
             LoadByMobileMaintenanceID(0, -1)
             dataSet.AcceptChanges()
         Finally
@@ -513,7 +513,7 @@ Public Class eaMobileMaintenanceDataAdapter
 #End Region
 
     Public Overridable Function Fill(ByVal dataSet As System.Data.DataSet) As Int32 Implements System.Data.IDataAdapter.Fill, IeaMobileMaintenanceDataAdapter.Fill
-        eaMobileMaintenanceSet = CType(dataSet, eaMobileMaintenanceDataSet)
+        eaMobileMaintenanceSet = TryCast(dataSet, eaMobileMaintenanceDataSet)
         If eaMobileMaintenanceSet Is Nothing Then
             eaMobileMaintenanceSet = New eaMobileMaintenanceDataSet()
             Me.Fill(eaMobileMaintenanceSet)
@@ -634,10 +634,10 @@ Public Class eaMobileMaintenanceDataAdapter
                         End If
                     End If
                 Next
-                ' AcceptChanges runs inside the Try, so an exception it raises also leads to
-                ' the rollback.
-                dataSet.AcceptChanges()
+                ' AcceptChanges runs after the commit, so a failed commit leaves the rows'
+                ' pending changes in the dataset.
                 connDefault.Commit()
+                dataSet.AcceptChanges()
             Catch e As Exception
                 connDefault.Rollback()
                 Throw e
@@ -645,6 +645,7 @@ Public Class eaMobileMaintenanceDataAdapter
                 Cleanup()
             End Try
         Else
+            Cleanup()
             Throw New ArgumentException(resourceManagerMessages.GetString("nulldset"))
         End If
         Return 0
@@ -861,12 +862,15 @@ Public Class eaMobileMaintenanceDataAdapter
         If Not (cmdInsert.ForeignKeyError OrElse cmdInsert.DupKey) Then
             'insert eaMobileMaintenance Obtain the replaced source columns.
             roweaMobileMaintenance.MobileMaintenanceID = System.Convert.ToInt64(rdrInsert.GetDecimal(0))
-            rdrInsert.Close()
         End If
+        rdrInsert.Close()
 
         If cmdInsert.ForeignKeyError Then
             'insert eaMobileMaintenance Check integrity errors.
             CheckIntegrityErrorsEamobilemaintenance()
+        End If
+        If cmdInsert.DupKey Then
+            Throw New System.Data.ConstraintException(String.Format(System.Globalization.CultureInfo.InvariantCulture, "Duplicate key in {0}", resourceManagerTables.GetString("eaMobileMaintenance")))
         End If
 
 
