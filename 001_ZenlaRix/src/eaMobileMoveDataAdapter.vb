@@ -73,8 +73,8 @@ Public Class eaMobileMoveDataAdapter
 	End Property
 
 	Public Overridable Function FillSchema(ByVal dataSet As System.Data.DataSet, ByVal schemaType As SchemaType) As System.Data.DataTable() Implements System.Data.IDataAdapter.FillSchema
-		Dim arr(dataSet.Tables.Count) As System.Data.DataTable
-		dataSet.Tables.CopyTo(arr, dataSet.Tables.Count)
+		Dim arr(dataSet.Tables.Count - 1) As System.Data.DataTable
+		dataSet.Tables.CopyTo(arr, 0)
 		Return arr
 	End Function
 
@@ -120,13 +120,13 @@ Public Class eaMobileMoveDataAdapter
 
 	Overridable Function FillByeaMobileMoveID(ByVal dataSet As eaMobileMoveDataSet, ByVal eaMobileMoveID As Long) As Boolean Implements IeaMobileMoveDataAdapter.FillByeaMobileMoveID
 		InitializeMembers()
+		Try
 		connDefault = dsDefault.GetReadWriteConnection(daCurrentTransaction)
 		eaMobileMoveSet = dataSet
 		' The detached row only carries the key used as the query parameter; it is never added to
 		' the table.
 		roweaMobileMove = eaMobileMoveSet.eaMobileMove.NeweaMobileMoveRow()
 		roweaMobileMove.eaMobileMoveID = eaMobileMoveID
-		Try
 			LoadByeaMobileMoveID(0, -1)
 			dataSet.AcceptChanges()
 		Finally
@@ -141,7 +141,7 @@ Public Class eaMobileMoveDataAdapter
 	End Function
 
 	Overridable Function Fill(ByVal dataSet As System.Data.DataSet) As Integer Implements System.Data.IDataAdapter.Fill, IeaMobileMoveDataAdapter.Fill
-		eaMobileMoveSet = CType(dataSet,eaMobileMoveDataSet)
+		eaMobileMoveSet = TryCast(dataSet,eaMobileMoveDataSet)
 		If eaMobileMoveSet IsNot Nothing Then
 			Return Fill(eaMobileMoveSet)
 		Else
@@ -158,9 +158,9 @@ Public Class eaMobileMoveDataAdapter
 	''' </summary>
 	Overridable Function FillPage(ByVal dataSet As eaMobileMoveDataSet, ByVal startRow As Integer, ByVal maxRows As Integer) As Integer Implements IeaMobileMoveDataAdapter.FillPage
 		InitializeMembers()
+		Try
 		connDefault = dsDefault.GetReadWriteConnection(daCurrentTransaction)
 		eaMobileMoveSet = dataSet
-		Try
 			LoadChildEamobilemove(startRow, maxRows)
 			dataSet.AcceptChanges()
 		Finally
@@ -212,6 +212,7 @@ Public Class eaMobileMoveDataAdapter
 	' Update method(s)
 	Overridable Function Update(ByVal dataSet As System.Data.DataSet) As Integer Implements System.Data.IDataAdapter.Update, IeaMobileMoveDataAdapter.Update
         InitializeMembers()
+        Try
 		eaMobileMoveSet = CType(dataSet,eaMobileMoveDataSet)
         connDefault = dsDefault.GetReadWriteConnection(daCurrentTransaction)
         If Not (eaMobileMoveSet Is Nothing) Then
@@ -236,21 +237,22 @@ Public Class eaMobileMoveDataAdapter
 						End If
 					End If
 				Next
-				dataSet.AcceptChanges()
 				connDefault.Commit()
+				dataSet.AcceptChanges()
 			Catch ex As System.Exception
 				' Any failure, including one thrown by an event handler, rolls back every
 				' statement of this call before the exception is rethrown.
 				connDefault.Rollback()
 				Throw ex
-			Finally
-				Cleanup()
 			End Try
         Else
             ' Reached when dataSet is Nothing; a DataSet of another type fails earlier, in the
             ' cast.
             Throw new System.ArgumentException(resourceManager.GetString("nulldset"))
         End If
+        Finally
+            Cleanup()
+        End Try
         Return 0
     End Function
 
@@ -364,6 +366,10 @@ Public Class eaMobileMoveDataAdapter
         cmdLocal.SetParameter(2, roweaMobileMove("eaMobileMoveSiteCode"))
         Dim eaMobileMoveSelect3 As System.Data.IDataReader
         eaMobileMoveSelect3 = cmdLocal.FetchData()
+        If cmdLocal.DupKey Then
+            eaMobileMoveSelect3.Close()
+            Throw New System.Data.ConstraintException(String.Format(System.Globalization.CultureInfo.InvariantCulture, "Duplicate key in {0}", resourceManagerTables.GetString("eaMobileMove")))
+        End If
         ' The generated key is written into the row before AcceptChanges, so the caller's row
         ' carries the real ID after a successful save.
         Me.roweaMobileMove.eaMobileMoveID = Convert.ToInt64(eaMobileMoveSelect3.GetDecimal(0))
