@@ -96,8 +96,8 @@ Public Class eaMobileNewAssetTypeDataAdapter
 	End Property
 
 	Public Overridable Function FillSchema(ByVal dataSet As DataSet, ByVal   schemaType As SchemaType) As DataTable() Implements IDataAdapter.FillSchema
-		Dim dtArray(dataSet.Tables.Count) As DataTable
-		dataSet.Tables.CopyTo(dtArray, dataSet.Tables.Count)
+		Dim dtArray(dataSet.Tables.Count - 1) As DataTable
+		dataSet.Tables.CopyTo(dtArray, 0)
 		Return dtArray
 	End Function
 	
@@ -316,7 +316,7 @@ Public Class eaMobileNewAssetTypeDataAdapter
 			Try
 				' All changed rows are saved in one transaction. The first exception on any
 				' row rolls back every row already written and is rethrown. AcceptChanges runs
-				' only after every row has succeeded, just before the commit.
+				' only after every row has succeeded, just after the commit.
 				connDefault.BeginTransaction()
 				Dim row As eaMobileNewAssetTypeDataSet.eaMobileNewAssetTypeRow
 				For Each row in eaMobileNewAssetTypeSet.eaMobileNewAssetType
@@ -341,8 +341,8 @@ Public Class eaMobileNewAssetTypeDataAdapter
 					End If
 					
 				Next row
-				dataSet.AcceptChanges()
 				connDefault.Commit()
+				dataSet.AcceptChanges()
 			Catch gex As Exception
 				connDefault.Rollback()
 				Throw gex
@@ -350,6 +350,7 @@ Public Class eaMobileNewAssetTypeDataAdapter
 				Cleanup()
 			End Try
 		Else
+			Cleanup()
 			Throw New ArgumentException(resourceManager.GetString("nulldset"))
 		End If
 		Return 0
@@ -505,7 +506,10 @@ Public Class eaMobileNewAssetTypeDataAdapter
 			' to Long. It is read only when neither error flag is set, and the new key is
 			' written back into the row before the Updated event fires.
 			roweaMobileNewAssetType.MobileNewAssetTypeID = System.Convert.ToInt64(rdrId.GetDecimal(0))
-			rdrId.Close()
+		End If
+		rdrId.Close()
+		If (cmeaMobileNewAssetTypeInsert.DupKey) Then
+			Throw New ConstraintException(String.Format(CultureInfo.InvariantCulture, "Duplicate key in {0}", resourceManagerTables.GetString("eaMobileNewAssetType")))
 		End If
 		' Runs only after a foreign-key failure, to report whether the missing reference is
 		' the asset category.
