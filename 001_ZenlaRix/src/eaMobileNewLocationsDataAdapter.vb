@@ -81,8 +81,8 @@ Public Class eaMobileNewLocationsDataAdapter
     End Property
 
     Public Overridable Function FillSchema(ByVal dataSet As System.Data.DataSet, ByVal schemaType As System.Data.SchemaType) As DataTable() Implements System.Data.IDataAdapter.FillSchema
-        Dim tables(dataSet.Tables.Count) As DataTable
-        dataSet.Tables.CopyTo(tables, dataSet.Tables.Count)
+        Dim tables(dataSet.Tables.Count - 1) As DataTable
+        dataSet.Tables.CopyTo(tables, 0)
         Return tables
     End Function
 
@@ -221,9 +221,9 @@ Public Class eaMobileNewLocationsDataAdapter
     End Function
 
     Public Overloads Overridable Function Fill(ByVal dataSet As DataSet) As Integer Implements System.Data.IDataAdapter.Fill, IeaMobileNewLocationsDataAdapter.Fill
-        ' dataSet must be an eaMobileNewLocationsDataSet. CType throws InvalidCastException for
-        ' any other DataSet type.
-        eaMobileNewLocationsSet = CType(dataSet, eaMobileNewLocationsDataSet)
+        ' An eaMobileNewLocationsDataSet is filled directly. Any other DataSet receives the rows
+        ' through Merge.
+        eaMobileNewLocationsSet = TryCast(dataSet, eaMobileNewLocationsDataSet)
         If Not (eaMobileNewLocationsSet Is Nothing) Then
             Return Fill(eaMobileNewLocationsSet)
         Else
@@ -319,10 +319,10 @@ Public Class eaMobileNewLocationsDataAdapter
                     End If
                 Next
 
-                ' Changes are accepted only after every row has been written without an exception.
-                dataSet.AcceptChanges()
-
                 connDefault.Commit()
+
+                ' Changes are accepted only after every row has been written and committed.
+                dataSet.AcceptChanges()
 
             Catch ex As System.Exception
                 connDefault.Rollback()
@@ -331,6 +331,7 @@ Public Class eaMobileNewLocationsDataAdapter
                 Cleanup()
             End Try
         Else
+            Cleanup()
             Throw New ArgumentException(resourceManager.GetString("nulldset"))
         End If
         Return 0
@@ -496,10 +497,15 @@ Public Class eaMobileNewLocationsDataAdapter
             ' SCOPE_IDENTITY comes back as numeric, which is why it is read as Decimal and then
             ' converted to Long. The generated key is written back into the DataSet row.
             Me.roweaMobileNewLocations.MobileNewLocationID = Convert.ToInt64(RowEamobilenewlocations.GetDecimal(0))
-            RowEamobilenewlocations.Close()
         End If
+        RowEamobilenewlocations.Close()
         If cmdBuffer.ForeignKeyError Then
             CheckIntegrityErrorsEamobilenewlocations()
+        End If
+        If cmdBuffer.DupKey Then
+            Throw New ConstraintException(String.Format(Globalization.CultureInfo.InvariantCulture, _
+                                                        "Duplicate key in {0}", _
+                                                        resourceManagerTables.GetString("eaMobileNewLocations")))
         End If
         ' Updated is raised only after the statement has run and, for an insert, after the new key
         ' is set.
