@@ -125,7 +125,7 @@ Public Class eaReasonDataAdapter
 		End Get
 	End Property
 	Public Overridable Function FillSchema(ByVal dataSet As DataSet, ByVal schemaType As SchemaType) As DataTable() Implements System.Data.IDataAdapter.FillSchema
-		Dim tables(dataSet.Tables.Count) As DataTable
+		Dim tables(dataSet.Tables.Count - 1) As DataTable
         dataSet.Tables.CopyTo(tables, 0)
 		Return tables
 	End Function
@@ -292,8 +292,8 @@ Public Class eaReasonDataAdapter
 
 				Next eaReasonrow
 
-				dataSet.AcceptChanges()
 				connDefault.Commit()
+				dataSet.AcceptChanges()
 			Catch GXException As Exception
 				connDefault.Rollback
 				Throw GXException
@@ -301,6 +301,7 @@ Public Class eaReasonDataAdapter
 				Cleanup()
 			End Try
 		Else
+			Cleanup()
 			Throw New ArgumentException(resourceManager.GetString("nulldset"))
 		End If
 		Return 0
