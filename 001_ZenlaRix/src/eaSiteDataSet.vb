@@ -624,7 +624,7 @@ Public Class eaSiteDataSet
             type.Attributes.Add(attribute1)
             Dim attribute2 As New XmlSchemaAttribute
             attribute2.Name = "tableTypeName"
-            attribute2.FixedValue = "InvoiceDataTable"
+            attribute2.FixedValue = "eaSiteDataTable"
             type.Attributes.Add(attribute2)
             type.Particle = sequence
             Return type
