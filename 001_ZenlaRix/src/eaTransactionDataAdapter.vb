@@ -139,9 +139,9 @@ Public Class eaTransactionDataAdapter
 	Public Overridable Function FillSchema(ByVal dataSet As DataSet, ByVal schemaType As SchemaType) As DataTable() Implements IDataAdapter.FillSchema
 
 		Dim dataTables As DataTable()
-		dataTables = New DataTable(dataSet.Tables.Count) {}
+		dataTables = New DataTable(dataSet.Tables.Count - 1) {}
 
-		dataSet.Tables.CopyTo(dataTables, dataSet.Tables.Count)
+		dataSet.Tables.CopyTo(dataTables, 0)
 		return dataTables
 	End Function            
 
@@ -641,7 +641,7 @@ Public Class eaTransactionDataAdapter
 
 
     Public Overridable Function Fill(ByVal dataSet As DataSet) As Integer Implements IeaTransactionDataAdapter.Fill, IDataAdapter.Fill
-		eaTransactionSet = CType(dataSet, eaTransactionDataSet)
+		eaTransactionSet = TryCast(dataSet, eaTransactionDataSet)
 
 		If not eaTransactionSet Is Nothing Then
 			Return Fill(eaTransactionSet)
@@ -770,8 +770,8 @@ Public Class eaTransactionDataAdapter
                 ' Runs only after every changed row was written without an exception. The DataSet
                 ' then keeps its pending changes when the batch fails, and it can be submitted
                 ' again.
-                dataSet.AcceptChanges()
                 connDefault.Commit()
+                dataSet.AcceptChanges()
                 ' success
 
             Catch ex As System.Exception
@@ -783,6 +783,7 @@ Public Class eaTransactionDataAdapter
             End Try
 
         Else
+            Cleanup()
             Throw New ArgumentException(resourceManager.GetString("nulldset"))
         End If
         Return 0
@@ -1115,12 +1116,15 @@ Public Class eaTransactionDataAdapter
 			' CLng. It returns the identity made by this INSERT in this scope, not one made by a
 			' trigger.
 			roweaTransaction.TransactionID = CLng(r.GetDecimal(0))
-			r.Close()
 		End If
+		r.Close()
 		' The parent lookups run only after the database has refused the write. A valid row costs
 		' no extra queries.
 		If cmInsert1.ForeignKeyError Then
 			CheckIntegrityErrorsEatransaction()
+		End If
+		If cmInsert1.DupKey Then
+			Throw New ConstraintException(String.Format(CultureInfo.InvariantCulture, "Duplicate key in {0}", resourceManagerTables.GetString("eaTransaction")))
 		End If
         ' Raised only after the SQL ran without an exception. On insert, the row already holds the
         ' new TransactionID.
@@ -1203,6 +1207,9 @@ Public Class eaTransactionDataAdapter
 
 		cmDelete.SetParameter(0, roweaTransaction("TransactionID"))
 		cmDelete.ExecuteStmt()
+		If cmDelete.ForeignKeyError Then
+			Throw New ForeignKeyNotFoundException(resourceManager.GetString("refinterror"))
+		End If
 		OneaTransactionUpdated(new eaTransactionEventArgs(roweaTransaction, StatementType.Delete))
         
 		roweaTransaction.Delete()
