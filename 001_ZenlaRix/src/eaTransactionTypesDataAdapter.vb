@@ -124,8 +124,8 @@ Public Class eaTransactionTypesDataAdapter
 
     Public Overridable Function FillSchema(ByVal dataSet As DataSet, ByVal schemaType As SchemaType) As DataTable() Implements IDataAdapter.FillSchema
         Dim schemas() As DataTable
-        schemas = New DataTable(dataSet.Tables.Count) {}
-        dataSet.Tables.CopyTo(schemas, dataSet.Tables.Count)
+        schemas = New DataTable(dataSet.Tables.Count - 1) {}
+        dataSet.Tables.CopyTo(schemas, 0)
         Return schemas
     End Function
 
@@ -271,8 +271,9 @@ Public Class eaTransactionTypesDataAdapter
 
     Public Overridable Function Update(ByVal dataSet As DataSet) As Integer Implements IDataAdapter.Update, IeaTransactionTypesDataAdapter.Update
 
+        Dim typedSet As eaTransactionTypesDataSet = CType(dataSet, eaTransactionTypesDataSet)
         InitializeMembers()
-        eaTransactionTypesSet = CType(dataSet, eaTransactionTypesDataSet)
+        eaTransactionTypesSet = typedSet
         connDefault = dsDefault.GetReadWriteConnection(daCurrentTransaction)
 
         If Not eaTransactionTypesSet Is Nothing Then
@@ -303,8 +304,8 @@ Public Class eaTransactionTypesDataAdapter
                     End If
 
                 Next
-                dataSet.AcceptChanges()
                 connDefault.Commit()
+                dataSet.AcceptChanges()
             Catch e As Exception
                 connDefault.Rollback()
                 Throw e
@@ -312,6 +313,7 @@ Public Class eaTransactionTypesDataAdapter
                 Cleanup()
             End Try
         Else
+            Cleanup()
             Throw New ArgumentException(resourceManager.GetString("nulldset"))
         End If
 
