@@ -323,9 +323,11 @@ Public Class eaTransferTempDataAdapter
     Public Overridable Function Update(ByVal dataSet As System.Data.DataSet) As Integer Implements IDataAdapter.Update, IeaTransferTempDataAdapter.Update
         ' Passing a dataset of another type fails the cast. Passing Nothing reaches the
         ' ArgumentException below.
+        Dim typedSet As eaTransferTempDataSet = CType(dataSet, eaTransferTempDataSet)
+
         InitializeMembers()
 
-        eaTransferTempSet = CType(dataSet, eaTransferTempDataSet)
+        eaTransferTempSet = typedSet
 
         Dim updeaTransferTemp As eaTransferTempDataSet.eaTransferTempRow
 
@@ -353,11 +355,11 @@ Public Class eaTransferTempDataAdapter
                     End If
                 Next
 
-                ' AcceptChanges runs inside the Try. Any failure here, in a SQL statement, or in
-                ' an event handler rolls back the whole batch.
-                dataSet.AcceptChanges()
-
+                ' AcceptChanges runs after the commit. Any failure in the commit, in a SQL
+                ' statement, or in an event handler rolls back the whole batch.
                 connDefault.Commit()
+
+                dataSet.AcceptChanges()
             Catch ex As Exception
                 connDefault.Rollback()
                 Throw ex
@@ -366,6 +368,7 @@ Public Class eaTransferTempDataAdapter
             End Try
 
         Else
+            Cleanup()
             Throw New ArgumentException(resourceManager.GetString("nulldset"))
         End If
 
@@ -524,6 +527,10 @@ Public Class eaTransferTempDataAdapter
         lcmdeaTransferTempInsert.SetParameterDateObject(4, roweaTransferTemp("eaTranferTempDueDate"))
 
         Dim drFill As System.Data.IDataReader = lcmdeaTransferTempInsert.FetchData()
+        If lcmdeaTransferTempInsert.DupKey Then
+            drFill.Close()
+            Throw New System.Data.ConstraintException(String.Format(System.Globalization.CultureInfo.InvariantCulture, "Duplicate key in {0}", resourceManagerTables.GetString("eaTransferTemp")))
+        End If
         ' SCOPE_IDENTITY returns numeric, which the reader yields as Decimal. The generated ID is
         ' written back to the row before the Updated event, so handlers see the new key.
         roweaTransferTemp.eaTranferTempID = System.Convert.ToInt64(drFill.GetDecimal(0))
