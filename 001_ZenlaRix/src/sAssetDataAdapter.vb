@@ -165,8 +165,8 @@ Public Class sAssetDataAdapter
   End Property
 
   Public Overridable Function FillSchema(ByVal dataSet As System.Data.DataSet, ByVal schemaType As System.Data.SchemaType) As System.Data.DataTable() Implements System.Data.IDataAdapter.FillSchema
-    Dim ret(dataSet.Tables.Count) As DataTable
-    dataSet.Tables.CopyTo(ret, dataSet.Tables.Count)
+    Dim ret(dataSet.Tables.Count - 1) As DataTable
+    dataSet.Tables.CopyTo(ret, 0)
     Return ret
   End Function
 
@@ -223,10 +223,11 @@ Public Class sAssetDataAdapter
   End Function
 
 Private Sub SetFillParameters(ByVal strLocationName As string, ByVal strSiteName As string, ByVal strConditionDescription As string, ByVal strSerialNo As string, ByVal strDepartmentName As string, ByVal strCategoryDescription As string, ByVal strAssetNo As string, ByVal boolIsDisposed As Boolean)
-  ' Values are stored only when the parameter array does not exist yet. Later calls leave the
-  ' first stored values in place, and the parameterless Fill overloads replay those values.
+  ' The parameter array is created on first use. Each call stores its values, and the
+  ' parameterless Fill overloads replay the latest stored values.
   If fillDataParameters Is Nothing Then
      GetFillParameters()
+  End If
      fillDataParameters(0).Value = strLocationName
      fillDataParameters(1).Value = strSiteName
      fillDataParameters(2).Value = strConditionDescription
@@ -235,7 +236,6 @@ Private Sub SetFillParameters(ByVal strLocationName As string, ByVal strSiteName
      fillDataParameters(5).Value = strCategoryDescription
      fillDataParameters(6).Value = strAssetNo
      fillDataParameters(7).Value = boolIsDisposed
-  End If
 End Sub
 
  Public Overridable Overloads Function Fill(ByVal dataSet As sAssetDataSet ,ByVal strLocationName As String,ByVal strSiteName As String,ByVal strConditionDescription As String,ByVal strSerialNo As String,ByVal strDepartmentName As String,ByVal strCategoryDescription As String,ByVal strAssetNo As String,ByVal boolIsDisposed As Boolean) As Integer Implements IsAssetDataAdapter.Fill
