@@ -12,6 +12,7 @@ Public Class sAssetDataReader
 
     'Variables for transaction control and way of retrieving data:
     Private daCurrentTransaction As IDbTransaction
+    Private m_SlotTransaction As Boolean
     Private filterCondition As String
     Private filterString As String
     Private filterStringCond As String
@@ -58,6 +59,10 @@ Public Class sAssetDataReader
 
     Private Sub init_reader()
 
+        If dsDefault IsNot Nothing AndAlso Not m_Disposed Then Dispose()
+        eaAssetSelect3 = Nothing
+        connDefault = Nothing
+
         Initialize()
 
         orderString = GetOrderString(Order, True)
@@ -74,6 +79,7 @@ Public Class sAssetDataReader
         End Get
         Set(ByVal Value As System.Data.IDbTransaction)
             daCurrentTransaction = Value
+            m_SlotTransaction = False
         End Set
     End Property
 
@@ -169,10 +175,10 @@ Public Class sAssetDataReader
             ' The nested Finally blocks close the connection and dispose the data store even
             ' if closing the reader throws.
             Try
-                eaAssetSelect3.Close()
+                If eaAssetSelect3 IsNot Nothing Then eaAssetSelect3.Close()
             Finally
                 Try
-                    connDefault.Close()
+                    If connDefault IsNot Nothing Then connDefault.Close()
                 Finally
                     Cleanup()
                 End Try
@@ -270,7 +276,7 @@ Public Class sAssetDataReader
     End Function
 
     Protected Sub Cleanup()
-        dsDefault.Dispose()
+        If dsDefault IsNot Nothing Then dsDefault.Dispose()
     End Sub
 
     Private Sub Initialize()
@@ -288,9 +294,10 @@ Public Class sAssetDataReader
         lV13strCat = ""
 
         ' The thread-slot transaction is used only when none was set through Transaction, so
-        ' an explicit transaction takes priority.
-        If Transaction Is Nothing Then
-            Transaction = System.Threading.Thread.GetData(System.Threading.Thread.GetNamedDataSlot(DeklaritTransaction.TransactionSlotName))
+        ' an explicit transaction takes priority. The slot is read again on each call.
+        If Transaction Is Nothing OrElse m_SlotTransaction Then
+            daCurrentTransaction = System.Threading.Thread.GetData(System.Threading.Thread.GetNamedDataSlot(DeklaritTransaction.TransactionSlotName))
+            m_SlotTransaction = True
         End If
     End Sub
 
