@@ -267,8 +267,8 @@ Public Class sAssetTypeDataAdapter
     End Property
 
     Public Overridable Function FillSchema(ByVal dataSet As System.Data.DataSet, ByVal schemaType As System.Data.SchemaType) As System.Data.DataTable() Implements System.Data.IDataAdapter.FillSchema
-        Dim dt(dataSet.Tables.Count) As DataTable
-        dataSet.Tables.CopyTo(dt, dataSet.Tables.Count)
+        Dim dt(dataSet.Tables.Count - 1) As DataTable
+        dataSet.Tables.CopyTo(dt, 0)
         Return dt
     End Function
 
@@ -402,7 +402,7 @@ Public Class sAssetTypeDataAdapter
     End Function
 
     Public Overridable Overloads Function Fill(ByVal dataSet As DataSet) As Integer Implements System.Data.IDataAdapter.Fill, IsAssetTypeDataAdapter.Fill
-        sAssetTypeSet = CType(dataSet, sAssetTypeDataSet)
+        sAssetTypeSet = TryCast(dataSet, sAssetTypeDataSet)
         If Not (sAssetTypeSet Is Nothing) Then
             Return Me.Fill(sAssetTypeSet)
         Else
@@ -415,7 +415,7 @@ Public Class sAssetTypeDataAdapter
 
 	'Fills a range of rows of a Dataset
 	Public Overridable Overloads Function FillPage(ByVal dataSet As System.Data.DataSet, ByVal startRow As Integer, ByVal maxRows As Integer) As Integer Implements IsAssetTypeDataAdapter.FillPage
-        sAssetTypeSet = CType(dataSet, sAssetTypeDataSet)
+        sAssetTypeSet = TryCast(dataSet, sAssetTypeDataSet)
         If Not (sAssetTypeSet Is Nothing) Then
             Return FillPage(sAssetTypeSet, startRow, maxRows)
         Else
