@@ -153,8 +153,8 @@ Private Shared attributeNames As String() = {"TM1.[ContactFirstName]", "TM1.[Con
   Public Overridable Function FillSchema(ByVal dataSet As System.Data.DataSet, ByVal schemaType As System.Data.SchemaType) As System.Data.DataTable() Implements System.Data.IDataAdapter.FillSchema
 
       Dim dtReturn As DataTable()
-      ReDim dtReturn(dataSet.Tables.Count)
-      dataSet.Tables.CopyTo(dtReturn, dataSet.Tables.Count)
+      ReDim dtReturn(dataSet.Tables.Count - 1)
+      dataSet.Tables.CopyTo(dtReturn, 0)
 
       Return dtReturn
   End Function
@@ -179,14 +179,14 @@ Private Shared attributeNames As String() = {"TM1.[ContactFirstName]", "TM1.[Con
 
 
   ''' <summary>
-  ''' The company id is stored only while fillDataParameters is still Nothing. Once the
-  ''' parameters exist, later calls leave the first stored value in place.
+  ''' The parameters are created when fillDataParameters is still Nothing. Every call
+  ''' stores the given company id, replacing any earlier value.
   ''' </summary>
   Private Sub SetFillParameters(ByVal intCompanyId As Integer)
       If fillDataParameters Is Nothing Then
           GetFillParameters()
-          fillDataParameters(0).Value = intCompanyId
       End If
+      fillDataParameters(0).Value = intCompanyId
   End Sub
 
   Public Overridable Function Fill(ByVal dataSet As sNonEmployeeDataSet, ByVal intCompanyId As Integer) As Integer Implements IsNonEmployeeDataAdapter.Fill
@@ -299,7 +299,7 @@ Private Shared attributeNames As String() = {"TM1.[ContactFirstName]", "TM1.[Con
   ''' earlier call.
   ''' </summary>
   Public Overridable Function Fill(ByVal dataSet As System.Data.DataSet) As Integer Implements System.Data.IDataAdapter.Fill, IsNonEmployeeDataAdapter.Fill
-      sNonEmployeeSet = CType(dataSet, sNonEmployeeDataSet)
+      sNonEmployeeSet = TryCast(dataSet, sNonEmployeeDataSet)
 
       If Not (sNonEmployeeSet Is Nothing) Then
           Return Fill(sNonEmployeeSet)
@@ -313,7 +313,7 @@ Private Shared attributeNames As String() = {"TM1.[ContactFirstName]", "TM1.[Con
   End Function
 
   Public Overridable Function FillPage(ByVal dataSet As System.Data.DataSet, ByVal startRow As Integer, ByVal maxRows As Integer) As Integer Implements IsNonEmployeeDataAdapter.FillPage
-      sNonEmployeeSet = CType(dataSet, sNonEmployeeDataSet)
+      sNonEmployeeSet = TryCast(dataSet, sNonEmployeeDataSet)
 
       If (Not (sNonEmployeeSet Is Nothing)) Then
           Return FillPage(sNonEmployeeSet, startRow, maxRows)
