@@ -12,6 +12,7 @@ Public Class sNonEmployeeDataReader
 	Implements IDisposable
 
        Private daCurrentTransaction As System.Data.IDbTransaction
+       Private m_SlotTransaction As Boolean
 
        Private filterCondition As String
        Private filterString As String
@@ -43,6 +44,7 @@ Public Class sNonEmployeeDataReader
        End Sub
 
        Private Sub init_reader()
+           If Not connDefault Is Nothing Then Dispose()
            Initialize()
 
            Me.orderString = GetOrderString(Me.Order, True)
@@ -61,6 +63,7 @@ Public Class sNonEmployeeDataReader
            End Get
            Set(ByVal Value As System.Data.IDbTransaction)
                daCurrentTransaction = Value
+               m_SlotTransaction = False
            End Set
        End Property
 
@@ -107,10 +110,10 @@ Public Class sNonEmployeeDataReader
                ' The nested Finally blocks still close the connection and dispose the store when
                ' closing the reader throws.
                Try
-                   xContactsSelect3.Close()
+                   If Not xContactsSelect3 Is Nothing Then xContactsSelect3.Close()
                Finally
                    Try
-                       connDefault.Close()
+                       If Not connDefault Is Nothing Then connDefault.Close()
                    Finally
                        Cleanup()
                    End Try
@@ -168,7 +171,7 @@ Public Class sNonEmployeeDataReader
        End Function
 
        Protected Sub Cleanup()
-           dsDefault.Dispose()
+           If Not dsDefault Is Nothing Then dsDefault.Dispose()
 
        End Sub
        Private Sub Initialize()
@@ -177,9 +180,11 @@ Public Class sNonEmployeeDataReader
            scmdbuf = ""
            m_WhereString = ""
 
-           ' With no transaction set, the one in this thread's named data slot is used.
-           If (Transaction Is Nothing) Then
-               Transaction = CType(System.Threading.Thread.GetData(System.Threading.Thread.GetNamedDataSlot(DeklaritTransaction.TransactionSlotName)), System.Data.IDbTransaction)
+           ' With no transaction set, the one in this thread's named data slot is used, looked up
+           ' again on each call.
+           If (Transaction Is Nothing) OrElse m_SlotTransaction Then
+               daCurrentTransaction = CType(System.Threading.Thread.GetData(System.Threading.Thread.GetNamedDataSlot(DeklaritTransaction.TransactionSlotName)), System.Data.IDbTransaction)
+               m_SlotTransaction = True
            End If
        End Sub
 
