@@ -416,7 +416,7 @@ Public Class sNonEmployeeDataSet
             type.Attributes.Add(attribute1)
             Dim attribute2 As XmlSchemaAttribute = New XmlSchemaAttribute()
             attribute2.Name = "tableTypeName"
-            attribute2.FixedValue = "InvoiceDataTable"
+            attribute2.FixedValue = "xContactsDataTable"
             type.Attributes.Add(attribute2)
             type.Particle = sequence
             Return type
