@@ -162,14 +162,13 @@ Public Class vwAssetAttachmentDataAdapter
     End Function
 
     ''' <summary>
-    ''' The value is stored only when the parameter array is first created. Later calls leave the
-    ''' stored id as it is.
+    ''' The parameter array is created on first use, and every call stores the given id in it.
     ''' </summary>
     Private Sub SetFillParameters(ByVal intAssetID As Integer)
         If fillDataParameters Is Nothing Then
             GetFillParameters()
-            fillDataParameters(0).Value = intAssetID
         End If
+        fillDataParameters(0).Value = intAssetID
     End Sub
 
     ''' <summary>
@@ -259,7 +258,7 @@ Public Class vwAssetAttachmentDataAdapter
 
 
     Public Overridable Function Fill(ByVal dataSet As System.Data.DataSet) As Integer Implements System.Data.IDataAdapter.Fill, IvwAssetAttachmentDataAdapter.Fill
-        vwAssetAttachmentSet = CType(dataSet, vwAssetAttachmentDataSet)
+        vwAssetAttachmentSet = TryCast(dataSet, vwAssetAttachmentDataSet)
         If Not vwAssetAttachmentSet Is Nothing Then
             Return Fill(vwAssetAttachmentSet)
         Else
@@ -271,7 +270,7 @@ Public Class vwAssetAttachmentDataAdapter
     End Function
 
     Public Overridable Function FillPage(ByVal dataSet As System.Data.DataSet, ByVal startRow As Integer, ByVal maxRows As Integer) As Integer Implements IvwAssetAttachmentDataAdapter.FillPage
-        vwAssetAttachmentSet = CType(dataSet, vwAssetAttachmentDataSet)
+        vwAssetAttachmentSet = TryCast(dataSet, vwAssetAttachmentDataSet)
         If Not vwAssetAttachmentSet Is Nothing Then
             Return FillPage(vwAssetAttachmentSet, startRow, maxRows)
         Else
