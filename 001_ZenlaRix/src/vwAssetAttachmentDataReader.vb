@@ -17,6 +17,7 @@ Public Class vwAssetAttachmentDataReader
 
 
     Private daCurrentTransaction As IDbTransaction
+    Private m_SlotTransaction As Boolean
     Private filterCondition As String
     Private filterString As String
     Private filterStringCond As String
@@ -61,6 +62,7 @@ Public Class vwAssetAttachmentDataReader
         End Get
         Set(ByVal Value As IDbTransaction)
             daCurrentTransaction = Value
+            m_SlotTransaction = False
         End Set
     End Property
 
@@ -68,6 +70,10 @@ Public Class vwAssetAttachmentDataReader
     ''' The returned reader belongs to this object, and Dispose closes it.
     ''' </summary>
     Public Function Open(ByVal intAssetID As Integer) As IDataReader
+        Dispose()
+        eaAssetAttachmentSelect3 = Nothing
+        connDefault = Nothing
+        dsDefault = Nothing
         init_reader()
         m_Closed = False
         connDefault = dsDefault.GetReadWriteConnection(daCurrentTransaction)
@@ -95,10 +101,10 @@ Public Class vwAssetAttachmentDataReader
             Me.m_Disposed = True
 
             Try
-                eaAssetAttachmentSelect3.Close()
+                If eaAssetAttachmentSelect3 IsNot Nothing Then eaAssetAttachmentSelect3.Close()
             Finally
                 Try
-                    connDefault.Close()
+                    If connDefault IsNot Nothing Then connDefault.Close()
                 Finally
                     Cleanup()
                 End Try
@@ -201,7 +207,7 @@ Public Class vwAssetAttachmentDataReader
             "TM1.[AssetAttachmentFileName]", "T2.[AttachmentTypeDescription]"}
 
     Protected Sub Cleanup()
-        dsDefault.Dispose()
+        If dsDefault IsNot Nothing Then dsDefault.Dispose()
     End Sub
 
     ''' <summary>
@@ -214,8 +220,9 @@ Public Class vwAssetAttachmentDataReader
 
         scmdbuf = ""
         m_WhereString = ""
-        If Transaction Is Nothing Then
-            Transaction = Thread.GetData(Thread.GetNamedDataSlot(DeklaritTransaction.TransactionSlotName))
+        If Transaction Is Nothing OrElse m_SlotTransaction Then
+            daCurrentTransaction = Thread.GetData(Thread.GetNamedDataSlot(DeklaritTransaction.TransactionSlotName))
+            m_SlotTransaction = True
         End If
     End Sub
 
