@@ -180,19 +180,18 @@ Public Class vwAssetCategoryDataAdapter
     End Function
 
     ''' <summary>
-    ''' Values are written only on the call that creates the array. Later calls leave the stored
-    ''' values unchanged, and those stored values are what Fill(dataSet) and FillPage(dataSet, ...)
-    ''' reuse.
+    ''' Values are written on every call, and those stored values are what Fill(dataSet) and
+    ''' FillPage(dataSet, ...) reuse.
     ''' </summary>
     Private Sub SetFillParameters(ByVal strAssetCategoryDescription As String, ByVal boolIsActive As Boolean)
         If fillDataParameters Is Nothing Then
             ' initialize fillDataParameters array
             GetFillParameters()
+        End If
 
             ' set parameter values
             fillDataParameters(0).Value = CType(strAssetCategoryDescription, String)
             fillDataParameters(1).Value = CType(boolIsActive, Boolean)
-        End If
     End Sub
 
     ''' <summary>
