@@ -7,6 +7,7 @@ Imports System.Collections
 Public Class vwAssetCategoryDataReader
 	Implements IDisposable
     Private daCurrentTransaction As System.Data.IDbTransaction
+    Private m_SlotTransaction As Boolean
 
 #Region "Properties"
 
@@ -30,6 +31,9 @@ Public Class vwAssetCategoryDataReader
 	''' A new data store is created on every Open, so each opened reader has its own.
 	''' </summary>
 	Private Sub init_reader()
+		Dispose()
+		eaAssetCategorySelect3 = Nothing
+		connDefault = Nothing
 		Initialize()
 		orderString = GetOrderString(Order, True)
 		reverseOrderString = GetOrderString(Order, False)
@@ -44,6 +48,7 @@ Public Class vwAssetCategoryDataReader
 		End Get
         Set(ByVal Value As System.Data.IDbTransaction)
             daCurrentTransaction = Value
+            m_SlotTransaction = False
         End Set
     End Property
 
@@ -94,10 +99,10 @@ Public Class vwAssetCategoryDataReader
 		If Not(m_Disposed) Then
 			m_Disposed = True
 			Try
-				eaAssetCategorySelect3.Close()
+				If eaAssetCategorySelect3 IsNot Nothing Then eaAssetCategorySelect3.Close()
 			Finally
 				Try
-					connDefault.Close()
+					If connDefault IsNot Nothing Then connDefault.Close()
 				Finally
 					Cleanup()
 				End Try
@@ -188,13 +193,13 @@ Public Class vwAssetCategoryDataReader
 
 
 	Protected Sub Cleanup()
-		dsDefault.Dispose()
+		If dsDefault IsNot Nothing Then dsDefault.Dispose()
 	End Sub
 
 
 	''' <summary>
-	''' The thread-slot transaction is read only while Transaction is Nothing, and it is then kept
-	''' for later calls to Open.
+	''' The thread-slot transaction is read only while no Transaction was set, and it is read again
+	''' on later calls to Open.
 	''' </summary>
 	Private Sub Initialize()
 
@@ -203,8 +208,9 @@ Public Class vwAssetCategoryDataReader
 		scmdbuf = ""
         m_WhereString = ""
         lV8strAsse = ""
-        If Transaction Is Nothing Then
-            Transaction = DirectCast( System.Threading.Thread.GetData(System.Threading.Thread.GetNamedDataSlot(DeklaritTransaction.TransactionSlotName)) , System.Data.IDbTransaction)
+        If Transaction Is Nothing OrElse m_SlotTransaction Then
+            daCurrentTransaction = DirectCast( System.Threading.Thread.GetData(System.Threading.Thread.GetNamedDataSlot(DeklaritTransaction.TransactionSlotName)) , System.Data.IDbTransaction)
+            m_SlotTransaction = True
         End If
     End Sub
 
