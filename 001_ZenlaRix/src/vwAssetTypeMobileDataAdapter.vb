@@ -220,9 +220,9 @@ Public Class vwAssetTypeMobileDataAdapter
     Private Overloads Sub SetFillParameters(ByVal strAssetTypeName As String, ByVal strAssetTypeDescription As String)
         If (Me.fillDataParameters Is Nothing) Then
             GetFillParameters()
-            Me.fillDataParameters(0).Value = strAssetTypeName
-            Me.fillDataParameters(1).Value = strAssetTypeDescription
         End If
+        Me.fillDataParameters(0).Value = strAssetTypeName
+        Me.fillDataParameters(1).Value = strAssetTypeDescription
 
     End Sub
 
@@ -345,7 +345,7 @@ Public Class vwAssetTypeMobileDataAdapter
     End Function
 
     Public Overridable Function Fill(ByVal dataSet As System.Data.DataSet) As Integer Implements System.Data.IDataAdapter.Fill, IvwAssetTypeMobileDataAdapter.Fill
-        vwAssetTypeMobileSet = CType(dataSet, vwAssetTypeMobileDataSet)
+        vwAssetTypeMobileSet = TryCast(dataSet, vwAssetTypeMobileDataSet)
 
         ' Only a vwAssetTypeMobileDataSet passes this cast; it is then filled directly.
         If (Not vwAssetTypeMobileSet Is Nothing) Then
@@ -360,7 +360,7 @@ Public Class vwAssetTypeMobileDataAdapter
 
     Public Overridable Function FillPage(ByVal dataSet As System.Data.DataSet, ByVal startRow As Integer, ByVal maxRows As Integer) As Integer Implements IvwAssetTypeMobileDataAdapter.FillPage
 
-        vwAssetTypeMobileSet = CType(dataSet, vwAssetTypeMobileDataSet)
+        vwAssetTypeMobileSet = TryCast(dataSet, vwAssetTypeMobileDataSet)
 
         If (Not vwAssetTypeMobileSet Is Nothing) Then
             Return Me.FillPage(vwAssetTypeMobileSet, startRow, maxRows)
