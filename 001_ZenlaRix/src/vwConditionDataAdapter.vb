@@ -137,8 +137,8 @@ Public Class vwConditionDataAdapter
 	
 	Public Function FillSchema(ByVal dataSet As System.Data.DataSet, ByVal schemaType As System.Data.SchemaType) As System.Data.DataTable() Implements System.Data.IDataAdapter.FillSchema
 		Dim dt As DataTable()
-		ReDim dt(dataSet.Tables.Count)
-		dataSet.Tables.CopyTo(dt, dataSet.Tables.Count)
+		ReDim dt(dataSet.Tables.Count - 1)
+		dataSet.Tables.CopyTo(dt, 0)
 		Return dt
 	End Function
 	
@@ -173,16 +173,15 @@ Public Class vwConditionDataAdapter
        End Function
 
        ''' <summary>
-       ''' Values are stored only on the call that creates the parameter array; later calls leave
-       ''' the first values in place. The parameterless Fill and FillPage overloads replay these
-       ''' stored values.
+       ''' Values are stored on every call, replacing earlier values. The parameterless Fill and
+       ''' FillPage overloads replay these stored values.
        ''' </summary>
        Private Sub SetFillParameters(ByVal strDescription As String, ByVal boolIsActive As Boolean)
            If fillDataParameters Is Nothing Then
                GetFillParameters()
-               fillDataParameters(0).Value = CType(strDescription, String)
-               fillDataParameters(1).Value = CType(boolIsActive, Boolean)
            End If
+           fillDataParameters(0).Value = CType(strDescription, String)
+           fillDataParameters(1).Value = CType(boolIsActive, Boolean)
        End Sub
 
        ''' <summary>
@@ -315,12 +314,13 @@ Public Class vwConditionDataAdapter
        End Function
 
        ''' <summary>
-       ''' CType to vwConditionDataSet throws InvalidCastException for a DataSet of any other type.
+       ''' A DataSet of any other type is filled through a new vwConditionDataSet that is then
+       ''' merged into it.
        ''' The call goes through the stored fill parameters, so a typed Fill or GetFillParameters
        ''' must have run first.
        ''' </summary>
        Public Overloads Function Fill(ByVal dataSet As System.Data.DataSet) As Integer Implements System.Data.IDataAdapter.Fill, IvwConditionDataAdapter.Fill
-           vwConditionSet = CType(dataSet, vwConditionDataSet)
+           vwConditionSet = TryCast(dataSet, vwConditionDataSet)
 
            If vwConditionSet Is Nothing Then
                vwConditionSet = New vwConditionDataSet()
@@ -333,7 +333,7 @@ Public Class vwConditionDataAdapter
        End Function
 	
 	Public Overloads Function FillPage(ByVal dataSet As System.Data.DataSet, ByVal startRow As Integer, ByVal maxRows As Integer) As Integer Implements IvwConditionDataAdapter.FillPage
-		vwConditionSet = CType(dataSet, vwConditionDataSet)
+		vwConditionSet = TryCast(dataSet, vwConditionDataSet)
 		
 		If vwConditionSet Is Nothing Then
 			vwConditionSet = New vwConditionDataSet()
