@@ -9,6 +9,7 @@ Public Class vwConditionDataReader
        Implements System.IDisposable
 
        Dim daCurrentTransaction As System.Data.IDbTransaction
+       Dim m_SlotTransaction As Boolean
 	Dim filterCondition As String
 	Dim filterString As String
 	Dim filterStringCond As String
@@ -32,6 +33,7 @@ Public Class vwConditionDataReader
        End Sub
 
        Private Sub init_reader()
+           If Not Me.connDefault Is Nothing Then Dispose()
            Initialize()
            Me.orderString = Me.GetOrderString(Me.Order, True)
            Me.reverseOrderString = Me.GetOrderString(Me.Order, False)
@@ -46,6 +48,7 @@ Public Class vwConditionDataReader
            End Get
            Set(ByVal Value As System.Data.IDbTransaction)
                daCurrentTransaction = Value
+               m_SlotTransaction = False
            End Set
        End Property
 	
@@ -97,10 +100,10 @@ Public Class vwConditionDataReader
                m_Disposed = True
 
                Try
-                   Me.eaConditionSelect3.Close()
+                   If Not Me.eaConditionSelect3 Is Nothing Then Me.eaConditionSelect3.Close()
                Finally
                    Try
-                       Me.connDefault.Close()
+                       If Not Me.connDefault Is Nothing Then Me.connDefault.Close()
                    Finally
                        Cleanup()
                    End Try
@@ -191,7 +194,7 @@ Public Class vwConditionDataReader
 
        #Region "Cleanup"
        Protected Sub Cleanup()
-           dsDefault.Dispose()
+           If Not dsDefault Is Nothing Then dsDefault.Dispose()
        End Sub
 	#End Region
 
@@ -203,8 +206,9 @@ Public Class vwConditionDataReader
            lV8strDesc = ""
            ' Only when no transaction was set, the ambient one is taken from the named thread
            ' slot; the result is Nothing if the slot is empty.
-           If Transaction Is Nothing Then
-               Transaction = DirectCast(System.Threading.Thread.GetData(System.Threading.Thread.GetNamedDataSlot(DeklaritTransaction.TransactionSlotName)), System.Data.IDbTransaction)
+           If Transaction Is Nothing OrElse m_SlotTransaction Then
+               daCurrentTransaction = DirectCast(System.Threading.Thread.GetData(System.Threading.Thread.GetNamedDataSlot(DeklaritTransaction.TransactionSlotName)), System.Data.IDbTransaction)
+               m_SlotTransaction = True
            End If
        End Sub
 
