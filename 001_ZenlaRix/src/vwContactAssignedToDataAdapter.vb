@@ -127,8 +127,8 @@ Public Class vwContactAssignedToDataAdapter
     Private Sub SetFillParameters(ByVal intCompanyID As Int32)
         If fillDataParameters Is Nothing Then
             GetFillParameters()
-            fillDataParameters(0).Value = intCompanyID
         End If
+        fillDataParameters(0).Value = intCompanyID
     End Sub
 
     Private rowxContacts As vwContactAssignedToDataSet.xContactsRow
