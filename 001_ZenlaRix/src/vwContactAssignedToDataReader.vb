@@ -12,6 +12,7 @@ Public Class vwContactAssignedToDataReader
     Implements System.IDisposable
 
     Private daCurrentTransaction As System.Data.IDbTransaction
+    Private m_SlotTransaction As Boolean
 
     Public Property Transaction As System.Data.IDbTransaction
         Get
@@ -19,6 +20,7 @@ Public Class vwContactAssignedToDataReader
         End Get
         Set
             daCurrentTransaction = Value
+            m_SlotTransaction = False
         End Set
     End Property
 
@@ -40,6 +42,7 @@ Public Class vwContactAssignedToDataReader
     Private xContactsSelect3 As System.Data.IDataReader
 
     Private Sub init_reader()
+        If connDefault IsNot Nothing Then Dispose()
         Initialize()
         orderString = GetOrderString(Order, True)
         reverseOrderString = GetOrderString(Order, False)
@@ -124,12 +127,12 @@ Public Class vwContactAssignedToDataReader
         If Not m_Disposed Then
             m_Disposed = True
             Try
-                xContactsSelect3.Close()
+                If xContactsSelect3 IsNot Nothing Then xContactsSelect3.Close()
             Finally
                 Try
-                    connDefault.Close()
+                    If connDefault IsNot Nothing Then connDefault.Close()
                 Finally
-                    Cleanup()
+                    If dsDefault IsNot Nothing Then Cleanup()
                 End Try
             End Try
         End If
@@ -177,8 +180,9 @@ Public Class vwContactAssignedToDataReader
         m_Closed = False
         scmdbuf = ""
         m_WhereString = ""
-        If Transaction Is Nothing Then
-            Transaction = CType(Thread.GetData(Thread.GetNamedDataSlot(DeklaritTransaction.TransactionSlotName)), System.Data.IDbTransaction)
+        If Transaction Is Nothing OrElse m_SlotTransaction Then
+            daCurrentTransaction = CType(Thread.GetData(Thread.GetNamedDataSlot(DeklaritTransaction.TransactionSlotName)), System.Data.IDbTransaction)
+            m_SlotTransaction = True
         End If
     End Sub
 
