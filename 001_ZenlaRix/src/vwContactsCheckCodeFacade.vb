@@ -139,8 +139,8 @@ Public Class vwContactsCheckCodeDataAdapter
 	Public Overridable Function FillSchema(ByVal dataSet As DataSet, _
 	  ByVal schemaType As SchemaType) As DataTable() Implements  _
 	  System.Data.IDataAdapter.FillSchema
-		Dim Tables(dataSet.Tables.Count) As DataTable
-		dataSet.Tables.CopyTo(Tables, dataSet.Tables.Count)
+		Dim Tables(dataSet.Tables.Count - 1) As DataTable
+		dataSet.Tables.CopyTo(Tables, 0)
 		Return Tables
 	End Function
 
@@ -172,8 +172,8 @@ Public Class vwContactsCheckCodeDataAdapter
 
 		If fillDataParameters Is Nothing Then
 			GetFillParameters()
-			fillDataParameters(0).Value = strCode
 		End If
+		fillDataParameters(0).Value = strCode
 
 	End Sub
 
@@ -533,6 +533,8 @@ Public Class vwContactsCheckCodeDataReader
 
 	Private Sub init_reader()
 
+		' Releases what an earlier Open left open.
+		If Not dsDefault Is Nothing Then Dispose()
 		Initialize()
 
 		orderString = GetOrderString(Order, True)
@@ -557,6 +559,7 @@ Public Class vwContactsCheckCodeDataReader
 		End Get
 		Set(ByVal Value As IDbTransaction)
 			daCurrentTransaction = Value
+			m_SlotTransaction = False
 		End Set
 	End Property
 
@@ -589,12 +592,12 @@ Public Class vwContactsCheckCodeDataReader
 			m_Disposed = True
 			Try
 				' Close DataReader
-				Me.xContactsSelect3.Close()
+				If Not Me.xContactsSelect3 Is Nothing Then Me.xContactsSelect3.Close()
 			Finally
 				' The nested Finally blocks close the connection and dispose the store even if
 				' closing the reader throws.
 				Try
-					Me.connDefault.Close()
+					If Not Me.connDefault Is Nothing Then Me.connDefault.Close()
 				Finally
 					Cleanup()
 				End Try
@@ -653,7 +656,7 @@ Public Class vwContactsCheckCodeDataReader
 	End Function
 
 	Protected Sub Cleanup()
-		dsDefault.Dispose()
+		If Not dsDefault Is Nothing Then dsDefault.Dispose()
 	End Sub
 
 	Private Sub Initialize()
@@ -663,12 +666,16 @@ Public Class vwContactsCheckCodeDataReader
 		scmdbuf = ""
 		m_WhereString = ""
 
-		If Transaction Is Nothing Then Transaction = Threading.Thread.GetData(Threading.Thread.GetNamedDataSlot(DeklaritTransaction.TransactionSlotName))
+		If Transaction Is Nothing OrElse m_SlotTransaction Then
+			daCurrentTransaction = Threading.Thread.GetData(Threading.Thread.GetNamedDataSlot(DeklaritTransaction.TransactionSlotName))
+			m_SlotTransaction = True
+		End If
 
 	End Sub
 
 	Private m_Disposed As Boolean
 	Private m_Closed As Boolean
+	Private m_SlotTransaction As Boolean
 	Private scmdbuf As String
 	Private m_WhereString As String
 	Private dsDefault As Deklarit.Data.DataStore
