@@ -130,8 +130,8 @@ Public Class vwDepartmentDataAdapter
 	End Property
 
 	Public Overridable Function FillSchema(ByVal dataSet As DataSet, ByVal schemaType As SchemaType) As DataTable() Implements IDataAdapter.FillSchema
-		Dim dataTables(dataSet.Tables.Count) As DataTable
-		dataSet.Tables.copyTo(dataTables, dataSet.Tables.Count)
+		Dim dataTables(dataSet.Tables.Count - 1) As DataTable
+		dataSet.Tables.copyTo(dataTables, 0)
 		Return dataTables
 	End Function
 
@@ -154,8 +154,8 @@ Public Class vwDepartmentDataAdapter
 	Private Sub SetFillParameters(ByVal strCode as string	)
 		If Me.fillDataParameters Is Nothing Then
 			Me.GetFillParameters()
-			fillDataParameters(0).Value = strCode
 		End If
+		fillDataParameters(0).Value = strCode
 	End Sub
 
 	''' <summary>
@@ -249,7 +249,7 @@ Public Class vwDepartmentDataAdapter
 
 	Public Overridable Function Fill(ByVal dataSet As DataSet) As Integer Implements IDataAdapter.Fill, IvwDepartmentDataAdapter.Fill
 
-		vwDepartmentSet = dataSet
+		vwDepartmentSet = TryCast(dataSet, vwDepartmentDataSet)
 		If Not (vwDepartmentSet Is Nothing) Then
 			Return Fill(vwDepartmentSet)
 		Else
@@ -263,7 +263,7 @@ Public Class vwDepartmentDataAdapter
 
 	Public Overridable Function FillPage(ByVal dataSet As DataSet, ByVal startRow As integer, ByVal maxRows As integer) As Integer Implements IvwDepartmentDataAdapter.FillPage
 
-		vwDepartmentSet = dataSet
+		vwDepartmentSet = TryCast(dataSet, vwDepartmentDataSet)
 		If Not (vwDepartmentSet Is Nothing) Then
 			Return FillPage(vwDepartmentSet, startRow, maxRows)
 		Else
@@ -490,6 +490,7 @@ Public Class vwDepartmentDataReader
 	Private m_WhereString As String
 	Private m_Disposed As Boolean
 	Private m_Closed As Boolean
+	Private m_SlotTransaction As Boolean
 	Private lV8strCode As String
 	Private dsDefault As DataStore
 	Private connDefault As ReadWriteConnection
@@ -508,6 +509,8 @@ Public Class vwDepartmentDataReader
 	''' A new DataStore is created on every Open, because Dispose disposes the previous one.
 	''' </summary>
 	Private sub init_reader() 
+		' Releases what an earlier Open left open.
+		If Not (dsDefault Is Nothing) Then Dispose
 		Initialize
 		orderString = GetOrderString(Order, True)
 		reverseOrderString = GetOrderString(Order, False)
@@ -522,6 +525,7 @@ Public Class vwDepartmentDataReader
 		End Get
 		Set (Byval Value As IDbTransaction)
 			daCurrentTransaction = Value
+			m_SlotTransaction = False
 		End Set
 	End Property
 
@@ -555,10 +559,14 @@ Public Class vwDepartmentDataReader
 			' The nested Finally blocks still close the connection and dispose the store when
 			' closing the reader throws.
 			Try
-				xDepartmentSelect3.Close()
+				If Not (xDepartmentSelect3 Is Nothing) Then
+					xDepartmentSelect3.Close()
+				End If
 			Finally
 				Try
-					connDefault.Close()
+					If Not (connDefault Is Nothing) Then
+						connDefault.Close()
+					End If
 				Finally
 					Cleanup
 				End Try
@@ -660,7 +668,9 @@ Public Class vwDepartmentDataReader
 #Region " Initialize & Cleanup "
 
 	Protected Sub Cleanup()
-		dsDefault.Dispose()
+		If Not (dsDefault Is Nothing) Then
+			dsDefault.Dispose()
+		End If
 	End Sub
 
 	Private Sub Initialize()
@@ -673,8 +683,9 @@ Public Class vwDepartmentDataReader
 
 		lV8strCode = ""
 
-		If Transaction Is Nothing Then
-			Transaction = CType(System.Threading.Thread.GetData(System.Threading.Thread.GetNamedDataSlot(DeklaritTransaction.TransactionSlotName)), IDbTransaction)
+		If Transaction Is Nothing OrElse m_SlotTransaction Then
+			daCurrentTransaction = CType(System.Threading.Thread.GetData(System.Threading.Thread.GetNamedDataSlot(DeklaritTransaction.TransactionSlotName)), IDbTransaction)
+			m_SlotTransaction = True
 		End If
 
 
