@@ -223,8 +223,8 @@ Public Class vwDepreciationByAssetNoDataAdapter
   End Property
 
   Public Overridable Function FillSchema(ByVal dataSet As DataSet, ByVal schemaType As SchemaType) As DataTable() Implements IDataAdapter.FillSchema
-    Dim dataTableArray(dataSet.Tables.Count) As DataTable
-    dataSet.Tables.CopyTo(dataTableArray, dataSet.Tables.Count)
+    Dim dataTableArray(dataSet.Tables.Count - 1) As DataTable
+    dataSet.Tables.CopyTo(dataTableArray, 0)
     Return dataTableArray
   End Function
 
@@ -251,8 +251,8 @@ Public Class vwDepreciationByAssetNoDataAdapter
   Private Sub SetFillParameters(ByVal intAssetID As Integer)
     If (fillDataParameters Is Nothing) Then
       GetFillParameters()
-      fillDataParameters(0).Value = intAssetID
     End If
+    fillDataParameters(0).Value = intAssetID
   End Sub
 
 #End Region
@@ -357,7 +357,7 @@ Public Class vwDepreciationByAssetNoDataAdapter
   ''' parameters.
   ''' </summary>
   Public Overridable Function Fill(ByVal dataSet As DataSet) As Integer Implements IDataAdapter.Fill, IvwDepreciationByAssetNoDataAdapter.Fill
-    Me.vwDepreciationByAssetNoSet = CType(dataSet, vwDepreciationByAssetNoDataSet)
+    Me.vwDepreciationByAssetNoSet = TryCast(dataSet, vwDepreciationByAssetNoDataSet)
     If Not Me.vwDepreciationByAssetNoSet Is Nothing Then
       Return Fill(Me.vwDepreciationByAssetNoSet)
     Else
@@ -369,7 +369,7 @@ Public Class vwDepreciationByAssetNoDataAdapter
   End Function
 
   Public Overridable Function FillPage(ByVal dataSet As DataSet, ByVal startRow As Integer, ByVal maxRows As Integer) As Integer Implements IvwDepreciationByAssetNoDataAdapter.FillPage
-    Me.vwDepreciationByAssetNoSet = CType(dataSet, vwDepreciationByAssetNoDataSet)
+    Me.vwDepreciationByAssetNoSet = TryCast(dataSet, vwDepreciationByAssetNoDataSet)
     If Not Me.vwDepreciationByAssetNoSet Is Nothing Then
       Return FillPage(Me.vwDepreciationByAssetNoSet, startRow, maxRows)
     Else
