@@ -20,6 +20,7 @@ Public Class vwDepreciationByAssetNoDataReader
 #Region "Private members declarations"
   ' Transaction member
   Private daCurrentTransaction As IDbTransaction
+  Private m_SlotTransaction As Boolean
   ' Specifies filter condition and its string representation
   Private filterCondition As String
   Private filterString As String
@@ -111,6 +112,7 @@ Public Class vwDepreciationByAssetNoDataReader
     End Get
     Set(ByVal Value As IDbTransaction)
       Me.daCurrentTransaction = Value
+      Me.m_SlotTransaction = False
     End Set
   End Property
 #End Region
@@ -118,6 +120,7 @@ Public Class vwDepreciationByAssetNoDataReader
 #Region "OpenDataReader"
   Public Function Open(ByVal intAssetID As Integer) As IDataReader
 
+    Me.Dispose()
     init_reader()
     ' The connection may belong to the transaction that Initialize took from the thread slot.
     Me.m_Closed = False
@@ -152,10 +155,10 @@ Public Class vwDepreciationByAssetNoDataReader
     If Not Me.m_Disposed Then
       Me.m_Disposed = True
       Try
-        Me.eaDepreciationSelect3.Close()
+        If Me.eaDepreciationSelect3 IsNot Nothing Then Me.eaDepreciationSelect3.Close()
       Finally
         Try
-          Me.connDefault.Close()
+          If Me.connDefault IsNot Nothing Then Me.connDefault.Close()
         Finally
           Cleanup()
         End Try
@@ -226,7 +229,7 @@ Public Class vwDepreciationByAssetNoDataReader
 #End Region
 
   Protected Sub Cleanup()
-    Me.dsDefault.Dispose()
+    If Me.dsDefault IsNot Nothing Then Me.dsDefault.Dispose()
   End Sub
 
 #Region "Initialization"
@@ -240,11 +243,12 @@ Public Class vwDepreciationByAssetNoDataReader
 
     ' If no transaction is specified, get it from the
     ' local thread slot
-    If Transaction Is Nothing Then
-      ' Only consulted while no transaction is set. A transaction taken here is kept for later
-      ' Open calls.
-      Transaction = CType(Thread.GetData _
+    If Transaction Is Nothing OrElse Me.m_SlotTransaction Then
+      ' Only consulted while no transaction is set. A transaction taken here is looked up again
+      ' on later Open calls.
+      Me.daCurrentTransaction = CType(Thread.GetData _
          (Thread.GetNamedDataSlot(DeklaritTransaction.TransactionSlotName)), IDbTransaction)
+      Me.m_SlotTransaction = True
     End If
   End Sub
 
