@@ -141,11 +141,11 @@ Public Class vwEmployeeFilterByNameDataAdapter
     End Function
 
     ''' <summary>
-    ''' Only a vwEmployeeFilterByNameDataSet, or Nothing, gets past the CType. Any other DataSet
-    ''' type throws InvalidCastException. The return value is 0, not a row count.
+    ''' A DataSet of another type is filled through a new vwEmployeeFilterByNameDataSet
+    ''' that is then merged into it. The return value is 0, not a row count.
     ''' </summary>
     Public Overridable Function Fill(ByVal dataSet As System.Data.DataSet) As Integer Implements System.Data.IDataAdapter.Fill, IvwEmployeeFilterByNameDataAdapter.Fill
-        Me.vwEmployeeFilterByNameSet = CType(dataSet, vwEmployeeFilterByNameDataSet)
+        Me.vwEmployeeFilterByNameSet = TryCast(dataSet, vwEmployeeFilterByNameDataSet)
         If Not vwEmployeeFilterByNameSet Is Nothing Then
             Return Fill(vwEmployeeFilterByNameSet)
         Else
@@ -159,7 +159,7 @@ Public Class vwEmployeeFilterByNameDataAdapter
 
 #Region " FillPage() "
     Public Overridable Function FillPage(ByVal dataSet As System.Data.DataSet, ByVal startRow As Integer, ByVal maxRows As Integer) As Integer Implements IvwEmployeeFilterByNameDataAdapter.FillPage
-        Me.vwEmployeeFilterByNameSet = CType(dataSet, vwEmployeeFilterByNameDataSet)
+        Me.vwEmployeeFilterByNameSet = TryCast(dataSet, vwEmployeeFilterByNameDataSet)
         If Not vwEmployeeFilterByNameSet Is Nothing Then
             Return FillPage(vwEmployeeFilterByNameSet, startRow, maxRows)
         Else
@@ -483,10 +483,9 @@ Public Class vwEmployeeFilterByNameDataAdapter
                 ByVal strLastName As String)
         If fillDataParameters Is Nothing Then
             GetFillParameters()
-
-            fillDataParameters(0).Value = strFirstName
-            fillDataParameters(1).Value = strLastName
         End If
+        fillDataParameters(0).Value = strFirstName
+        fillDataParameters(1).Value = strLastName
     End Sub
 
     Private fillDataParameters() As System.Data.Common.DbParameter
