@@ -48,14 +48,17 @@ Public Class vwEmployeeFilterByNameDataReader
         End Get
         Set(ByVal Value As System.Data.IDbTransaction)
             daCurrentTransaction = Value
+            m_SlotTransaction = False
         End Set
     End Property
     Private daCurrentTransaction As IDbTransaction
+    Private m_SlotTransaction As Boolean
 #End Region
 
 #Region " Fill() "
     Public Function Open(ByVal strFirstName As String, ByVal strLastName As String) As System.Data.IDataReader
         ' Create Command
+        Me.Dispose()
         init_reader()
         m_Closed = False
         connDefault = dsDefault.GetReadWriteConnection(daCurrentTransaction)
@@ -93,10 +96,10 @@ Public Class vwEmployeeFilterByNameDataReader
         If Not (m_Disposed) Then
             m_Disposed = True
             Try
-                xContactsSelect3.Close()
+                If xContactsSelect3 IsNot Nothing Then xContactsSelect3.Close()
             Finally
                 Try
-                    connDefault.Close()
+                    If connDefault IsNot Nothing Then connDefault.Close()
                 Finally
                     Cleanup()
                 End Try
@@ -230,7 +233,7 @@ Public Class vwEmployeeFilterByNameDataReader
 
 
     Protected Sub Cleanup()
-        dsDefault.Dispose()
+        If dsDefault IsNot Nothing Then dsDefault.Dispose()
     End Sub
 
     Private Sub Initialize()
@@ -241,9 +244,10 @@ Public Class vwEmployeeFilterByNameDataReader
         lV8strFirs = ""
         lV9strLast = ""
         ' An explicitly set Transaction takes precedence. Otherwise the transaction in the
-        ' thread's named data slot is used, and it stays set for later calls on this instance.
-        If Transaction Is Nothing Then
-            Transaction = CType(Thread.GetData(Thread.GetNamedDataSlot(DeklaritTransaction.TransactionSlotName)), IDbTransaction)
+        ' thread's named data slot is used, looked up again on each call on this instance.
+        If Transaction Is Nothing OrElse m_SlotTransaction Then
+            daCurrentTransaction = CType(Thread.GetData(Thread.GetNamedDataSlot(DeklaritTransaction.TransactionSlotName)), IDbTransaction)
+            m_SlotTransaction = True
         End If
     End Sub
     ' Datastore attributes
