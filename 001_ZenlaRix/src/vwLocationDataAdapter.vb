@@ -140,8 +140,8 @@ Public Class vwLocationDataAdapter
 
     Public Overridable Function FillSchema(ByVal dataSet As DataSet, ByVal schemaType As SchemaType) As DataTable() Implements System.Data.IDataAdapter.FillSchema
 
-        Dim tables(dataSet.Tables.Count) As DataTable
-        dataSet.Tables.CopyTo(tables, dataSet.Tables.Count)
+        Dim tables(dataSet.Tables.Count - 1) As DataTable
+        dataSet.Tables.CopyTo(tables, 0)
         Return tables
     End Function
 
@@ -284,8 +284,8 @@ Public Class vwLocationDataAdapter
 
 
     Public Overridable Function [Fill](ByVal dataSet As DataSet) As Int32 Implements System.Data.IDataAdapter.Fill, IvwLocationDataAdapter.Fill
-        ' DirectCast throws for a DataSet of any other type.
-        vwLocationSet = DirectCast(dataSet, vwLocationDataSet)
+        ' A DataSet of any other type is filled through a new vwLocationDataSet and merged.
+        vwLocationSet = TryCast(dataSet, vwLocationDataSet)
 
         If (Not vwLocationSet Is Nothing) Then
             Return Fill(vwLocationSet)
@@ -299,7 +299,7 @@ Public Class vwLocationDataAdapter
 
     Public Overridable Function [FillPage](ByVal dataSet As DataSet, _
         ByVal startRow As Integer, ByVal maxRows As Integer) As Int32 Implements IvwLocationDataAdapter.FillPage
-        vwLocationSet = DirectCast(dataSet, vwLocationDataSet)
+        vwLocationSet = TryCast(dataSet, vwLocationDataSet)
 
         If (Not vwLocationSet Is Nothing) Then
             Return FillPage(vwLocationSet, startRow, maxRows)
