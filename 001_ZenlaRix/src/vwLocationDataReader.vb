@@ -11,6 +11,7 @@ Public Class vwLocationDataReader
     Implements IDisposable
 
     Private daCurrentTransaction As IDbTransaction
+    Private m_SlotTransaction As Boolean
     Private filterCondition As String
     Private filterString As String
     Private filterStringCond As String
@@ -63,12 +64,14 @@ Public Class vwLocationDataReader
 
         Set(ByVal Value As IDbTransaction)
             daCurrentTransaction = Value
+            m_SlotTransaction = False
         End Set
     End Property
 
     Public Function Open(ByVal intSiteID As Int32, _
         ByVal strLocationName As String) As IDataReader
 
+        If dsDefault IsNot Nothing Then Dispose()
         init_reader()
 
         m_Closed = False
@@ -107,11 +110,11 @@ Public Class vwLocationDataReader
             ' Each step sits in its own Finally, so the connection is closed and the data store
             ' disposed even when the step before throws.
             Try
-                eaLocationSelect3.Close()
+                If eaLocationSelect3 IsNot Nothing Then eaLocationSelect3.Close()
             Finally
                 Try
 
-                    connDefault.Close()
+                    If connDefault IsNot Nothing Then connDefault.Close()
                 Finally
                     Cleanup()
                 End Try
@@ -172,7 +175,7 @@ Public Class vwLocationDataReader
     End Function
 
     Protected Sub Cleanup()
-        dsDefault.Dispose()
+        If dsDefault IsNot Nothing Then dsDefault.Dispose()
     End Sub
 
     Private Sub Initialize()
@@ -186,9 +189,10 @@ Public Class vwLocationDataReader
         lV9strLoca = ""
 
         ' An explicitly set transaction wins; otherwise the one in the named thread data slot is
-        ' used.
-        If (Transaction Is Nothing) Then
-            Transaction = DirectCast(System.Threading.Thread.GetData(System.Threading.Thread.GetNamedDataSlot(DeklaritTransaction.TransactionSlotName)), IDbTransaction)
+        ' used, looked up again on each Open.
+        If (Transaction Is Nothing) OrElse m_SlotTransaction Then
+            daCurrentTransaction = DirectCast(System.Threading.Thread.GetData(System.Threading.Thread.GetNamedDataSlot(DeklaritTransaction.TransactionSlotName)), IDbTransaction)
+            m_SlotTransaction = True
         End If
     End Sub
 
