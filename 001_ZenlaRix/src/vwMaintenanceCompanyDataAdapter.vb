@@ -113,8 +113,8 @@ Public Shared Function GetOrderString(ByVal ListOrder As ArrayList, ByVal Ascend
     End Property
 
     Public Overridable Function FillSchema(ByVal dataSet As System.Data.DataSet, ByVal schemaType As System.Data.SchemaType) As System.Data.DataTable() Implements System.Data.IDataAdapter.FillSchema
-        Dim ds(dataSet.Tables.Count) As DataTable
-        dataSet.Tables.CopyTo(ds, dataSet.Tables.Count)
+        Dim ds(dataSet.Tables.Count - 1) As DataTable
+        dataSet.Tables.CopyTo(ds, 0)
         Return ds
     End Function
 
@@ -142,7 +142,7 @@ Public Shared Function GetOrderString(ByVal ListOrder As ArrayList, ByVal Ascend
     ''' Returns 0, not the number of rows loaded.
     ''' </summary>
     Public Overridable Function Fill(ByVal dataSet As System.Data.DataSet) As Integer Implements System.Data.IDataAdapter.Fill, IvwMaintenanceCompanyDataAdapter.Fill
-        vwMaintenanceCompanySet = CType(dataSet, vwMaintenanceCompanyDataSet)
+        vwMaintenanceCompanySet = TryCast(dataSet, vwMaintenanceCompanyDataSet)
         If Not vwMaintenanceCompanySet Is Nothing Then
             Return Fill(vwMaintenanceCompanySet)
         Else
@@ -154,7 +154,7 @@ Public Shared Function GetOrderString(ByVal ListOrder As ArrayList, ByVal Ascend
     End Function
 
     Public Overridable Function FillPage(ByVal dataSet As System.Data.DataSet, ByVal startRow As Integer, ByVal maxRows As Integer) As Integer
-        vwMaintenanceCompanySet = CType(dataSet, vwMaintenanceCompanyDataSet)
+        vwMaintenanceCompanySet = TryCast(dataSet, vwMaintenanceCompanyDataSet)
         If Not vwMaintenanceCompanySet Is Nothing Then
             Return FillPage(vwMaintenanceCompanySet, startRow, maxRows)
         Else
