@@ -19,6 +19,7 @@ Public Class vwMaintenanceCompanyDataReader
     Private m_WhereString As String
     Private m_Disposed As Boolean
     Private m_Closed As Boolean
+    Private m_AmbientTransaction As Boolean
 
 ''' <summary>
 ''' Order starts empty, so the initial order strings are "". Open rebuilds them.
@@ -34,6 +35,9 @@ End Sub
 ''' A fresh data store is created for each Open, because Dispose disposes the previous one.
 ''' </summary>
 Private Sub init_reader()
+    If Not m_Disposed AndAlso dsDefault IsNot Nothing Then Dispose()
+    xCompaniesSelect3 = Nothing
+    connDefault = Nothing
     Initialize()
     orderString = GetOrderString(Order, True)
     reverseOrderString = GetOrderString(Order, False)
@@ -48,6 +52,7 @@ Get
 End Get
 Set(ByVal Value As IDbTransaction)
     daCurrentTransaction = Value
+    m_AmbientTransaction = False
 End Set
 End Property
 
@@ -80,10 +85,10 @@ End Function
         If Not m_Disposed Then
             m_Disposed = True
             Try
-                xCompaniesSelect3.Close()
+                If xCompaniesSelect3 IsNot Nothing Then xCompaniesSelect3.Close()
             Finally
                 Try
-                    connDefault.Close()
+                    If connDefault IsNot Nothing Then connDefault.Close()
                 Finally
            		    Cleanup()
                 End Try
@@ -197,7 +202,7 @@ private xCompaniesSelect3 As System.Data.IDataReader
 
 
 	Protected Sub Cleanup()
-    	dsDefault.Dispose()
+    	If dsDefault IsNot Nothing Then dsDefault.Dispose()
     End Sub
 
 Private Sub Initialize()
@@ -208,8 +213,9 @@ scmdbuf = ""
 m_WhereString = ""
 
 ' The thread-slot transaction is used only when none was set explicitly.
-If Me.Transaction Is Nothing Then
-        Me.Transaction = CType(Thread.GetData(Thread.GetNamedDataSlot(DeklaritTransaction.TransactionSlotName)), IDbTransaction)
+If Me.Transaction Is Nothing OrElse m_AmbientTransaction Then
+        daCurrentTransaction = CType(Thread.GetData(Thread.GetNamedDataSlot(DeklaritTransaction.TransactionSlotName)), IDbTransaction)
+        m_AmbientTransaction = True
     End If
 End Sub
 End Class
