@@ -245,7 +245,7 @@ Public Class vwReportAssetTypesDataAdapter
     End Property
 
     Public Overridable Function FillSchema(ByVal dataSet As DataSet, ByVal schemaType As SchemaType) As DataTable() Implements IDataAdapter.FillSchema
-        Dim tables(dataSet.Tables.Count) As DataTable
+        Dim tables(dataSet.Tables.Count - 1) As DataTable
         dataSet.Tables.CopyTo(tables, 0)
         Return (tables)
     End Function
@@ -285,9 +285,9 @@ Public Class vwReportAssetTypesDataAdapter
     Private Sub SetFillParameters(ByVal strSupplierName As String)
         If (fillDataParameters Is Nothing) Then
             GetFillParameters()
-            ' Parameter positioning is important.
-            fillDataParameters(0).Value = strSupplierName
         End If
+        ' Parameter positioning is important.
+        fillDataParameters(0).Value = strSupplierName
     End Sub
 
     ''' <summary>
@@ -425,9 +425,9 @@ Public Class vwReportAssetTypesDataAdapter
     Public Overridable Overloads Function Fill(ByVal dataSet As System.Data.DataSet) As Integer _
         Implements System.Data.IDataAdapter.Fill, ZenlaRix.IvwReportAssetTypesDataAdapter.Fill
 
-        Me.vwReportAssetTypesSet = dataSet
+        Me.vwReportAssetTypesSet = TryCast(dataSet, vwReportAssetTypesDataSet)
 
-        ' A non-null set goes to the typed overload, which takes the supplier text stored by
+        ' A typed set goes to the typed overload, which takes the supplier text stored by
         ' an earlier call.
         If Not Me.vwReportAssetTypesSet Is Nothing Then
             Return Fill(Me.vwReportAssetTypesSet)
@@ -446,7 +446,7 @@ Public Class vwReportAssetTypesDataAdapter
 
         ' Same pattern as Fill(DataSet); the page uses the supplier text stored by an earlier
         ' call.
-        Me.vwReportAssetTypesSet = dataSet
+        Me.vwReportAssetTypesSet = TryCast(dataSet, vwReportAssetTypesDataSet)
 
         If Not Me.vwReportAssetTypesSet Is Nothing Then
             Return FillPage(Me.vwReportAssetTypesSet, startRow, maxRows)
