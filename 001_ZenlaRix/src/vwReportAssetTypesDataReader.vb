@@ -18,6 +18,7 @@ Public Class vwReportAssetTypesDataReader
     Implements IDisposable
 
     Private daCurrentTransaction As System.Data.IDbTransaction
+    Private m_SlotTransaction As Boolean
     Private filterCondition As String
     Private filterString As String
     Private filterStringCond As String
@@ -133,6 +134,7 @@ Public Class vwReportAssetTypesDataReader
 
         Set(ByVal Value As System.Data.IDbTransaction)
             Me.daCurrentTransaction = Value
+            Me.m_SlotTransaction = False
         End Set
     End Property
 
@@ -144,6 +146,7 @@ Public Class vwReportAssetTypesDataReader
 
         ' init_reader clears m_Disposed, so calling Open after Dispose works with a fresh
         ' store.
+        Dispose()
         init_reader()
 
         m_Closed = False
@@ -191,11 +194,11 @@ Public Class vwReportAssetTypesDataReader
             ' The nested Finally blocks close the reader, then the connection, then dispose
             ' the store. Each step runs even when the one before it throws.
             Try
-                eaAssetTypeSelect3.Close()
+                If Not eaAssetTypeSelect3 Is Nothing Then eaAssetTypeSelect3.Close()
 
             Finally
                 Try
-                        connDefault.Close()
+                        If Not connDefault Is Nothing Then connDefault.Close()
 
                     Finally
                         Cleanup()
@@ -298,7 +301,7 @@ Public Class vwReportAssetTypesDataReader
     ''' Releases any resource used by this object.
     ''' </summary>
     Protected Sub Cleanup()
-        dsDefault.Dispose()
+        If Not dsDefault Is Nothing Then dsDefault.Dispose()
     End Sub
 
     ''' <summary>
@@ -311,8 +314,9 @@ Public Class vwReportAssetTypesDataReader
         scmdbuf = ""
         m_WhereString = ""
         lV8strSupp = ""
-        If Me.Transaction Is Nothing Then
-            Me.Transaction = Thread.GetData(Thread.GetNamedDataSlot(DeklaritTransaction.TransactionSlotName))
+        If Me.Transaction Is Nothing OrElse Me.m_SlotTransaction Then
+            Me.daCurrentTransaction = Thread.GetData(Thread.GetNamedDataSlot(DeklaritTransaction.TransactionSlotName))
+            Me.m_SlotTransaction = True
         End If
 
     End Sub
