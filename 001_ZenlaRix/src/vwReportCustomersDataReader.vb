@@ -15,6 +15,7 @@ Implements IDisposable
 #Region "Members"
 
     Private daCurrentTransaction As IDbTransaction
+    Private m_SlotTransaction As Boolean
     Private filterCondition As String
     Private filterString As String
     Private filterStringCond As String
@@ -70,6 +71,7 @@ Implements IDisposable
         End Get
         Set(ByVal Value As IDbTransaction)
             daCurrentTransaction = Value
+            m_SlotTransaction = False
         End Set
     End Property
 
@@ -84,6 +86,10 @@ Implements IDisposable
 
         ' Each Open builds a new DataStore and recomputes the order strings, so Order and
         ' Filter changes made after construction take effect here.
+        If Not m_Disposed AndAlso dsDefault IsNot Nothing Then Dispose()
+        xAddressesSelect3 = Nothing
+        connDefault = Nothing
+        dsDefault = Nothing
         init_reader()
         m_Closed = False
 
@@ -129,10 +135,10 @@ Implements IDisposable
         If Not m_Disposed Then
             m_Disposed = True
             Try
-                xAddressesSelect3.Close()
+                If xAddressesSelect3 IsNot Nothing Then xAddressesSelect3.Close()
             Finally
                 Try
-                    connDefault.Close()
+                    If connDefault IsNot Nothing Then connDefault.Close()
                 Finally
                     Cleanup()
                 End Try
@@ -272,7 +278,7 @@ Implements IDisposable
 #Region "Cleanup"
 
     Protected Sub Cleanup()
-        dsDefault.Dispose()
+        If dsDefault IsNot Nothing Then dsDefault.Dispose()
     End Sub
 
 #End Region
@@ -289,10 +295,11 @@ Implements IDisposable
         lV8strComp = ""
 
         'set transaction from the context if available
-        If Transaction Is Nothing Then
-            Transaction = CType(Threading.Thread.GetData( _
+        If Transaction Is Nothing OrElse m_SlotTransaction Then
+            daCurrentTransaction = CType(Threading.Thread.GetData( _
                 Threading.Thread.GetNamedDataSlot(DeklaritTransaction.TransactionSlotName)), _
                 IDbTransaction)
+            m_SlotTransaction = True
         End If
     End Sub
 
