@@ -159,8 +159,8 @@ Public Class vwReportLocationDataAdapter
     Private Sub SetFillParameters(ByVal strSiteDescription As String)
         If (fillDataParameters Is Nothing) Then
             GetFillParameters()
-            fillDataParameters(0).Value = strSiteDescription
         End If
+        fillDataParameters(0).Value = strSiteDescription
     End Sub
 
     ''' <summary>
@@ -260,7 +260,7 @@ Public Class vwReportLocationDataAdapter
     End Function
 
     Public Overridable Function Fill(ByVal dataSet As System.Data.DataSet) As Integer Implements System.Data.IDataAdapter.Fill, IvwReportLocationDataAdapter.Fill
-        vwReportLocationSet = dataSet
+        vwReportLocationSet = TryCast(dataSet, vwReportLocationDataSet)
 
         If Not vwReportLocationSet Is Nothing Then
             Return Fill(vwReportLocationSet)
@@ -273,7 +273,7 @@ Public Class vwReportLocationDataAdapter
     End Function
 
     Public Overridable Function FillPage(ByVal dataSet As System.Data.DataSet, ByVal startRow As Integer, ByVal maxRows As Integer) As Integer
-        vwReportLocationSet = dataSet
+        vwReportLocationSet = TryCast(dataSet, vwReportLocationDataSet)
 
         If Not vwReportLocationSet Is Nothing Then
             Return FillPage(vwReportLocationSet, startRow, maxRows)
