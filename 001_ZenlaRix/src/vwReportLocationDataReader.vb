@@ -16,6 +16,7 @@ Public Class vwReportLocationDataReader
     Implements IDisposable
 
     Private daCurrentTransaction As IDbTransaction
+    Private m_SlotTransaction As Boolean
 
     ''' <summary>
     ''' Column expressions indexed by the Attribute enum values, so the order of these entries must
@@ -61,6 +62,7 @@ Public Class vwReportLocationDataReader
         End Get
         Set(ByVal Value As IDbTransaction)
             daCurrentTransaction = Value
+            m_SlotTransaction = False
         End Set
     End Property
 
@@ -77,6 +79,7 @@ Public Class vwReportLocationDataReader
 
 
     Public Function Open(ByVal strSiteDescription As String) As IDataReader
+        Dispose()
         init_reader()
         m_Closed = False
 
@@ -118,10 +121,10 @@ Public Class vwReportLocationDataReader
         If Not m_Disposed Then
             m_Disposed = True
             Try
-                eaLocationSelect3.Close()
+                If eaLocationSelect3 IsNot Nothing Then eaLocationSelect3.Close()
             Finally
                 Try
-                    connDefault.Close()
+                    If connDefault IsNot Nothing Then connDefault.Close()
                 Finally
                     Cleanup()
                 End Try
@@ -225,7 +228,7 @@ Public Class vwReportLocationDataReader
 #End Region
 
     Protected Sub Cleanup()
-        dsDefault.Dispose()
+        If dsDefault IsNot Nothing Then dsDefault.Dispose()
     End Sub
 
 #Region "Initialize and other auxiliary methods"
@@ -240,8 +243,9 @@ Public Class vwReportLocationDataReader
 
         ' An explicitly set Transaction wins. Otherwise the one stored in the thread's named data
         ' slot is used, if there is one.
-        If Transaction Is Nothing Then
-            Transaction = CType(System.Threading.Thread.GetData(System.Threading.Thread.GetNamedDataSlot(DeklaritTransaction.TransactionSlotName)), IDbTransaction)
+        If Transaction Is Nothing OrElse m_SlotTransaction Then
+            daCurrentTransaction = CType(System.Threading.Thread.GetData(System.Threading.Thread.GetNamedDataSlot(DeklaritTransaction.TransactionSlotName)), IDbTransaction)
+            m_SlotTransaction = True
         End If
     End Sub
 #End Region
