@@ -106,7 +106,7 @@ Public Class vwReportsEmployeeDataAdapter
 	Public Overridable Overloads Function FillSchema(ByVal dataSet As System.Data.DataSet, ByVal schemaType As System.Data.SchemaType) As System.Data.DataTable() Implements System.Data.IDataAdapter.FillSchema
 		' This class does not support schema.
 
-		Dim dataTables(dataSet.Tables.Count) As DataTable
+		Dim dataTables(dataSet.Tables.Count - 1) As DataTable
 		dataSet.Tables.CopyTo(dataTables, 0)
 		Return dataTables
 	End Function
@@ -137,8 +137,8 @@ Public Class vwReportsEmployeeDataAdapter
 	Private Sub SetFillParameters(ByVal strDepartmentCode As String)
 		If fillDataParameters Is Nothing Then
 			GetFillParameters()
-			fillDataParameters(0).Value = strDepartmentCode
 		End If
+		fillDataParameters(0).Value = strDepartmentCode
 	End Sub
 
 	Private fillDataParameters() As DbParameter
@@ -991,11 +991,15 @@ Public Class vwReportsEmployeeDataSet
 
 	Protected Sub New(ByVal info As Runtime.Serialization.SerializationInfo, ByVal context As Runtime.Serialization.StreamingContext)
 		MyBase.New()
+		Me.InitClass()
 		' Read Xml schema first
 		Dim strSchema As String = CType(info.GetValue("XmlSchema", GetType(String)), String)
 		If Not (strSchema Is Nothing) Then
-			Me.ReadXmlSchema(New System.IO.StringReader(strSchema))
+			Dim dsSchema As DataSet = New DataSet
+			dsSchema.ReadXmlSchema(New System.IO.StringReader(strSchema))
+			Me.Merge(dsSchema, False, System.Data.MissingSchemaAction.Add)
 		End If
+		Me.GetSerializationData(info, context)
 		Me.InitVars()
 	End Sub
 
