@@ -172,8 +172,8 @@ Implements IvwSiteDataAdapter
 
     Public Overridable Function FillSchema(dataSet As DataSet, schemaType As SchemaType) As DataTable() Implements System.Data.IDataAdapter.FillSchema
 
-        ' Create a new array with 1 element more than the dataset has
-        Dim tableArray(dataSet.Tables.Count) As DataTable
+        ' Create a new array with one element per table in the dataset
+        Dim tableArray(dataSet.Tables.Count - 1) As DataTable
 
         ' Copy all existing tables into the new array
         dataSet.Tables.CopyTo(tableArray, 0)
@@ -215,9 +215,9 @@ Implements IvwSiteDataAdapter
     Private Sub SetFillParameters(ByVal strSiteName As String, ByVal blnIsActive As Boolean)
         If fillDataParameters Is Nothing Then
             GetFillParameters()
-            fillDataParameters(0).Value = strSiteName
-            fillDataParameters(1).Value = blnIsActive
         End If
+        fillDataParameters(0).Value = strSiteName
+        fillDataParameters(1).Value = blnIsActive
     End Sub
 
     ''' <summary>
