@@ -47,6 +47,7 @@ Public Class vwSiteDataReader
     Private m_WhereString As String
     Private m_Disposed As Boolean
     Private m_Closed As Boolean
+    Private m_SlotTransaction As Boolean
     Private lV8strSite As [String]
 
     Private dsDefault As Deklarit.Data.DataStore
@@ -67,6 +68,9 @@ Public Class vwSiteDataReader
     ''' Creates a new data store every time, so a reader that was closed can be opened again.
     ''' </summary>
     Private Sub init_reader()
+
+        ' Releases what an earlier Open left open.
+        If dsDefault IsNot Nothing Then Dispose()
 
         Initialize()
 
@@ -89,6 +93,7 @@ Public Class vwSiteDataReader
         End Get
         Set(ByVal Value As IDbTransaction)
             Me.daCurrentTransaction = value
+            m_SlotTransaction = False
         End Set
     End Property
     
@@ -139,13 +144,13 @@ Public Class vwSiteDataReader
             ' Set before the close steps run, so a second Dispose or Close does nothing.
             m_Disposed = True
             Try
-                eaSiteSelect3.Close()
+                If eaSiteSelect3 IsNot Nothing Then eaSiteSelect3.Close()
 
             Finally
                 ' The nested Finally blocks make the connection close and the data store disposal
                 ' run even if an earlier close throws.
                 Try
-                    connDefault.Close()
+                    If connDefault IsNot Nothing Then connDefault.Close()
                 Finally
                     cleanup()
                 End Try
@@ -216,7 +221,7 @@ Public Class vwSiteDataReader
     End Function
 
     Protected Sub Cleanup()
-        dsDefault.Dispose()
+        If dsDefault IsNot Nothing Then dsDefault.Dispose()
     End Sub
 
     Private Sub Initialize()
@@ -227,8 +232,9 @@ Public Class vwSiteDataReader
         m_WhereString = ""
         lV8strSite = ""
         ' Falls back to the transaction in the thread's named data slot when none was set.
-        If Transaction Is Nothing Then
-            Transaction = CType(System.Threading.Thread.GetData(System.Threading.Thread.GetNamedDataSlot(DeklaritTransaction.TransactionSlotName)), System.Data.IDbTransaction)
+        If Transaction Is Nothing OrElse m_SlotTransaction Then
+            Me.daCurrentTransaction = CType(System.Threading.Thread.GetData(System.Threading.Thread.GetNamedDataSlot(DeklaritTransaction.TransactionSlotName)), System.Data.IDbTransaction)
+            m_SlotTransaction = True
         End If
     End Sub
 
