@@ -132,8 +132,8 @@ Public Class vwTransactionTypesDataAdapter
     End Property
 
     Public Overridable Function FillSchema(ByVal dataSet As DataSet, ByVal schemaType As SchemaType) As DataTable() Implements IDataAdapter.FillSchema
-        Dim tables As DataTable() = New DataTable(dataSet.Tables.Count) {}
-        dataSet.Tables.CopyTo(tables, dataSet.Tables.Count)
+        Dim tables As DataTable() = New DataTable(dataSet.Tables.Count - 1) {}
+        dataSet.Tables.CopyTo(tables, 0)
         Return tables
     End Function
 
@@ -155,12 +155,12 @@ Public Class vwTransactionTypesDataAdapter
     End Function
 
     Private Sub SetFillParameters(ByVal strTypeDescription As String)
-        ' The text is stored only by the call that creates the parameter array. Later calls leave
-        ' fillDataParameters(0).Value unchanged.
+        ' The parameter array is created on first use, and every call stores the text in
+        ' fillDataParameters(0).Value.
         If (fillDataParameters Is Nothing) Then
             GetFillParameters()
-            fillDataParameters(0).Value = strTypeDescription
         End If
+        fillDataParameters(0).Value = strTypeDescription
 	End Sub
 
 	Public Overridable Function Fill(ByVal dataSet As vwTransactionTypesDataSet, ByVal strTypeDescription As String) As Integer Implements IvwTransactionTypesDataAdapter.Fill
@@ -250,7 +250,7 @@ Public Class vwTransactionTypesDataAdapter
 
 
     Public Overridable Function Fill(ByVal dataSet As System.Data.DataSet) As Integer Implements System.Data.IDataAdapter.Fill, IvwTransactionTypesDataAdapter.Fill
-        vwTransactionTypesSet = CType(dataSet, vwTransactionTypesDataSet)
+        vwTransactionTypesSet = TryCast(dataSet, vwTransactionTypesDataSet)
         If (Not vwTransactionTypesSet Is Nothing) Then
             Return Fill(vwTransactionTypesSet)
         Else
@@ -261,7 +261,7 @@ Public Class vwTransactionTypesDataAdapter
         End If
     End Function
     Public Overridable Function FillPage(ByVal dataSet As DataSet, ByVal startRow As Integer, ByVal maxRows As Integer) As Integer
-        vwTransactionTypesSet = CType(dataSet, vwTransactionTypesDataSet)
+        vwTransactionTypesSet = TryCast(dataSet, vwTransactionTypesDataSet)
         If (Not vwTransactionTypesSet Is Nothing) Then
             Return FillPage(vwTransactionTypesSet, startRow, maxRows)
         Else
@@ -489,6 +489,7 @@ Public Class vwTransactionTypesDataReader
 		Private m_WhereString As String
 		Private m_Disposed As Boolean
 		Private m_Closed As Boolean
+		Private m_SlotTransaction As Boolean
 
 		Private lV8strType As String
 
@@ -505,6 +506,8 @@ Public Class vwTransactionTypesDataReader
     End Sub
 
     Private Sub init_reader()
+        ' Releases what an earlier Open left open.
+        If Not dsDefault Is Nothing Then Dispose()
         Initialize()
         Me.orderString = GetOrderString(Me.Order, True)
         Me.reverseOrderString = GetOrderString(Me.Order, False)
@@ -521,6 +524,7 @@ Public Class vwTransactionTypesDataReader
         End Get
         Set(ByVal Value As IDbTransaction)
             daCurrentTransaction = Value
+            m_SlotTransaction = False
         End Set
     End Property
 
@@ -555,10 +559,10 @@ Public Class vwTransactionTypesDataReader
 		If Not m_Disposed Then
 			m_Disposed = True
             Try
-				eaTransactionTypesSelect3.Close()
+				If Not eaTransactionTypesSelect3 Is Nothing Then eaTransactionTypesSelect3.Close()
             Finally
 				Try
-                    CType(connDefault, Deklarit.Data.Connection).Close()
+                    If Not connDefault Is Nothing Then CType(connDefault, Deklarit.Data.Connection).Close()
 				Finally
 					Cleanup()
 				End Try
@@ -654,7 +658,7 @@ Public Class vwTransactionTypesDataReader
 		End Sub
 	End Class
     Protected Sub Cleanup()
-        dsDefault.Dispose()
+        If Not dsDefault Is Nothing Then dsDefault.Dispose()
     End Sub
 
     Private Sub Initialize()
@@ -666,7 +670,10 @@ Public Class vwTransactionTypesDataReader
         m_WhereString = ""
         lV8strType = ""
 
-        If Transaction Is Nothing Then Transaction = CType(Thread.GetData(Thread.GetNamedDataSlot(DeklaritTransaction.TransactionSlotName)), System.Data.IDbTransaction)
+        If Transaction Is Nothing OrElse m_SlotTransaction Then
+            daCurrentTransaction = CType(Thread.GetData(Thread.GetNamedDataSlot(DeklaritTransaction.TransactionSlotName)), System.Data.IDbTransaction)
+            m_SlotTransaction = True
+        End If
     End Sub
 
 End Class
