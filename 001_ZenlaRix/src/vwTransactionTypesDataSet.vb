@@ -397,7 +397,7 @@ Public Class vwTransactionTypesDataSet
             type.Attributes.Add(attribute1)
             Dim attribute2 As Xml.Schema.XmlSchemaAttribute = New Xml.Schema.XmlSchemaAttribute
             attribute2.Name = "tableTypeName"
-            attribute2.FixedValue = "InvoiceDataTable"
+            attribute2.FixedValue = "eaTransactionTypesDataTable"
             type.Attributes.Add(attribute2)
             type.Particle = sequence
             Return type
