@@ -102,8 +102,8 @@ Public Class xContactAttachmentDataAdapter
 	End Property
 	'-------------------------------------------------------------------------------
 	Public Overridable Function FillSchema(ByVal dataSet As DataSet, ByVal schemaType As SchemaType) As DataTable() Implements System.Data.IDataAdapter.FillSchema
-		Dim tables() As DataTable = New DataTable(dataSet.Tables.Count) {}
-		dataSet.Tables.CopyTo(tables, dataSet.Tables.Count)
+		Dim tables() As DataTable = New DataTable(dataSet.Tables.Count - 1) {}
+		dataSet.Tables.CopyTo(tables, 0)
 		Return tables
 	End Function
 	'-------------------------------------------------------------------------------
@@ -292,8 +292,8 @@ Public Class xContactAttachmentDataAdapter
 	End Function
 	'-------------------------------------------------------------------------------
 	Public Overridable Function Fill(ByVal dataSet As DataSet) As Integer Implements IxContactAttachmentDataAdapter.Fill, IDataAdapter.Fill
-		' A DataSet of any other type makes CType throw InvalidCastException.
-		xContactAttachmentSet = CType(dataSet, xContactAttachmentDataSet)
+		' A DataSet of any other type is filled through a new typed dataset and merged.
+		xContactAttachmentSet = TryCast(dataSet, xContactAttachmentDataSet)
 		If Not xContactAttachmentSet Is Nothing Then
 			Return Fill(xContactAttachmentSet)
 		End If
@@ -385,8 +385,8 @@ Public Class xContactAttachmentDataAdapter
 						End If
 					End If
 				Next
-				dataSet.AcceptChanges()
 				connDefault.Commit()
+				dataSet.AcceptChanges()
 			Catch ex As Exception
 				connDefault.Rollback()
 				Throw ex
@@ -395,6 +395,7 @@ Public Class xContactAttachmentDataAdapter
 			End Try
 
 		Else
+			Cleanup()
 			Throw New ArgumentException(resourceManager.GetString("nulldset"))
 		End If
 	End Function
@@ -550,10 +551,15 @@ Public Class xContactAttachmentDataAdapter
             ' caller's dataset both see the new AttachmentID.
             rowxAttachment.AttachmentID = Convert.ToInt64(rdr.GetDecimal(0))
             rdr.Close()
+        Else
+            rdr.Close()
         End If
         ' CheckIntegrityErrorsXattachment always ends in an exception. The Updated event below is
         ' therefore raised only when no foreign key error was reported.
         If cm.ForeignKeyError Then CheckIntegrityErrorsXattachment()
+        If cm.DupKey Then
+            Throw New System.Data.ConstraintException()
+        End If
 		OnxAttachmentUpdated(New xAttachmentEventArgs(rowxAttachment, System.Data.StatementType.Insert))
 
         EndLevelXattachment()
