@@ -106,8 +106,8 @@ Public Class xContactAttachmentTypeDataAdapter
 
     Public Overridable Function FillSchema(ByVal dataSet As DataSet, ByVal schemaType As SchemaType) As DataTable() Implements IDataAdapter.FillSchema, IxContactAttachmentTypeDataAdapter.FillSchema
         Dim dt() As DataTable
-        ReDim dt(dataSet.Tables.Count)
-        dataSet.Tables.CopyTo(dt, dataSet.Tables.Count)
+        ReDim dt(dataSet.Tables.Count - 1)
+        dataSet.Tables.CopyTo(dt, 0)
         Return dt
     End Function
 
@@ -178,7 +178,7 @@ Public Class xContactAttachmentTypeDataAdapter
     End Function
 
     Public Overridable Overloads Function Fill(ByVal dataSet As DataSet) As Integer Implements IxContactAttachmentTypeDataAdapter.Fill, IDataAdapter.Fill
-        xContactAttachmentTypeSet = CType(dataSet, xContactAttachmentTypeDataSet)
+        xContactAttachmentTypeSet = TryCast(dataSet, xContactAttachmentTypeDataSet)
         If (Not xContactAttachmentTypeSet Is Nothing) Then
             Return Fill(xContactAttachmentTypeSet)
         Else
@@ -296,8 +296,8 @@ Public Class xContactAttachmentTypeDataAdapter
                 ' AcceptChanges runs only after every changed row was written without an
                 ' exception. On failure the dataset keeps its pending changes and the
                 ' transaction is rolled back as a whole.
-                dataSet.AcceptChanges()
                 connDefault.Commit()
+                dataSet.AcceptChanges()
 
             Catch exc As Exception
                 connDefault.Rollback()
@@ -306,6 +306,7 @@ Public Class xContactAttachmentTypeDataAdapter
                 Me.Cleanup()
             End Try
         Else
+            Me.Cleanup()
             Throw New ArgumentException(resourceManager.GetString("nulldset"))
         End If
 
