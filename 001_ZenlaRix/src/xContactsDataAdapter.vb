@@ -552,12 +552,12 @@ Public Class xContactsDataAdapter
     End Function
 
     ''' <summary>
-    ''' The IDataAdapter entry point. The dataset must be an xContactsDataSet, or CType throws
-    ''' InvalidCastException.
+    ''' The IDataAdapter entry point. A DataSet of another type is filled through a new
+    ''' xContactsDataSet that is then merged into it.
     ''' </summary>
     Public Overridable Function Fill(ByVal dataSet As System.Data.DataSet) As Integer Implements System.Data.IDataAdapter.Fill, IxContactsDataAdapter.Fill
 
-        xContactsSet = CType(dataSet, xContactsDataSet)
+        xContactsSet = TryCast(dataSet, xContactsDataSet)
 
         If Not xContactsSet Is Nothing Then
             Return Fill(xContactsSet)
@@ -690,10 +690,10 @@ Public Class xContactsDataAdapter
 
                 ' An exception skips this line, so a failed batch leaves all pending changes in
                 ' the dataset and they can be submitted again.
-                dataSet.AcceptChanges()
-
-
                 connDefault.Commit()
+
+
+                dataSet.AcceptChanges()
             Catch ex As Exception
                 connDefault.Rollback()
                 Throw ex
@@ -701,6 +701,7 @@ Public Class xContactsDataAdapter
                 Cleanup()
             End Try
         Else
+            Cleanup()
             Throw New ArgumentException(resourceManager.GetString("nulldset"))
         End If
 
@@ -1042,6 +1043,8 @@ Public Class xContactsDataAdapter
             ' caller's dataset, so the caller sees the new key after Update.
             rowxContacts.ContactID = Convert.ToInt64(maxidReader.GetDecimal(0))
             maxidReader.Close()
+        Else
+            maxidReader.Close()
         End If
 
 
@@ -1049,6 +1052,10 @@ Public Class xContactsDataAdapter
         ' never reaches the Updated event.
         If insertstmt.ForeignKeyError Then
             CheckIntegrityErrorsXcontacts()
+        End If
+
+        If insertstmt.DupKey Then
+            Throw New ConstraintException()
         End If
 
         ' By this point the inserted row carries its new ContactID.
