@@ -8,12 +8,14 @@ Imports Deklarit.Data
 Public Class xContactsDataReader
     Implements IDisposable
     Private daCurrentTransaction As IDbTransaction
+    Private m_SlotTransaction As Boolean
     Public Property Transaction() As IDbTransaction
         Get
             Return daCurrentTransaction
         End Get
         Set(ByVal Value As IDbTransaction)
             daCurrentTransaction = Value
+            m_SlotTransaction = False
         End Set
     End Property
     Private dsDefault As DataStore
@@ -28,6 +30,8 @@ Public Class xContactsDataReader
     Private m_Closed As Boolean
 
     Private Sub init_reader()
+
+        If Not dsDefault Is Nothing Then Dispose()
 
         Initialize()
 
@@ -245,7 +249,7 @@ Public Class xContactsDataReader
                 ' disposal still run if closing the reader throws. The DataStore is disposed even
                 ' if the connection close throws.
                 Try
-                    connDefault.Close()
+                    If Not connDefault Is Nothing Then connDefault.Close()
                 Finally
                     Cleanup()
                 End Try
@@ -262,18 +266,20 @@ Public Class xContactsDataReader
     End Sub
 
     Protected Sub Cleanup()
-        dsDefault.Dispose()
+        If Not dsDefault Is Nothing Then dsDefault.Dispose()
     End Sub
 
     Private Sub Initialize()
         m_Disposed = False
         m_Closed = False
         scmdbuf = ""
-        If Transaction Is Nothing Then
+        If Transaction Is Nothing OrElse m_SlotTransaction Then
             ' When no transaction was set through the Transaction property, the one stored in the
             ' thread's named data slot is picked up, so this reader joins the caller's shared
-            ' transaction. It stays Nothing when the slot is empty.
-            Transaction = CType(Thread.GetData(Thread.GetNamedDataSlot(DeklaritTransaction.TransactionSlotName)), IDbTransaction)
+            ' transaction. It stays Nothing when the slot is empty. It is looked up again on each
+            ' call.
+            daCurrentTransaction = CType(Thread.GetData(Thread.GetNamedDataSlot(DeklaritTransaction.TransactionSlotName)), IDbTransaction)
+            m_SlotTransaction = True
         End If
     End Sub
 End Class
