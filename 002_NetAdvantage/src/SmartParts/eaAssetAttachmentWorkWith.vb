@@ -140,7 +140,7 @@ Public Class eaAssetAttachmentWorkWith
         'Datagrid related bindings
         Me.userControlDataGrideaAssetAttachment.DataGrid.DisplayLayout.Override.AllowDelete = DefaultableBoolean.False
         Me.userControlDataGrideaAssetAttachment.DataGrid.DisplayLayout.Override.AllowUpdate = DefaultableBoolean.False
-        Me.userControlDataGrideaAssetAttachment.DataGrid.DisplayLayout.Override.AllowAddNew = AllowAddNew.Yes
+        Me.userControlDataGrideaAssetAttachment.DataGrid.DisplayLayout.Override.AllowAddNew = AllowAddNew.No
         Me.userControlDataGrideaAssetAttachment.DataGrid.DisplayLayout.Override.AllowRowFiltering = DefaultableBoolean.True
         Me.userControlDataGrideaAssetAttachment.DataGrid.DisplayLayout.Override.HeaderClickAction = HeaderClickAction.SortSingle
 
@@ -287,8 +287,11 @@ Public Class eaAssetAttachmentWorkWith
             ' row.
             Me.userControlDataGrideaAssetAttachment.DataGrid.FillByPage = False
 
-            Me.FillData()
-            Me.userControlDataGrideaAssetAttachment.DataGrid.FillByPage = WASFillByPage
+            Try
+                Me.FillData()
+            Finally
+                Me.userControlDataGrideaAssetAttachment.DataGrid.FillByPage = WASFillByPage
+            End Try
 
         End If
     End Sub
@@ -335,7 +338,7 @@ Public Class eaAssetAttachmentWorkWith
     <LocalCommandHandler("ExportExcel")> _
     Public Sub ExportExcelHandler(ByVal sender As Object, ByVal e As System.EventArgs)
         If Me.m_Controller.WorkItem.Status = WorkItemStatus.Active Then
-            Dim saveDialog As New SaveFileDialog
+            Using saveDialog As New SaveFileDialog
             saveDialog.DefaultExt = "xls"
             saveDialog.Filter = "Excel file (*.xls)|*.xls"
             Dim result As DialogResult = saveDialog.ShowDialog()
@@ -347,6 +350,7 @@ Public Class eaAssetAttachmentWorkWith
                 ' .xls.
                 System.Diagnostics.Process.Start(saveDialog.FileName)
             End If
+            End Using
         End If
     End Sub
 
@@ -368,10 +372,9 @@ Public Class eaAssetAttachmentWorkWith
 
     <LocalCommandHandler("Select")> _
     Public Sub SelectHandler(ByVal sender As Object, ByVal e As System.EventArgs)
-        If Me.m_Controller.WorkItem.Status = WorkItemStatus.Active Then
+        If InValidState() Then
             m_RowSelected = CurrentDataRow
-            ' This closes the modal parent with OK even when no row is current, so callers must
-            ' check SelectedRow for Nothing.
+            ' This closes the modal parent with OK; nothing happens when no row is current.
             Me.ParentForm.DialogResult = DialogResult.OK
         End If
     End Sub
