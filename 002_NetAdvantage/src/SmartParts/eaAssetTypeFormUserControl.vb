@@ -268,7 +268,7 @@ Public Class eaAssetTypeFormUserControl
 #End Region
 
     Public Sub ResumeBindingPostUpdate() Implements IBusinessComponentUserControl.ResumeBindingPostUpdate
-        If dseaAssetTypeDataSet1.eaAssetType.Rows(0) Is Nothing Then Return
+        If dseaAssetTypeDataSet1.eaAssetType.Rows.Count = 0 Then Return
         ' After an update that leaves the row as an insert, the form is switched back to add-new
         ' mode and restyled.
         If m_BaseMethods.IsInsert() Then
