@@ -155,7 +155,7 @@ Public Class eaDiscrepancyWorkWith
         ' Rows cannot be deleted or edited in place; changes go through the controller commands.
         Me.userControlDataGrideaDiscrepancy.DataGrid.DisplayLayout.Override.AllowDelete = Infragistics.Win.DefaultableBoolean.False
         Me.userControlDataGrideaDiscrepancy.DataGrid.DisplayLayout.Override.AllowUpdate = Infragistics.Win.DefaultableBoolean.False
-        Me.userControlDataGrideaDiscrepancy.DataGrid.DisplayLayout.Override.AllowAddNew = Infragistics.Win.UltraWinGrid.AllowAddNew.Yes
+        Me.userControlDataGrideaDiscrepancy.DataGrid.DisplayLayout.Override.AllowAddNew = Infragistics.Win.UltraWinGrid.AllowAddNew.No
         Me.userControlDataGrideaDiscrepancy.DataGrid.DisplayLayout.Override.AllowRowFiltering = Infragistics.Win.DefaultableBoolean.True
         Me.userControlDataGrideaDiscrepancy.DataGrid.DisplayLayout.Override.HeaderClickAction = Infragistics.Win.UltraWinGrid.HeaderClickAction.SortSingle
 
@@ -291,8 +291,11 @@ Public Class eaDiscrepancyWorkWith
             ' back.
             FillByPage = Me.userControlDataGrideaDiscrepancy.DataGrid.FillByPage
             Me.userControlDataGrideaDiscrepancy.DataGrid.FillByPage = False
-            FillData()
-            Me.userControlDataGrideaDiscrepancy.DataGrid.FillByPage = FillByPage
+            Try
+                FillData()
+            Finally
+                Me.userControlDataGrideaDiscrepancy.DataGrid.FillByPage = FillByPage
+            End Try
         End If
     End Sub
 
@@ -342,8 +345,7 @@ Public Class eaDiscrepancyWorkWith
     <LocalCommandHandler("ExportExcel")> _
     Public Sub ExportExcelHandler(ByVal sender As System.Object, ByVal e As System.EventArgs)
         If m_Controller.WorkItem.Status = WorkItemStatus.Active Then
-            Dim SaveFileDialog As Windows.Forms.SaveFileDialog
-            SaveFileDialog = New SaveFileDialog
+            Using SaveFileDialog As New Windows.Forms.SaveFileDialog
             SaveFileDialog.DefaultExt = "xls"
             SaveFileDialog.Filter = "Excel file (*.xls)|*.xls"
             If SaveFileDialog.ShowDialog = DialogResult.OK Then
@@ -355,6 +357,7 @@ Public Class eaDiscrepancyWorkWith
                 System.Diagnostics.Process.Start(SaveFileDialog.FileName)
 
             End If
+            End Using
         End If
     End Sub
 
@@ -375,8 +378,8 @@ Public Class eaDiscrepancyWorkWith
 
     <LocalCommandHandler("Select")> _
     Public Sub SelectHandler(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        If Me.m_Controller.WorkItem.Status = WorkItemStatus.Active Then
-            ' May be Nothing when no row is current. The caller reads it back through SelectedRow.
+        If InValidState() Then
+            ' The caller reads it back through SelectedRow.
             m_RowSelected = Me.CurrentDataRow
             ' Setting DialogResult closes a modally shown parent form. The control must be hosted
             ' in a form, or this line throws.
