@@ -209,7 +209,7 @@ Public Sub Save(ByVal sender As Object, ByVal e As System.EventArgs)
     End Sub
 
     Public Sub ResumeBindingPostUpdate() Implements Deklarit.Practices.CompositeUI.IBusinessComponentUserControl.ResumeBindingPostUpdate
-        If Me.dseaMaintenanceOccursDataSet1.eaMaintenanceOccurs.Rows(0) Is Nothing Then
+        If Me.dseaMaintenanceOccursDataSet1.eaMaintenanceOccurs.Rows.Count = 0 Then
             'no row
         Else
             ' Only a record that was just inserted switches to Edit mode. A record already in edit
