@@ -357,8 +357,11 @@ Namespace SmartParts
             ' Paging is switched off for this one fill and then restored. FillData catches only
             ' Deklarit.Exception, so any other exception leaves FillByPage False.
             Me.userControlDataGrideaReason.DataGrid.FillByPage = False
-            FillData()
-            Me.userControlDataGrideaReason.DataGrid.FillByPage = fillByPage
+            Try
+                FillData()
+            Finally
+                Me.userControlDataGrideaReason.DataGrid.FillByPage = fillByPage
+            End Try
         End If
     End Sub
 #End Region
@@ -475,7 +478,7 @@ Namespace SmartParts
     Public Sub ExportExcelHandler(ByVal sender As Object, ByVal e As System.EventArgs)
         If m_Controller.WorkItem.Status = WorkItemStatus.Active Then
 
-            Dim sfdl As New System.Windows.Forms.SaveFileDialog
+            Using sfdl As New System.Windows.Forms.SaveFileDialog
 
             sfdl.DefaultExt = "xls"
             ' The filter offers only .xls files, so the chosen name carries that extension.
@@ -491,6 +494,7 @@ Namespace SmartParts
                 System.Diagnostics.Process.Start(sfdl.FileName)
 
             End If
+            End Using
         End If
     End Sub
 
@@ -531,10 +535,9 @@ Namespace SmartParts
 
     <LocalCommandHandler("Select")> _
     Public Sub SelectHandler(ByVal sender As Object, ByVal e As System.EventArgs)
-        If m_Controller.WorkItem.Status = WorkItemStatus.Active Then
-            ' Can be Nothing when no row is current. DialogResult is still set to OK, so callers
-            ' must check SelectedRow. In select mode a double-click anywhere on the grid also
-            ' reaches this handler through Select_Click.
+        If InValidState() Then
+            ' Nothing happens when no row is current. In select mode a double-click anywhere on the
+            ' grid also reaches this handler through Select_Click.
             m_RowSelected = Me.CurrentDataRow
 
             '** Gets the Dialog form and the Result value
