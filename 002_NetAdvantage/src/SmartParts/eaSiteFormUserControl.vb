@@ -199,7 +199,7 @@ Public Partial Class eaSiteFormUserControl
         End If
     End Sub
     Public Sub ResumeBindingPostUpdate() Implements IBusinessComponentUserControl.ResumeBindingPostUpdate
-        If Not dseaSiteDataSet1.eaSite.Rows(0) Is Nothing Then
+        If dseaSiteDataSet1.eaSite.Rows.Count > 0 Then
             ' After a row saved in insert mode, the form switches to Edit and reapplies its load
             ' style.
             If (m_BaseMethods.IsInsert) Then
