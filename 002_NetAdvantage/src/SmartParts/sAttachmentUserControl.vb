@@ -173,7 +173,7 @@ Namespace SmartParts
             ' sorting are left to the user.
             userControlDataGridsAttachment.DataGrid.DisplayLayout.Override.AllowDelete = DefaultableBoolean.False
             userControlDataGridsAttachment.DataGrid.DisplayLayout.Override.AllowUpdate = DefaultableBoolean.False
-            userControlDataGridsAttachment.DataGrid.DisplayLayout.Override.AllowAddNew = Infragistics.Win.UltraWinGrid.AllowAddNew.Yes
+            userControlDataGridsAttachment.DataGrid.DisplayLayout.Override.AllowAddNew = Infragistics.Win.UltraWinGrid.AllowAddNew.No
             userControlDataGridsAttachment.DataGrid.DisplayLayout.Override.AllowRowFiltering = DefaultableBoolean.True
             userControlDataGridsAttachment.DataGrid.DisplayLayout.ViewStyleBand = ViewStyleBand.OutlookGroupBy
             userControlDataGridsAttachment.DataGrid.DisplayLayout.Override.HeaderClickAction = HeaderClickAction.SortSingle
@@ -290,8 +290,11 @@ Namespace SmartParts
                 ' the previous setting is restored.
                 Dim oldFillByPage As Boolean = userControlDataGridsAttachment.DataGrid.FillByPage
                 userControlDataGridsAttachment.DataGrid.FillByPage = False
-                FillData()
-                userControlDataGridsAttachment.DataGrid.FillByPage = oldFillByPage
+                Try
+                    FillData()
+                Finally
+                    userControlDataGridsAttachment.DataGrid.FillByPage = oldFillByPage
+                End Try
             End If
         End Sub
 #End Region
@@ -313,16 +316,18 @@ Namespace SmartParts
             'Check that the procedure is being called in a valid state
             If m_Controller.WorkItem.Status = WorkItemStatus.Active Then
                 ' Nothing is written if the user cancels the dialog.
-                Dim saveDialog As New SaveFileDialog
+                Using saveDialog As New SaveFileDialog
                 saveDialog.DefaultExt = "xls"
                 saveDialog.Filter = "Excel file (*.xls)|*.xls"
                 If (saveDialog.ShowDialog = DialogResult.OK) Then
-                    Dim exportexcel As New UltraGridExcelExporter
+                    Using exportexcel As New UltraGridExcelExporter
                     exportexcel.Export(userControlDataGridsAttachment.DataGrid, saveDialog.FileName)
+                    End Using
                     ' Opens the exported file with whatever application the shell associates with
                     ' .xls files.
                     System.Diagnostics.Process.Start(saveDialog.FileName)
                 End If
+                End Using
             End If
         End Sub
 #End Region
@@ -351,9 +356,8 @@ Namespace SmartParts
         <LocalCommandHandler("Select")> _
         Public Sub SelectHandler(ByVal sender As Object, ByVal e As EventArgs)
             'Check that command is only executed when the workitem is in Active State
-            If m_Controller.WorkItem.Status = WorkItemStatus.Active Then
-                ' SelectedRow is Nothing when no row is current. Callers read SelectedRow after
-                ' the parent form closes.
+            If InValidState() Then
+                ' Callers read SelectedRow after the parent form closes.
                 m_RowSelected = Me.CurrentDataRow
 
                 ' This requires the control to sit on a form. Setting DialogResult closes a form
