@@ -277,8 +277,11 @@ Partial Public Class sNonEmployeeUserControl
             ' Paging is switched off for this one fill, then the earlier FillByPage value is put
             ' back.
             userControlDataGridsNonEmployee.DataGrid.FillByPage = False
-            FillData()
-            userControlDataGridsNonEmployee.DataGrid.FillByPage = fillByPage
+            Try
+                FillData()
+            Finally
+                userControlDataGridsNonEmployee.DataGrid.FillByPage = fillByPage
+            End Try
         End If
     End Sub
 
@@ -293,17 +296,18 @@ Partial Public Class sNonEmployeeUserControl
     <LocalCommandHandler("ExportExcel")> _
     Public Sub ExportExcelHandler(ByVal sender As Object, ByVal e As EventArgs)
         If m_Controller.WorkItem.Status = Microsoft.Practices.CompositeUI.WorkItemStatus.Active Then
-            Dim saveFile As SaveFileDialog
-            saveFile = New SaveFileDialog
-            saveFile.DefaultExt = "xls"
-            saveFile.Filter = "Excel file (*.xls)|*.xls"
-            If saveFile.ShowDialog() = Windows.Forms.DialogResult.OK Then
-                Dim exporterExcel As New Infragistics.Win.UltraWinGrid.ExcelExport.UltraGridExcelExporter
-                exporterExcel.Export(userControlDataGridsNonEmployee.DataGrid, saveFile.FileName)
-                ' The exported file is opened with whatever program the system associates with
-                ' .xls.
-                Process.Start(saveFile.FileName)
-            End If
+            Using saveFile As New SaveFileDialog
+                saveFile.DefaultExt = "xls"
+                saveFile.Filter = "Excel file (*.xls)|*.xls"
+                If saveFile.ShowDialog() = Windows.Forms.DialogResult.OK Then
+                    Using exporterExcel As New Infragistics.Win.UltraWinGrid.ExcelExport.UltraGridExcelExporter
+                        exporterExcel.Export(userControlDataGridsNonEmployee.DataGrid, saveFile.FileName)
+                    End Using
+                    ' The exported file is opened with whatever program the system associates with
+                    ' .xls.
+                    Process.Start(saveFile.FileName)
+                End If
+            End Using
         End If
     End Sub
 
@@ -326,7 +330,7 @@ Partial Public Class sNonEmployeeUserControl
 
     <LocalCommandHandler("Select")> _
     Public Sub SelectHandler(ByVal sender As Object, ByVal e As EventArgs)
-        If m_Controller.WorkItem.Status = Microsoft.Practices.CompositeUI.WorkItemStatus.Active Then
+        If InValidState() Then
             m_RowSelected = Me.CurrentDataRow
             ' Setting DialogResult on the modal parent form closes it. The caller then reads
             ' SelectedRow.
