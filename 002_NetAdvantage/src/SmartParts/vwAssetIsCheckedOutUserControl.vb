@@ -386,8 +386,11 @@ Partial Public Class vwAssetIsCheckedOutUserControl
             ' later Refresh calls keep their paging mode.
             Dim oldFillByPage As Boolean = userControlDataGridvwAssetIsCheckedOut.DataGrid.FillByPage
             userControlDataGridvwAssetIsCheckedOut.DataGrid.FillByPage = False
-            FillData()
-            userControlDataGridvwAssetIsCheckedOut.DataGrid.FillByPage = oldFillByPage
+            Try
+                FillData()
+            Finally
+                userControlDataGridvwAssetIsCheckedOut.DataGrid.FillByPage = oldFillByPage
+            End Try
         End If
     End Sub
 
@@ -404,15 +407,17 @@ Public Sub ExportExcelHandler(ByVal sender As Object, ByVal e As EventArgs)
 
             ' The user picks the .xls path. After the export the file is opened with whatever
             ' program the shell associates with it.
-            Dim sfdPrintDataGridToExcel As New SaveFileDialog
+            Using sfdPrintDataGridToExcel As New SaveFileDialog
             sfdPrintDataGridToExcel.DefaultExt = "xls"
             sfdPrintDataGridToExcel.Filter = "Excel file (*.xls)|*.xls"
 
             If sfdPrintDataGridToExcel.ShowDialog = DialogResult.OK Then
-                Dim UltraGridExcelExporter As New Infragistics.Win.UltraWinGrid.ExcelExport.UltraGridExcelExporter
+                Using UltraGridExcelExporter As New Infragistics.Win.UltraWinGrid.ExcelExport.UltraGridExcelExporter
                 UltraGridExcelExporter.Export(userControlDataGridvwAssetIsCheckedOut.DataGrid, sfdPrintDataGridToExcel.FileName)
+                End Using
                 Diagnostics.Process.Start(sfdPrintDataGridToExcel.FileName)
             End If
+            End Using
 
         End If
     End Sub
@@ -437,8 +442,7 @@ Public Sub PrintHandler(ByVal sender As Object, ByVal e As EventArgs)
     <LocalCommandHandler("Select")> _
      Public Sub SelectHandler(ByVal sender As Object, ByVal e As EventArgs)
         ' Setting DialogResult on the parent form closes that form when it is shown modally.
-        ' SelectedRow is Nothing if no grid row was active.
-        If m_Controller.WorkItem.Status = Microsoft.Practices.CompositeUI.WorkItemStatus.Active Then
+        If InValidState() Then
             m_RowSelected = Me.CurrentDataRow
             Me.ParentForm.DialogResult = Windows.Forms.DialogResult.OK
         End If
