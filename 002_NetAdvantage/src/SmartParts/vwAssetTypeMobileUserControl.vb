@@ -321,8 +321,11 @@ Namespace SmartParts
                 ' refreshes keep the previous paging setting.
                 Dim fillByPage As Boolean = userControlDataGridvwAssetTypeMobile.DataGrid.FillByPage
                 userControlDataGridvwAssetTypeMobile.DataGrid.FillByPage = False
-                FillData()
-                userControlDataGridvwAssetTypeMobile.DataGrid.FillByPage = fillByPage
+                Try
+                    FillData()
+                Finally
+                    userControlDataGridvwAssetTypeMobile.DataGrid.FillByPage = fillByPage
+                End Try
             End If
         End Sub
 
@@ -336,16 +339,18 @@ Namespace SmartParts
         <LocalCommandHandler("ExportExcel")> _
         Public Sub ExportExcelHandler(ByVal sender As Object, ByVal e As System.EventArgs)
             If m_Controller.WorkItem.Status = WorkItemStatus.Active Then
-                Dim sfd As New SaveFileDialog()
+                Using sfd As New SaveFileDialog()
                 sfd.DefaultExt = "xls"
                 sfd.Filter = "Excel file (*.xls)|*.xls"
                 If sfd.ShowDialog() = DialogResult.OK Then
-                    Dim myExporter As New UltraGridExcelExporter
+                    Using myExporter As New UltraGridExcelExporter
                     myExporter.Export(userControlDataGridvwAssetTypeMobile.DataGrid, sfd.FileName)
+                    End Using
                     ' This opens the exported file in whatever application is associated with
                     ' .xls.
                     Process.Start(sfd.FileName)
                 End If
+                End Using
 
             End If
         End Sub
@@ -371,7 +376,7 @@ Namespace SmartParts
 
         <LocalCommandHandler("Select")> _
         Public Sub SelectHandler(ByVal sender As Object, ByVal e As System.EventArgs)
-            If m_Controller.WorkItem.Status = WorkItemStatus.Active Then
+            If InValidState() Then
                 ' The row is captured before DialogResult is set, because setting DialogResult on
                 ' a modal parent form closes it.
                 m_RowSelected = CurrentDataRow
