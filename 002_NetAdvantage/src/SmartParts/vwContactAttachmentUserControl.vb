@@ -290,8 +290,11 @@ Namespace SmartParts
                 Dim current As Boolean = userControlDataGridvwContactAttachment.DataGrid.FillByPage
                 userControlDataGridvwContactAttachment.DataGrid.FillByPage = False
 
-                FillData()
-                userControlDataGridvwContactAttachment.DataGrid.FillByPage = current
+                Try
+                    FillData()
+                Finally
+                    userControlDataGridvwContactAttachment.DataGrid.FillByPage = current
+                End Try
             End If
         End Sub
 
@@ -305,16 +308,18 @@ Namespace SmartParts
         <LocalCommandHandler("ExportExcel")> _
         Public Sub ExportExcelHandler(ByVal sender As Object, ByVal e As EventArgs)
             If m_Controller.WorkItem.Status = WorkItemStatus.Active Then
-                Dim save As New SaveFileDialog
+                Using save As New SaveFileDialog
                 save.DefaultExt = "xls"
                 save.Filter = "Excel file (*.xls)|*.xls"
                 If save.ShowDialog = DialogResult.OK Then
-                    Dim ep As New UltraGridExcelExporter()
+                    Using ep As New UltraGridExcelExporter()
                     ep.Export(userControlDataGridvwContactAttachment.DataGrid, save.FileName)
+                    End Using
                     ' This opens the exported file in whatever application is associated with
                     ' .xls.
                     System.Diagnostics.Process.Start(save.FileName)
                 End If
+                End Using
             End If
         End Sub
 
@@ -334,9 +339,9 @@ Namespace SmartParts
 
         <LocalCommandHandler("Select")> _
         Public Sub SelectHandler(ByVal sender As Object, ByVal e As EventArgs)
-            ' SelectedRow may be Nothing when no row is current. Setting the parent form's
-            ' DialogResult closes the modal host, and the caller then reads SelectedRow.
-            If m_Controller.WorkItem.Status = WorkItemStatus.Active Then
+            ' Setting the parent form's DialogResult closes the modal host, and the caller then
+            ' reads SelectedRow.
+            If InValidState() Then
                 m_RowSelected = CurrentDataRow
                 Me.ParentForm.DialogResult = DialogResult.OK
             End If
