@@ -325,8 +325,11 @@ Public Class vwDiscrepancyUserControl
             ' leaves paging off.
             Dim fillByPage As Boolean = userControlDataGridvwDiscrepancy.DataGrid.FillByPage
             userControlDataGridvwDiscrepancy.DataGrid.FillByPage = False
-            FillData()
-            userControlDataGridvwDiscrepancy.DataGrid.FillByPage = fillByPage
+            Try
+                FillData()
+            Finally
+                userControlDataGridvwDiscrepancy.DataGrid.FillByPage = fillByPage
+            End Try
         End If
     End Sub
 
@@ -340,17 +343,19 @@ Public Class vwDiscrepancyUserControl
     <Deklarit.Practices.CompositeUI.LocalCommandHandler("ExportExcel")> _
     Public Sub ExportExcelHandler(ByVal sender As Object, ByVal e As System.EventArgs)
         If m_Controller.WorkItem.Status = WorkItemStatus.Active Then
-            Dim saveFileDialog As New System.Windows.Forms.SaveFileDialog
-            ' Exports the grid as shown to an .xls file, then opens it with the application
-            ' associated with that extension.
-            saveFileDialog.DefaultExt = "xls"
-            saveFileDialog.Filter = "Excel file (*.xls)|*.xls"
-            If saveFileDialog.ShowDialog = System.Windows.Forms.DialogResult.OK Then
-                Dim excelExporter As New UltraGridExcelExporter
-                excelExporter.Export(userControlDataGridvwDiscrepancy.DataGrid, saveFileDialog.FileName)
-                ' Show the exported output 
-                System.Diagnostics.Process.Start(saveFileDialog.FileName)
-            End If
+            Using saveFileDialog As New System.Windows.Forms.SaveFileDialog
+                ' Exports the grid as shown to an .xls file, then opens it with the application
+                ' associated with that extension.
+                saveFileDialog.DefaultExt = "xls"
+                saveFileDialog.Filter = "Excel file (*.xls)|*.xls"
+                If saveFileDialog.ShowDialog = System.Windows.Forms.DialogResult.OK Then
+                    Using excelExporter As New UltraGridExcelExporter
+                        excelExporter.Export(userControlDataGridvwDiscrepancy.DataGrid, saveFileDialog.FileName)
+                    End Using
+                    ' Show the exported output 
+                    System.Diagnostics.Process.Start(saveFileDialog.FileName)
+                End If
+            End Using
         End If
     End Sub
 
@@ -372,10 +377,10 @@ Public Class vwDiscrepancyUserControl
 
     <Deklarit.Practices.CompositeUI.LocalCommandHandler("Select")> _
     Public Sub SelectHandler(ByVal sender As Object, ByVal e As System.EventArgs)
-        If m_Controller.WorkItem.Status = WorkItemStatus.Active Then
+        If InValidState() Then
 
-            ' When no row is current this stores Nothing, but still returns OK. Setting the parent
-            ' form's DialogResult closes it when it is shown modally, so this needs a ParentForm.
+            ' Setting the parent form's DialogResult closes it when it is shown modally, so this
+            ' needs a ParentForm.
             m_RowSelected = CurrentDataRow
             ParentForm.DialogResult = System.Windows.Forms.DialogResult.OK
         End If
