@@ -256,8 +256,11 @@ Partial Public Class vwLocationMobileUserControl
 
             Dim actual As Boolean = Me.userControlDataGridvwLocationMobile.DataGrid.FillByPage
             Me.userControlDataGridvwLocationMobile.DataGrid.FillByPage = False
-            Me.FillData()
-            Me.userControlDataGridvwLocationMobile.DataGrid.FillByPage = actual
+            Try
+                Me.FillData()
+            Finally
+                Me.userControlDataGridvwLocationMobile.DataGrid.FillByPage = actual
+            End Try
 
         End If
 
@@ -282,15 +285,17 @@ Partial Public Class vwLocationMobileUserControl
     Public Sub ExportExcelHandler(ByVal sender As Object, ByVal e As System.EventArgs)
 
         If Me.m_Controller.WorkItem.Status = Microsoft.Practices.CompositeUI.WorkItemStatus.Active Then
-            Dim saveFileDialog As New SaveFileDialog()
+            Using saveFileDialog As New SaveFileDialog()
             saveFileDialog.DefaultExt = "xls"
             saveFileDialog.Filter = "Excel file (*.xls)|*.xls"
 
             If (saveFileDialog.ShowDialog() = DialogResult.OK) Then
-                Dim ultraGridExcelExporter As New Infragistics.Win.UltraWinGrid.ExcelExport.UltraGridExcelExporter
+                Using ultraGridExcelExporter As New Infragistics.Win.UltraWinGrid.ExcelExport.UltraGridExcelExporter
                 ultraGridExcelExporter.Export(Me.userControlDataGridvwLocationMobile.DataGrid, saveFileDialog.FileName)
+                End Using
                 System.Diagnostics.Process.Start(saveFileDialog.FileName)
             End If
+            End Using
         End If
 
     End Sub
@@ -328,7 +333,7 @@ Partial Public Class vwLocationMobileUserControl
 
 
         ' only if this is the active smart part right now
-        If Me.m_Controller.WorkItem.Status = Microsoft.Practices.CompositeUI.WorkItemStatus.Active Then
+        If InValidState() Then
             Me.m_RowSelected = Me.CurrentDataRow
             Me.ParentForm.DialogResult = DialogResult.OK
         End If
