@@ -342,8 +342,11 @@ Namespace SmartParts
         Dim bPaged As Boolean = Me.userControlDataGridvwReportAuditByAsset.DataGrid.FillByPage
         Me.userControlDataGridvwReportAuditByAsset.DataGrid.FillByPage = False
 
-        FillData()
-        Me.userControlDataGridvwReportAuditByAsset.DataGrid.FillByPage = bPaged
+        Try
+          FillData()
+        Finally
+          Me.userControlDataGridvwReportAuditByAsset.DataGrid.FillByPage = bPaged
+        End Try
 
       End If
     End Sub
@@ -370,20 +373,22 @@ Namespace SmartParts
 
       If m_Controller.WorkItem.Status = Microsoft.Practices.CompositeUI.WorkItemStatus.Active Then
         'Exporta Excel
-        Dim saveDialog As New SaveFileDialog
+        Using saveDialog As New SaveFileDialog
         saveDialog.DefaultExt = "xls"
         saveDialog.Filter = "Excel file (*.xls)|*.xls"
         ' Nothing is exported or opened unless the user confirms a file name.
         If saveDialog.ShowDialog() = DialogResult.OK Then
 
-          Dim excelDocument As New Infragistics.Win.UltraWinGrid.ExcelExport.UltraGridExcelExporter()
+          Using excelDocument As New Infragistics.Win.UltraWinGrid.ExcelExport.UltraGridExcelExporter()
 
           excelDocument.Export(Me.userControlDataGridvwReportAuditByAsset.DataGrid(), saveDialog.FileName)
+          End Using
 
           ' Opens the exported file with whatever program Windows associates with .xls.
           System.Diagnostics.Process.Start(saveDialog.FileName)
 
         End If
+        End Using
       End If
     End Sub
 #End Region
@@ -422,7 +427,7 @@ Namespace SmartParts
     Public Sub SelectHandler(ByVal sender As Object, ByVal e As EventArgs)
 
       ' Check if the active item is this workitem 
-      If m_Controller.WorkItem.Status = Microsoft.Practices.CompositeUI.WorkItemStatus.Active Then
+      If InValidState() Then
 
         ' Set the variable with the row selected to pass the data to another smart part 
         m_RowSelected = Me.CurrentDataRow
