@@ -319,9 +319,12 @@ Public Class vwReportMaintenaceByAssetUserControl
 
             Me.userControlDataGridvwReportMaintenaceByAsset.DataGrid.FillByPage = False
 
-            Me.FillData()
+            Try
+                Me.FillData()
 
-            Me.userControlDataGridvwReportMaintenaceByAsset.DataGrid.FillByPage = save
+            Finally
+                Me.userControlDataGridvwReportMaintenaceByAsset.DataGrid.FillByPage = save
+            End Try
         End If
     End Sub
 
@@ -339,7 +342,7 @@ Public Class vwReportMaintenaceByAssetUserControl
     Public Sub ExportExcelHandler(ByVal sender As Object, ByVal e As EventArgs)
         If (Me.m_Controller.WorkItem.Status = WorkItemStatus.Active) Then
 
-            Dim fileNameDialog As SaveFileDialog = New SaveFileDialog
+            Using fileNameDialog As SaveFileDialog = New SaveFileDialog
 
             fileNameDialog.DefaultExt = "xls"
             fileNameDialog.Filter = "Excel file (*.xls)|*.xls"
@@ -347,10 +350,12 @@ Public Class vwReportMaintenaceByAssetUserControl
             ' When the user cancels, nothing is written. After export, the file is opened with the
             ' program Windows associates with .xls.
             If fileNameDialog.ShowDialog() = DialogResult.OK Then
-                Dim excelExpect As UltraGridExcelExporter = New UltraGridExcelExporter
+                Using excelExpect As UltraGridExcelExporter = New UltraGridExcelExporter
                 excelExpect.Export(Me.userControlDataGridvwReportMaintenaceByAsset.DataGrid, fileNameDialog.FileName)
+                End Using
                 System.Diagnostics.Process.Start(fileNameDialog.FileName)
             End If
+            End Using
 
         End If
         Return
@@ -380,10 +385,12 @@ Public Class vwReportMaintenaceByAssetUserControl
     <LocalCommandHandler("Select")> _
     Public Sub SelectHandler(ByVal sender As Object, ByVal e As EventArgs)
         If (Me.m_Controller.WorkItem.Status = WorkItemStatus.Active) Then
-            ' Can be Nothing when the grid has no current row. Setting DialogResult closes the
-            ' parent form when it is shown modally.
+            ' Can be Nothing when the grid has no current row. Setting DialogResult, done only
+            ' when there is a current row, closes the parent form when it is shown modally.
             Me.m_RowSelected = CurrentDataRow
-            Me.ParentForm.DialogResult = DialogResult.OK
+            If Not Me.m_RowSelected Is Nothing Then
+                Me.ParentForm.DialogResult = DialogResult.OK
+            End If
         End If
     End Sub
 
