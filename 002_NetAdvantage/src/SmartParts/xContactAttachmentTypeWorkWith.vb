@@ -248,8 +248,11 @@ Namespace SmartParts
                 ' setting. For example, a 60-row page becomes the full list once.
                 Dim tmpFillByPage As Boolean = Me.userControlDataGridxContactAttachmentType.DataGrid.FillByPage
                 Me.userControlDataGridxContactAttachmentType.DataGrid.FillByPage = False
-                FillData()
-                Me.userControlDataGridxContactAttachmentType.DataGrid.FillByPage = tmpFillByPage
+                Try
+                    FillData()
+                Finally
+                    Me.userControlDataGridxContactAttachmentType.DataGrid.FillByPage = tmpFillByPage
+                End Try
             End If
         End Sub
 
@@ -291,8 +294,7 @@ Namespace SmartParts
             Public Sub ExportExcelHandler(ByVal sender As Object, ByVal e As System.EventArgs)
             If m_Controller.WorkItem.Status = Microsoft.Practices.CompositeUI.WorkItemStatus.Active Then
                 'define the save file dialog
-                Dim fileDialog As FileDialog
-                fileDialog = New SaveFileDialog
+                Using fileDialog As FileDialog = New SaveFileDialog
                 ' Cancelling the dialog does nothing. After export, the saved file is opened with
                 ' the application associated with .xls.
                 fileDialog.DefaultExt = "xls"
@@ -306,6 +308,7 @@ Namespace SmartParts
                     'load the excel file
                     System.Diagnostics.Process.Start(fileDialog.FileName)
                 End If
+                End Using
             End If
         End Sub
 
@@ -327,8 +330,8 @@ Namespace SmartParts
 
         <LocalCommandHandler("Select")> _
         Public Sub SelectHandler(ByVal sender As Object, ByVal e As System.EventArgs)
-            If m_Controller.WorkItem.Status = Microsoft.Practices.CompositeUI.WorkItemStatus.Active Then
-                ' SelectedRow is Nothing if no row was current. Setting DialogResult closes the
+            If InValidState() Then
+                ' Nothing happens when no row is current. Setting DialogResult closes the
                 ' modal parent form, so this part must be hosted on a form.
                 m_RowSelected = CurrentDataRow
                 Me.ParentForm.DialogResult = DialogResult.OK
