@@ -56,8 +56,8 @@ Namespace SmartParts
 			UltraGridColumn5.ButtonDisplayStyle = Infragistics.Win.UltraWinGrid.ButtonDisplayStyle.OnCellActivate
 			UltraGridColumn5.Header.Caption = StringResources.xErrorLoggingLogDescriptionDescription
 			UltraGridColumn5.Width = 119
-			Appearance2.TextHAlign = Infragistics.Win.HAlign.Right
-			UltraGridColumn5.MaskInput = "{LOC}-nnnnn"
+			Appearance2.TextHAlign = Infragistics.Win.HAlign.Left
+			UltraGridColumn5.MaskInput = ""
 			UltraGridColumn5.PromptChar = Global.Microsoft.VisualBasic.ChrW(32)
 			UltraGridColumn5.Format = ""
 			UltraGridColumn5.CellAppearance = Appearance2
