@@ -16,6 +16,7 @@ Public Class eaAssetDataReader
     ''' read.
     ''' </summary>
     Private daCurrentTransaction As IDbTransaction
+    Private m_SlotTransaction As Boolean
     Private scmdbuf As String
     Private m_Disposed As Boolean       'Has Dispose been called?
     Private m_Closed As Boolean         'Has Close been called
@@ -35,6 +36,7 @@ Public Class eaAssetDataReader
     ''' Open method clears the flag.
     ''' </summary>
     Private Sub init_reader()
+        If Not connDefault Is Nothing Then Dispose()
         Initialize()
         ' The same slot name is given to the DataStore, so it looks for the transaction where
         ' Initialize looked.
@@ -50,6 +52,7 @@ Public Class eaAssetDataReader
         End Get
         Set(ByVal Value As IDbTransaction)
             daCurrentTransaction = Value
+            m_SlotTransaction = False
         End Set
     End Property
 
@@ -250,7 +253,7 @@ Public Class eaAssetDataReader
                 ' the connection, and a failure while closing the connection still disposes the
                 ' DataStore.
                 Try
-                    connDefault.Close()
+                    If Not connDefault Is Nothing Then connDefault.Close()
                 Finally
                     Cleanup()
                 End Try
@@ -267,7 +270,7 @@ Public Class eaAssetDataReader
     End Sub
 
     Protected Sub Cleanup()
-        dsDefault.Dispose()
+        If Not dsDefault Is Nothing Then dsDefault.Dispose()
     End Sub
 
     Private Sub Initialize()
@@ -277,11 +280,12 @@ Public Class eaAssetDataReader
         m_Closed = False
         scmdbuf = ""
 
-        If Transaction Is Nothing Then
+        If Transaction Is Nothing OrElse m_SlotTransaction Then
             ' This joins a transaction already stored in the thread's named slot. It runs only
-            ' while no transaction is set, so one picked up here stays on the instance for later
-            ' calls, even after the thread's slot changes.
-            Transaction = CType(Thread.GetData(Thread.GetNamedDataSlot(DeklaritTransaction.TransactionSlotName)), IDbTransaction)
+            ' while no transaction was set through the property, and looks the slot up again on
+            ' each call.
+            daCurrentTransaction = CType(Thread.GetData(Thread.GetNamedDataSlot(DeklaritTransaction.TransactionSlotName)), IDbTransaction)
+            m_SlotTransaction = True
         End If
     End Sub
 

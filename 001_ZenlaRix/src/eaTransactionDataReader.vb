@@ -31,6 +31,7 @@ Public Class eaTransactionDataReader
     ''' m_Disposed. An instance can therefore be used again after Close or Dispose.
     ''' </summary>
     Private Sub init_reader()
+        If Not connDefault Is Nothing Then Dispose()
         ' Initialize must run before GetReadWriteConnection so that daCurrentTransaction already
         ' holds any transaction from the thread slot when the connection is taken.
         Initialize()
@@ -56,6 +57,7 @@ Public Class eaTransactionDataReader
             ' A value set here replaces whatever Initialize would take from the thread slot, but
             ' only for calls made after the assignment.
             daCurrentTransaction = Value
+            m_SlotTransaction = False
         End Set
     End Property
 
@@ -311,7 +313,7 @@ Public Class eaTransactionDataReader
                 End If
             Finally
                 Try
-                    connDefault.Close()
+                    If Not connDefault Is Nothing Then connDefault.Close()
                 Finally
                     Cleanup()
                 End Try
@@ -327,7 +329,7 @@ Public Class eaTransactionDataReader
     End Sub
 
     Protected Sub Cleanup()
-        dsDefault.Dispose()
+        If Not dsDefault Is Nothing Then dsDefault.Dispose()
 
     End Sub
 
@@ -342,17 +344,19 @@ Public Class eaTransactionDataReader
 
         ' A transaction assigned through the Transaction property before Open or Delete is kept;
         ' the thread slot is read only when none was set.
-        If Transaction Is Nothing Then
+        If Transaction Is Nothing OrElse m_SlotTransaction Then
             ' The slot named DeklaritTransaction.TransactionSlotName is the same one handed to the
             ' DataStore, so a transaction stored there by the caller's thread is joined here
             ' without being passed in.
-            Transaction = CType(Thread.GetData(Thread.GetNamedDataSlot(DeklaritTransaction.TransactionSlotName)), IDbTransaction)
+            daCurrentTransaction = CType(Thread.GetData(Thread.GetNamedDataSlot(DeklaritTransaction.TransactionSlotName)), IDbTransaction)
+            m_SlotTransaction = True
         End If
 
     End Sub
 
 
     Private daCurrentTransaction As IDbTransaction
+    Private m_SlotTransaction As Boolean
     Private scmdbuf As String
     Private m_Disposed As Boolean
     Private m_Closed As Boolean
