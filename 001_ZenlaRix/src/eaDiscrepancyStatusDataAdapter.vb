@@ -261,8 +261,8 @@ Public Class eaDiscrepancyStatusDataAdapter
 				Next
 				' Changes are accepted only after every changed row has been written. Any
 				' exception rolls back all statements of this call and is rethrown.
-				dataSet.AcceptChanges()
 				connDefault.Commit()
+				dataSet.AcceptChanges()
 
 			Catch ex As System.Exception
 				connDefault.Rollback()
