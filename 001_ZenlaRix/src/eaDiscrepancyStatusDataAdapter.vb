@@ -273,6 +273,7 @@ Public Class eaDiscrepancyStatusDataAdapter
 
 			End Try
 		Else
+			Cleanup()
 			Throw New System.ArgumentException(resourceManager.GetString("nulldset"))
 		End If
 
