@@ -524,6 +524,10 @@ Public Class eaSiteDataAdapter
         command.SetParameter(2, roweaSite("SiteNotes"))
         command.SetParameter(3, roweaSite("SiteIsActive"))
         Dim reader As IDataReader = command.FetchData
+        If command.DupKey Then
+            reader.Close()
+            Throw New System.Data.ConstraintException(String.Format(CultureInfo.InvariantCulture, "Duplicate key in {0}", resourceManagerTables.GetString("eaSite")))
+        End If
 
         ' The generated key is written back before the Updated event, so handlers see the stored
         ' SiteID.
