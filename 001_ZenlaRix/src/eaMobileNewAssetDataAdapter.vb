@@ -388,8 +388,8 @@ Public Class eaMobileNewAssetDataAdapter
 
                 ' Rows become Unchanged and deleted rows are removed, so a later Update with the
                 ' same dataset does not send them again.
-                dataSet.AcceptChanges()
                 connDefault.Commit()
+                dataSet.AcceptChanges()
             Catch ex As Exception
                 ' Any failure in the loop, including one thrown by an event handler, rolls back
                 ' the rows written in this call, so they are saved together or not at all.

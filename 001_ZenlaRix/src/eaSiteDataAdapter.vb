@@ -315,9 +315,9 @@ Public Class eaSiteDataAdapter
 
                 ' This runs inside the Try, so a failure here also rolls back. Accepting changes
                 ' removes deleted rows from the table.
-                dataSet.AcceptChanges()
-
                 Me.connDefault.Commit()
+
+                dataSet.AcceptChanges()
 
             Catch e As System.Exception
                 Me.connDefault.Rollback()
