@@ -328,6 +328,7 @@ Public Class eaSiteDataAdapter
             End Try
 
         Else
+            Call Cleanup()
             Throw New ArgumentException(resourceManager.GetString("nulldset"))
         End If
 
