@@ -134,11 +134,11 @@ Public Class vwAddressTypesDataAdapter
     End Function
 
     ''' <summary>
-    ''' Only a vwAddressTypesDataSet, or Nothing, gets past the CType. Any other DataSet type throws
-    ''' InvalidCastException. The return value is 0, not a row count.
+    ''' A DataSet of another type is filled through a new vwAddressTypesDataSet
+    ''' that is then merged into it. The return value is 0, not a row count.
     ''' </summary>
     Public Overridable Function Fill(ByVal dataSet As System.Data.DataSet) As Integer Implements System.Data.IDataAdapter.Fill, IvwAddressTypesDataAdapter.Fill
-        Me.vwAddressTypesSet = CType(dataSet, vwAddressTypesDataSet)
+        Me.vwAddressTypesSet = TryCast(dataSet, vwAddressTypesDataSet)
         If Not vwAddressTypesSet Is Nothing Then
             Return Fill(vwAddressTypesSet)
         Else
@@ -152,7 +152,7 @@ Public Class vwAddressTypesDataAdapter
 
 #Region " FillPage() "
     Public Overridable Function FillPage(ByVal dataSet As System.Data.DataSet, ByVal startRow As Integer, ByVal maxRows As Integer) As Integer Implements IvwAddressTypesDataAdapter.FillPage
-        Me.vwAddressTypesSet = CType(dataSet, vwAddressTypesDataSet)
+        Me.vwAddressTypesSet = TryCast(dataSet, vwAddressTypesDataSet)
         If Not vwAddressTypesSet Is Nothing Then
             Return FillPage(vwAddressTypesSet, startRow, maxRows)
         Else

@@ -140,11 +140,11 @@ Public Class vwConfigurationsDataAdapter
     End Function
 
     ''' <summary>
-    ''' Only a vwConfigurationsDataSet, or Nothing, gets past the CType. Any other DataSet type
-    ''' throws InvalidCastException. The return value is 0, not a row count.
+    ''' A DataSet of another type is filled through a new vwConfigurationsDataSet
+    ''' that is then merged into it. The return value is 0, not a row count.
     ''' </summary>
     Public Overridable Function Fill(ByVal dataSet As System.Data.DataSet) As Integer Implements System.Data.IDataAdapter.Fill, IvwConfigurationsDataAdapter.Fill
-        Me.vwConfigurationsSet = CType(dataSet, vwConfigurationsDataSet)
+        Me.vwConfigurationsSet = TryCast(dataSet, vwConfigurationsDataSet)
         If Not vwConfigurationsSet Is Nothing Then
             Return Fill(vwConfigurationsSet)
         Else
@@ -158,7 +158,7 @@ Public Class vwConfigurationsDataAdapter
 
 #Region " FillPage() "
     Public Overridable Function FillPage(ByVal dataSet As System.Data.DataSet, ByVal startRow As Integer, ByVal maxRows As Integer) As Integer Implements IvwConfigurationsDataAdapter.FillPage
-        Me.vwConfigurationsSet = CType(dataSet, vwConfigurationsDataSet)
+        Me.vwConfigurationsSet = TryCast(dataSet, vwConfigurationsDataSet)
         If Not vwConfigurationsSet Is Nothing Then
             Return FillPage(vwConfigurationsSet, startRow, maxRows)
         Else

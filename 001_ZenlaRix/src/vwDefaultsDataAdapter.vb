@@ -134,11 +134,11 @@ Public Class vwDefaultsDataAdapter
     End Function
 
     ''' <summary>
-    ''' Only a vwDefaultsDataSet, or Nothing, gets past the CType. Any other DataSet type throws
-    ''' InvalidCastException. The return value is 0, not a row count.
+    ''' A DataSet of another type is filled through a new vwDefaultsDataSet
+    ''' that is then merged into it. The return value is 0, not a row count.
     ''' </summary>
     Public Overridable Function Fill(ByVal dataSet As System.Data.DataSet) As Integer Implements System.Data.IDataAdapter.Fill, IvwDefaultsDataAdapter.Fill
-        Me.vwDefaultsSet = CType(dataSet, vwDefaultsDataSet)
+        Me.vwDefaultsSet = TryCast(dataSet, vwDefaultsDataSet)
         If Not vwDefaultsSet Is Nothing Then
             Return Fill(vwDefaultsSet)
         Else
@@ -152,7 +152,7 @@ Public Class vwDefaultsDataAdapter
 
 #Region " FillPage() "
     Public Overridable Function FillPage(ByVal dataSet As System.Data.DataSet, ByVal startRow As Integer, ByVal maxRows As Integer) As Integer Implements IvwDefaultsDataAdapter.FillPage
-        Me.vwDefaultsSet = CType(dataSet, vwDefaultsDataSet)
+        Me.vwDefaultsSet = TryCast(dataSet, vwDefaultsDataSet)
         If Not vwDefaultsSet Is Nothing Then
             Return FillPage(vwDefaultsSet, startRow, maxRows)
         Else

@@ -137,11 +137,11 @@ Public Class vwLicensesDataAdapter
     End Function
 
     ''' <summary>
-    ''' Only a vwLicensesDataSet, or Nothing, gets past the CType. Any other DataSet type throws
-    ''' InvalidCastException. The return value is 0, not a row count.
+    ''' A DataSet of another type is filled through a new vwLicensesDataSet
+    ''' that is then merged into it. The return value is 0, not a row count.
     ''' </summary>
     Public Overridable Function Fill(ByVal dataSet As System.Data.DataSet) As Integer Implements System.Data.IDataAdapter.Fill, IvwLicensesDataAdapter.Fill
-        Me.vwLicensesSet = CType(dataSet, vwLicensesDataSet)
+        Me.vwLicensesSet = TryCast(dataSet, vwLicensesDataSet)
         If Not vwLicensesSet Is Nothing Then
             Return Fill(vwLicensesSet)
         Else
@@ -155,7 +155,7 @@ Public Class vwLicensesDataAdapter
 
 #Region " FillPage() "
     Public Overridable Function FillPage(ByVal dataSet As System.Data.DataSet, ByVal startRow As Integer, ByVal maxRows As Integer) As Integer Implements IvwLicensesDataAdapter.FillPage
-        Me.vwLicensesSet = CType(dataSet, vwLicensesDataSet)
+        Me.vwLicensesSet = TryCast(dataSet, vwLicensesDataSet)
         If Not vwLicensesSet Is Nothing Then
             Return FillPage(vwLicensesSet, startRow, maxRows)
         Else

@@ -129,11 +129,11 @@ Public Class vwNonEmployeeContactsDataAdapter
     End Function
 
     ''' <summary>
-    ''' Only a vwNonEmployeeContactsDataSet, or Nothing, gets past the CType. Any other DataSet type
-    ''' throws InvalidCastException. The return value is 0, not a row count.
+    ''' A DataSet of another type is filled through a new vwNonEmployeeContactsDataSet
+    ''' that is then merged into it. The return value is 0, not a row count.
     ''' </summary>
     Public Overridable Function Fill(ByVal dataSet As System.Data.DataSet) As Integer Implements System.Data.IDataAdapter.Fill, IvwNonEmployeeContactsDataAdapter.Fill
-        Me.vwNonEmployeeContactsSet = CType(dataSet, vwNonEmployeeContactsDataSet)
+        Me.vwNonEmployeeContactsSet = TryCast(dataSet, vwNonEmployeeContactsDataSet)
         If Not vwNonEmployeeContactsSet Is Nothing Then
             Return Fill(vwNonEmployeeContactsSet)
         Else
@@ -147,7 +147,7 @@ Public Class vwNonEmployeeContactsDataAdapter
 
 #Region " FillPage() "
     Public Overridable Function FillPage(ByVal dataSet As System.Data.DataSet, ByVal startRow As Integer, ByVal maxRows As Integer) As Integer Implements IvwNonEmployeeContactsDataAdapter.FillPage
-        Me.vwNonEmployeeContactsSet = CType(dataSet, vwNonEmployeeContactsDataSet)
+        Me.vwNonEmployeeContactsSet = TryCast(dataSet, vwNonEmployeeContactsDataSet)
         If Not vwNonEmployeeContactsSet Is Nothing Then
             Return FillPage(vwNonEmployeeContactsSet, startRow, maxRows)
         Else

@@ -134,11 +134,11 @@ Public Class vwPostcodesDataAdapter
     End Function
 
     ''' <summary>
-    ''' Only a vwPostcodesDataSet, or Nothing, gets past the CType. Any other DataSet type throws
-    ''' InvalidCastException. The return value is 0, not a row count.
+    ''' A DataSet of another type is filled through a new vwPostcodesDataSet
+    ''' that is then merged into it. The return value is 0, not a row count.
     ''' </summary>
     Public Overridable Function Fill(ByVal dataSet As System.Data.DataSet) As Integer Implements System.Data.IDataAdapter.Fill, IvwPostcodesDataAdapter.Fill
-        Me.vwPostcodesSet = CType(dataSet, vwPostcodesDataSet)
+        Me.vwPostcodesSet = TryCast(dataSet, vwPostcodesDataSet)
         If Not vwPostcodesSet Is Nothing Then
             Return Fill(vwPostcodesSet)
         Else
@@ -152,7 +152,7 @@ Public Class vwPostcodesDataAdapter
 
 #Region " FillPage() "
     Public Overridable Function FillPage(ByVal dataSet As System.Data.DataSet, ByVal startRow As Integer, ByVal maxRows As Integer) As Integer Implements IvwPostcodesDataAdapter.FillPage
-        Me.vwPostcodesSet = CType(dataSet, vwPostcodesDataSet)
+        Me.vwPostcodesSet = TryCast(dataSet, vwPostcodesDataSet)
         If Not vwPostcodesSet Is Nothing Then
             Return FillPage(vwPostcodesSet, startRow, maxRows)
         Else

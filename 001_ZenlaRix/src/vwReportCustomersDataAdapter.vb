@@ -134,11 +134,11 @@ Public Class vwReportCustomersDataAdapter
     End Function
 
     ''' <summary>
-    ''' Only a vwReportCustomersDataSet, or Nothing, gets past the CType. Any other DataSet type
-    ''' throws InvalidCastException. The return value is 0, not a row count.
+    ''' A DataSet of another type is filled through a new vwReportCustomersDataSet
+    ''' that is then merged into it. The return value is 0, not a row count.
     ''' </summary>
     Public Overridable Function Fill(ByVal dataSet As System.Data.DataSet) As Integer Implements System.Data.IDataAdapter.Fill, IvwReportCustomersDataAdapter.Fill
-        Me.vwReportCustomersSet = CType(dataSet, vwReportCustomersDataSet)
+        Me.vwReportCustomersSet = TryCast(dataSet, vwReportCustomersDataSet)
         If Not vwReportCustomersSet Is Nothing Then
             Return Fill(vwReportCustomersSet)
         Else
@@ -152,7 +152,7 @@ Public Class vwReportCustomersDataAdapter
 
 #Region " FillPage() "
     Public Overridable Function FillPage(ByVal dataSet As System.Data.DataSet, ByVal startRow As Integer, ByVal maxRows As Integer) As Integer Implements IvwReportCustomersDataAdapter.FillPage
-        Me.vwReportCustomersSet = CType(dataSet, vwReportCustomersDataSet)
+        Me.vwReportCustomersSet = TryCast(dataSet, vwReportCustomersDataSet)
         If Not vwReportCustomersSet Is Nothing Then
             Return FillPage(vwReportCustomersSet, startRow, maxRows)
         Else

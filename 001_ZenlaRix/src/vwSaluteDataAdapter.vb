@@ -134,11 +134,11 @@ Public Class vwSaluteDataAdapter
     End Function
 
     ''' <summary>
-    ''' Only a vwSaluteDataSet, or Nothing, gets past the CType. Any other DataSet type throws
-    ''' InvalidCastException. The return value is 0, not a row count.
+    ''' A DataSet of another type is filled through a new vwSaluteDataSet
+    ''' that is then merged into it. The return value is 0, not a row count.
     ''' </summary>
     Public Overridable Function Fill(ByVal dataSet As System.Data.DataSet) As Integer Implements System.Data.IDataAdapter.Fill, IvwSaluteDataAdapter.Fill
-        Me.vwSaluteSet = CType(dataSet, vwSaluteDataSet)
+        Me.vwSaluteSet = TryCast(dataSet, vwSaluteDataSet)
         If Not vwSaluteSet Is Nothing Then
             Return Fill(vwSaluteSet)
         Else
@@ -152,7 +152,7 @@ Public Class vwSaluteDataAdapter
 
 #Region " FillPage() "
     Public Overridable Function FillPage(ByVal dataSet As System.Data.DataSet, ByVal startRow As Integer, ByVal maxRows As Integer) As Integer Implements IvwSaluteDataAdapter.FillPage
-        Me.vwSaluteSet = CType(dataSet, vwSaluteDataSet)
+        Me.vwSaluteSet = TryCast(dataSet, vwSaluteDataSet)
         If Not vwSaluteSet Is Nothing Then
             Return FillPage(vwSaluteSet, startRow, maxRows)
         Else

@@ -134,11 +134,11 @@ Public Class vwStatesDataAdapter
     End Function
 
     ''' <summary>
-    ''' Only a vwStatesDataSet, or Nothing, gets past the CType. Any other DataSet type throws
-    ''' InvalidCastException. The return value is 0, not a row count.
+    ''' A DataSet of another type is filled through a new vwStatesDataSet
+    ''' that is then merged into it. The return value is 0, not a row count.
     ''' </summary>
     Public Overridable Function Fill(ByVal dataSet As System.Data.DataSet) As Integer Implements System.Data.IDataAdapter.Fill, IvwStatesDataAdapter.Fill
-        Me.vwStatesSet = CType(dataSet, vwStatesDataSet)
+        Me.vwStatesSet = TryCast(dataSet, vwStatesDataSet)
         If Not vwStatesSet Is Nothing Then
             Return Fill(vwStatesSet)
         Else
@@ -152,7 +152,7 @@ Public Class vwStatesDataAdapter
 
 #Region " FillPage() "
     Public Overridable Function FillPage(ByVal dataSet As System.Data.DataSet, ByVal startRow As Integer, ByVal maxRows As Integer) As Integer Implements IvwStatesDataAdapter.FillPage
-        Me.vwStatesSet = CType(dataSet, vwStatesDataSet)
+        Me.vwStatesSet = TryCast(dataSet, vwStatesDataSet)
         If Not vwStatesSet Is Nothing Then
             Return FillPage(vwStatesSet, startRow, maxRows)
         Else

@@ -134,11 +134,11 @@ Public Class vwStatusDataAdapter
     End Function
 
     ''' <summary>
-    ''' Only a vwStatusDataSet, or Nothing, gets past the CType. Any other DataSet type throws
-    ''' InvalidCastException. The return value is 0, not a row count.
+    ''' A DataSet of another type is filled through a new vwStatusDataSet
+    ''' that is then merged into it. The return value is 0, not a row count.
     ''' </summary>
     Public Overridable Function Fill(ByVal dataSet As System.Data.DataSet) As Integer Implements System.Data.IDataAdapter.Fill, IvwStatusDataAdapter.Fill
-        Me.vwStatusSet = CType(dataSet, vwStatusDataSet)
+        Me.vwStatusSet = TryCast(dataSet, vwStatusDataSet)
         If Not vwStatusSet Is Nothing Then
             Return Fill(vwStatusSet)
         Else
@@ -152,7 +152,7 @@ Public Class vwStatusDataAdapter
 
 #Region " FillPage() "
     Public Overridable Function FillPage(ByVal dataSet As System.Data.DataSet, ByVal startRow As Integer, ByVal maxRows As Integer) As Integer Implements IvwStatusDataAdapter.FillPage
-        Me.vwStatusSet = CType(dataSet, vwStatusDataSet)
+        Me.vwStatusSet = TryCast(dataSet, vwStatusDataSet)
         If Not vwStatusSet Is Nothing Then
             Return FillPage(vwStatusSet, startRow, maxRows)
         Else

@@ -134,11 +134,11 @@ Public Class vwSuburbsDataAdapter
     End Function
 
     ''' <summary>
-    ''' Only a vwSuburbsDataSet, or Nothing, gets past the CType. Any other DataSet type throws
-    ''' InvalidCastException. The return value is 0, not a row count.
+    ''' A DataSet of another type is filled through a new vwSuburbsDataSet
+    ''' that is then merged into it. The return value is 0, not a row count.
     ''' </summary>
     Public Overridable Function Fill(ByVal dataSet As System.Data.DataSet) As Integer Implements System.Data.IDataAdapter.Fill, IvwSuburbsDataAdapter.Fill
-        Me.vwSuburbsSet = CType(dataSet, vwSuburbsDataSet)
+        Me.vwSuburbsSet = TryCast(dataSet, vwSuburbsDataSet)
         If Not vwSuburbsSet Is Nothing Then
             Return Fill(vwSuburbsSet)
         Else
@@ -152,7 +152,7 @@ Public Class vwSuburbsDataAdapter
 
 #Region " FillPage() "
     Public Overridable Function FillPage(ByVal dataSet As System.Data.DataSet, ByVal startRow As Integer, ByVal maxRows As Integer) As Integer Implements IvwSuburbsDataAdapter.FillPage
-        Me.vwSuburbsSet = CType(dataSet, vwSuburbsDataSet)
+        Me.vwSuburbsSet = TryCast(dataSet, vwSuburbsDataSet)
         If Not vwSuburbsSet Is Nothing Then
             Return FillPage(vwSuburbsSet, startRow, maxRows)
         Else

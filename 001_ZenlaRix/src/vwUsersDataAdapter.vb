@@ -140,11 +140,11 @@ Public Class vwUsersDataAdapter
     End Function
 
     ''' <summary>
-    ''' Only a vwUsersDataSet, or Nothing, gets past the CType. Any other DataSet type throws
-    ''' InvalidCastException. The return value is 0, not a row count.
+    ''' A DataSet of another type is filled through a new vwUsersDataSet
+    ''' that is then merged into it. The return value is 0, not a row count.
     ''' </summary>
     Public Overridable Function Fill(ByVal dataSet As System.Data.DataSet) As Integer Implements System.Data.IDataAdapter.Fill, IvwUsersDataAdapter.Fill
-        Me.vwUsersSet = CType(dataSet, vwUsersDataSet)
+        Me.vwUsersSet = TryCast(dataSet, vwUsersDataSet)
         If Not vwUsersSet Is Nothing Then
             Return Fill(vwUsersSet)
         Else
@@ -158,7 +158,7 @@ Public Class vwUsersDataAdapter
 
 #Region " FillPage() "
     Public Overridable Function FillPage(ByVal dataSet As System.Data.DataSet, ByVal startRow As Integer, ByVal maxRows As Integer) As Integer Implements IvwUsersDataAdapter.FillPage
-        Me.vwUsersSet = CType(dataSet, vwUsersDataSet)
+        Me.vwUsersSet = TryCast(dataSet, vwUsersDataSet)
         If Not vwUsersSet Is Nothing Then
             Return FillPage(vwUsersSet, startRow, maxRows)
         Else

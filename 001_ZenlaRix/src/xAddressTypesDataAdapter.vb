@@ -266,12 +266,12 @@ Public Class xAddressTypesDataAdapter
     End Function
 
     ''' <summary>
-    ''' The IDataAdapter entry point. The dataset must be a xAddressTypesDataSet, or CType throws
-    ''' InvalidCastException.
+    ''' The IDataAdapter entry point. A DataSet of another type is filled through a new
+    ''' xAddressTypesDataSet that is then merged into it.
     ''' </summary>
     Public Overridable Function Fill(ByVal dataSet As System.Data.DataSet) As Integer Implements System.Data.IDataAdapter.Fill, IxAddressTypesDataAdapter.Fill
 
-        xAddressTypesSet = CType(dataSet, xAddressTypesDataSet)
+        xAddressTypesSet = TryCast(dataSet, xAddressTypesDataSet)
 
         If Not xAddressTypesSet Is Nothing Then
             Return Fill(xAddressTypesSet)

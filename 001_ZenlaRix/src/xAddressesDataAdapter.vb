@@ -813,12 +813,12 @@ Public Class xAddressesDataAdapter
     End Function
 
     ''' <summary>
-    ''' The IDataAdapter entry point. The dataset must be a xAddressesDataSet, or CType throws
-    ''' InvalidCastException.
+    ''' The IDataAdapter entry point. A DataSet of another type is filled through a new
+    ''' xAddressesDataSet that is then merged into it.
     ''' </summary>
     Public Overridable Function Fill(ByVal dataSet As System.Data.DataSet) As Integer Implements System.Data.IDataAdapter.Fill, IxAddressesDataAdapter.Fill
 
-        xAddressesSet = CType(dataSet, xAddressesDataSet)
+        xAddressesSet = TryCast(dataSet, xAddressesDataSet)
 
         If Not xAddressesSet Is Nothing Then
             Return Fill(xAddressesSet)

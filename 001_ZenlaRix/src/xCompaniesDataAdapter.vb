@@ -363,12 +363,12 @@ Public Class xCompaniesDataAdapter
     End Function
 
     ''' <summary>
-    ''' The IDataAdapter entry point. The dataset must be a xCompaniesDataSet, or CType throws
-    ''' InvalidCastException.
+    ''' The IDataAdapter entry point. A DataSet of another type is filled through a new
+    ''' xCompaniesDataSet that is then merged into it.
     ''' </summary>
     Public Overridable Function Fill(ByVal dataSet As System.Data.DataSet) As Integer Implements System.Data.IDataAdapter.Fill, IxCompaniesDataAdapter.Fill
 
-        xCompaniesSet = CType(dataSet, xCompaniesDataSet)
+        xCompaniesSet = TryCast(dataSet, xCompaniesDataSet)
 
         If Not xCompaniesSet Is Nothing Then
             Return Fill(xCompaniesSet)

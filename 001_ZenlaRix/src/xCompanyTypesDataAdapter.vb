@@ -266,12 +266,12 @@ Public Class xCompanyTypesDataAdapter
     End Function
 
     ''' <summary>
-    ''' The IDataAdapter entry point. The dataset must be a xCompanyTypesDataSet, or CType throws
-    ''' InvalidCastException.
+    ''' The IDataAdapter entry point. A DataSet of another type is filled through a new
+    ''' xCompanyTypesDataSet that is then merged into it.
     ''' </summary>
     Public Overridable Function Fill(ByVal dataSet As System.Data.DataSet) As Integer Implements System.Data.IDataAdapter.Fill, IxCompanyTypesDataAdapter.Fill
 
-        xCompanyTypesSet = CType(dataSet, xCompanyTypesDataSet)
+        xCompanyTypesSet = TryCast(dataSet, xCompanyTypesDataSet)
 
         If Not xCompanyTypesSet Is Nothing Then
             Return Fill(xCompanyTypesSet)

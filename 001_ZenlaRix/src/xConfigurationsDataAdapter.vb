@@ -266,12 +266,12 @@ Public Class xConfigurationsDataAdapter
     End Function
 
     ''' <summary>
-    ''' The IDataAdapter entry point. The dataset must be a xConfigurationsDataSet, or CType throws
-    ''' InvalidCastException.
+    ''' The IDataAdapter entry point. A DataSet of another type is filled through a new
+    ''' xConfigurationsDataSet that is then merged into it.
     ''' </summary>
     Public Overridable Function Fill(ByVal dataSet As System.Data.DataSet) As Integer Implements System.Data.IDataAdapter.Fill, IxConfigurationsDataAdapter.Fill
 
-        xConfigurationsSet = CType(dataSet, xConfigurationsDataSet)
+        xConfigurationsSet = TryCast(dataSet, xConfigurationsDataSet)
 
         If Not xConfigurationsSet Is Nothing Then
             Return Fill(xConfigurationsSet)

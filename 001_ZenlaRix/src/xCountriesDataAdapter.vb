@@ -265,12 +265,12 @@ Public Class xCountriesDataAdapter
     End Function
 
     ''' <summary>
-    ''' The IDataAdapter entry point. The dataset must be a xCountriesDataSet, or CType throws
-    ''' InvalidCastException.
+    ''' The IDataAdapter entry point. A DataSet of another type is filled through a new
+    ''' xCountriesDataSet that is then merged into it.
     ''' </summary>
     Public Overridable Function Fill(ByVal dataSet As System.Data.DataSet) As Integer Implements System.Data.IDataAdapter.Fill, IxCountriesDataAdapter.Fill
 
-        xCountriesSet = CType(dataSet, xCountriesDataSet)
+        xCountriesSet = TryCast(dataSet, xCountriesDataSet)
 
         If Not xCountriesSet Is Nothing Then
             Return Fill(xCountriesSet)

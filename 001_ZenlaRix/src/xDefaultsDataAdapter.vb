@@ -265,12 +265,12 @@ Public Class xDefaultsDataAdapter
     End Function
 
     ''' <summary>
-    ''' The IDataAdapter entry point. The dataset must be a xDefaultsDataSet, or CType throws
-    ''' InvalidCastException.
+    ''' The IDataAdapter entry point. A DataSet of another type is filled through a new
+    ''' xDefaultsDataSet that is then merged into it.
     ''' </summary>
     Public Overridable Function Fill(ByVal dataSet As System.Data.DataSet) As Integer Implements System.Data.IDataAdapter.Fill, IxDefaultsDataAdapter.Fill
 
-        xDefaultsSet = CType(dataSet, xDefaultsDataSet)
+        xDefaultsSet = TryCast(dataSet, xDefaultsDataSet)
 
         If Not xDefaultsSet Is Nothing Then
             Return Fill(xDefaultsSet)

@@ -265,12 +265,12 @@ Public Class xDepartmentDataAdapter
     End Function
 
     ''' <summary>
-    ''' The IDataAdapter entry point. The dataset must be a xDepartmentDataSet, or CType throws
-    ''' InvalidCastException.
+    ''' The IDataAdapter entry point. A DataSet of another type is filled through a new
+    ''' xDepartmentDataSet that is then merged into it.
     ''' </summary>
     Public Overridable Function Fill(ByVal dataSet As System.Data.DataSet) As Integer Implements System.Data.IDataAdapter.Fill, IxDepartmentDataAdapter.Fill
 
-        xDepartmentSet = CType(dataSet, xDepartmentDataSet)
+        xDepartmentSet = TryCast(dataSet, xDepartmentDataSet)
 
         If Not xDepartmentSet Is Nothing Then
             Return Fill(xDepartmentSet)

@@ -358,12 +358,12 @@ Public Class xErrorLoggingDataAdapter
     End Function
 
     ''' <summary>
-    ''' The IDataAdapter entry point. The dataset must be a xErrorLoggingDataSet, or CType throws
-    ''' InvalidCastException.
+    ''' The IDataAdapter entry point. A DataSet of another type is filled through a new
+    ''' xErrorLoggingDataSet that is then merged into it.
     ''' </summary>
     Public Overridable Function Fill(ByVal dataSet As System.Data.DataSet) As Integer Implements System.Data.IDataAdapter.Fill, IxErrorLoggingDataAdapter.Fill
 
-        xErrorLoggingSet = CType(dataSet, xErrorLoggingDataSet)
+        xErrorLoggingSet = TryCast(dataSet, xErrorLoggingDataSet)
 
         If Not xErrorLoggingSet Is Nothing Then
             Return Fill(xErrorLoggingSet)

@@ -264,12 +264,12 @@ Public Class xLicenseServerDataAdapter
     End Function
 
     ''' <summary>
-    ''' The IDataAdapter entry point. The dataset must be a xLicenseServerDataSet, or CType throws
-    ''' InvalidCastException.
+    ''' The IDataAdapter entry point. A DataSet of another type is filled through a new
+    ''' xLicenseServerDataSet that is then merged into it.
     ''' </summary>
     Public Overridable Function Fill(ByVal dataSet As System.Data.DataSet) As Integer Implements System.Data.IDataAdapter.Fill, IxLicenseServerDataAdapter.Fill
 
-        xLicenseServerSet = CType(dataSet, xLicenseServerDataSet)
+        xLicenseServerSet = TryCast(dataSet, xLicenseServerDataSet)
 
         If Not xLicenseServerSet Is Nothing Then
             Return Fill(xLicenseServerSet)

@@ -263,12 +263,12 @@ Public Class xLicensesDataAdapter
     End Function
 
     ''' <summary>
-    ''' The IDataAdapter entry point. The dataset must be a xLicensesDataSet, or CType throws
-    ''' InvalidCastException.
+    ''' The IDataAdapter entry point. A DataSet of another type is filled through a new
+    ''' xLicensesDataSet that is then merged into it.
     ''' </summary>
     Public Overridable Function Fill(ByVal dataSet As System.Data.DataSet) As Integer Implements System.Data.IDataAdapter.Fill, IxLicensesDataAdapter.Fill
 
-        xLicensesSet = CType(dataSet, xLicensesDataSet)
+        xLicensesSet = TryCast(dataSet, xLicensesDataSet)
 
         If Not xLicensesSet Is Nothing Then
             Return Fill(xLicensesSet)

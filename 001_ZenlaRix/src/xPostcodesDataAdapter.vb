@@ -264,12 +264,12 @@ Public Class xPostcodesDataAdapter
     End Function
 
     ''' <summary>
-    ''' The IDataAdapter entry point. The dataset must be a xPostcodesDataSet, or CType throws
-    ''' InvalidCastException.
+    ''' The IDataAdapter entry point. A DataSet of another type is filled through a new
+    ''' xPostcodesDataSet that is then merged into it.
     ''' </summary>
     Public Overridable Function Fill(ByVal dataSet As System.Data.DataSet) As Integer Implements System.Data.IDataAdapter.Fill, IxPostcodesDataAdapter.Fill
 
-        xPostcodesSet = CType(dataSet, xPostcodesDataSet)
+        xPostcodesSet = TryCast(dataSet, xPostcodesDataSet)
 
         If Not xPostcodesSet Is Nothing Then
             Return Fill(xPostcodesSet)

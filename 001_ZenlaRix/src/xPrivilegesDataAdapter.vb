@@ -265,12 +265,12 @@ Public Class xPrivilegesDataAdapter
     End Function
 
     ''' <summary>
-    ''' The IDataAdapter entry point. The dataset must be a xPrivilegesDataSet, or CType throws
-    ''' InvalidCastException.
+    ''' The IDataAdapter entry point. A DataSet of another type is filled through a new
+    ''' xPrivilegesDataSet that is then merged into it.
     ''' </summary>
     Public Overridable Function Fill(ByVal dataSet As System.Data.DataSet) As Integer Implements System.Data.IDataAdapter.Fill, IxPrivilegesDataAdapter.Fill
 
-        xPrivilegesSet = CType(dataSet, xPrivilegesDataSet)
+        xPrivilegesSet = TryCast(dataSet, xPrivilegesDataSet)
 
         If Not xPrivilegesSet Is Nothing Then
             Return Fill(xPrivilegesSet)

@@ -264,12 +264,12 @@ Public Class xSalutationDataAdapter
     End Function
 
     ''' <summary>
-    ''' The IDataAdapter entry point. The dataset must be a xSalutationDataSet, or CType throws
-    ''' InvalidCastException.
+    ''' The IDataAdapter entry point. A DataSet of another type is filled through a new
+    ''' xSalutationDataSet that is then merged into it.
     ''' </summary>
     Public Overridable Function Fill(ByVal dataSet As System.Data.DataSet) As Integer Implements System.Data.IDataAdapter.Fill, IxSalutationDataAdapter.Fill
 
-        xSalutationSet = CType(dataSet, xSalutationDataSet)
+        xSalutationSet = TryCast(dataSet, xSalutationDataSet)
 
         If Not xSalutationSet Is Nothing Then
             Return Fill(xSalutationSet)

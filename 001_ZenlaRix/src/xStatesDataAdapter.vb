@@ -264,12 +264,12 @@ Public Class xStatesDataAdapter
     End Function
 
     ''' <summary>
-    ''' The IDataAdapter entry point. The dataset must be a xStatesDataSet, or CType throws
-    ''' InvalidCastException.
+    ''' The IDataAdapter entry point. A DataSet of another type is filled through a new
+    ''' xStatesDataSet that is then merged into it.
     ''' </summary>
     Public Overridable Function Fill(ByVal dataSet As System.Data.DataSet) As Integer Implements System.Data.IDataAdapter.Fill, IxStatesDataAdapter.Fill
 
-        xStatesSet = CType(dataSet, xStatesDataSet)
+        xStatesSet = TryCast(dataSet, xStatesDataSet)
 
         If Not xStatesSet Is Nothing Then
             Return Fill(xStatesSet)

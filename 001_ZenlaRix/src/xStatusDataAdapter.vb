@@ -264,12 +264,12 @@ Public Class xStatusDataAdapter
     End Function
 
     ''' <summary>
-    ''' The IDataAdapter entry point. The dataset must be a xStatusDataSet, or CType throws
-    ''' InvalidCastException.
+    ''' The IDataAdapter entry point. A DataSet of another type is filled through a new
+    ''' xStatusDataSet that is then merged into it.
     ''' </summary>
     Public Overridable Function Fill(ByVal dataSet As System.Data.DataSet) As Integer Implements System.Data.IDataAdapter.Fill, IxStatusDataAdapter.Fill
 
-        xStatusSet = CType(dataSet, xStatusDataSet)
+        xStatusSet = TryCast(dataSet, xStatusDataSet)
 
         If Not xStatusSet Is Nothing Then
             Return Fill(xStatusSet)

@@ -264,12 +264,12 @@ Public Class xSuburbsDataAdapter
     End Function
 
     ''' <summary>
-    ''' The IDataAdapter entry point. The dataset must be a xSuburbsDataSet, or CType throws
-    ''' InvalidCastException.
+    ''' The IDataAdapter entry point. A DataSet of another type is filled through a new
+    ''' xSuburbsDataSet that is then merged into it.
     ''' </summary>
     Public Overridable Function Fill(ByVal dataSet As System.Data.DataSet) As Integer Implements System.Data.IDataAdapter.Fill, IxSuburbsDataAdapter.Fill
 
-        xSuburbsSet = CType(dataSet, xSuburbsDataSet)
+        xSuburbsSet = TryCast(dataSet, xSuburbsDataSet)
 
         If Not xSuburbsSet Is Nothing Then
             Return Fill(xSuburbsSet)

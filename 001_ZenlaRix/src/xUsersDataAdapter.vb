@@ -358,12 +358,12 @@ Public Class xUsersDataAdapter
     End Function
 
     ''' <summary>
-    ''' The IDataAdapter entry point. The dataset must be a xUsersDataSet, or CType throws
-    ''' InvalidCastException.
+    ''' The IDataAdapter entry point. A DataSet of another type is filled through a new
+    ''' xUsersDataSet that is then merged into it.
     ''' </summary>
     Public Overridable Function Fill(ByVal dataSet As System.Data.DataSet) As Integer Implements System.Data.IDataAdapter.Fill, IxUsersDataAdapter.Fill
 
-        xUsersSet = CType(dataSet, xUsersDataSet)
+        xUsersSet = TryCast(dataSet, xUsersDataSet)
 
         If Not xUsersSet Is Nothing Then
             Return Fill(xUsersSet)
