@@ -444,9 +444,8 @@ Public Class vwAddressTypesDataAdapter
     Private Sub SetFillParameters(ByVal strAddressType As String)
         If fillDataParameters Is Nothing Then
             GetFillParameters()
-
-            fillDataParameters(0).Value = strAddressType
         End If
+        fillDataParameters(0).Value = strAddressType
     End Sub
 
     Private fillDataParameters() As System.Data.Common.DbParameter

@@ -458,10 +458,9 @@ Public Class vwLicensesDataAdapter
     Private Sub SetFillParameters(ByVal strKey As String, ByVal strValue As String)
         If fillDataParameters Is Nothing Then
             GetFillParameters()
-
-            fillDataParameters(0).Value = strKey
-            fillDataParameters(1).Value = strValue
         End If
+        fillDataParameters(0).Value = strKey
+        fillDataParameters(1).Value = strValue
     End Sub
 
     Private fillDataParameters() As System.Data.Common.DbParameter

@@ -577,9 +577,8 @@ Public Class vwNonEmployeeContactsDataAdapter
     Private Sub SetFillParameters(ByVal intCompanyID As Integer)
         If fillDataParameters Is Nothing Then
             GetFillParameters()
-
-            fillDataParameters(0).Value = intCompanyID
         End If
+        fillDataParameters(0).Value = intCompanyID
     End Sub
 
     Private fillDataParameters() As System.Data.Common.DbParameter

@@ -584,9 +584,8 @@ Public Class vwReportCustomersDataAdapter
     Private Sub SetFillParameters(ByVal strCompanyName As String)
         If fillDataParameters Is Nothing Then
             GetFillParameters()
-
-            fillDataParameters(0).Value = strCompanyName
         End If
+        fillDataParameters(0).Value = strCompanyName
     End Sub
 
     Private fillDataParameters() As System.Data.Common.DbParameter

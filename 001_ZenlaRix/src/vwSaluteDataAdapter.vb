@@ -444,9 +444,8 @@ Public Class vwSaluteDataAdapter
     Private Sub SetFillParameters(ByVal strSalute As String)
         If fillDataParameters Is Nothing Then
             GetFillParameters()
-
-            fillDataParameters(0).Value = strSalute
         End If
+        fillDataParameters(0).Value = strSalute
     End Sub
 
     Private fillDataParameters() As System.Data.Common.DbParameter

@@ -444,9 +444,8 @@ Public Class vwStatesDataAdapter
     Private Sub SetFillParameters(ByVal strName As String)
         If fillDataParameters Is Nothing Then
             GetFillParameters()
-
-            fillDataParameters(0).Value = strName
         End If
+        fillDataParameters(0).Value = strName
     End Sub
 
     Private fillDataParameters() As System.Data.Common.DbParameter

@@ -444,9 +444,8 @@ Public Class vwSuburbsDataAdapter
     Private Sub SetFillParameters(ByVal strSuburb As String)
         If fillDataParameters Is Nothing Then
             GetFillParameters()
-
-            fillDataParameters(0).Value = strSuburb
         End If
+        fillDataParameters(0).Value = strSuburb
     End Sub
 
     Private fillDataParameters() As System.Data.Common.DbParameter
