@@ -1250,6 +1250,8 @@ Public Class xAddressesDataAdapter
             ' key after Update.
             rowxAddresses.AddressID = Convert.ToInt64(maxidReader.GetDecimal(0))
             maxidReader.Close()
+        Else
+            maxidReader.Close()
         End If
 
 

@@ -705,6 +705,8 @@ Public Class xCompaniesDataAdapter
             ' key after Update.
             rowxCompanies.CompanyID = Convert.ToInt64(maxidReader.GetDecimal(0))
             maxidReader.Close()
+        Else
+            maxidReader.Close()
         End If
 
 

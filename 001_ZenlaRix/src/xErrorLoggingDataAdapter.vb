@@ -675,6 +675,8 @@ Public Class xErrorLoggingDataAdapter
             ' new key after Update.
             rowxErrorLogging.LogId = Convert.ToInt64(maxidReader.GetDecimal(0))
             maxidReader.Close()
+        Else
+            maxidReader.Close()
         End If
 
 

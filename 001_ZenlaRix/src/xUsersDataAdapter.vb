@@ -674,6 +674,8 @@ Public Class xUsersDataAdapter
             ' after Update.
             rowxUsers.UserID = Convert.ToInt64(maxidReader.GetDecimal(0))
             maxidReader.Close()
+        Else
+            maxidReader.Close()
         End If
 
 
