@@ -539,6 +539,11 @@ Public Class xAddressTypesDataAdapter
             maxidReader.Close()
         End If
 
+        If insertstmt.DupKey Then
+            maxidReader.Close()
+            Throw New ConstraintException(String.Format(CultureInfo.InvariantCulture, "Duplicate key in {0}", resourceManagerTables.GetString("xAddressTypes")))
+        End If
+
         OnxAddressTypesUpdated(New xAddressTypesEventArgs(rowxAddressTypes, StatementType.Insert))
 
         EndLevelXaddresstypes()

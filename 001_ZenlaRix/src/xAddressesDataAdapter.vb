@@ -1261,6 +1261,10 @@ Public Class xAddressesDataAdapter
             CheckIntegrityErrorsXaddresses()
         End If
 
+        If insertstmt.DupKey Then
+            Throw New ConstraintException(String.Format(CultureInfo.InvariantCulture, "Duplicate key in {0}", resourceManagerTables.GetString("xAddresses")))
+        End If
+
         OnxAddressesUpdated(New xAddressesEventArgs(rowxAddresses, StatementType.Insert))
 
         EndLevelXaddresses()

@@ -716,6 +716,10 @@ Public Class xCompaniesDataAdapter
             CheckIntegrityErrorsXcompanies()
         End If
 
+        If insertstmt.DupKey Then
+            Throw New ConstraintException(String.Format(CultureInfo.InvariantCulture, "Duplicate key in {0}", resourceManagerTables.GetString("xCompanies")))
+        End If
+
         OnxCompaniesUpdated(New xCompaniesEventArgs(rowxCompanies, StatementType.Insert))
 
         EndLevelXcompanies()

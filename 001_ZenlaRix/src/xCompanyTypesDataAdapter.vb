@@ -539,6 +539,11 @@ Public Class xCompanyTypesDataAdapter
             maxidReader.Close()
         End If
 
+        If insertstmt.DupKey Then
+            maxidReader.Close()
+            Throw New ConstraintException(String.Format(CultureInfo.InvariantCulture, "Duplicate key in {0}", resourceManagerTables.GetString("xCompanyTypes")))
+        End If
+
         OnxCompanyTypesUpdated(New xCompanyTypesEventArgs(rowxCompanyTypes, StatementType.Insert))
 
         EndLevelXcompanytypes()

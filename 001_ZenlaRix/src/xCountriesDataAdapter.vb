@@ -538,6 +538,11 @@ Public Class xCountriesDataAdapter
             maxidReader.Close()
         End If
 
+        If insertstmt.DupKey Then
+            maxidReader.Close()
+            Throw New ConstraintException(String.Format(CultureInfo.InvariantCulture, "Duplicate key in {0}", resourceManagerTables.GetString("xCountries")))
+        End If
+
         OnxCountriesUpdated(New xCountriesEventArgs(rowxCountries, StatementType.Insert))
 
         EndLevelXcountries()

@@ -538,6 +538,11 @@ Public Class xDefaultsDataAdapter
             maxidReader.Close()
         End If
 
+        If insertstmt.DupKey Then
+            maxidReader.Close()
+            Throw New ConstraintException(String.Format(CultureInfo.InvariantCulture, "Duplicate key in {0}", resourceManagerTables.GetString("xDefaults")))
+        End If
+
         OnxDefaultsUpdated(New xDefaultsEventArgs(rowxDefaults, StatementType.Insert))
 
         EndLevelXdefaults()

@@ -538,6 +538,11 @@ Public Class xDepartmentDataAdapter
             maxidReader.Close()
         End If
 
+        If insertstmt.DupKey Then
+            maxidReader.Close()
+            Throw New ConstraintException(String.Format(CultureInfo.InvariantCulture, "Duplicate key in {0}", resourceManagerTables.GetString("xDepartment")))
+        End If
+
         OnxDepartmentUpdated(New xDepartmentEventArgs(rowxDepartment, StatementType.Insert))
 
         EndLevelXdepartment()

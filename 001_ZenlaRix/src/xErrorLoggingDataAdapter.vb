@@ -686,6 +686,10 @@ Public Class xErrorLoggingDataAdapter
             CheckIntegrityErrorsXerrorlogging()
         End If
 
+        If insertstmt.DupKey Then
+            Throw New ConstraintException(String.Format(CultureInfo.InvariantCulture, "Duplicate key in {0}", resourceManagerTables.GetString("xErrorLogging")))
+        End If
+
         OnxErrorLoggingUpdated(New xErrorLoggingEventArgs(rowxErrorLogging, StatementType.Insert))
 
         EndLevelXerrorlogging()

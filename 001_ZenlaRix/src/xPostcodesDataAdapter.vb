@@ -532,6 +532,11 @@ Public Class xPostcodesDataAdapter
             maxidReader.Close()
         End If
 
+        If insertstmt.DupKey Then
+            maxidReader.Close()
+            Throw New ConstraintException(String.Format(CultureInfo.InvariantCulture, "Duplicate key in {0}", resourceManagerTables.GetString("xPostcodes")))
+        End If
+
         OnxPostcodesUpdated(New xPostcodesEventArgs(rowxPostcodes, StatementType.Insert))
 
         EndLevelXpostcodes()

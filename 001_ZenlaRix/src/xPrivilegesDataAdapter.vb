@@ -538,6 +538,11 @@ Public Class xPrivilegesDataAdapter
             maxidReader.Close()
         End If
 
+        If insertstmt.DupKey Then
+            maxidReader.Close()
+            Throw New ConstraintException(String.Format(CultureInfo.InvariantCulture, "Duplicate key in {0}", resourceManagerTables.GetString("xPrivileges")))
+        End If
+
         OnxPrivilegesUpdated(New xPrivilegesEventArgs(rowxPrivileges, StatementType.Insert))
 
         EndLevelXprivileges()

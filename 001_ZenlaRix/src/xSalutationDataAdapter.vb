@@ -532,6 +532,11 @@ Public Class xSalutationDataAdapter
             maxidReader.Close()
         End If
 
+        If insertstmt.DupKey Then
+            maxidReader.Close()
+            Throw New ConstraintException(String.Format(CultureInfo.InvariantCulture, "Duplicate key in {0}", resourceManagerTables.GetString("xSalutation")))
+        End If
+
         OnxSalutationUpdated(New xSalutationEventArgs(rowxSalutation, StatementType.Insert))
 
         EndLevelXsalutation()

@@ -532,6 +532,11 @@ Public Class xStatesDataAdapter
             maxidReader.Close()
         End If
 
+        If insertstmt.DupKey Then
+            maxidReader.Close()
+            Throw New ConstraintException(String.Format(CultureInfo.InvariantCulture, "Duplicate key in {0}", resourceManagerTables.GetString("xStates")))
+        End If
+
         OnxStatesUpdated(New xStatesEventArgs(rowxStates, StatementType.Insert))
 
         EndLevelXstates()

@@ -532,6 +532,11 @@ Public Class xStatusDataAdapter
             maxidReader.Close()
         End If
 
+        If insertstmt.DupKey Then
+            maxidReader.Close()
+            Throw New ConstraintException(String.Format(CultureInfo.InvariantCulture, "Duplicate key in {0}", resourceManagerTables.GetString("xStatus")))
+        End If
+
         OnxStatusUpdated(New xStatusEventArgs(rowxStatus, StatementType.Insert))
 
         EndLevelXstatus()

@@ -532,6 +532,11 @@ Public Class xSuburbsDataAdapter
             maxidReader.Close()
         End If
 
+        If insertstmt.DupKey Then
+            maxidReader.Close()
+            Throw New ConstraintException(String.Format(CultureInfo.InvariantCulture, "Duplicate key in {0}", resourceManagerTables.GetString("xSuburbs")))
+        End If
+
         OnxSuburbsUpdated(New xSuburbsEventArgs(rowxSuburbs, StatementType.Insert))
 
         EndLevelXsuburbs()

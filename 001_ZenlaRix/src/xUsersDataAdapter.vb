@@ -685,6 +685,10 @@ Public Class xUsersDataAdapter
             CheckIntegrityErrorsXusers()
         End If
 
+        If insertstmt.DupKey Then
+            Throw New ConstraintException(String.Format(CultureInfo.InvariantCulture, "Duplicate key in {0}", resourceManagerTables.GetString("xUsers")))
+        End If
+
         OnxUsersUpdated(New xUsersEventArgs(rowxUsers, StatementType.Insert))
 
         EndLevelXusers()
