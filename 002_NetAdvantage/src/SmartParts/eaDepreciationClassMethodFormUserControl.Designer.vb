@@ -31,7 +31,7 @@ Partial Class eaDepreciationClassMethodFormUserControl
       Me.contextMenu1 = New System.Windows.Forms.ContextMenu
       Me.SetNullItem = New System.Windows.Forms.MenuItem
       Me.toolTip1 = New System.Windows.Forms.ToolTip(Me.components)
-      Me.errorProvider1 = New System.Windows.Forms.ErrorProvider
+      Me.errorProvider1 = New System.Windows.Forms.ErrorProvider(Me.components)
       Me.errorProviderValidator1 = New Deklarit.Win.ErrorProviderValidator(Me.components)
       Me.bindingSourceeaDepreciationClassMethod = New System.Windows.Forms.BindingSource(Me.components)
       CType(Me.bindingSourceeaDepreciationClassMethod, System.ComponentModel.ISupportInitialize).BeginInit()

@@ -46,7 +46,7 @@ Partial Class eaDiscrepancyStatusFormUserControl
         Me.contextMenu1 = New System.Windows.Forms.ContextMenu()
         Me.SetNullItem = New System.Windows.Forms.MenuItem()
         Me.toolTip1 = New System.Windows.Forms.ToolTip(Me.components)
-        Me.errorProvider1 = New System.Windows.Forms.ErrorProvider()
+        Me.errorProvider1 = New System.Windows.Forms.ErrorProvider(Me.components)
         Me.errorProviderValidator1 = New Deklarit.Win.ErrorProviderValidator(Me.components)
         Me.bindingSourceDiscrepancyStatus = New System.Windows.Forms.BindingSource(Me.components)
         CType(Me.bindingSourceDiscrepancyStatus, System.ComponentModel.ISupportInitialize).BeginInit()
