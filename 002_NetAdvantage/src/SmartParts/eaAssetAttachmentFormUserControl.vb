@@ -217,7 +217,7 @@ Public Class eaAssetAttachmentFormUserControl
    Public Sub ResumeBindingPostUpdate() Implements Deklarit.Practices.CompositeUI.IBusinessComponentUserControl.ResumeBindingPostUpdate
       ' Once an insert has been saved, the form switches to Update mode and reapplies its style,
       ' so IsInsert no longer holds for the stored row.
-      If Not Me.dseaAssetAttachmentDataSet1.eaAssetAttachment.Rows(0) Is Nothing Then
+      If Me.dseaAssetAttachmentDataSet1.eaAssetAttachment.Rows.Count > 0 Then
          If m_BaseMethods.IsInsert() Then
             m_Mode = DeklaritMode.Update
             m_BaseMethods.Mode = m_Mode

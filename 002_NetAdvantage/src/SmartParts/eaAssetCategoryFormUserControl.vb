@@ -206,7 +206,7 @@ Public Class eaAssetCategoryFormUserControl
 
     Public Sub ResumeBindingPostUpdate() Implements IBusinessComponentUserControl.ResumeBindingPostUpdate
 
-        If Me.dseaAssetCategoryDataSet1.eaAssetCategory.Rows(0) Is Nothing = False Then
+        If Me.dseaAssetCategoryDataSet1.eaAssetCategory.Rows.Count > 0 Then
             ' After an insert has been saved, the form changes to BrowseDetail so it reloads in
             ' browse style instead of offering another insert.
             If m_BaseMethods.IsInsert() Then

@@ -262,7 +262,7 @@ Namespace SmartParts
         ''' </summary>
         Public Sub ResumeBindingPostUpdate() Implements IBusinessComponentUserControl.ResumeBindingPostUpdate
 
-            If Me.dseaAssetDataSet1.eaAsset.Rows(0) Is Nothing _
+            If Me.dseaAssetDataSet1.eaAsset.Rows.Count = 0 _
             Then
                 Exit Sub
             End If

@@ -228,7 +228,7 @@ Namespace SmartParts
         Public Sub ResumeBindingPostUpdate() Implements IBusinessComponentUserControl.ResumeBindingPostUpdate
 
             'if nothing happen to dataset, then back to original binding, that is bind to controller's dataset
-            If Me.dseaConditionDataSet1.eaCondition.Rows(0) Is Nothing = False Then
+            If Me.dseaConditionDataSet1.eaCondition.Rows.Count > 0 Then
                 If m_BaseMethods.IsInsert() Then
                     'if we are in Insert mode, means we just inserted a record, then load UserControl in UPDATE mode
                     m_Mode = DeklaritMode.Update

@@ -227,7 +227,7 @@ Public Class eaDepreciationClassFormUserControl
         End If
     End Sub
     Public Sub ResumeBindingPostUpdate() Implements IBusinessComponentUserControl.ResumeBindingPostUpdate
-        If (dseaDepreciationClassDataSet1.eaDepreciationClass.Rows(0) Is Nothing) Then
+        If (dseaDepreciationClassDataSet1.eaDepreciationClass.Rows.Count = 0) Then
             'do nothing
         Else
             ' After an insert has been saved, the form switches to Update mode and restyles its

@@ -201,7 +201,7 @@ Partial Public Class eaDepreciationClassMethodFormUserControl
    End Sub
 
    Public Sub ResumeBindingPostUpdate() Implements IBusinessComponentUserControl.ResumeBindingPostUpdate
-      If Me.dseaDepreciationClassMethodDataSet1.eaDepreciationClassMethod.Rows(0) Is Nothing = False AndAlso m_BaseMethods.IsInsert Then
+      If Me.dseaDepreciationClassMethodDataSet1.eaDepreciationClassMethod.Rows.Count > 0 AndAlso m_BaseMethods.IsInsert Then
          ' After an insert is saved, the form switches to update mode, so the next save updates
          ' the row instead of inserting it again.
          m_Mode = DeklaritMode.Update

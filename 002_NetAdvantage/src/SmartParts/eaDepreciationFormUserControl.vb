@@ -208,7 +208,7 @@ Public Class eaDepreciationFormUserControl
     End Sub
 
     Public Sub ResumeBindingPostUpdate() Implements IBusinessComponentUserControl.ResumeBindingPostUpdate
-        If Me.dseaDepreciationDataSet1.eaDepreciation.Rows(0) Is Nothing Then
+        If Me.dseaDepreciationDataSet1.eaDepreciation.Rows.Count = 0 Then
             Exit Sub
         End If
         ' After an insert has been saved, the mode becomes Edit, so later saves treat the row as

@@ -194,7 +194,7 @@ Namespace SmartParts
 
     Public Sub ResumeBindingPostUpdate() Implements IBusinessComponentUserControl.ResumeBindingPostUpdate
         ' Switch to Update mode
-        If (Not dseaDiscrepancyDataSet1.eaDiscrepancy.Rows.Item(0) Is Nothing) Then
+        If (dseaDiscrepancyDataSet1.eaDiscrepancy.Rows.Count > 0) Then
             ' After a record is first inserted, the form switches to Update mode and the
             ' mode-specific styling is applied again.
             If (m_BaseMethods.IsInsert) Then

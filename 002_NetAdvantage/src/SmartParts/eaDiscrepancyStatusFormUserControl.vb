@@ -203,7 +203,7 @@ Partial Public Class eaDiscrepancyStatusFormUserControl
 
   End Sub
 	Public Sub ResumeBindingPostUpdate() Implements IBusinessComponentUserControl.ResumeBindingPostUpdate
-    If Not Me.dseaDiscrepancyStatusDataSet1.DiscrepancyStatus.Rows(0) Is Nothing Then
+    If Me.dseaDiscrepancyStatusDataSet1.DiscrepancyStatus.Rows.Count > 0 Then
 		' After a successful insert the form switches to Update mode, so the next save updates the
 		' stored row instead of inserting it again.
 		If m_BaseMethods.IsInsert Then

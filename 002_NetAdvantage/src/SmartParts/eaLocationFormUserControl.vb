@@ -213,7 +213,7 @@ Partial Public Class eaLocationFormUserControl
     End Sub
 
     Public Sub ResumeBindingPostUpdate() Implements IBusinessComponentUserControl.ResumeBindingPostUpdate
-        If Not dseaLocationDataSet1.eaLocation.Rows(0) Is Nothing Then
+        If dseaLocationDataSet1.eaLocation.Rows.Count > 0 Then
             ' After a successful insert the form switches to update mode and reloads its layout. A
             ' form already in update mode is left as it is.
             If m_BaseMethods.IsInsert Then

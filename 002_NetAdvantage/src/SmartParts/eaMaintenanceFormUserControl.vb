@@ -220,7 +220,7 @@ Partial Public Class eaMaintenanceFormUserControl
 
         ' After a save, an inserting form is switched to Modify mode and restyled, so the record
         ' it just stored is treated as existing from then on.
-        If dseaMaintenanceDataSet1.eaMaintenance.Rows(0) IsNot Nothing Then
+        If dseaMaintenanceDataSet1.eaMaintenance.Rows.Count > 0 Then
             If m_BaseMethods.IsInsert Then
                 m_Mode = DeklaritMode.Modify
                 m_BaseMethods.Mode = m_Mode

@@ -192,7 +192,7 @@ Public Class eaMissingStockFormUserControl
     End Sub
 
     Public Sub ResumeBindingPostUpdate() Implements IBusinessComponentUserControl.ResumeBindingPostUpdate
-        If Me.dseaMissingStockDataSet1.eaMissingStock.Rows(0) IsNot Nothing Then
+        If Me.dseaMissingStockDataSet1.eaMissingStock.Rows.Count > 0 Then
             ' After a successful insert, the form switches to Update mode so the saved row is not
             ' treated as a new insert again.
             If m_BaseMethods.IsInsert Then

@@ -194,7 +194,7 @@ Namespace SmartParts
 		'Method invoked after the update of the database. This is where the DataSet returned by
 		'the business object is resumed.
 		Public Sub ResumeBindingPostUpdate() Implements IBusinessComponentUserControl.ResumeBindingPostUpdate
-			If (Not dseaMobileAuditDataSet1.eaMobileAudit.Rows(0) Is Nothing) Then
+			If (dseaMobileAuditDataSet1.eaMobileAudit.Rows.Count > 0) Then
 				' After a successful insert the record exists, so switching to SimpleEdit makes
 				' the next Save update it instead of inserting again.
 				If Me.m_BaseMethods.IsInsert Then

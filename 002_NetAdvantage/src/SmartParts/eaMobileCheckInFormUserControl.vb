@@ -206,7 +206,7 @@ Namespace SmartParts
 
         Public Sub ResumeBindingPostUpdate() Implements IBusinessComponentUserControl.ResumeBindingPostUpdate
 
-            If Me.dseaMobileCheckInDataSet1.eaMobileCheckIn.Rows(0) IsNot Nothing Then
+            If Me.dseaMobileCheckInDataSet1.eaMobileCheckIn.Rows.Count > 0 Then
 
                 ' After the first successful save of a new record, the form switches to Edit, so
                 ' later saves update that row instead of inserting again.

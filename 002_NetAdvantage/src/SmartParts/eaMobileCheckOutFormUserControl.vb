@@ -214,7 +214,7 @@ Namespace SmartParts
         End Sub
 
         Public Sub ResumeBindingPostUpdate() Implements IBusinessComponentUserControl.ResumeBindingPostUpdate
-            If Not dseaMobileCheckOutDataSet1.eaMobileCheckOut.Rows.Item(0) Is Nothing Then
+            If dseaMobileCheckOutDataSet1.eaMobileCheckOut.Rows.Count > 0 Then
                 ' After the first successful insert the form switches to Modified mode. A later
                 ' Save then updates the same record instead of inserting another one.
                 If m_BaseMethods.IsInsert() Then

@@ -193,7 +193,7 @@ Partial Public Class eaMobileDisposeFormUserControl
 
 
     Public Sub ResumeBindingPostUpdate() Implements IBusinessComponentUserControl.ResumeBindingPostUpdate
-        If (dseaMobileDisposeDataSet1.eaMobileDispose.Rows(0) IsNot Nothing) Then
+        If (dseaMobileDisposeDataSet1.eaMobileDispose.Rows.Count > 0) Then
             ' After a successful insert the form switches to Update mode, so the next save updates
             ' the row rather than inserting it again.
             If (Me.m_BaseMethods.IsInsert()) Then

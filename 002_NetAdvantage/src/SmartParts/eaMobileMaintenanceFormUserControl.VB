@@ -192,7 +192,7 @@ Namespace SmartParts
         End Sub
 
         Public Sub ResumeBindingPostUpdate() Implements IBusinessComponentUserControl.ResumeBindingPostUpdate
-            If Not Me.dseaMobileMaintenanceDataSet1.eaMobileMaintenance.Rows(0) Is Nothing Then
+            If Me.dseaMobileMaintenanceDataSet1.eaMobileMaintenance.Rows.Count > 0 Then
                 If m_BaseMethods.IsInsert() Then
                     m_Mode = DeklaritMode.AddNewInstance
                     m_BaseMethods.Mode = m_Mode

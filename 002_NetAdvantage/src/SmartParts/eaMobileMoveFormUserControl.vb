@@ -197,7 +197,7 @@ Partial Public Class eaMobileMoveFormUserControl
     End Sub
 
     Public Sub ResumeBindingPostUpdate() Implements IBusinessComponentUserControl.ResumeBindingPostUpdate
-        If dseaMobileMoveDataSet1.eaMobileMove.Rows.Item(0) IsNot Nothing Then
+        If dseaMobileMoveDataSet1.eaMobileMove.Rows.Count > 0 Then
             ' After an insert has been saved, the form switches to Update mode and restyles, so
             ' the saved record is no longer treated as new.
             If m_BaseMethods.IsInsert() Then

@@ -216,7 +216,7 @@ Namespace SmartParts
         Public Sub ResumeBindingPostUpdate() Implements IBusinessComponentUserControl.ResumeBindingPostUpdate
             ' After an insert is saved, the form switches to Update mode so the next save changes
             ' this row instead of adding another.
-            If dseaMobileNewAssetDataSet1.eaMobileNewAsset.Rows(0) IsNot Nothing Then
+            If dseaMobileNewAssetDataSet1.eaMobileNewAsset.Rows.Count > 0 Then
                 If m_BaseMethods.IsInsert Then
                     m_Mode = DeklaritMode.Update
                     m_BaseMethods.Mode = m_Mode

@@ -198,7 +198,7 @@ Namespace SmartParts
 
 
         Public Sub ResumeBindingPostUpdate() Implements IBusinessComponentUserControl.ResumeBindingPostUpdate
-            If Not Me.dseaMobileNewAssetTypeDataSet1.eaMobileNewAssetType.Rows(0) Is Nothing Then
+            If Me.dseaMobileNewAssetTypeDataSet1.eaMobileNewAssetType.Rows.Count > 0 Then
                 If m_BaseMethods.IsInsert() Then
                     ' After the first successful insert, the form switches to Update mode so later
                     ' saves update that row instead of inserting it again.

@@ -223,7 +223,7 @@ Public Class eaMobileNewLocationsFormUserControl
     Public Sub ResumeBindingPostUpdate() Implements Deklarit.Practices.CompositeUI.IBusinessComponentUserControl.ResumeBindingPostUpdate
         ' After an insert has been saved, the form switches to Update mode and reapplies the load
         ' style, so later saves use update mode.
-        If ( Not (Me.dseaMobileNewLocationsDataSet1.eaMobileNewLocations.Rows(0) Is Nothing)) Then
+        If ( Me.dseaMobileNewLocationsDataSet1.eaMobileNewLocations.Rows.Count > 0) Then
 
             If m_BaseMethods.IsInsert Then
                 m_Mode = Deklarit.Practices.CompositeUI.DeklaritMode.Update

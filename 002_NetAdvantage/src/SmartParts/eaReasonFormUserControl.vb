@@ -182,7 +182,7 @@ Namespace SmartParts
         ''' updates that row instead of inserting it again.
         ''' </summary>
         Public Sub ResumeBindingPostUpdate() Implements IBusinessComponentUserControl.ResumeBindingPostUpdate
-            If Me.dseaReasonDataSet1.eaReason.Rows(0) IsNot Nothing Then
+            If Me.dseaReasonDataSet1.eaReason.Rows.Count > 0 Then
                 If Me.m_BaseMethods.IsInsert Then
                     m_Mode = DeklaritMode.Update
                     m_BaseMethods.Mode = m_Mode

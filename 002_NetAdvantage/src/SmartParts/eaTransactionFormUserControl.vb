@@ -235,7 +235,7 @@ Public Class eaTransactionFormUserControl
   End Sub
 
   Public Sub ResumeBindingPostUpdate() Implements IBusinessComponentUserControl.ResumeBindingPostUpdate
-    If dseaTransactionDataSet1.eaTransaction.Rows(0) IsNot Nothing Then
+    If dseaTransactionDataSet1.eaTransaction.Rows.Count > 0 Then
       ' After an insert is saved, both this control and m_BaseMethods switch to Inserted, and the
       ' form style is reapplied.
       If m_BaseMethods.IsInsert() Then

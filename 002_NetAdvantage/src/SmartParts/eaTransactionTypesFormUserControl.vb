@@ -235,7 +235,7 @@ Namespace SmartParts
     ''' Method ResumeBindingPostUpdate
     ''' </summary>
     Public Sub ResumeBindingPostUpdate() Implements IBusinessComponentUserControl.ResumeBindingPostUpdate
-        If Me.dseaTransactionTypesDataSet1.eaTransactionTypes.Rows(0) IsNot Nothing Then
+        If Me.dseaTransactionTypesDataSet1.eaTransactionTypes.Rows.Count > 0 Then
             ' After an insert is saved, the form switches to Update so a later Save updates the
             ' same record instead of inserting it again.
             If m_BaseMethods.IsInsert Then

@@ -269,7 +269,7 @@ Namespace SmartParts
         ''' </summary>
         Public Sub ResumeBindingPostUpdate() Implements IBusinessComponentUserControl.ResumeBindingPostUpdate
 
-            If Not dsxAddressesDataSet1.xAddresses.Rows(0) Is Nothing Then
+            If dsxAddressesDataSet1.xAddresses.Rows.Count > 0 Then
                 If m_BaseMethods.IsInsert Then
                     m_Mode = DeklaritMode.Modify
                     m_BaseMethods.Mode = m_Mode

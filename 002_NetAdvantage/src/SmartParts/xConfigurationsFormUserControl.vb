@@ -264,7 +264,7 @@ Namespace SmartParts
         ''' </summary>
         Public Sub ResumeBindingPostUpdate() Implements IBusinessComponentUserControl.ResumeBindingPostUpdate
 
-            If Not dsxConfigurationsDataSet1.xConfigurations.Rows(0) Is Nothing Then
+            If dsxConfigurationsDataSet1.xConfigurations.Rows.Count > 0 Then
                 If m_BaseMethods.IsInsert Then
                     m_Mode = DeklaritMode.Modify
                     m_BaseMethods.Mode = m_Mode

@@ -273,7 +273,7 @@ Public Class xContactAttachmentFormUserControl
     Public Sub ResumeBindingPostUpdate() Implements IBusinessComponentUserControl.ResumeBindingPostUpdate
 
         ' If row is deleted
-        If Me.dsxContactAttachmentDataSet1.xAttachment.Rows(0) Is Nothing Then
+        If Me.dsxContactAttachmentDataSet1.xAttachment.Rows.Count = 0 Then
             ' Current row has been deleted. Do nothing.
 
         Else

@@ -277,7 +277,7 @@ Namespace SmartParts
         ''' </summary>
         Public Sub ResumeBindingPostUpdate() Implements IBusinessComponentUserControl.ResumeBindingPostUpdate
 
-            If Not dsxContactsDataSet1.xContacts.Rows(0) Is Nothing Then
+            If dsxContactsDataSet1.xContacts.Rows.Count > 0 Then
                 If m_BaseMethods.IsInsert Then
                     m_Mode = DeklaritMode.Modify
                     m_BaseMethods.Mode = m_Mode

@@ -263,7 +263,7 @@ Namespace SmartParts
         ''' </summary>
         Public Sub ResumeBindingPostUpdate() Implements IBusinessComponentUserControl.ResumeBindingPostUpdate
 
-            If Not dsxCountriesDataSet1.xCountries.Rows(0) Is Nothing Then
+            If dsxCountriesDataSet1.xCountries.Rows.Count > 0 Then
                 If m_BaseMethods.IsInsert Then
                     m_Mode = DeklaritMode.Modify
                     m_BaseMethods.Mode = m_Mode

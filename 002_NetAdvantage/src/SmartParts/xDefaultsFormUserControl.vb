@@ -263,7 +263,7 @@ Namespace SmartParts
         ''' </summary>
         Public Sub ResumeBindingPostUpdate() Implements IBusinessComponentUserControl.ResumeBindingPostUpdate
 
-            If Not dsxDefaultsDataSet1.xDefaults.Rows(0) Is Nothing Then
+            If dsxDefaultsDataSet1.xDefaults.Rows.Count > 0 Then
                 If m_BaseMethods.IsInsert Then
                     m_Mode = DeklaritMode.Modify
                     m_BaseMethods.Mode = m_Mode

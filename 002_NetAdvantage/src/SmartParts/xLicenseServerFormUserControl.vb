@@ -264,7 +264,7 @@ Namespace SmartParts
         ''' </summary>
         Public Sub ResumeBindingPostUpdate() Implements IBusinessComponentUserControl.ResumeBindingPostUpdate
 
-            If Not dsxLicenseServerDataSet1.xLicenseServer.Rows(0) Is Nothing Then
+            If dsxLicenseServerDataSet1.xLicenseServer.Rows.Count > 0 Then
                 If m_BaseMethods.IsInsert Then
                     m_Mode = DeklaritMode.Modify
                     m_BaseMethods.Mode = m_Mode
