@@ -345,7 +345,7 @@ Public Class eaDepreciationWorkWith
     <LocalCommandHandler("ExportExcel")> _
     Public Sub ExportExcelHandler(ByVal sender As Object, ByVal e As EventArgs)
         If m_Controller.WorkItem.Status = Microsoft.Practices.CompositeUI.WorkItemStatus.Running Then
-            Dim fSaveFile As New SaveFileDialog
+            Using fSaveFile As New SaveFileDialog
             fSaveFile.DefaultExt = "xls"
             fSaveFile.Filter = "Excel file (*.xls)|*.xls"
             If fSaveFile.ShowDialog().Equals(DialogResult.OK) Then
@@ -355,6 +355,7 @@ Public Class eaDepreciationWorkWith
                 ' files.
                 System.Diagnostics.Process.Start(fSaveFile.FileName)
             End If
+            End Using
         End If
     End Sub
 

@@ -540,7 +540,7 @@ End Sub
     ' Exports the grid as currently shown, then opens the saved file with the application
     ' registered for its type.
     If Me.Controller.WorkItem.Status = Microsoft.Practices.CompositeUI.WorkItemStatus.Active Then
-      Dim saveFile As New SaveFileDialog
+      Using saveFile As New SaveFileDialog
       saveFile.DefaultExt = "xls"
       saveFile.Filter = "Excel file (*.xls)|*.xls"
       If saveFile.ShowDialog = System.Windows.Forms.DialogResult.OK Then
@@ -552,6 +552,7 @@ End Sub
 
 
       End If
+      End Using
     End If
     End Sub
 

@@ -362,7 +362,7 @@ Namespace SmartParts
     Public Sub ExportExcelHandler(ByVal sender As Object, ByVal e As EventArgs)
         If (m_Controller.WorkItem.Status = WorkItemStatus.Active) Then
             '--Show a file dialog to ask for the output file
-            Dim sfd As New SaveFileDialog
+            Using sfd As New SaveFileDialog
             sfd.DefaultExt = "xls"
             sfd.Filter = "Excel file (*.xls)|*.xls"
             If sfd.ShowDialog() = DialogResult.OK Then
@@ -374,6 +374,7 @@ Namespace SmartParts
                 '--Open the file with its default application
                 System.Diagnostics.Process.Start(sfd.FileName)
             End If
+            End Using
         End If
     End Sub
 

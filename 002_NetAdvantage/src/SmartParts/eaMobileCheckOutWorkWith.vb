@@ -309,7 +309,7 @@ Namespace SmartParts
 
 		<Deklarit.Practices.CompositeUI.LocalCommandHandler("ExportExcel")> Public Sub ExportExcelHandler(ByVal sender As Object, ByVal e As EventArgs)
             If m_Controller.WorkItem.Status = Microsoft.Practices.CompositeUI.WorkItemStatus.Active Then
-                Dim theSaveFileDialog As New System.Windows.Forms.SaveFileDialog
+                Using theSaveFileDialog As New System.Windows.Forms.SaveFileDialog
                 theSaveFileDialog.DefaultExt = "xls"
                 theSaveFileDialog.Filter = "Excel file (*.xls)|*.xls"
                 If theSaveFileDialog.ShowDialog = DialogResult.OK Then
@@ -318,6 +318,7 @@ Namespace SmartParts
                     ' Opens the exported file with whatever application is associated with .xls.
                     Process.Start(theSaveFileDialog.FileName)
                 End If
+                End Using
             End If
 
 		End Sub

@@ -291,8 +291,7 @@ Partial Public Class eaMobileDisposeWorkWith
     <Deklarit.Practices.CompositeUI.LocalCommandHandler("ExportExcel")> _
     Public Sub ExportExcelHandler(ByVal sender As Object, ByVal e As System.EventArgs)
         If Me.m_Controller.WorkItem.Status = Microsoft.Practices.CompositeUI.WorkItemStatus.Active Then
-            Dim Dialog As SaveFileDialog
-            Dialog = New SaveFileDialog
+            Using Dialog As New SaveFileDialog
             Dialog.DefaultExt = "xls"
             Dialog.Filter = "Excel file (*.xls)|*.xls"
             If Dialog.ShowDialog = DialogResult.OK Then
@@ -301,6 +300,7 @@ Partial Public Class eaMobileDisposeWorkWith
                 ' Opens the exported file with the program Windows associates with .xls.
                 System.Diagnostics.Process.Start(Dialog.FileName)
             End If
+            End Using
         End If
     End Sub
     <Deklarit.Practices.CompositeUI.LocalCommandHandler("Print")> _

@@ -348,7 +348,7 @@ Public Class eaMobileMaintenanceWorkWith
     <LocalCommandHandler("ExportExcel")> _
     Public Sub ExportExcelHandler(ByVal sender As Object, ByVal e As System.EventArgs)
         If m_Controller.WorkItem.Status = Microsoft.Practices.CompositeUI.WorkItemStatus.Active Then
-            Dim sfd As SaveFileDialog = New SaveFileDialog()
+            Using sfd As SaveFileDialog = New SaveFileDialog()
 
             sfd.DefaultExt = "xls"
             sfd.Filter = "Excel file (*.xls)|*.xls"
@@ -359,6 +359,7 @@ Public Class eaMobileMaintenanceWorkWith
                 ' Opens the exported file with whatever program the system associates with .xls.
                 System.Diagnostics.Process.Start(sfd.FileName)
             End If
+            End Using
         End If
     End Sub
 

@@ -276,7 +276,7 @@ Partial Public Class eaMobileMoveWorkWith
     Public Sub ExportExcelHandler(ByVal sender As Object, ByVal e As EventArgs)
 
         If Me.m_Controller.WorkItem.Status = WorkItemStatus.Active Then
-            Dim saveFileDialog As New SaveFileDialog
+            Using saveFileDialog As New SaveFileDialog
             saveFileDialog.DefaultExt = "xls"
             saveFileDialog.Filter = "Excel file (*.xls)|*.xls"
 
@@ -286,6 +286,7 @@ Partial Public Class eaMobileMoveWorkWith
                 ' Opens the exported file with whatever application is associated with .xls.
                 System.Diagnostics.Process.Start(saveFileDialog.FileName)
             End If
+            End Using
         End If
 
     End Sub

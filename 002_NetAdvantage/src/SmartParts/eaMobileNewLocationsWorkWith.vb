@@ -334,7 +334,7 @@ Namespace SmartParts
         <LocalCommandHandler("ExportExcel")> _
         Public Sub ExportExcelHandler(ByVal sender As Object, ByVal e As EventArgs)
             If Me.m_Controller.WorkItem.Status = WorkItemStatus.Active Then
-                Dim fd As New System.Windows.Forms.SaveFileDialog
+                Using fd As New System.Windows.Forms.SaveFileDialog
 
                 fd.DefaultExt = "xls"
                 fd.Filter = "Excel file (*.xls)|*.xls"
@@ -348,6 +348,7 @@ Namespace SmartParts
                     System.Diagnostics.Process.Start(fd.FileName)
 
                 End If
+                End Using
             End If
 
         End Sub

@@ -326,7 +326,7 @@ Public Class eaSiteWorkWith
     <LocalCommandHandler("ExportExcel")> _
     Public Sub ExportExcelHandler(ByVal sender As Object, ByVal e As System.EventArgs)
         If m_Controller.WorkItem.Status = Microsoft.Practices.CompositeUI.WorkItemStatus.Active Then
-            Dim saveFileDialog1 As New SaveFileDialog()
+            Using saveFileDialog1 As New SaveFileDialog()
             ' If the user leaves out the extension, .xls is added. After the export, the file is
             ' opened with the program the shell associates with it.
             saveFileDialog1.DefaultExt = "xls"
@@ -336,6 +336,7 @@ Public Class eaSiteWorkWith
                 exporter.Export(userControlDataGrideaSite.DataGrid, saveFileDialog1.FileName)
                 System.Diagnostics.Process.Start(saveFileDialog1.FileName)
             End If
+            End Using
         End If
     End Sub
 

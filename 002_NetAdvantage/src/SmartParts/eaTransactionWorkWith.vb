@@ -498,7 +498,7 @@ Partial Public Class eaTransactionWorkWith
     <Deklarit.Practices.CompositeUI.LocalCommandHandler("ExportExcel")> _
     Public Sub ExportExcelHandler(ByVal sender As Object, ByVal e As System.EventArgs)
         If m_Controller.WorkItem.Status <> Microsoft.Practices.CompositeUI.WorkItemStatus.Active Then Exit Sub
-        Dim saveFileDialogExcel As New SaveFileDialog
+        Using saveFileDialogExcel As New SaveFileDialog
         ' Export happens only if the user confirms the dialog; cancelling does nothing.
         saveFileDialogExcel.DefaultExt = "xls"
         saveFileDialogExcel.Filter = "Excel file (*.xls)|*.xls"
@@ -508,6 +508,7 @@ Partial Public Class eaTransactionWorkWith
             ' The exported file is opened with the program associated with .xls.
             System.Diagnostics.Process.Start(saveFileDialogExcel.FileName)
         End If
+        End Using
     End Sub
 
     ''' <summary>

@@ -297,7 +297,7 @@ Public Class xContactAttachmentWorkWith
     <LocalCommandHandler("ExportExcel")> _
     Public Sub ExportExcelHandler(ByVal sender As System.Object, ByVal e As System.EventArgs)
         If m_Controller.WorkItem.Status = Microsoft.Practices.CompositeUI.WorkItemStatus.Active Then
-            Dim dlgSaveExcel As New SaveFileDialog
+            Using dlgSaveExcel As New SaveFileDialog
             dlgSaveExcel.DefaultExt = "xls"
             dlgSaveExcel.Filter = "Excel file (*.xls)|*.xls"
             If dlgSaveExcel.ShowDialog() = Windows.Forms.DialogResult.OK Then
@@ -307,6 +307,7 @@ Public Class xContactAttachmentWorkWith
                 ' Opens the exported file with whatever program is associated with .xls files.
                 Process.Start(dlgSaveExcel.FileName)
             End If
+            End Using
         End If
     End Sub
 

@@ -325,7 +325,7 @@ Namespace SmartParts
         <LocalCommandHandler("ExportExcel")> _
         Public Sub ExportExcelHandler(ByVal sender As Object, ByVal e As EventArgs)
             If m_Controller.WorkItem.Status = WorkItemStatus.Active Then
-                Dim dlgSave As New SaveFileDialog
+                Using dlgSave As New SaveFileDialog
                 dlgSave.DefaultExt = "xls"
                 dlgSave.Filter = "Excel file (*.xls)|*.xls"
                 If dlgSave.ShowDialog() = DialogResult.OK Then
@@ -335,6 +335,7 @@ Namespace SmartParts
                     ' .xls.
                     System.Diagnostics.Process.Start(dlgSave.FileName)
                 End If
+                End Using
             End If
         End Sub
         ' Op# 3081 20060222 End

@@ -253,8 +253,7 @@ Namespace SmartParts
         Public Sub ExportExcelHandler(ByVal sender As Object, ByVal e As System.EventArgs)
             If m_Controller.WorkItem.Status = Microsoft.Practices.CompositeUI.WorkItemStatus.Active Then
                 'define the save file dialog
-                Dim fileDialog As FileDialog
-                fileDialog = New SaveFileDialog
+                Using fileDialog As FileDialog = New SaveFileDialog
                 ' Cancelling the dialog does nothing. After export, the saved file is opened with
                 ' the application associated with .xls.
                 fileDialog.DefaultExt = "xls"
@@ -265,6 +264,7 @@ Namespace SmartParts
                     objUltraExcelExport.Export(Me.userControlDataGridxStates.DataGrid, fileDialog.FileName)
                     System.Diagnostics.Process.Start(fileDialog.FileName)
                 End If
+                End Using
             End If
         End Sub
 
