@@ -414,8 +414,11 @@ End Sub
       ' Paging is turned off for this one fill, then restored to its prior value, so later
       ' refreshes page again.
       Me.userControlDataGrideaAssetCategory.DataGrid.FillByPage = False
-      FillData()
-      Me.userControlDataGrideaAssetCategory.DataGrid.FillByPage = bChecked
+      Try
+        FillData()
+      Finally
+        Me.userControlDataGrideaAssetCategory.DataGrid.FillByPage = bChecked
+      End Try
     End If
   End Sub
 

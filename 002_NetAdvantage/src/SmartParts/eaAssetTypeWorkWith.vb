@@ -499,8 +499,11 @@ End Sub
       ' Paging is turned off for this one fill, then restored to its prior value, so later
       ' refreshes page again.
       Me.userControlDataGrideaAssetType.DataGrid.FillByPage = False
-      FillData()
-      Me.userControlDataGrideaAssetType.DataGrid.FillByPage = bChecked
+      Try
+        FillData()
+      Finally
+        Me.userControlDataGrideaAssetType.DataGrid.FillByPage = bChecked
+      End Try
     End If
   End Sub
 

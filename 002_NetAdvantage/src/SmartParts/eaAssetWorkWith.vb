@@ -601,8 +601,11 @@ End Sub
       ' Paging is turned off for this one fill, then restored to its prior value, so later
       ' refreshes page again.
       Me.userControlDataGrideaAsset.DataGrid.FillByPage = False
-      FillData()
-      Me.userControlDataGrideaAsset.DataGrid.FillByPage = bChecked
+      Try
+        FillData()
+      Finally
+        Me.userControlDataGrideaAsset.DataGrid.FillByPage = bChecked
+      End Try
     End If
   End Sub
 

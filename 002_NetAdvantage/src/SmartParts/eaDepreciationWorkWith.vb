@@ -295,8 +295,11 @@ Public Class eaDepreciationWorkWith
             ' saved setting is then put back for later Refresh calls.
             Dim FillByPage As Boolean = userControlDataGrideaDepreciation.DataGrid.FillByPage
             userControlDataGrideaDepreciation.DataGrid.FillByPage = False
-            FillData()
-            userControlDataGrideaDepreciation.DataGrid.FillByPage = FillByPage
+            Try
+                FillData()
+            Finally
+                userControlDataGrideaDepreciation.DataGrid.FillByPage = FillByPage
+            End Try
         End If
     End Sub
     <LocalCommandHandler("Refresh")> _

@@ -414,8 +414,11 @@ End Sub
       ' Paging is turned off for this one fill, then restored to its prior value, so later
       ' refreshes page again.
       Me.userControlDataGrideaMaintenanceOccurs.DataGrid.FillByPage = False
-      FillData()
-      Me.userControlDataGrideaMaintenanceOccurs.DataGrid.FillByPage = bChecked
+      Try
+        FillData()
+      Finally
+        Me.userControlDataGrideaMaintenanceOccurs.DataGrid.FillByPage = bChecked
+      End Try
     End If
   End Sub
 

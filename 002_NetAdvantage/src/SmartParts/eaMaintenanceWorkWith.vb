@@ -282,8 +282,11 @@ Namespace SmartParts
             Dim fillByPage As Boolean = userControlDataGrideaMaintenance.DataGrid.FillByPage
 
             userControlDataGrideaMaintenance.DataGrid.FillByPage = False
-            FillData()
-            userControlDataGrideaMaintenance.DataGrid.FillByPage = fillByPage
+            Try
+                FillData()
+            Finally
+                userControlDataGrideaMaintenance.DataGrid.FillByPage = fillByPage
+            End Try
 
 
         End If

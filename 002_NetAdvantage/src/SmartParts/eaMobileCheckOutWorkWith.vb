@@ -265,8 +265,11 @@ Namespace SmartParts
 				' those errors.
 				Dim fBP As Boolean = Me.userControlDataGrideaMobileCheckOut.DataGrid.FillByPage
 				Me.userControlDataGrideaMobileCheckOut.DataGrid.FillByPage = False
-				FillData()
-				Me.userControlDataGrideaMobileCheckOut.DataGrid.FillByPage = fBP
+				Try
+					FillData()
+				Finally
+					Me.userControlDataGrideaMobileCheckOut.DataGrid.FillByPage = fBP
+				End Try
 			End If
 		End Sub
 

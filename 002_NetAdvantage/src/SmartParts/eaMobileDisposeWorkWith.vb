@@ -236,8 +236,11 @@ Partial Public Class eaMobileDisposeWorkWith
             ' afterwards.
             Dim fillbypage As Boolean = Me.userControlDataGrideaMobileDispose.DataGrid.FillByPage
             Me.userControlDataGrideaMobileDispose.DataGrid.FillByPage = False
-            FillData()
-            Me.userControlDataGrideaMobileDispose.DataGrid.FillByPage = fillbypage
+            Try
+                FillData()
+            Finally
+                Me.userControlDataGrideaMobileDispose.DataGrid.FillByPage = fillbypage
+            End Try
         End If
     End Sub
 

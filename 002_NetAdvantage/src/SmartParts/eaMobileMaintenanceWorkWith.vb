@@ -295,8 +295,11 @@ Public Class eaMobileMaintenanceWorkWith
             ' Paging is switched off only for this fill and the previous setting is restored
             ' afterwards, so later refreshes page again.
             userControlDataGrideaMobileMaintenance.DataGrid.FillByPage = False
-            Me.FillData()
-            userControlDataGrideaMobileMaintenance.DataGrid.FillByPage = pageFill
+            Try
+                Me.FillData()
+            Finally
+                userControlDataGrideaMobileMaintenance.DataGrid.FillByPage = pageFill
+            End Try
         End If
     End Sub
 

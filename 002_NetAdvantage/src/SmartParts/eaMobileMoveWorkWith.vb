@@ -224,8 +224,11 @@ Partial Public Class eaMobileMoveWorkWith
        		' previous setting is then restored. Later Refresh calls page again.
        		Dim fillByPage As Boolean = Me.userControlDataGrideaMobileMove.DataGrid.FillByPage
        		Me.userControlDataGrideaMobileMove.DataGrid.FillByPage = False
-       		Me.FillData()
-       		Me.userControlDataGrideaMobileMove.DataGrid.FillByPage = fillByPage
+       		Try
+       			Me.FillData()
+       		Finally
+       			Me.userControlDataGrideaMobileMove.DataGrid.FillByPage = fillByPage
+       		End Try
 		End If
     End Sub
 

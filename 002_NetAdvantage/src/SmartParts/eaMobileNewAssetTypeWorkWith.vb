@@ -466,8 +466,11 @@ End Sub
       ' Paging is turned off for this one fill, then restored to its prior value, so later
       ' refreshes page again.
       Me.userControlDataGrideaMobileNewAssetType.DataGrid.FillByPage = False
-      FillData()
-      Me.userControlDataGrideaMobileNewAssetType.DataGrid.FillByPage = bChecked
+      Try
+        FillData()
+      Finally
+        Me.userControlDataGrideaMobileNewAssetType.DataGrid.FillByPage = bChecked
+      End Try
     End If
   End Sub
 

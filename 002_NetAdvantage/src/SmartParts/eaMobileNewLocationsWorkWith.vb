@@ -279,8 +279,11 @@ Namespace SmartParts
             If Me.m_Controller.WorkItem.Status = WorkItemStatus.Active Then
                 Dim l_FillByPage As Boolean = userControlDataGrideaMobileNewLocations.DataGrid.FillByPage
                 userControlDataGrideaMobileNewLocations.DataGrid.FillByPage = False
-                FillData()
-                userControlDataGrideaMobileNewLocations.DataGrid.FillByPage = l_FillByPage
+                Try
+                    FillData()
+                Finally
+                    userControlDataGrideaMobileNewLocations.DataGrid.FillByPage = l_FillByPage
+                End Try
             End If
         End Sub
 

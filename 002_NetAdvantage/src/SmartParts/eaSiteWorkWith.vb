@@ -273,8 +273,11 @@ Public Class eaSiteWorkWith
             ' setting is put back.
             Dim fillByPage As Boolean = userControlDataGrideaSite.DataGrid.FillByPage
             userControlDataGrideaSite.DataGrid.FillByPage = False
-            FillData()
-            userControlDataGrideaSite.DataGrid.FillByPage = fillByPage
+            Try
+                FillData()
+            Finally
+                userControlDataGrideaSite.DataGrid.FillByPage = fillByPage
+            End Try
         End If
     End Sub
 

@@ -425,8 +425,11 @@ Partial Public Class eaTransactionWorkWith
         ' handled inside FillData, so the flag is also restored after them.
         Dim isByPage As Boolean = userControlDataGrideaTransaction.DataGrid.FillByPage
         userControlDataGrideaTransaction.DataGrid.FillByPage = False
-        Me.FillData()
-        userControlDataGrideaTransaction.DataGrid.FillByPage = isByPage
+        Try
+            Me.FillData()
+        Finally
+            userControlDataGrideaTransaction.DataGrid.FillByPage = isByPage
+        End Try
     End Sub
 
     ''' <summary>

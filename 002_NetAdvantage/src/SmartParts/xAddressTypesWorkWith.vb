@@ -209,8 +209,11 @@ Namespace SmartParts
                 ' Paging is switched off only for this fill, then restored to the previous setting.
                 Dim tmpFillByPage As Boolean = Me.userControlDataGridxAddressTypes.DataGrid.FillByPage
                 Me.userControlDataGridxAddressTypes.DataGrid.FillByPage = False
-                FillData()
-                Me.userControlDataGridxAddressTypes.DataGrid.FillByPage = tmpFillByPage
+                Try
+                    FillData()
+                Finally
+                    Me.userControlDataGridxAddressTypes.DataGrid.FillByPage = tmpFillByPage
+                End Try
             End If
         End Sub
 

@@ -344,8 +344,11 @@ Namespace SmartParts
                 ' Paging is switched off only for this fill, then restored to the previous setting.
                 Dim tmpFillByPage As Boolean = Me.userControlDataGridxAddresses.DataGrid.FillByPage
                 Me.userControlDataGridxAddresses.DataGrid.FillByPage = False
-                FillData()
-                Me.userControlDataGridxAddresses.DataGrid.FillByPage = tmpFillByPage
+                Try
+                    FillData()
+                Finally
+                    Me.userControlDataGridxAddresses.DataGrid.FillByPage = tmpFillByPage
+                End Try
             End If
         End Sub
 

@@ -209,8 +209,11 @@ Namespace SmartParts
                 ' Paging is switched off only for this fill, then restored to the previous setting.
                 Dim tmpFillByPage As Boolean = Me.userControlDataGridxCompanies.DataGrid.FillByPage
                 Me.userControlDataGridxCompanies.DataGrid.FillByPage = False
-                FillData()
-                Me.userControlDataGridxCompanies.DataGrid.FillByPage = tmpFillByPage
+                Try
+                    FillData()
+                Finally
+                    Me.userControlDataGridxCompanies.DataGrid.FillByPage = tmpFillByPage
+                End Try
             End If
         End Sub
 

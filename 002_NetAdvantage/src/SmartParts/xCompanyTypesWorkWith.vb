@@ -209,8 +209,11 @@ Namespace SmartParts
                 ' Paging is switched off only for this fill, then restored to the previous setting.
                 Dim tmpFillByPage As Boolean = Me.userControlDataGridxCompanyTypes.DataGrid.FillByPage
                 Me.userControlDataGridxCompanyTypes.DataGrid.FillByPage = False
-                FillData()
-                Me.userControlDataGridxCompanyTypes.DataGrid.FillByPage = tmpFillByPage
+                Try
+                    FillData()
+                Finally
+                    Me.userControlDataGridxCompanyTypes.DataGrid.FillByPage = tmpFillByPage
+                End Try
             End If
         End Sub
 

@@ -209,8 +209,11 @@ Namespace SmartParts
                 ' Paging is switched off only for this fill, then restored to the previous setting.
                 Dim tmpFillByPage As Boolean = Me.userControlDataGridxConfigurations.DataGrid.FillByPage
                 Me.userControlDataGridxConfigurations.DataGrid.FillByPage = False
-                FillData()
-                Me.userControlDataGridxConfigurations.DataGrid.FillByPage = tmpFillByPage
+                Try
+                    FillData()
+                Finally
+                    Me.userControlDataGridxConfigurations.DataGrid.FillByPage = tmpFillByPage
+                End Try
             End If
         End Sub
 

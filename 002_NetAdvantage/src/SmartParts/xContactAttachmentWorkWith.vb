@@ -246,8 +246,11 @@ Public Class xContactAttachmentWorkWith
             ' Paging is switched off for this fill and the user's setting is put back afterwards.
             Dim canUserFillByPage As Boolean = Me.userControlDataGridxContactAttachment.DataGrid.FillByPage
             Me.userControlDataGridxContactAttachment.DataGrid.FillByPage = False
-            FillData()
-            Me.userControlDataGridxContactAttachment.DataGrid.FillByPage = canUserFillByPage
+            Try
+                FillData()
+            Finally
+                Me.userControlDataGridxContactAttachment.DataGrid.FillByPage = canUserFillByPage
+            End Try
         End If
     End Sub
 

@@ -284,8 +284,11 @@ Namespace SmartParts
                 ' Paging is switched off only for this fill, then restored to the previous setting.
                 Dim tmpFillByPage As Boolean = Me.userControlDataGridxContacts.DataGrid.FillByPage
                 Me.userControlDataGridxContacts.DataGrid.FillByPage = False
-                FillData()
-                Me.userControlDataGridxContacts.DataGrid.FillByPage = tmpFillByPage
+                Try
+                    FillData()
+                Finally
+                    Me.userControlDataGridxContacts.DataGrid.FillByPage = tmpFillByPage
+                End Try
             End If
         End Sub
 

@@ -209,8 +209,11 @@ Namespace SmartParts
                 ' Paging is switched off only for this fill, then restored to the previous setting.
                 Dim tmpFillByPage As Boolean = Me.userControlDataGridxCountries.DataGrid.FillByPage
                 Me.userControlDataGridxCountries.DataGrid.FillByPage = False
-                FillData()
-                Me.userControlDataGridxCountries.DataGrid.FillByPage = tmpFillByPage
+                Try
+                    FillData()
+                Finally
+                    Me.userControlDataGridxCountries.DataGrid.FillByPage = tmpFillByPage
+                End Try
             End If
         End Sub
 

@@ -209,8 +209,11 @@ Namespace SmartParts
                 ' Paging is switched off only for this fill, then restored to the previous setting.
                 Dim tmpFillByPage As Boolean = Me.userControlDataGridxDefaults.DataGrid.FillByPage
                 Me.userControlDataGridxDefaults.DataGrid.FillByPage = False
-                FillData()
-                Me.userControlDataGridxDefaults.DataGrid.FillByPage = tmpFillByPage
+                Try
+                    FillData()
+                Finally
+                    Me.userControlDataGridxDefaults.DataGrid.FillByPage = tmpFillByPage
+                End Try
             End If
         End Sub
 

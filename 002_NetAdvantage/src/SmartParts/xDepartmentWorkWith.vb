@@ -209,8 +209,11 @@ Namespace SmartParts
                 ' Paging is switched off only for this fill, then restored to the previous setting.
                 Dim tmpFillByPage As Boolean = Me.userControlDataGridxDepartment.DataGrid.FillByPage
                 Me.userControlDataGridxDepartment.DataGrid.FillByPage = False
-                FillData()
-                Me.userControlDataGridxDepartment.DataGrid.FillByPage = tmpFillByPage
+                Try
+                    FillData()
+                Finally
+                    Me.userControlDataGridxDepartment.DataGrid.FillByPage = tmpFillByPage
+                End Try
             End If
         End Sub
 

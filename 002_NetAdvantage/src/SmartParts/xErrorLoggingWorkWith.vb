@@ -269,10 +269,12 @@ Namespace SmartParts
                 Dim bFillByPage As Boolean = userControlDataGridxErrorLogging.DataGrid.FillByPage
                 userControlDataGridxErrorLogging.DataGrid.FillByPage = False
 
-                FillData()
-
-                ' Return FillByPage property.
-                userControlDataGridxErrorLogging.DataGrid.FillByPage = bFillByPage
+                Try
+                    FillData()
+                Finally
+                    ' Return FillByPage property.
+                    userControlDataGridxErrorLogging.DataGrid.FillByPage = bFillByPage
+                End Try
 
             End If
         End Sub

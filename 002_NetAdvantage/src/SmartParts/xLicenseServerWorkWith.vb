@@ -209,8 +209,11 @@ Namespace SmartParts
                 ' Paging is switched off only for this fill, then restored to the previous setting.
                 Dim tmpFillByPage As Boolean = Me.userControlDataGridxLicenseServer.DataGrid.FillByPage
                 Me.userControlDataGridxLicenseServer.DataGrid.FillByPage = False
-                FillData()
-                Me.userControlDataGridxLicenseServer.DataGrid.FillByPage = tmpFillByPage
+                Try
+                    FillData()
+                Finally
+                    Me.userControlDataGridxLicenseServer.DataGrid.FillByPage = tmpFillByPage
+                End Try
             End If
         End Sub
 

@@ -209,8 +209,11 @@ Namespace SmartParts
                 ' Paging is switched off only for this fill, then restored to the previous setting.
                 Dim tmpFillByPage As Boolean = Me.userControlDataGridxLicenses.DataGrid.FillByPage
                 Me.userControlDataGridxLicenses.DataGrid.FillByPage = False
-                FillData()
-                Me.userControlDataGridxLicenses.DataGrid.FillByPage = tmpFillByPage
+                Try
+                    FillData()
+                Finally
+                    Me.userControlDataGridxLicenses.DataGrid.FillByPage = tmpFillByPage
+                End Try
             End If
         End Sub
 

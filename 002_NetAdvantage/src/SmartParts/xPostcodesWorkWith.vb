@@ -209,8 +209,11 @@ Namespace SmartParts
                 ' Paging is switched off only for this fill, then restored to the previous setting.
                 Dim tmpFillByPage As Boolean = Me.userControlDataGridxPostcodes.DataGrid.FillByPage
                 Me.userControlDataGridxPostcodes.DataGrid.FillByPage = False
-                FillData()
-                Me.userControlDataGridxPostcodes.DataGrid.FillByPage = tmpFillByPage
+                Try
+                    FillData()
+                Finally
+                    Me.userControlDataGridxPostcodes.DataGrid.FillByPage = tmpFillByPage
+                End Try
             End If
         End Sub
 

@@ -209,8 +209,11 @@ Namespace SmartParts
                 ' Paging is switched off only for this fill, then restored to the previous setting.
                 Dim tmpFillByPage As Boolean = Me.userControlDataGridxPrivileges.DataGrid.FillByPage
                 Me.userControlDataGridxPrivileges.DataGrid.FillByPage = False
-                FillData()
-                Me.userControlDataGridxPrivileges.DataGrid.FillByPage = tmpFillByPage
+                Try
+                    FillData()
+                Finally
+                    Me.userControlDataGridxPrivileges.DataGrid.FillByPage = tmpFillByPage
+                End Try
             End If
         End Sub
 

@@ -209,8 +209,11 @@ Namespace SmartParts
                 ' Paging is switched off only for this fill, then restored to the previous setting.
                 Dim tmpFillByPage As Boolean = Me.userControlDataGridxSalutation.DataGrid.FillByPage
                 Me.userControlDataGridxSalutation.DataGrid.FillByPage = False
-                FillData()
-                Me.userControlDataGridxSalutation.DataGrid.FillByPage = tmpFillByPage
+                Try
+                    FillData()
+                Finally
+                    Me.userControlDataGridxSalutation.DataGrid.FillByPage = tmpFillByPage
+                End Try
             End If
         End Sub
 

@@ -209,8 +209,11 @@ Namespace SmartParts
                 ' Paging is switched off only for this fill, then restored to the previous setting.
                 Dim tmpFillByPage As Boolean = Me.userControlDataGridxStates.DataGrid.FillByPage
                 Me.userControlDataGridxStates.DataGrid.FillByPage = False
-                FillData()
-                Me.userControlDataGridxStates.DataGrid.FillByPage = tmpFillByPage
+                Try
+                    FillData()
+                Finally
+                    Me.userControlDataGridxStates.DataGrid.FillByPage = tmpFillByPage
+                End Try
             End If
         End Sub
 

@@ -209,8 +209,11 @@ Namespace SmartParts
                 ' Paging is switched off only for this fill, then restored to the previous setting.
                 Dim tmpFillByPage As Boolean = Me.userControlDataGridxStatus.DataGrid.FillByPage
                 Me.userControlDataGridxStatus.DataGrid.FillByPage = False
-                FillData()
-                Me.userControlDataGridxStatus.DataGrid.FillByPage = tmpFillByPage
+                Try
+                    FillData()
+                Finally
+                    Me.userControlDataGridxStatus.DataGrid.FillByPage = tmpFillByPage
+                End Try
             End If
         End Sub
 

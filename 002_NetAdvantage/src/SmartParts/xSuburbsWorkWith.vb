@@ -209,8 +209,11 @@ Namespace SmartParts
                 ' Paging is switched off only for this fill, then restored to the previous setting.
                 Dim tmpFillByPage As Boolean = Me.userControlDataGridxSuburbs.DataGrid.FillByPage
                 Me.userControlDataGridxSuburbs.DataGrid.FillByPage = False
-                FillData()
-                Me.userControlDataGridxSuburbs.DataGrid.FillByPage = tmpFillByPage
+                Try
+                    FillData()
+                Finally
+                    Me.userControlDataGridxSuburbs.DataGrid.FillByPage = tmpFillByPage
+                End Try
             End If
         End Sub
 

@@ -244,8 +244,11 @@ Namespace SmartParts
                 ' Paging is switched off only for this fill, then restored to the previous setting.
                 Dim tmpFillByPage As Boolean = Me.userControlDataGridxUsers.DataGrid.FillByPage
                 Me.userControlDataGridxUsers.DataGrid.FillByPage = False
-                FillData()
-                Me.userControlDataGridxUsers.DataGrid.FillByPage = tmpFillByPage
+                Try
+                    FillData()
+                Finally
+                    Me.userControlDataGridxUsers.DataGrid.FillByPage = tmpFillByPage
+                End Try
             End If
         End Sub
 
