@@ -378,7 +378,7 @@ Public Class eaDepreciationWorkWith
     End Sub
     <LocalCommandHandler("Select")> _
     Public Sub SelectHandler(ByVal sender As Object, ByVal e As EventArgs)
-        If m_Controller.WorkItem.Status = Microsoft.Practices.CompositeUI.WorkItemStatus.Running Then
+        If InValidState() Then
             m_RowSelected = Me.CurrentDataRow
             ' Setting DialogResult closes the hosting modal form. The caller then reads
             ' SelectedRow, which was stored on the line above.

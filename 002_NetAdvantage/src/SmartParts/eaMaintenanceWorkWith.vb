@@ -403,12 +403,12 @@ Namespace SmartParts
     '----------------------------------------------------------------------
     <LocalCommandHandler("Select")> _
     Public Sub SelectHandler(ByVal sender As Object, ByVal e As EventArgs)
-        If (m_Controller.WorkItem.Status = WorkItemStatus.Active) Then
+        If InValidState() Then
 
             m_RowSelected = Me.CurrentDataRow
 
             ' Setting DialogResult on the parent form closes it when it was shown modally. The
-            ' caller then reads SelectedRow, which is Nothing if no row was current. This requires
+            ' caller then reads SelectedRow. This requires
             ' the control to be hosted in a form.
             Me.ParentForm.DialogResult = Windows.Forms.DialogResult.OK
         End If

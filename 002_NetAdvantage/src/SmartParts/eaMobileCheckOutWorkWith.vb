@@ -340,10 +340,9 @@ Namespace SmartParts
 		End Sub
 
 		<Deklarit.Practices.CompositeUI.LocalCommandHandler("Select")> Public Sub SelectHandler(ByVal sender As Object, ByVal e As EventArgs)
-			If m_Controller.WorkItem.Status = Microsoft.Practices.CompositeUI.WorkItemStatus.Active Then
+			If InValidState() Then
 				m_RowSelected = CurrentDataRow
-				' Setting DialogResult closes the hosting modal form. Callers then read
-				' SelectedRow, which is Nothing if no row was current.
+				' Setting DialogResult closes the hosting modal form. Callers then read SelectedRow.
 				Me.ParentForm.DialogResult = DialogResult.OK
 			End If
 		End Sub

@@ -325,9 +325,9 @@ Partial Public Class eaMobileDisposeWorkWith
 
     <Deklarit.Practices.CompositeUI.LocalCommandHandler("Select")> _
     Public Sub SelectHandler(ByVal sender As Object, ByVal e As System.EventArgs)
-        If Me.m_Controller.WorkItem.Status = Microsoft.Practices.CompositeUI.WorkItemStatus.Active Then
+        If InValidState() Then
             ' Setting the parent form's DialogResult closes it when it is shown modally, and
-            ' callers read SelectedRow afterwards. The row is Nothing if none is current.
+            ' callers read SelectedRow afterwards.
             Me.m_RowSelected = CurrentDataRow()
             Me.ParentForm.DialogResult = DialogResult.OK
         End If

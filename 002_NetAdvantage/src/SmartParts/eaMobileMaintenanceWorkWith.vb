@@ -389,10 +389,9 @@ Public Class eaMobileMaintenanceWorkWith
     <LocalCommandHandler("Select")> _
     Public Sub SelectHandler(ByVal sender As Object, ByVal e As System.EventArgs)
 
-        If m_Controller.WorkItem.Status = Microsoft.Practices.CompositeUI.WorkItemStatus.Active Then
+        If InValidState() Then
             m_RowSelected = Me.CurrentDataRow
             ' Setting the parent form's DialogResult closes it when it is shown modally.
-            ' SelectedRow can be Nothing if no row was current.
             Me.ParentForm.DialogResult = DialogResult.OK
         End If
 

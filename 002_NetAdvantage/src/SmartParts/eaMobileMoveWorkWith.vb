@@ -316,10 +316,10 @@ Partial Public Class eaMobileMoveWorkWith
 
     <LocalCommandHandler("Select")> _
     Public Sub SelectHandler(ByVal sender As Object, ByVal e As EventArgs)
-        If Me.m_Controller.WorkItem.Status = WorkItemStatus.Active Then
+        If InValidState() Then
             m_RowSelected = CurrentDataRow
             ' Setting the parent form's DialogResult closes it when it is shown modally. The
-            ' caller then reads SelectedRow, which is Nothing if no row was current.
+            ' caller then reads SelectedRow.
             ParentForm.DialogResult = DialogResult.OK
         End If
     End Sub

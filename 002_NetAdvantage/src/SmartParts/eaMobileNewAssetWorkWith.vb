@@ -176,7 +176,7 @@ End Sub
   '----------------------------------------------------------------------
   ReadOnly Property SelectedRow() As System.Data.DataRow Implements Deklarit.Practices.CompositeUI.IFilteredView.SelectedRow
     Get
-      ' Nothing until SelectHandler runs, and Nothing if no row was current at that time.
+      ' Nothing until SelectHandler runs.
       Return m_RowSelected
     End Get
   End Property
@@ -599,10 +599,9 @@ End Sub
     '----------------------------------------------------------------------
   <Deklarit.Practices.CompositeUI.LocalCommandHandlerAttribute("Select")> _
   Public Sub SelectHandler(ByVal sender As Object, ByVal e As System.EventArgs)
-    If Me.Controller.WorkItem.Status = Microsoft.Practices.CompositeUI.WorkItemStatus.Active Then
-      ' CurrentDataRow may be Nothing, but DialogResult is still set to OK. Callers of SelectedRow
-      ' must check for Nothing. ParentForm must exist, since setting its DialogResult is what
-      ' closes the dialog.
+    If InValidState() Then
+      ' With no current row nothing happens. ParentForm must exist, since setting its
+      ' DialogResult is what closes the dialog.
       m_RowSelected = CurrentDataRow
       Me.ParentForm.DialogResult = DialogResult.OK
     End If

@@ -382,9 +382,8 @@ Namespace SmartParts
 
         <LocalCommandHandler("Select")> _
         Public Sub SelectHandler(ByVal sender As Object, ByVal e As EventArgs)
-            If Me.m_Controller.WorkItem.Status = WorkItemStatus.Active Then
-                ' May store Nothing when no row is current. The caller reads SelectedRow after the
-                ' form closes.
+            If InValidState() Then
+                ' The caller reads SelectedRow after the form closes.
                 m_RowSelected = Me.CurrentDataRow
                 ' Setting DialogResult closes a modal parent form. ParentForm must not be Nothing.
                 Me.ParentForm.DialogResult = System.Windows.Forms.DialogResult.OK

@@ -364,11 +364,10 @@ Public Class eaSiteWorkWith
 
     <LocalCommandHandler("Select")> _
     Public Sub SelectHandler(ByVal sender As Object, ByVal e As System.EventArgs)
-        If m_Controller.WorkItem.Status = Microsoft.Practices.CompositeUI.WorkItemStatus.Active Then
+        If InValidState() Then
             Me.m_RowSelected = CurrentDataRow
             ' Setting DialogResult closes the modal parent form, so this control must be hosted in
-            ' a form. If there is no current row, SelectedRow is Nothing even though the result is
-            ' OK.
+            ' a form.
             Me.ParentForm.DialogResult = DialogResult.OK
         End If
     End Sub

@@ -543,10 +543,10 @@ Partial Public Class eaTransactionWorkWith
     ''' <remarks>Sets the return value selected by the User</remarks>
     <Deklarit.Practices.CompositeUI.LocalCommandHandler("Select")> _
     Public Sub SelectHandler(ByVal sender As Object, ByVal e As System.EventArgs)
-        If m_Controller.WorkItem.Status <> Microsoft.Practices.CompositeUI.WorkItemStatus.Active Then Exit Sub
+        If Not InValidState() Then Exit Sub
 
-        ' m_RowSelected is Nothing when the grid has no current row. Setting DialogResult closes
-        ' the parent form when it is shown modally, so this view must be hosted on a form.
+        ' Setting DialogResult closes the parent form when it is shown modally, so this view must
+        ' be hosted on a form.
         m_RowSelected = CurrentDataRow
         Me.ParentForm.DialogResult = DialogResult.OK
     End Sub

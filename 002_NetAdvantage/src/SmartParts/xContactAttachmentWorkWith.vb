@@ -331,7 +331,7 @@ Public Class xContactAttachmentWorkWith
 
     <LocalCommandHandler("Select")> _
     Public Sub SelectHandler(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        If Me.m_Controller.WorkItem.Status = Microsoft.Practices.CompositeUI.WorkItemStatus.Active Then
+        If InValidState() Then
             m_RowSelected = Me.CurrentDataRow
             ' Setting the parent form's DialogResult closes it when it is shown modally. The
             ' caller then reads SelectedRow.

@@ -364,7 +364,7 @@ Namespace SmartParts
 
         <LocalCommandHandler("Select")> _
         Public Sub SelectHandler(ByVal sender As Object, ByVal e As EventArgs)
-            If m_Controller.WorkItem.Status = WorkItemStatus.Active Then
+            If InValidState() Then
                 m_RowSelected = CurrentDataRow
                 ' Closes the hosting modal form; the caller then reads SelectedRow. ParentForm
                 ' must not be Nothing.

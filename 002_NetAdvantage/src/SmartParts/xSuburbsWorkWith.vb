@@ -288,8 +288,8 @@ Namespace SmartParts
 
         <LocalCommandHandler("Select")> _
         Public Sub SelectHandler(ByVal sender As Object, ByVal e As System.EventArgs)
-            If m_Controller.WorkItem.Status = Microsoft.Practices.CompositeUI.WorkItemStatus.Active Then
-                ' SelectedRow is Nothing if no row was current. Setting DialogResult closes the
+            If InValidState() Then
+                ' Nothing happens when no row is current. Setting DialogResult closes the
                 ' modal parent form, so this part must be hosted on a form.
                 m_RowSelected = CurrentDataRow
                 Me.ParentForm.DialogResult = DialogResult.OK
