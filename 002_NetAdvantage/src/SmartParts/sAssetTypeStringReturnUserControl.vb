@@ -315,16 +315,18 @@ Namespace SmartParts
 		Public Sub ExportExcelHandler(ByVal sender As Object, ByVal e As EventArgs)
 			
             If Me.m_Controller.WorkItem.Status = WorkItemStatus.Active Then
-                Dim saveFileDialog As New SaveFileDialog
+                Using saveFileDialog As New SaveFileDialog
                 saveFileDialog.DefaultExt = "xls"
                 saveFileDialog.Filter = "Excel file (*.xls)|*.xls"
                 ' After export the file is opened with whatever program the system associates with
                 ' .xls.
                 If (saveFileDialog.ShowDialog() = DialogResult.OK) Then
-                    Dim ultraGridExcelExporter As New Infragistics.Win.UltraWinGrid.ExcelExport.UltraGridExcelExporter
+                    Using ultraGridExcelExporter As New Infragistics.Win.UltraWinGrid.ExcelExport.UltraGridExcelExporter
                     ultraGridExcelExporter.Export(Me.userControlDataGridsAssetTypeStringReturn.DataGrid, saveFileDialog.FileName)
+                    End Using
                     System.Diagnostics.Process.Start(saveFileDialog.FileName)
                 End If
+                End Using
             End If
 			
 		End Sub

@@ -321,18 +321,19 @@ Namespace SmartParts
 
     <LocalCommandHandler("ExportExcel")> Public Sub ExportExcelHandler(ByVal sender As Object, ByVal e As System.EventArgs)
         If Me.m_Controller.WorkItem.Status = WorkItemStatus.Active Then
-            Dim saveFileDialog1 As SaveFileDialog
-            saveFileDialog1 = New SaveFileDialog
+            Using saveFileDialog1 As New SaveFileDialog
             saveFileDialog1.DefaultExt = "xls"
             saveFileDialog1.Filter = "Excel file (*.xls)|*.xls"
 
             If saveFileDialog1.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
-                Dim excelExporter1 As New UltraGridExcelExporter
+                Using excelExporter1 As New UltraGridExcelExporter
                 excelExporter1.Export(Me.userControlDataGridsAssetType.DataGrid, saveFileDialog1.FileName)
+                End Using
                 ' This opens the saved file with whatever program Windows associates with .xls
                 ' files.
                 Diagnostics.Process.Start(saveFileDialog1.FileName)
             End If
+            End Using
         End If
     End Sub
 

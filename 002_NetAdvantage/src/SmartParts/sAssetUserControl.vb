@@ -390,15 +390,17 @@ Partial Public Class sAssetUserControl
     <LocalCommandHandler("ExportExcel")> _
     Public Sub ExportExcelHandler(ByVal sender As Object, ByVal e As System.EventArgs)
         If m_Controller.WorkItem.Status = WorkItemStatus.Active Then
-            Dim _SaveFileDialog As New SaveFileDialog()
+            Using _SaveFileDialog As New SaveFileDialog()
             _SaveFileDialog.DefaultExt = "xls"
             _SaveFileDialog.Filter = "Excel file (*.xls)|*.xls"
             If _SaveFileDialog.ShowDialog() = DialogResult.OK Then
-                Dim grdExcelExporter As New Infragistics.Win.UltraWinGrid.ExcelExport.UltraGridExcelExporter
+                Using grdExcelExporter As New Infragistics.Win.UltraWinGrid.ExcelExport.UltraGridExcelExporter
                 grdExcelExporter.Export(userControlDataGridsAsset.DataGrid, _SaveFileDialog.FileName)
+                End Using
                 ' This opens the exported file with whatever program is associated with .xls.
                 Process.Start(_SaveFileDialog.FileName)
             End If
+            End Using
         End If
     End Sub
 

@@ -455,15 +455,17 @@ Partial Public Class sAssetViewUserControl
     Public Sub ExportExcelHandler(ByVal sender As Object, ByVal e As System.EventArgs)
         ' We only fill when the smartPart is the active one
         If m_Controller.WorkItem.Status = Microsoft.Practices.CompositeUI.WorkItemStatus.Active Then
-            Dim dlgExcel As SaveFileDialog = New SaveFileDialog
+            Using dlgExcel As SaveFileDialog = New SaveFileDialog
             dlgExcel.DefaultExt = "xls"
             dlgExcel.Filter = "Excel file (*.xls)|*.xls"
             If (dlgExcel.ShowDialog() = DialogResult.OK) Then
-                Dim excelExporter As New Infragistics.Win.UltraWinGrid.ExcelExport.UltraGridExcelExporter()
+                Using excelExporter As New Infragistics.Win.UltraWinGrid.ExcelExport.UltraGridExcelExporter()
                 excelExporter.Export(userControlDataGridsAssetView.DataGrid, dlgExcel.FileName)
+                End Using
                 ' This opens the exported file with whatever application is associated with .xls.
                 System.Diagnostics.Process.Start(dlgExcel.FileName)
             End If
+            End Using
         End If
     End Sub
 

@@ -434,7 +434,7 @@ Partial Public Class sCheckedOutUserControl
     Public Sub ExportExcelHandler(ByVal sender As Object, ByVal e As System.EventArgs)
         If Me.m_Controller.WorkItem.Status = WorkItemStatus.Active Then
 
-            Dim saveFileDialog As New SaveFileDialog
+            Using saveFileDialog As New SaveFileDialog
 
             ' DefaultExt is appended when the user types a name without an extension.
             saveFileDialog.DefaultExt = "xls"
@@ -442,13 +442,15 @@ Partial Public Class sCheckedOutUserControl
 
             If saveFileDialog.ShowDialog() = DialogResult.OK Then
 
-                Dim excelExport As Infragistics.Win.UltraWinGrid.ExcelExport.UltraGridExcelExporter = New Infragistics.Win.UltraWinGrid.ExcelExport.UltraGridExcelExporter
+                Using excelExport As Infragistics.Win.UltraWinGrid.ExcelExport.UltraGridExcelExporter = New Infragistics.Win.UltraWinGrid.ExcelExport.UltraGridExcelExporter
                 ' The export overwrites the chosen file. Process.Start then opens it with whatever
                 ' program is associated with .xls files.
                 excelExport.Export(Me.userControlDataGridsCheckedOut.DataGrid, saveFileDialog.FileName)
+                End Using
                 System.Diagnostics.Process.Start(saveFileDialog.FileName)
 
             End If
+            End Using
         End If
     End Sub
 

@@ -386,16 +386,18 @@ Public Class sMaintenanceEntryUserControl
     <LocalCommandHandler("ExportExcel")> _
     Public Sub ExportExcelHandler(ByVal sender As Object, ByVal e As System.EventArgs)
         If m_Controller.WorkItem.Status = WorkItemStatus.Active Then
-            Dim save As New SaveFileDialog()
+            Using save As New SaveFileDialog()
             save.DefaultExt = "xls"
             save.Filter = "Excel file (*.xls)|*.xls"
             ' A cancelled dialog exports nothing.
             If save.ShowDialog = DialogResult.OK Then
-                Dim excelDocument As New Infragistics.Win.UltraWinGrid.ExcelExport.UltraGridExcelExporter()
+                Using excelDocument As New Infragistics.Win.UltraWinGrid.ExcelExport.UltraGridExcelExporter()
                 excelDocument.Export(Me.userControlDataGridsMaintenanceEntry.DataGrid, save.FileName)
+                End Using
                 ' This opens the exported file with whatever program Windows associates with .xls.
                 System.Diagnostics.Process.Start(save.FileName)
             End If
+            End Using
         End If
     End Sub
     <LocalCommandHandler("Print")> _

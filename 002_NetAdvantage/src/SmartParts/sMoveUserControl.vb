@@ -418,16 +418,18 @@ Public Class sMoveUserControl
     <LocalCommandHandler("ExportExcel")> _
     Public Sub ExportExcelHandler(ByVal sender As Object, ByVal e As System.EventArgs)
         If m_Controller.WorkItem.Status = WorkItemStatus.Active Then
-            Dim filedialog As New System.Windows.Forms.SaveFileDialog
+            Using filedialog As New System.Windows.Forms.SaveFileDialog
             ' Export writes the .xls format, and the saved file is then opened with the program
             ' the shell has registered for that extension.
             filedialog.DefaultExt = "xls"
             filedialog.Filter = "Excel file (*.xls)|*.xls"
             If filedialog.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
-                Dim excelExp As New Infragistics.Win.UltraWinGrid.ExcelExport.UltraGridExcelExporter()
+                Using excelExp As New Infragistics.Win.UltraWinGrid.ExcelExport.UltraGridExcelExporter()
                 excelExp.Export(Me.userControlDataGridsMove.DataGrid, filedialog.FileName)
+                End Using
                 System.Diagnostics.Process.Start(filedialog.FileName)
             End If
+            End Using
         End If
     End Sub
 

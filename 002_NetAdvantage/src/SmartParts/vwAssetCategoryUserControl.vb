@@ -314,14 +314,16 @@ Namespace SmartParts
         If Controller.WorkItem.Status = Microsoft.Practices.CompositeUI.WorkItemStatus.Active Then
             ' The export uses the .xls format. Process.Start then opens the file with whatever
             ' application is associated with .xls.
-            Dim saveDialog As New SaveFileDialog
+            Using saveDialog As New SaveFileDialog
             saveDialog.DefaultExt = "xls"
             saveDialog.Filter = "Excel file (*.xls)|*.xls"
             If saveDialog.ShowDialog() = DialogResult.OK Then
-                Dim excExporter As New Infragistics.Win.UltraWinGrid.ExcelExport.UltraGridExcelExporter()
+                Using excExporter As New Infragistics.Win.UltraWinGrid.ExcelExport.UltraGridExcelExporter()
                 excExporter.Export(CType(userControlDataGridvwAssetCategory.DataGrid, Infragistics.Win.UltraWinGrid.UltraGrid), saveDialog.FileName)
+                End Using
                 Process.Start(saveDialog.FileName)
             End If
+            End Using
         End If
     End Sub
     <Deklarit.Practices.CompositeUI.LocalCommandHandler("Print")> Public Sub PrintHandler(ByVal sender As Object, ByVal e As EventArgs)

@@ -302,17 +302,19 @@ Public Class vwAssetTypeUserControl
     <LocalCommandHandler("ExportExcel")> _
     Public Sub ExportExcelHandler(ByVal sender As Object, ByVal e As System.EventArgs)
         If m_Controller.WorkItem.Status = Microsoft.Practices.CompositeUI.WorkItemStatus.Active Then
-            Dim dialogo As New SaveFileDialog()
+            Using dialogo As New SaveFileDialog()
             dialogo.DefaultExt = "xls"
             dialogo.Filter = "Excel file (*.xls)|*.xls"
 
             ' The file is written and then opened with the application that Windows associates
             ' with .xls. Cancelling the dialog exports nothing.
             If dialogo.ShowDialog() = DialogResult.OK Then
-                Dim Exportador As New Infragistics.Win.UltraWinGrid.ExcelExport.UltraGridExcelExporter
+                Using Exportador As New Infragistics.Win.UltraWinGrid.ExcelExport.UltraGridExcelExporter
                 Exportador.Export(Me.userControlDataGridvwAssetType.DataGrid, dialogo.FileName())
+                End Using
                 Process.Start(dialogo.FileName)
             End If
+            End Using
         End If
     End Sub
 

@@ -281,15 +281,17 @@ Public Class vwAssetUserControl
     <Deklarit.Practices.CompositeUI.LocalCommandHandler("ExportExcel")> _
     Public Sub ExportExcelHandler(ByVal sender As Object, ByVal e As System.EventArgs)
         If m_Controller.WorkItem.Status = WorkItemStatus.Active Then
-            Dim saveFileDialog As New SaveFileDialog
+            Using saveFileDialog As New SaveFileDialog
             saveFileDialog.DefaultExt = "xls"
             saveFileDialog.Filter = "Excel file (*.xls)|*.xls"
             If saveFileDialog.ShowDialog = DialogResult.OK Then
-                Dim excelExporter As New UltraGridExcelExporter
+                Using excelExporter As New UltraGridExcelExporter
                 excelExporter.Export(userControlDataGridvwAsset.DataGrid, saveFileDialog.FileName)
+                End Using
                 ' The saved file is opened with the program Windows associates with .xls.
                 System.Diagnostics.Process.Start(saveFileDialog.FileName)
             End If
+            End Using
         End If
     End Sub
 

@@ -283,16 +283,18 @@ Public Class vwAuditReportUserControl
         Public Sub ExportExcelHandler(ByVal sender As Object, ByVal e As System.EventArgs)
 
         If Me.m_Controller.WorkItem.Status = Microsoft.Practices.CompositeUI.WorkItemStatus.Active Then
-            Dim SaveFileDialog1 As New System.Windows.Forms.SaveFileDialog()
+            Using SaveFileDialog1 As New System.Windows.Forms.SaveFileDialog()
             SaveFileDialog1.DefaultExt = "xls"
             SaveFileDialog1.Filter = "Excel file (*.xls)|*.xls"
             ' Cancel does nothing. On OK the grid is exported to .xls and the file is opened with
             ' whatever application the shell associates with it.
             If SaveFileDialog1.ShowDialog = DialogResult.OK Then
-                Dim ExcelExport As New Infragistics.Win.UltraWinGrid.ExcelExport.UltraGridExcelExporter()
+                Using ExcelExport As New Infragistics.Win.UltraWinGrid.ExcelExport.UltraGridExcelExporter()
                 ExcelExport.Export(Me.userControlDataGridvwAuditReport.DataGrid, SaveFileDialog1.FileName)
+                End Using
                 System.Diagnostics.Process.Start(SaveFileDialog1.FileName)
             End If
+            End Using
         End If
     End Sub
 

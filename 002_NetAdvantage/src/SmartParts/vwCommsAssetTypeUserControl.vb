@@ -318,8 +318,7 @@ Partial Public Class vwCommsAssetTypeUserControl
 
     <LocalCommandHandler("ExportExcel")> Public Sub ExportExcelHandler(ByVal sender As Object, ByVal e As EventArgs)
         If Me.m_Controller.WorkItem.Status = WorkItemStatus.Active Then
-            Dim saveDialog As New SaveFileDialog
-            Dim exporter As Infragistics.Win.UltraWinGrid.ExcelExport.UltraGridExcelExporter
+            Using saveDialog As New SaveFileDialog
 
             'Export an excel
             saveDialog.DefaultExt = "xls"
@@ -329,14 +328,16 @@ Partial Public Class vwCommsAssetTypeUserControl
             ' whatever program the system associates with .xls.
             If saveDialog.ShowDialog = DialogResult.OK Then
                 ' Create a UltraGridExcelExporter
-                exporter = New Infragistics.Win.UltraWinGrid.ExcelExport.UltraGridExcelExporter
+                Using exporter As New Infragistics.Win.UltraWinGrid.ExcelExport.UltraGridExcelExporter
 
                 ' Perform the export 
                 exporter.Export(Me.userControlDataGridvwCommsAssetType.DataGrid, saveDialog.FileName)
+                End Using
 
                 ' Open the newly creeated document
                 System.Diagnostics.Process.Start(saveDialog.FileName)
             End If
+            End Using
         End If
     End Sub
 

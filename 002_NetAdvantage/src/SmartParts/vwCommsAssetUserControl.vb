@@ -334,16 +334,18 @@ Namespace SmartParts
         <LocalCommandHandler("ExportExcel")> _
         Public Sub ExportExcelHandler(ByVal sender As Object, ByVal e As EventArgs)
             If m_Controller.WorkItem.Status = WorkItemStatus.Active Then
-                Dim saveFileDialog1 As New SaveFileDialog()
+                Using saveFileDialog1 As New SaveFileDialog()
                 saveFileDialog1.DefaultExt = "xls"
                 saveFileDialog1.Filter = "Excel file (*.xls)|*.xls"
                 ' After a successful export the file is opened with whatever program Windows
                 ' associates with .xls.
                 If (saveFileDialog1.ShowDialog() = DialogResult.OK) Then
-                    Dim excelExporter As UltraGridExcelExporter = New UltraGridExcelExporter()
+                    Using excelExporter As UltraGridExcelExporter = New UltraGridExcelExporter()
                     excelExporter.Export(userControlDataGridvwCommsAsset.DataGrid, saveFileDialog1.FileName)
+                    End Using
                     Process.Start(saveFileDialog1.FileName)
                 End If
+                End Using
             End If
         End Sub
 

@@ -243,17 +243,19 @@ Namespace SmartParts
         <Deklarit.Practices.CompositeUI.LocalCommandHandlerAttribute("ExportExcel")> Public Sub ExportExcelHandler(ByVal sender As System.Object, ByVal e As System.EventArgs)
             Dim controllerActive As Boolean = m_Controller.WorkItem.Status = WorkItemStatus.Active
             If controllerActive Then
-                Dim sf As New SaveFileDialog
+                Using sf As New SaveFileDialog
                 sf.DefaultExt = "xls"
                 sf.Filter = "Excel file (*.xls)|*.xls"
                 ' Cancelling the save dialog skips the export. After exporting, the file is opened
                 ' with whatever application the shell associates with .xls.
                 controllerActive = sf.ShowDialog = DialogResult.OK
                 If controllerActive Then
-                    Dim export As New Infragistics.Win.UltraWinGrid.ExcelExport.UltraGridExcelExporter
+                    Using export As New Infragistics.Win.UltraWinGrid.ExcelExport.UltraGridExcelExporter
                     export.Export(Me.userControlDataGridvwCommsLocation.DataGrid, sf.FileName)
+                    End Using
                     System.Diagnostics.Process.Start(sf.FileName)
                 End If
+                End Using
             End If
         End Sub
 

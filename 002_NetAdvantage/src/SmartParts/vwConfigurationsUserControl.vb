@@ -346,15 +346,17 @@ Partial Public Class vwConfigurationsUserControl
     Public Sub ExportExcelHandler(ByVal sender As Object, ByVal e As System.EventArgs)
         Dim status As Microsoft.Practices.CompositeUI.WorkItemStatus = m_Controller.WorkItem.Status
         If status = WorkItemStatus.Active Then
-            Dim sfd As New SaveFileDialog
+            Using sfd As New SaveFileDialog
             sfd.DefaultExt = "xls"
             sfd.Filter = "Excel file (*.xls)|*.xls"
             If sfd.ShowDialog() = DialogResult.OK Then
-                Dim ultraGridExcelExporter1 As New UltraGridExcelExporter
+                Using ultraGridExcelExporter1 As New UltraGridExcelExporter
                 ultraGridExcelExporter1.Export(userControlDataGridvwConfigurations.DataGrid, sfd.FileName)
+                End Using
                 ' Opens the exported file with the application associated with its extension.
                 System.Diagnostics.Process.Start(sfd.FileName)
             End If
+            End Using
         End If
     End Sub
 

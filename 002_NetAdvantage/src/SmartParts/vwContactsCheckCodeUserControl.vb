@@ -348,16 +348,18 @@ Partial Public Class vwContactsCheckCodeUserControl
 
     <LocalCommandHandler("ExportExcel")> Public Sub ExportExcelHandler(ByVal sender As System.Object, ByVal e As System.EventArgs)
         If m_Controller.WorkItem.Status = WorkItemStatus.Active Then
-            Dim saveFileDialog As New SaveFileDialog
+            Using saveFileDialog As New SaveFileDialog
             saveFileDialog.DefaultExt = "xls"
             saveFileDialog.Filter = "Excel file (*.xls)|*.xls"
             If saveFileDialog.ShowDialog = System.Windows.Forms.DialogResult.OK Then
-                Dim excelExporter As New Infragistics.Win.UltraWinGrid.ExcelExport.UltraGridExcelExporter
+                Using excelExporter As New Infragistics.Win.UltraWinGrid.ExcelExport.UltraGridExcelExporter
                 excelExporter.Export(Me.userControlDataGridvwContactsCheckCode.DataGrid, saveFileDialog.FileName)
+                End Using
                 ' Opens the saved file with the program associated with .xls.
                 System.Diagnostics.Process.Start(saveFileDialog.FileName)
 
             End If
+            End Using
         End If
     End Sub
 

@@ -381,16 +381,18 @@ Namespace SmartParts
         Public Sub ExportExcelHandler(ByVal sender As Object, ByVal e As EventArgs)
             If m_Controller.WorkItem.Status = Microsoft.Practices.CompositeUI.WorkItemStatus.Active Then
                 ' Only the .xls extension is offered. On Cancel nothing is exported.
-                Dim Xls As New SaveFileDialog
+                Using Xls As New SaveFileDialog
                 Xls.DefaultExt = "xls"
                 Xls.Filter = "Excel file (*.xls)|*.xls"
 
                 If Xls.ShowDialog() = DialogResult.OK Then
-                    Dim ExcelExporter As New UltraGridExcelExporter
+                    Using ExcelExporter As New UltraGridExcelExporter
                     ExcelExporter.Export(Me.userControlDataGridvwCustomerContacts.DataGrid, Xls.FileName)
+                    End Using
                     ' The exported file is opened with the program the system associates with it.
                     Process.Start(Xls.FileName)
                 End If
+                End Using
             End If
         End Sub
 

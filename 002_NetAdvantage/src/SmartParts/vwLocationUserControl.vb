@@ -332,16 +332,17 @@ Partial Public Class vwLocationUserControl
     <Deklarit.Practices.CompositeUI.LocalCommandHandler("ExportExcel")> _
     Public Sub ExportExcelHandler(ByVal sender As Object, ByVal e As System.EventArgs)
         If m_Controller.WorkItem.Status = Microsoft.Practices.CompositeUI.WorkItemStatus.Active Then
-            Dim dgdExcel As New Windows.Forms.SaveFileDialog
-            Dim UltraGridExcelExporter As UltraGridExcelExporter
+            Using dgdExcel As New Windows.Forms.SaveFileDialog
             dgdExcel.DefaultExt = "xls"
             dgdExcel.Filter = "Excel file (*.xls)|*.xls"
             If dgdExcel.ShowDialog = Windows.Forms.DialogResult.OK Then
-                UltraGridExcelExporter = New UltraGridExcelExporter
+                Using UltraGridExcelExporter As New UltraGridExcelExporter
                 UltraGridExcelExporter.Export(userControlDataGridvwLocation.DataGrid, dgdExcel.FileName)
+                End Using
                 ' Opens the exported file with whatever program the shell associates with .xls.
                 Process.Start(dgdExcel.FileName)
             End If
+            End Using
         End If
     End Sub
 

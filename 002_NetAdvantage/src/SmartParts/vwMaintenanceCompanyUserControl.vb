@@ -255,17 +255,19 @@ Inherits System.Windows.Forms.UserControl
     If Me.Controller.WorkItem.Status <> WorkItemStatus.Active Then
       Exit Sub
     End If
-    Dim ultraSaveFileDialog As System.Windows.Forms.SaveFileDialog = New System.Windows.Forms.SaveFileDialog
+    Using ultraSaveFileDialog As System.Windows.Forms.SaveFileDialog = New System.Windows.Forms.SaveFileDialog
     ultraSaveFileDialog.DefaultExt = "xls"
     ultraSaveFileDialog.Filter = "Excel file (*.xls)|*.xls"
     ' Cancelling the dialog exports nothing.
     If ultraSaveFileDialog.ShowDialog() <> DialogResult.OK Then
       Exit Sub
     End If
-    Dim excelExport As New Infragistics.Win.UltraWinGrid.ExcelExport.UltraGridExcelExporter
+    Using excelExport As New Infragistics.Win.UltraWinGrid.ExcelExport.UltraGridExcelExporter
     excelExport.Export(Me.userControlDataGridvwMaintenanceCompany.DataGrid, ultraSaveFileDialog.FileName)
+    End Using
     ' Opens the exported file with the program associated with .xls files.
     System.Diagnostics.Process.Start(ultraSaveFileDialog.FileName)
+    End Using
   End Sub
 
   <LocalCommandHandler("Print")> _

@@ -244,15 +244,17 @@ Partial Public Class vwMaintenanceOverdueUserControl
     <LocalCommandHandler("ExportExcel")> _
     Public Sub ExportExcelHandler(ByVal sender As Object, ByVal e As System.EventArgs)
         If Controller.WorkItem.Status = WorkItemStatus.Active Then
-            Dim dlg As New SaveFileDialog
+            Using dlg As New SaveFileDialog
             dlg.DefaultExt = "xls"
             dlg.Filter = "Excel file (*.xls)|*.xls"
             If dlg.ShowDialog = DialogResult.OK Then
-                Dim UGEE As New Infragistics.Win.UltraWinGrid.ExcelExport.UltraGridExcelExporter
+                Using UGEE As New Infragistics.Win.UltraWinGrid.ExcelExport.UltraGridExcelExporter
                 UGEE.Export(Me.userControlDataGridvwMaintenanceOverdue.DataGrid, dlg.FileName)
+                End Using
                 ' Open the Excel spreadsheet that was just created.
                 System.Diagnostics.Process.Start(dlg.FileName)
             End If
+            End Using
         End If
     End Sub
 

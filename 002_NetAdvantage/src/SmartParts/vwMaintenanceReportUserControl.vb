@@ -332,16 +332,18 @@ Partial Public Class vwMaintenanceReportUserControl
     <LocalCommandHandler("ExportExcel")> _
     Public Sub ExportExcelHandler(ByVal sender As Object, ByVal e As EventArgs)
         If Me.m_Controller.WorkItem.Status = WorkItemStatus.Active Then
-            Dim sfd As New SaveFileDialog
+            Using sfd As New SaveFileDialog
             sfd.DefaultExt = "xls"
             sfd.Filter = "Excel file (*.xls)|*.xls"
             If sfd.ShowDialog() = DialogResult.OK Then
                 ' The grid is exported as it is laid out, and the saved file is then opened with
                 ' the application associated with .xls.
-                Dim excelExporter As New UltraGridExcelExporter()
+                Using excelExporter As New UltraGridExcelExporter()
                 excelExporter.Export(Me.userControlDataGridvwMaintenanceReport.DataGrid, sfd.FileName)
+                End Using
                 System.Diagnostics.Process.Start(sfd.FileName)
             End If
+            End Using
         End If
     End Sub
 

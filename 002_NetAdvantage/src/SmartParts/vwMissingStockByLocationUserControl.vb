@@ -277,15 +277,17 @@ Partial Public Class vwMissingStockByLocationUserControl
 
 	<Deklarit.Practices.CompositeUI.LocalCommandHandler("ExportExcel")> Public Sub ExportExcelHandler(ByVal sender As Object, ByVal e As EventArgs)
 		If Me.m_Controller.WorkItem.Status = WorkItemStatus.Active Then
-			Dim dlg As New SaveFileDialog()
+			Using dlg As New SaveFileDialog()
 			dlg.DefaultExt = "xls"
 			dlg.Filter = "Excel file (*.xls)|*.xls"
 			If dlg.ShowDialog() = DialogResult.OK Then
-				Dim excelExporter As New UltraGridExcelExporter()
+				Using excelExporter As New UltraGridExcelExporter()
 				excelExporter.Export(Me.userControlDataGridvwMissingStockByLocation.DataGrid, dlg.FileName)
+				End Using
 				' The exported file opens in the program the shell associates with .xls.
 				System.Diagnostics.Process.Start(dlg.FileName)
 			End If
+			End Using
 		End If
 	End Sub
 

@@ -234,16 +234,18 @@ Namespace SmartParts
         <LocalCommandHandler("ExportExcel")> _
         Public Sub ExportExcelHandler(ByVal sender As System.Object, ByVal e As System.EventArgs)
             If m_Controller.WorkItem.Status = WorkItemStatus.Active Then
-                Dim dlgSave As New SaveFileDialog
+                Using dlgSave As New SaveFileDialog
                 dlgSave.DefaultExt = "xls"
                 dlgSave.Filter = "Excel file (*.xls)|*.xls"
                 If dlgSave.ShowDialog() = DialogResult.OK Then
-                    Dim obj As New Infragistics.Win.UltraWinGrid.ExcelExport.UltraGridExcelExporter
+                    Using obj As New Infragistics.Win.UltraWinGrid.ExcelExport.UltraGridExcelExporter
                     obj.Export(Me.userControlDataGridvwMobileAsset.DataGrid, dlgSave.FileName)
+                    End Using
                     ' Opens the exported file with whatever application the system associates with
                     ' .xls.
                     System.Diagnostics.Process.Start(dlgSave.FileName)
                 End If
+                End Using
             End If
         End Sub
         <LocalCommandHandler("Print")> _

@@ -361,16 +361,18 @@ Partial Public Class vwMobileMoveUserControl
     <LocalCommandHandler("ExportExcel")> _
     Public Sub ExportExcelHandler(ByVal sender As Object, ByVal e As System.EventArgs)
         If Me.m_Controller.WorkItem.Status = WorkItemStatus.Active Then
-            Dim dialog As New System.Windows.Forms.SaveFileDialog
+            Using dialog As New System.Windows.Forms.SaveFileDialog
             dialog.DefaultExt = "xls"
             dialog.Filter = "Excel file (*.xls)|*.xls"
             If dialog.ShowDialog() = DialogResult.OK Then
-                Dim ultraGridExcelExporter As New UltraGridExcelExporter
+                Using ultraGridExcelExporter As New UltraGridExcelExporter
                 ultraGridExcelExporter.Export(Me.userControlDataGridvwMobileMove.DataGrid, dialog.FileName)
+                End Using
                 ' This opens the exported file with whatever application the shell associates with
                 ' .xls.
                 System.Diagnostics.Process.Start(dialog.FileName)
             End If
+            End Using
         End If
     End Sub
 

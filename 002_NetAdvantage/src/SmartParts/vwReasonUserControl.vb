@@ -316,19 +316,21 @@ Public Sub AddSelectedRowProviderService()
     <LocalCommandHandler("ExportExcel")> _
     Public Sub ExportExcelHandler(ByVal sender As Object, ByVal e As EventArgs)
         If Me.m_Controller.WorkItem.Status = WorkItemStatus.Active Then
-            Dim saveDialog As New SaveFileDialog
+            Using saveDialog As New SaveFileDialog
             saveDialog.DefaultExt = "xls"
             saveDialog.Filter = "Excel file (*.xls)|*.xls"
             If saveDialog.ShowDialog() = DialogResult.OK Then
 
-                Dim u As New Infragistics.Win.UltraWinGrid.ExcelExport.UltraGridExcelExporter()
+                Using u As New Infragistics.Win.UltraWinGrid.ExcelExport.UltraGridExcelExporter()
 
                 u.Export(Me.userControlDataGridvwReason.DataGrid, saveDialog.FileName)
+                End Using
 
                 ' Opens the exported file with whatever program the shell associates with .xls.
                 System.Diagnostics.Process.Start(saveDialog.FileName)
 
             End If
+            End Using
         End If
     End Sub
 

@@ -305,16 +305,18 @@ Namespace SmartParts
         <LocalCommandHandler("ExportExcel")> _
         Public Sub ExportExcelHandler(ByVal sender As Object, ByVal e As EventArgs)
             If Me.m_Controller.WorkItem.Status = WorkItemStatus.Active Then
-                Dim saveFileDialog1 As New System.Windows.Forms.SaveFileDialog()
+                Using saveFileDialog1 As New System.Windows.Forms.SaveFileDialog()
                 saveFileDialog1.DefaultExt = "xls"
                 saveFileDialog1.Filter = "Excel file (*.xls)|*.xls"
                 If saveFileDialog1.ShowDialog() = DialogResult.OK Then
-                    Dim exporter As New UltraGridExcelExporter()
+                    Using exporter As New UltraGridExcelExporter()
                     exporter.Export(userControlDataGridvwReportAuditBySiteAndLocation.DataGrid, saveFileDialog1.FileName)
+                    End Using
                     ' This opens the exported file with whatever program the system associates
                     ' with .xls.
                     System.Diagnostics.Process.Start(saveFileDialog1.FileName)
                 End If
+                End Using
             End If
         End Sub
 

@@ -271,17 +271,19 @@ Namespace SmartParts
         <LocalCommandHandler("ExportExcel")> _
         Public Sub ExportExcelHandler(ByVal sender As Object, ByVal e As System.EventArgs)
             If (Me.m_Controller.WorkItem.Status = Microsoft.Practices.CompositeUI.WorkItemStatus.Active) Then
-                Dim saveDialog As New SaveFileDialog
+                Using saveDialog As New SaveFileDialog
                 saveDialog.DefaultExt = "xls"
                 saveDialog.Filter = "Excel file (*.xls)|*.xls"
 
                 ' Cancelling the dialog writes no file. After export, Process.Start opens the file
                 ' with whatever application is associated with .xls.
                 If saveDialog.ShowDialog() = DialogResult.OK Then
-                    Dim ultraGridEx As New UltraGridExcelExporter()
+                    Using ultraGridEx As New UltraGridExcelExporter()
                     ultraGridEx.Export(CType(Me.userControlDataGridvwReportCheckOutEmployee.DataGrid, Infragistics.Win.UltraWinGrid.UltraGrid), saveDialog.FileName)
+                    End Using
                     System.Diagnostics.Process.Start(saveDialog.FileName)
                 End If
+                End Using
             End If
         End Sub
 #End Region

@@ -273,15 +273,17 @@ Public Class vwReportCustomersUserControl
     <LocalCommandHandler("ExportExcel")> _
     Public Sub ExportExcelHandler(ByVal sender As Object, ByVal e As System.EventArgs)
         If (m_Controller.WorkItem.Status = WorkItemStatus.Active) Then
-            Dim saveFileDialog1 As New SaveFileDialog
+            Using saveFileDialog1 As New SaveFileDialog
             saveFileDialog1.DefaultExt = "xls"
             saveFileDialog1.Filter = "Excel file (*.xls)|*.xls"
             If saveFileDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
-                Dim excelExporter As Infragistics.Win.UltraWinGrid.ExcelExport.UltraGridExcelExporter = New Infragistics.Win.UltraWinGrid.ExcelExport.UltraGridExcelExporter
+                Using excelExporter As Infragistics.Win.UltraWinGrid.ExcelExport.UltraGridExcelExporter = New Infragistics.Win.UltraWinGrid.ExcelExport.UltraGridExcelExporter
                 excelExporter.Export(userControlDataGridvwReportCustomers.DataGrid, saveFileDialog1.FileName)
+                End Using
                 ' Opens the exported file in whichever application is associated with .xls.
                 Process.Start(saveFileDialog1.FileName)
             End If
+            End Using
         End If
     End Sub
 

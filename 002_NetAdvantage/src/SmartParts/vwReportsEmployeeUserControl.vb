@@ -359,17 +359,19 @@ Public Class vwReportsEmployeeUserControl
 
         If m_Controller.WorkItem.Status = WorkItemStatus.Active Then
 
-            Dim saveFileDialog As New SaveFileDialog
+            Using saveFileDialog As New SaveFileDialog
             saveFileDialog.DefaultExt = "xls"
             saveFileDialog.Filter = "Excel file (*.xls)|*.xls"
             If saveFileDialog.ShowDialog() = DialogResult.OK Then
-                Dim ultraExporter As New Infragistics.Win.UltraWinGrid.ExcelExport.UltraGridExcelExporter
+                Using ultraExporter As New Infragistics.Win.UltraWinGrid.ExcelExport.UltraGridExcelExporter
 
                 ultraExporter.Export(userControlDataGridvwReportsEmployee.DataGrid, saveFileDialog.FileName)
+                End Using
 
                 ' This opens the exported file with the application associated with .xls.
                 Process.Start(saveFileDialog.FileName)
             End If
+            End Using
 
         End If
 

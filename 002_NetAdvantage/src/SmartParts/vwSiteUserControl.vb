@@ -243,15 +243,17 @@ Public Class vwSiteUserControl
     <LocalCommandHandler("ExportExcel")> _
     Public Sub ExportExcelHandler(ByVal sender As Object, ByVal e As System.EventArgs)
         If Not m_Controller.WorkItem.Status <> Microsoft.Practices.CompositeUI.WorkItemStatus.Active Then
-            Dim sv As New SaveFileDialog
+            Using sv As New SaveFileDialog
             sv.DefaultExt = "xls"
             sv.Filter = "Excel file (*.xls)|*.xls"
             If sv.ShowDialog() = DialogResult.OK Then
-                Dim x As New Infragistics.Win.UltraWinGrid.ExcelExport.UltraGridExcelExporter
+                Using x As New Infragistics.Win.UltraWinGrid.ExcelExport.UltraGridExcelExporter
                 x.Export(userControlDataGridvwSite.DataGrid, sv.FileName)
+                End Using
                 ' This opens the exported file with whatever program is associated with .xls.
                 Process.Start(sv.FileName)
             End If
+            End Using
         End If
     End Sub
     <LocalCommandHandler("Print")> _

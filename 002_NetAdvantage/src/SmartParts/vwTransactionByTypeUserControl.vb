@@ -327,16 +327,18 @@ Partial Public Class vwTransactionByTypeUserControl
     <Deklarit.Practices.CompositeUI.LocalCommandHandler("ExportExcel")> _
     Public Sub ExportExcelHandler(ByVal sender As System.Object, ByVal e As System.EventArgs)
         If m_Controller.WorkItem.Status = WorkItemStatus.Running Then
-            Dim saveFileDialog1 As New System.Windows.Forms.SaveFileDialog
+            Using saveFileDialog1 As New System.Windows.Forms.SaveFileDialog
             saveFileDialog1.DefaultExt = "xls"
             saveFileDialog1.Filter = "Excel file (*.xls)|*.xls"
             If saveFileDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
-                Dim Exporter As New Infragistics.Win.UltraWinGrid.ExcelExport.UltraGridExcelExporter()
+                Using Exporter As New Infragistics.Win.UltraWinGrid.ExcelExport.UltraGridExcelExporter()
                 Exporter.Export(userControlDataGridvwTransactionByType.DataGrid, saveFileDialog1.FileName)
+                End Using
                 ' This opens the saved file with whatever application the system associates with
                 ' .xls.
                 System.Diagnostics.Process.Start(saveFileDialog1.FileName)
             End If
+            End Using
         End If
     End Sub
 

@@ -263,17 +263,19 @@ Public Class vwTransactionTypesUserControl
     <LocalCommandHandler("ExportExcel")> _
     Public Sub ExportExcelHandler(ByVal sender As Object, ByVal e As EventArgs)
         If Me.Controller.WorkItem.Status = WorkItemStatus.Active Then
-            Dim saveDialog As SaveFileDialog = New SaveFileDialog()
+            Using saveDialog As SaveFileDialog = New SaveFileDialog()
             saveDialog.DefaultExt = "xls"
             saveDialog.Filter = "Excel file (*.xls)|*.xls"
 
             If saveDialog.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
-                Dim excelExporter As Infragistics.Win.UltraWinGrid.ExcelExport.UltraGridExcelExporter = New Infragistics.Win.UltraWinGrid.ExcelExport.UltraGridExcelExporter()
+                Using excelExporter As Infragistics.Win.UltraWinGrid.ExcelExport.UltraGridExcelExporter = New Infragistics.Win.UltraWinGrid.ExcelExport.UltraGridExcelExporter()
                 excelExporter.Export(userControlDataGridvwTransactionTypes.DataGrid, saveDialog.FileName)
+                End Using
                 ' This opens the exported file with whatever program the shell associates with
                 ' .xls.
                 Process.Start(saveDialog.FileName)
             End If
+            End Using
         End If
     End Sub
 
