@@ -351,7 +351,7 @@ Namespace SmartParts
 		<LocalCommandHandler("Select")> _
 		Public Sub SelectHandler(ByVal sender As Object, ByVal e As EventArgs)
 			
-            If Me.m_Controller.WorkItem.Status = WorkItemStatus.Active Then
+            If InValidState() Then
                 ' Setting DialogResult on the parent form closes it when it is shown modally. This
                 ' requires the control to be hosted in a form.
                 m_RowSelected = Me.CurrentDataRow

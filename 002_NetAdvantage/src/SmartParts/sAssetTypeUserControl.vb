@@ -354,10 +354,9 @@ Namespace SmartParts
     End Sub
 
     <LocalCommandHandler("Select")> Public Sub SelectHandler(ByVal sender As Object, ByVal e As System.EventArgs)
-        If Me.m_Controller.WorkItem.Status = WorkItemStatus.Active Then
+        If InValidState() Then
             ' The row is stored before DialogResult is set, because setting DialogResult to OK
-            ' closes the modal parent form and the caller then reads SelectedRow. If no row is
-            ' current, SelectedRow is Nothing.
+            ' closes the modal parent form and the caller then reads SelectedRow.
             m_RowSelected = CurrentDataRow()
             Me.ParentForm.DialogResult = DialogResult.OK
         End If

@@ -422,9 +422,9 @@ Partial Public Class sAssetUserControl
 
     <LocalCommandHandler("Select")> _
     Public Sub SelectHandler(ByVal sender As Object, ByVal e As System.EventArgs)
-        If m_Controller.WorkItem.Status = WorkItemStatus.Active Then
-            ' m_RowSelected is Nothing when the grid has no current row. Setting DialogResult on
-            ' the parent form closes it when it was shown with ShowDialog.
+        If InValidState() Then
+            ' Setting DialogResult on the parent form closes it when it was shown with
+            ' ShowDialog.
             m_RowSelected = CurrentDataRow
             Me.ParentForm.DialogResult = DialogResult.OK
         End If

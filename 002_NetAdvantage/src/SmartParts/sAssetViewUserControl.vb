@@ -489,7 +489,7 @@ Partial Public Class sAssetViewUserControl
     <Deklarit.Practices.CompositeUI.LocalCommandHandler("Select")> _
     Public Sub SelectHandler(ByVal sender As Object, ByVal e As System.EventArgs)
 
-        If m_Controller.WorkItem.Status = Microsoft.Practices.CompositeUI.WorkItemStatus.Active Then
+        If InValidState() Then
             ' The row is captured before the dialog result is set, so the caller can read
             ' SelectedRow once the form closes. This needs a ParentForm. Setting DialogResult on a
             ' modal form closes it.

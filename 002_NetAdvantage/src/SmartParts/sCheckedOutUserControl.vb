@@ -480,7 +480,7 @@ Partial Public Class sCheckedOutUserControl
     <DeKlarit.Practices.CompositeUI.LocalCommandHandler("Select")> _
     Public Sub SelectHandler(ByVal sender As Object, ByVal e As System.EventArgs)
 
-        If Me.m_Controller.WorkItem.Status = WorkItemStatus.Active Then
+        If InValidState() Then
             ' The row is stored before the dialog result is set. Callers read SelectedRow after
             ' the dialog closes, and setting DialogResult closes a modal parent form.
             m_RowSelected = Me.CurrentDataRow

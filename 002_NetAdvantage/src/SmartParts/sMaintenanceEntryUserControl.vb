@@ -419,9 +419,9 @@ Public Class sMaintenanceEntryUserControl
 
     <LocalCommandHandler("Select")> _
     Public Sub SelectHandler(ByVal sender As Object, ByVal e As System.EventArgs)
-        If m_Controller.WorkItem.Status = WorkItemStatus.Active Then
-            ' The selected row may be Nothing when the grid has no current row. Setting
-            ' DialogResult closes the modal parent form, and the caller then reads SelectedRow.
+        If InValidState() Then
+            ' Setting DialogResult closes the modal parent form, and the caller then reads
+            ' SelectedRow.
             ' ParentForm must not be Nothing here.
             m_RowSelected = CurrentDataRow
             Me.ParentForm.DialogResult = DialogResult.OK

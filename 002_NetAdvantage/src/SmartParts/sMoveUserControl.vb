@@ -451,9 +451,7 @@ Public Class sMoveUserControl
 
     <LocalCommandHandler("Select")> _
     Public Sub SelectHandler(ByVal sender As Object, ByVal e As System.EventArgs)
-        If m_Controller.WorkItem.Status = WorkItemStatus.Active Then
-            ' A Nothing row is stored when the grid has no current row, yet the dialog still
-            ' closes with OK.
+        If InValidState() Then
             m_RowSelected = Me.CurrentDataRow
             ' Setting DialogResult on a modal parent form closes it; ParentForm must not be
             ' Nothing here.

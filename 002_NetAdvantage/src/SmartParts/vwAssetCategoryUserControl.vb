@@ -345,8 +345,8 @@ Namespace SmartParts
     End Sub
 
     <Deklarit.Practices.CompositeUI.LocalCommandHandler("Select")> Public Sub SelectHandler(ByVal sender As Object, ByVal e As EventArgs)
-        If Controller.WorkItem.Status = Microsoft.Practices.CompositeUI.WorkItemStatus.Active Then
-            ' This may be Nothing when no row is current. Callers read it through SelectedRow.
+        If InValidState() Then
+            ' Callers read it through SelectedRow.
             m_RowSelected = CurrentDataRow
             ' This assumes the control is hosted in a form. Setting DialogResult closes that form
             ' when it is shown modally.

@@ -335,10 +335,9 @@ Public Class vwAssetTypeUserControl
 
     <LocalCommandHandler("Select")> _
     Public Sub SelectHandler(ByVal sender As Object, ByVal e As System.EventArgs)
-        If m_Controller.WorkItem.Status = Microsoft.Practices.CompositeUI.WorkItemStatus.Active Then
-            ' m_RowSelected is Nothing when no row is current. Setting the parent form's
-            ' DialogResult closes it when it is shown modally, and the caller then reads
-            ' SelectedRow.
+        If InValidState() Then
+            ' Setting the parent form's DialogResult closes it when it is shown modally, and the
+            ' caller then reads SelectedRow.
             m_RowSelected = CurrentDataRow
             Me.ParentForm.DialogResult = DialogResult.OK
         End If

@@ -311,8 +311,8 @@ Public Class vwAssetUserControl
 
     <Deklarit.Practices.CompositeUI.LocalCommandHandler("Select")> _
     Public Sub SelectHandler(ByVal sender As Object, ByVal e As System.EventArgs)
-        If m_Controller.WorkItem.Status = WorkItemStatus.Active Then
-            ' The row comes from CurrentDataRow and may be Nothing when no row is current.
+        If InValidState() Then
+            ' The row comes from CurrentDataRow.
             m_RowSelected = CurrentDataRow
             ' Setting the parent form's DialogResult closes it when it was shown as a dialog. The
             ' control must be hosted on a form.

@@ -329,11 +329,10 @@ Public Class vwAuditReportUserControl
     <LocalCommandHandler("Select")> _
         Public Sub SelectHandler(ByVal sender As Object, ByVal e As EventArgs)
 
-        If Me.m_Controller.WorkItem.Status = Microsoft.Practices.CompositeUI.WorkItemStatus.Active Then
+        If InValidState() Then
 
             ' The row is stored before DialogResult is set, because setting it closes a modal
-            ' parent form. SelectedRow is Nothing when no row is current. ParentForm must not be
-            ' Nothing.
+            ' parent form. ParentForm must not be Nothing.
             Me.m_RowSelected = Me.CurrentDataRow
             Me.ParentForm.DialogResult = System.Windows.Forms.DialogResult.OK
         End If

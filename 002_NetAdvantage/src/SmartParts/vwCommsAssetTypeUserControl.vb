@@ -368,7 +368,7 @@ Partial Public Class vwCommsAssetTypeUserControl
     ''' SelectedRow once the form closes. SelectedRow is Nothing if no row was current.
     ''' </summary>
     <LocalCommandHandler("Select")> Public Sub SelectHandler(ByVal sender As Object, ByVal e As EventArgs)
-        If Me.m_Controller.WorkItem.Status = WorkItemStatus.Active Then
+        If InValidState() Then
             'Select Action
             m_RowSelected = Me.CurrentDataRow
             Me.ParentForm.DialogResult = DialogResult.OK

@@ -368,10 +368,8 @@ Namespace SmartParts
 
         <LocalCommandHandler("Select")> _
         Public Sub SelectHandler(ByVal sender As Object, ByVal e As EventArgs)
-            If m_Controller.WorkItem.Status = WorkItemStatus.Active Then
-                ' CurrentDataRow is Nothing when the grid has no current row, and the dialog still
-                ' closes with OK. ParentForm must be set, so the control has to be hosted in a
-                ' form.
+            If InValidState() Then
+                ' ParentForm must be set, so the control has to be hosted in a form.
                 m_RowSelected = CurrentDataRow
                 Me.ParentForm.DialogResult = DialogResult.OK
             End If

@@ -277,9 +277,7 @@ Namespace SmartParts
         End Sub
 
         <Deklarit.Practices.CompositeUI.LocalCommandHandlerAttribute("Select")> Public Sub SelectHandler(ByVal sender As Object, ByVal e As System.EventArgs)
-            If m_Controller.WorkItem.Status = WorkItemStatus.Active Then
-                ' Stores Nothing when no row is current, so callers of SelectedRow must allow for
-                ' that.
+            If InValidState() Then
                 m_RowSelected = CurrentDataRow
                 ' Requires the control to be hosted on a form. Setting DialogResult closes a modal
                 ' parent, which then reads SelectedRow.

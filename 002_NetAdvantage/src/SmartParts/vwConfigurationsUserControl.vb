@@ -381,10 +381,7 @@ Partial Public Class vwConfigurationsUserControl
 
     <LocalCommandHandler("Select")> _
     Public Sub SelectHandler(ByVal sender As Object, ByVal e As System.EventArgs)
-        Dim status As Microsoft.Practices.CompositeUI.WorkItemStatus = m_Controller.WorkItem.Status
-        If status = WorkItemStatus.Active Then
-            ' If no row is current, SelectedRow is Nothing, yet the parent form still closes with
-            ' OK.
+        If InValidState() Then
             m_RowSelected = CurrentDataRow
             ' Setting DialogResult on a form shown with ShowDialog closes it and returns control
             ' to the caller.

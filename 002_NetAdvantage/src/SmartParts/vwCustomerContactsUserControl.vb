@@ -422,9 +422,8 @@ Namespace SmartParts
         ''' </summary>
         <LocalCommandHandler("Select")> _
         Public Sub SelectHandler(ByVal sender As Object, ByVal e As EventArgs)
-            If m_Controller.WorkItem.Status = Microsoft.Practices.CompositeUI.WorkItemStatus.Active Then
-                ' When no row is current, SelectedRow becomes Nothing, yet the parent form is
-                ' still closed with OK. A parent form must exist here.
+            If InValidState() Then
+                ' A parent form must exist here.
                 m_RowSelected = Me.CurrentDataRow
                 Me.ParentForm.DialogResult = DialogResult.OK
             End If

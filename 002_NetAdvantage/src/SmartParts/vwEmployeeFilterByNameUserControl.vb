@@ -403,10 +403,9 @@ Partial Public Class vwEmployeeFilterByNameUserControl
 
     'Select
     <LocalCommandHandler("Select")> Public Sub SelectHandler(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        If m_Controller.WorkItem.Status = WorkItemStatus.Active Then
+        If InValidState() Then
             ' The row is captured before DialogResult is set, because setting it closes a modal
-            ' parent form. If no row is current, SelectedRow is Nothing while the result is still
-            ' OK.
+            ' parent form.
             m_RowSelected = CurrentDataRow
             Me.ParentForm.DialogResult = System.Windows.Forms.DialogResult.OK
         End If

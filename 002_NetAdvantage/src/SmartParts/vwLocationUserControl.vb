@@ -366,7 +366,7 @@ Partial Public Class vwLocationUserControl
 
      <Deklarit.Practices.CompositeUI.LocalCommandHandler("Select")> _
     Public Sub SelectHandler(ByVal sender As Object, ByVal e As System.EventArgs)
-        If m_Controller.WorkItem.Status = Microsoft.Practices.CompositeUI.WorkItemStatus.Active Then
+        If InValidState() Then
 
             m_RowSelected = CurrentDataRow
             ' Setting DialogResult closes the parent form when it is shown modally. ParentForm

@@ -288,13 +288,12 @@ Inherits System.Windows.Forms.UserControl
 
 	<LocalCommandHandler("Select")> _
 	Public Sub SelectHandler(ByVal sender As Object, ByVal e As System.EventArgs)
-		If Me.Controller.WorkItem.Status <> WorkItemStatus.Active Then
+		If Not InValidState() Then
 			Exit Sub
 		End If
 
-		' Stores the current row, which is Nothing when the grid has no current row. Setting
-		' DialogResult closes the parent form if it was shown with ShowDialog; the control must
-		' sit on a form here.
+		' Stores the current row. Setting DialogResult closes the parent form if it was shown
+		' with ShowDialog; the control must sit on a form here.
 		m_RowSelected = Me.CurrentDataRow
 
 		Me.ParentForm.DialogResult = System.Windows.Forms.DialogResult.OK

@@ -277,9 +277,7 @@ Partial Public Class vwMaintenanceOverdueUserControl
 
     <LocalCommandHandler("Select")> _
     Public Sub SelectHandler(ByVal sender As Object, ByVal e As EventArgs)
-        If Controller.WorkItem.Status = WorkItemStatus.Active Then
-            ' This is Nothing when the grid has no current row, and the form is still given an OK
-            ' result.
+        If InValidState() Then
             m_RowSelected = CurrentDataRow
             ' Setting DialogResult on a modally shown parent form closes it and returns OK to
             ' whoever opened it.

@@ -367,10 +367,10 @@ Partial Public Class vwMaintenanceReportUserControl
 
     <LocalCommandHandler("Select")> _
     Public Sub SelectHandler(ByVal sender As Object, ByVal e As EventArgs)
-        If Me.m_Controller.WorkItem.Status = WorkItemStatus.Active Then
+        If InValidState() Then
             m_RowSelected = Me.CurrentDataRow
             ' The row is stored before DialogResult is set, so the caller can read SelectedRow
-            ' once the modal form closes. It is Nothing if no row was current.
+            ' once the modal form closes.
             Me.ParentForm.DialogResult = DialogResult.OK
         End If
     End Sub

@@ -306,8 +306,7 @@ Partial Public Class vwMissingStockByLocationUserControl
 	End Sub
 
 	<Deklarit.Practices.CompositeUI.LocalCommandHandler("Select")> Public Sub SelectHandler(ByVal sender As Object, ByVal e As EventArgs)
-		If Me.m_Controller.WorkItem.Status = WorkItemStatus.Active Then
-			' The row is Nothing when the grid has no current row.
+		If InValidState() Then
 			Me.m_RowSelected = Me.CurrentDataRow
 			' Setting the parent form's DialogResult closes a modally shown parent; a parent form
 			' is required.

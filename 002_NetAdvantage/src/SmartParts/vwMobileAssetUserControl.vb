@@ -266,7 +266,7 @@ Namespace SmartParts
         <LocalCommandHandler("Select")> _
         Public Sub SelectHandler(ByVal sender As System.Object, ByVal e As System.EventArgs)
             ' Guardamos el Row seleccionado y cerramos el Form.
-            If m_Controller.WorkItem.Status = WorkItemStatus.Active Then
+            If InValidState() Then
                 m_RowSelected = CurrentDataRow
                 ' Setting DialogResult on the parent form closes it when it is shown modally. This
                 ' requires the control to be hosted in a form.

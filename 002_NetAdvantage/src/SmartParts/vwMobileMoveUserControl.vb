@@ -407,9 +407,7 @@ Partial Public Class vwMobileMoveUserControl
     ''   <param name="e">The <see cref="System.EventArgs"></see> instance containing the event data.</param>
     <LocalCommandHandler("Select")> _
     Public Sub SelectHandler(ByVal sender As Object, ByVal e As System.EventArgs)
-        If Me.m_Controller.WorkItem.Status = WorkItemStatus.Active Then
-            ' CurrentDataRow may be Nothing when no row is current, and callers then read Nothing
-            ' from SelectedRow.
+        If InValidState() Then
             Me.m_RowSelected = Me.CurrentDataRow
             ' Setting the DialogResult closes the parent form when it is shown modally. This needs
             ' the control to be hosted in a form.

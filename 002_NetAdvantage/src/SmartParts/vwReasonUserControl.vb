@@ -353,9 +353,9 @@ Public Sub AddSelectedRowProviderService()
 
     <LocalCommandHandler("Select")> _
     Public Sub SelectHandler(ByVal sender As Object, ByVal e As EventArgs)
-        If Me.m_Controller.WorkItem.Status = WorkItemStatus.Active Then
-            ' SelectedRow may be Nothing if no row is current. Setting DialogResult to OK closes
-            ' the modal parent form, and the caller then reads SelectedRow.
+        If InValidState() Then
+            ' Setting DialogResult to OK closes the modal parent form, and the caller then reads
+            ' SelectedRow.
             Me.m_RowSelected = Me.CurrentDataRow()
             Me.ParentForm.DialogResult = System.Windows.Forms.DialogResult.OK
         End If

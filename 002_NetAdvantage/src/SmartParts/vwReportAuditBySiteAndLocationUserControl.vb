@@ -339,10 +339,9 @@ Namespace SmartParts
 
         <LocalCommandHandler("Select")> _
         Public Sub SelectHandler(ByVal sender As Object, ByVal e As EventArgs)
-            If Me.m_Controller.WorkItem.Status = WorkItemStatus.Active Then
+            If InValidState() Then
                 ' The row must be stored before DialogResult is set, because setting DialogResult
-                ' closes the modal parent form and the caller then reads SelectedRow. It is
-                ' Nothing when no row is current.
+                ' closes the modal parent form and the caller then reads SelectedRow.
                 m_RowSelected = CurrentDataRow
                 Me.ParentForm.DialogResult = DialogResult.OK
             End If

@@ -313,9 +313,9 @@ Namespace SmartParts
 
         <LocalCommandHandler("Select")> _
         Public Sub SelectHandler(ByVal sender As Object, ByVal e As System.EventArgs)
-            If (Me.m_Controller.WorkItem.Status = Microsoft.Practices.CompositeUI.WorkItemStatus.Active) Then
-                ' This stores Nothing when no row is current. Setting DialogResult on a modal
-                ' parent form closes it, so ParentForm must not be Nothing.
+            If InValidState() Then
+                ' Setting DialogResult on a modal parent form closes it, so ParentForm must not be
+                ' Nothing.
                 m_RowSelected = CurrentDataRow
                 Me.ParentForm.DialogResult = System.Windows.Forms.DialogResult.OK
             End If

@@ -306,11 +306,10 @@ Public Class vwReportCustomersUserControl
 
     <LocalCommandHandler("Select")> _
     Public Sub SelectHandler(ByVal sender As Object, ByVal e As System.EventArgs)
-        If (m_Controller.WorkItem.Status = WorkItemStatus.Active) Then
+        If InValidState() Then
             m_RowSelected = Me.CurrentDataRow
             ' Setting DialogResult on the parent form closes the modal dialog, so the row is
-            ' stored first for callers reading SelectedRow afterwards. The stored row is Nothing
-            ' when no row is current.
+            ' stored first for callers reading SelectedRow afterwards.
             Me.ParentForm.DialogResult = Windows.Forms.DialogResult.OK
         End If
     End Sub

@@ -408,7 +408,7 @@ Public Class vwReportsEmployeeUserControl
     <LocalCommandHandler("Select")> _
         Public Sub SelectHandler(ByVal sender As Object, ByVal e As System.EventArgs)
 
-        If m_Controller.WorkItem.Status = WorkItemStatus.Active Then
+        If InValidState() Then
             ' The row is stored before the dialog result is set, because the host reads
             ' SelectedRow after its modal form closes with OK.
             m_RowSelected = Me.CurrentDataRow

@@ -271,7 +271,7 @@ Public Class vwSiteUserControl
     End Sub
     <LocalCommandHandler("Select")> _
     Public Sub SelectHandler(ByVal sender As Object, ByVal e As System.EventArgs)
-        If Not m_Controller.WorkItem.Status <> Microsoft.Practices.CompositeUI.WorkItemStatus.Active Then
+        If InValidState() Then
             ' Setting the parent form's DialogResult closes a modal host. Callers then read the
             ' chosen row through SelectedRow.
             m_RowSelected = CurrentDataRow

@@ -366,9 +366,7 @@ Partial Public Class vwTransactionByTypeUserControl
 
     <Deklarit.Practices.CompositeUI.LocalCommandHandler("Select")> _
      Public Sub SelectHandler(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        If m_Controller.WorkItem.Status = WorkItemStatus.Running Then
-            ' CurrentDataRow is Nothing when there is no current row. SelectedRow then returns
-            ' Nothing, yet the parent form still gets DialogResult.OK.
+        If InValidState() Then
             m_RowSelected = CurrentDataRow
             ' Setting DialogResult closes the parent form when it is shown modally. ParentForm
             ' must not be Nothing here.

@@ -297,9 +297,7 @@ Public Class vwTransactionTypesUserControl
 
     <LocalCommandHandler("Select")> _
     Public Sub SelectHandler(ByVal sender As Object, ByVal e As EventArgs)
-        If Me.Controller.WorkItem.Status = WorkItemStatus.Active Then
-            ' If no row is current, this is Nothing, and SelectedRow then returns Nothing even
-            ' though the dialog closes with OK.
+        If InValidState() Then
             m_RowSelected = Me.CurrentDataRow
             ' Setting DialogResult closes the modal parent form. This needs the control to be
             ' hosted in a form.
