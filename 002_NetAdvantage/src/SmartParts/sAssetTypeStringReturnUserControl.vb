@@ -296,8 +296,11 @@ Namespace SmartParts
                 ' Paging is switched off only for this one fill so that every page is loaded. The
                 ' caller's FillByPage setting is restored afterwards.
                 Me.userControlDataGridsAssetTypeStringReturn.DataGrid.FillByPage = False
-                Me.FillData()
-                Me.userControlDataGridsAssetTypeStringReturn.DataGrid.FillByPage = bFillByPage
+                Try
+                    Me.FillData()
+                Finally
+                    Me.userControlDataGridsAssetTypeStringReturn.DataGrid.FillByPage = bFillByPage
+                End Try
             End If
 			
 		End Sub

@@ -308,8 +308,11 @@ Namespace SmartParts
             ' disable FillByPage for load all data
             Dim oldValue As Boolean = Me.userControlDataGridsAssetType.DataGrid.FillByPage
             Me.userControlDataGridsAssetType.DataGrid.FillByPage = False
-            Me.FillData()
-            Me.userControlDataGridsAssetType.DataGrid.FillByPage = oldValue
+            Try
+                Me.FillData()
+            Finally
+                Me.userControlDataGridsAssetType.DataGrid.FillByPage = oldValue
+            End Try
         End If
     End Sub
 

@@ -377,8 +377,11 @@ Partial Public Class sAssetUserControl
             ' Paging is switched off for this one fill so every matching row loads. The caller's
             ' setting is then restored.
             userControlDataGridsAsset.DataGrid.FillByPage = False
-            FillData()
-            userControlDataGridsAsset.DataGrid.FillByPage = fillByPage
+            Try
+                FillData()
+            Finally
+                userControlDataGridsAsset.DataGrid.FillByPage = fillByPage
+            End Try
         End If
     End Sub
     <LocalCommandHandler("Refresh")> _

@@ -438,8 +438,11 @@ Partial Public Class sAssetViewUserControl
             Dim val As Boolean
             val = userControlDataGridsAssetView.DataGrid.FillByPage
             userControlDataGridsAssetView.DataGrid.FillByPage = False
-            FillData()
-            userControlDataGridsAssetView.DataGrid.FillByPage = val
+            Try
+                FillData()
+            Finally
+                userControlDataGridsAssetView.DataGrid.FillByPage = val
+            End Try
         End If
     End Sub
 

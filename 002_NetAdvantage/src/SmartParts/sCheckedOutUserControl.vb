@@ -412,8 +412,11 @@ Partial Public Class sCheckedOutUserControl
             ' therefore keep the paging mode they had before.
             Dim hasToFillByPage As Boolean = Me.userControlDataGridsCheckedOut.DataGrid.FillByPage
             Me.userControlDataGridsCheckedOut.DataGrid.FillByPage = False
-            FillData()
-            Me.userControlDataGridsCheckedOut.DataGrid.FillByPage = hasToFillByPage
+            Try
+                FillData()
+            Finally
+                Me.userControlDataGridsCheckedOut.DataGrid.FillByPage = hasToFillByPage
+            End Try
         End If
 
     End Sub

@@ -348,8 +348,11 @@ Partial Public Class sCompaniesUserControl
             ' setting is put back.
             Dim oldFillByPage As Boolean = Me.userControlDataGridsCompanies.DataGrid.FillByPage
             Me.userControlDataGridsCompanies.DataGrid.FillByPage = False
-            Me.FillData()
-            Me.userControlDataGridsCompanies.DataGrid.FillByPage = oldFillByPage
+            Try
+                Me.FillData()
+            Finally
+                Me.userControlDataGridsCompanies.DataGrid.FillByPage = oldFillByPage
+            End Try
         End If
 
     End Sub

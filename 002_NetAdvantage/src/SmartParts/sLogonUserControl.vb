@@ -362,8 +362,11 @@ Partial Public Class sLogonUserControl
             ' setting is put back.
             Dim oldFillByPage As Boolean = Me.userControlDataGridsLogon.DataGrid.FillByPage
             Me.userControlDataGridsLogon.DataGrid.FillByPage = False
-            Me.FillData()
-            Me.userControlDataGridsLogon.DataGrid.FillByPage = oldFillByPage
+            Try
+                Me.FillData()
+            Finally
+                Me.userControlDataGridsLogon.DataGrid.FillByPage = oldFillByPage
+            End Try
         End If
 
     End Sub

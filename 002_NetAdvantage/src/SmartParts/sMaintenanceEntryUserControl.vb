@@ -372,8 +372,11 @@ Public Class sMaintenanceEntryUserControl
             ' afterwards, so later refreshes page again if they did before.
             Dim fillByPage As Boolean = userControlDataGridsMaintenanceEntry.DataGrid.FillByPage
             userControlDataGridsMaintenanceEntry.DataGrid.FillByPage = False
-            FillData()
-            userControlDataGridsMaintenanceEntry.DataGrid.FillByPage = fillByPage
+            Try
+                FillData()
+            Finally
+                userControlDataGridsMaintenanceEntry.DataGrid.FillByPage = fillByPage
+            End Try
         End If
     End Sub
 

@@ -334,8 +334,11 @@ Partial Public Class sMaintenanceUserControl
             ' setting is put back.
             Dim oldFillByPage As Boolean = Me.userControlDataGridsMaintenance.DataGrid.FillByPage
             Me.userControlDataGridsMaintenance.DataGrid.FillByPage = False
-            Me.FillData()
-            Me.userControlDataGridsMaintenance.DataGrid.FillByPage = oldFillByPage
+            Try
+                Me.FillData()
+            Finally
+                Me.userControlDataGridsMaintenance.DataGrid.FillByPage = oldFillByPage
+            End Try
         End If
 
     End Sub

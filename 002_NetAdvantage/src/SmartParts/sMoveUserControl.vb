@@ -403,8 +403,11 @@ Public Class sMoveUserControl
             ' The previous FillByPage value is saved so that paging is off for this one fill only.
             Dim FillByPage As Boolean = userControlDataGridsMove.DataGrid.FillByPage
             userControlDataGridsMove.DataGrid.FillByPage = False
-            FillData()
-            userControlDataGridsMove.DataGrid.FillByPage = FillByPage
+            Try
+                FillData()
+            Finally
+                userControlDataGridsMove.DataGrid.FillByPage = FillByPage
+            End Try
         End If
     End Sub
 

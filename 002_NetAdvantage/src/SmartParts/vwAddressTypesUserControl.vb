@@ -334,8 +334,11 @@ Partial Public Class vwAddressTypesUserControl
             ' setting is put back.
             Dim oldFillByPage As Boolean = Me.userControlDataGridvwAddressTypes.DataGrid.FillByPage
             Me.userControlDataGridvwAddressTypes.DataGrid.FillByPage = False
-            Me.FillData()
-            Me.userControlDataGridvwAddressTypes.DataGrid.FillByPage = oldFillByPage
+            Try
+                Me.FillData()
+            Finally
+                Me.userControlDataGridvwAddressTypes.DataGrid.FillByPage = oldFillByPage
+            End Try
         End If
 
     End Sub

@@ -334,8 +334,11 @@ Partial Public Class vwAddressUserControl
             ' setting is put back.
             Dim oldFillByPage As Boolean = Me.userControlDataGridvwAddress.DataGrid.FillByPage
             Me.userControlDataGridvwAddress.DataGrid.FillByPage = False
-            Me.FillData()
-            Me.userControlDataGridvwAddress.DataGrid.FillByPage = oldFillByPage
+            Try
+                Me.FillData()
+            Finally
+                Me.userControlDataGridvwAddress.DataGrid.FillByPage = oldFillByPage
+            End Try
         End If
 
     End Sub

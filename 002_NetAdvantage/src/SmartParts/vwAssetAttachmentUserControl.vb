@@ -334,8 +334,11 @@ Partial Public Class vwAssetAttachmentUserControl
             ' setting is put back.
             Dim oldFillByPage As Boolean = Me.userControlDataGridvwAssetAttachment.DataGrid.FillByPage
             Me.userControlDataGridvwAssetAttachment.DataGrid.FillByPage = False
-            Me.FillData()
-            Me.userControlDataGridvwAssetAttachment.DataGrid.FillByPage = oldFillByPage
+            Try
+                Me.FillData()
+            Finally
+                Me.userControlDataGridvwAssetAttachment.DataGrid.FillByPage = oldFillByPage
+            End Try
         End If
 
     End Sub

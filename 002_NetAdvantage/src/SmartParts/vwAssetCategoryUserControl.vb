@@ -299,8 +299,11 @@ Namespace SmartParts
             ' afterwards.
             Dim bFillByPage As Boolean = userControlDataGridvwAssetCategory.DataGrid.FillByPage
             userControlDataGridvwAssetCategory.DataGrid.FillByPage = False
-            FillData()
-            userControlDataGridvwAssetCategory.DataGrid.FillByPage = bFillByPage
+            Try
+                FillData()
+            Finally
+                userControlDataGridvwAssetCategory.DataGrid.FillByPage = bFillByPage
+            End Try
         End If
     End Sub
 

@@ -287,8 +287,11 @@ Public Class vwAssetTypeUserControl
             ' afterwards. Later Refresh calls therefore page as they did before.
             Dim fill As Boolean = Me.userControlDataGridvwAssetType.DataGrid.FillByPage
             Me.userControlDataGridvwAssetType.DataGrid.FillByPage = False
-            FillData()
-            Me.userControlDataGridvwAssetType.DataGrid.FillByPage = fill
+            Try
+                FillData()
+            Finally
+                Me.userControlDataGridvwAssetType.DataGrid.FillByPage = fill
+            End Try
         End If
     End Sub
 

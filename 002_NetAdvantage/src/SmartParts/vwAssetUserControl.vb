@@ -268,8 +268,11 @@ Public Class vwAssetUserControl
             userControlDataGridvwAsset.DataGrid.FillByPage = False
             ' FillByPage is turned off only for this fill, and the previous setting is put back
             ' afterwards.
-            FillData()
-            userControlDataGridvwAsset.DataGrid.FillByPage = FillByPageSet
+            Try
+                FillData()
+            Finally
+                userControlDataGridvwAsset.DataGrid.FillByPage = FillByPageSet
+            End Try
         End If
     End Sub
 

@@ -257,8 +257,11 @@ Public Class vwAuditReportUserControl
             ' full load.
             Dim fillByPage As Boolean = Me.userControlDataGridvwAuditReport.DataGrid.FillByPage
             Me.userControlDataGridvwAuditReport.DataGrid.FillByPage = False
-            FillData()
-            Me.userControlDataGridvwAuditReport.DataGrid.FillByPage = fillByPage
+            Try
+                FillData()
+            Finally
+                Me.userControlDataGridvwAuditReport.DataGrid.FillByPage = fillByPage
+            End Try
         End If
     End Sub
 #End Region

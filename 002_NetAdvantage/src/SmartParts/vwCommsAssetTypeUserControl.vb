@@ -304,8 +304,11 @@ Partial Public Class vwCommsAssetTypeUserControl
         If Me.m_Controller.WorkItem.Status = WorkItemStatus.Active Then
             Dim fillByPage As Boolean = Me.userControlDataGridvwCommsAssetType.DataGrid.FillByPage
             Me.userControlDataGridvwCommsAssetType.DataGrid.FillByPage = False
-            Me.FillData()
-            Me.userControlDataGridvwCommsAssetType.DataGrid.FillByPage = fillByPage
+            Try
+                Me.FillData()
+            Finally
+                Me.userControlDataGridvwCommsAssetType.DataGrid.FillByPage = fillByPage
+            End Try
         End If
     End Sub
 

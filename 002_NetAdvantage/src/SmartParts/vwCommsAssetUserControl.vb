@@ -317,8 +317,11 @@ Namespace SmartParts
                 ' put back.
                 Dim fillByPage As Boolean = userControlDataGridvwCommsAsset.DataGrid.FillByPage
                 userControlDataGridvwCommsAsset.DataGrid.FillByPage = False
-                FillData()
-                userControlDataGridvwCommsAsset.DataGrid.FillByPage = fillByPage
+                Try
+                    FillData()
+                Finally
+                    userControlDataGridvwCommsAsset.DataGrid.FillByPage = fillByPage
+                End Try
 
             End If
         End Sub

@@ -276,8 +276,11 @@ Partial Public Class vwCommsContactsUserControl
             ' setting is put back.
             Dim oldFillByPage As Boolean = Me.userControlDataGridvwCommsContacts.DataGrid.FillByPage
             Me.userControlDataGridvwCommsContacts.DataGrid.FillByPage = False
-            Me.FillData()
-            Me.userControlDataGridvwCommsContacts.DataGrid.FillByPage = oldFillByPage
+            Try
+                Me.FillData()
+            Finally
+                Me.userControlDataGridvwCommsContacts.DataGrid.FillByPage = oldFillByPage
+            End Try
         End If
 
     End Sub

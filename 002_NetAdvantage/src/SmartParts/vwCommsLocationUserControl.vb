@@ -227,8 +227,11 @@ Namespace SmartParts
                 ' FillData returns normally.
                 Dim oldFillByPage As Boolean = Me.userControlDataGridvwCommsLocation.DataGrid.FillByPage
                 Me.userControlDataGridvwCommsLocation.DataGrid.FillByPage = False
-                FillData()
-                Me.userControlDataGridvwCommsLocation.DataGrid.FillByPage = oldFillByPage
+                Try
+                    FillData()
+                Finally
+                    Me.userControlDataGridvwCommsLocation.DataGrid.FillByPage = oldFillByPage
+                End Try
             End If
         End Sub
 

@@ -390,8 +390,11 @@ Partial Public Class vwCompaniesUserControl
             ' setting is put back.
             Dim oldFillByPage As Boolean = Me.userControlDataGridvwCompanies.DataGrid.FillByPage
             Me.userControlDataGridvwCompanies.DataGrid.FillByPage = False
-            Me.FillData()
-            Me.userControlDataGridvwCompanies.DataGrid.FillByPage = oldFillByPage
+            Try
+                Me.FillData()
+            Finally
+                Me.userControlDataGridvwCompanies.DataGrid.FillByPage = oldFillByPage
+            End Try
         End If
 
     End Sub

@@ -348,8 +348,11 @@ Partial Public Class vwCompanyInfoContactsUserControl
             ' setting is put back.
             Dim oldFillByPage As Boolean = Me.userControlDataGridvwCompanyInfoContacts.DataGrid.FillByPage
             Me.userControlDataGridvwCompanyInfoContacts.DataGrid.FillByPage = False
-            Me.FillData()
-            Me.userControlDataGridvwCompanyInfoContacts.DataGrid.FillByPage = oldFillByPage
+            Try
+                Me.FillData()
+            Finally
+                Me.userControlDataGridvwCompanyInfoContacts.DataGrid.FillByPage = oldFillByPage
+            End Try
         End If
 
     End Sub

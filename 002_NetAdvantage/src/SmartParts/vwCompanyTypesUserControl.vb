@@ -348,8 +348,11 @@ Partial Public Class vwCompanyTypesUserControl
             ' setting is put back.
             Dim oldFillByPage As Boolean = Me.userControlDataGridvwCompanyTypes.DataGrid.FillByPage
             Me.userControlDataGridvwCompanyTypes.DataGrid.FillByPage = False
-            Me.FillData()
-            Me.userControlDataGridvwCompanyTypes.DataGrid.FillByPage = oldFillByPage
+            Try
+                Me.FillData()
+            Finally
+                Me.userControlDataGridvwCompanyTypes.DataGrid.FillByPage = oldFillByPage
+            End Try
         End If
 
     End Sub

@@ -348,8 +348,11 @@ Partial Public Class vwConditionUserControl
             ' setting is put back.
             Dim oldFillByPage As Boolean = Me.userControlDataGridvwCondition.DataGrid.FillByPage
             Me.userControlDataGridvwCondition.DataGrid.FillByPage = False
-            Me.FillData()
-            Me.userControlDataGridvwCondition.DataGrid.FillByPage = oldFillByPage
+            Try
+                Me.FillData()
+            Finally
+                Me.userControlDataGridvwCondition.DataGrid.FillByPage = oldFillByPage
+            End Try
         End If
 
     End Sub

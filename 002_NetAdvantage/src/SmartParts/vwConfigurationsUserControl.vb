@@ -329,8 +329,11 @@ Partial Public Class vwConfigurationsUserControl
             ' setting is put back afterwards.
             Dim FillByPage As Boolean = userControlDataGridvwConfigurations.DataGrid.FillByPage
             userControlDataGridvwConfigurations.DataGrid.FillByPage = False
-            FillData()
-            userControlDataGridvwConfigurations.DataGrid.FillByPage = FillByPage
+            Try
+                FillData()
+            Finally
+                userControlDataGridvwConfigurations.DataGrid.FillByPage = FillByPage
+            End Try
         End If
     End Sub
 

@@ -334,8 +334,11 @@ Partial Public Class vwContactAssignedToUserControl
             ' setting is put back.
             Dim oldFillByPage As Boolean = Me.userControlDataGridvwContactAssignedTo.DataGrid.FillByPage
             Me.userControlDataGridvwContactAssignedTo.DataGrid.FillByPage = False
-            Me.FillData()
-            Me.userControlDataGridvwContactAssignedTo.DataGrid.FillByPage = oldFillByPage
+            Try
+                Me.FillData()
+            Finally
+                Me.userControlDataGridvwContactAssignedTo.DataGrid.FillByPage = oldFillByPage
+            End Try
         End If
 
     End Sub

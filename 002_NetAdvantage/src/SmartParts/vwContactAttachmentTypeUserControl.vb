@@ -334,8 +334,11 @@ Partial Public Class vwContactAttachmentTypeUserControl
             ' setting is put back.
             Dim oldFillByPage As Boolean = Me.userControlDataGridvwContactAttachmentType.DataGrid.FillByPage
             Me.userControlDataGridvwContactAttachmentType.DataGrid.FillByPage = False
-            Me.FillData()
-            Me.userControlDataGridvwContactAttachmentType.DataGrid.FillByPage = oldFillByPage
+            Try
+                Me.FillData()
+            Finally
+                Me.userControlDataGridvwContactAttachmentType.DataGrid.FillByPage = oldFillByPage
+            End Try
         End If
 
     End Sub

@@ -334,8 +334,11 @@ Partial Public Class vwContactsCheckCodeUserControl
             ' setting is put back.
             Dim oldFillByPage As Boolean = Me.userControlDataGridvwContactsCheckCode.DataGrid.FillByPage
             Me.userControlDataGridvwContactsCheckCode.DataGrid.FillByPage = False
-            Me.FillData()
-            Me.userControlDataGridvwContactsCheckCode.DataGrid.FillByPage = oldFillByPage
+            Try
+                Me.FillData()
+            Finally
+                Me.userControlDataGridvwContactsCheckCode.DataGrid.FillByPage = oldFillByPage
+            End Try
         End If
 
     End Sub

@@ -376,8 +376,11 @@ Partial Public Class vwContactsUserControl
             ' setting is put back.
             Dim oldFillByPage As Boolean = Me.userControlDataGridvwContacts.DataGrid.FillByPage
             Me.userControlDataGridvwContacts.DataGrid.FillByPage = False
-            Me.FillData()
-            Me.userControlDataGridvwContacts.DataGrid.FillByPage = oldFillByPage
+            Try
+                Me.FillData()
+            Finally
+                Me.userControlDataGridvwContacts.DataGrid.FillByPage = oldFillByPage
+            End Try
         End If
 
     End Sub

@@ -348,8 +348,11 @@ Partial Public Class vwCountriesUserControl
             ' setting is put back.
             Dim oldFillByPage As Boolean = Me.userControlDataGridvwCountries.DataGrid.FillByPage
             Me.userControlDataGridvwCountries.DataGrid.FillByPage = False
-            Me.FillData()
-            Me.userControlDataGridvwCountries.DataGrid.FillByPage = oldFillByPage
+            Try
+                Me.FillData()
+            Finally
+                Me.userControlDataGridvwCountries.DataGrid.FillByPage = oldFillByPage
+            End Try
         End If
 
     End Sub

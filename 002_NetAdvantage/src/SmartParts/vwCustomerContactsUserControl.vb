@@ -359,8 +359,11 @@ Namespace SmartParts
                 ' afterwards, so later Refresh calls page again.
                 Dim oldFillByPage As Boolean = Me.userControlDataGridvwCustomerContacts.DataGrid.FillByPage
                 Me.userControlDataGridvwCustomerContacts.DataGrid.FillByPage = False
-                FillData()
-                Me.userControlDataGridvwCustomerContacts.DataGrid.FillByPage = oldFillByPage
+                Try
+                    FillData()
+                Finally
+                    Me.userControlDataGridvwCustomerContacts.DataGrid.FillByPage = oldFillByPage
+                End Try
             End If
         End Sub
 

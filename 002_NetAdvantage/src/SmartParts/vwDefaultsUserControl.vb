@@ -334,8 +334,11 @@ Partial Public Class vwDefaultsUserControl
             ' setting is put back.
             Dim oldFillByPage As Boolean = Me.userControlDataGridvwDefaults.DataGrid.FillByPage
             Me.userControlDataGridvwDefaults.DataGrid.FillByPage = False
-            Me.FillData()
-            Me.userControlDataGridvwDefaults.DataGrid.FillByPage = oldFillByPage
+            Try
+                Me.FillData()
+            Finally
+                Me.userControlDataGridvwDefaults.DataGrid.FillByPage = oldFillByPage
+            End Try
         End If
 
     End Sub

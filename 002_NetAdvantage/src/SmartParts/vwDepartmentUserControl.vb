@@ -334,8 +334,11 @@ Partial Public Class vwDepartmentUserControl
             ' setting is put back.
             Dim oldFillByPage As Boolean = Me.userControlDataGridvwDepartment.DataGrid.FillByPage
             Me.userControlDataGridvwDepartment.DataGrid.FillByPage = False
-            Me.FillData()
-            Me.userControlDataGridvwDepartment.DataGrid.FillByPage = oldFillByPage
+            Try
+                Me.FillData()
+            Finally
+                Me.userControlDataGridvwDepartment.DataGrid.FillByPage = oldFillByPage
+            End Try
         End If
 
     End Sub

@@ -348,8 +348,11 @@ Partial Public Class vwEmployeeFilterByNameUserControl
             ' setting is put back.
             Dim oldFillByPage As Boolean = Me.userControlDataGridvwEmployeeFilterByName.DataGrid.FillByPage
             Me.userControlDataGridvwEmployeeFilterByName.DataGrid.FillByPage = False
-            Me.FillData()
-            Me.userControlDataGridvwEmployeeFilterByName.DataGrid.FillByPage = oldFillByPage
+            Try
+                Me.FillData()
+            Finally
+                Me.userControlDataGridvwEmployeeFilterByName.DataGrid.FillByPage = oldFillByPage
+            End Try
         End If
 
     End Sub

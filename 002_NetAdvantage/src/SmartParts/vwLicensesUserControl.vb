@@ -348,8 +348,11 @@ Partial Public Class vwLicensesUserControl
             ' setting is put back.
             Dim oldFillByPage As Boolean = Me.userControlDataGridvwLicenses.DataGrid.FillByPage
             Me.userControlDataGridvwLicenses.DataGrid.FillByPage = False
-            Me.FillData()
-            Me.userControlDataGridvwLicenses.DataGrid.FillByPage = oldFillByPage
+            Try
+                Me.FillData()
+            Finally
+                Me.userControlDataGridvwLicenses.DataGrid.FillByPage = oldFillByPage
+            End Try
         End If
 
     End Sub

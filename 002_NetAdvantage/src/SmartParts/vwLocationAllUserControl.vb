@@ -337,8 +337,11 @@ Partial Public Class vwLocationAllUserControl
             ' setting is put back.
             Dim oldFillByPage As Boolean = Me.userControlDataGridvwLocationAll.DataGrid.FillByPage
             Me.userControlDataGridvwLocationAll.DataGrid.FillByPage = False
-            Me.FillData()
-            Me.userControlDataGridvwLocationAll.DataGrid.FillByPage = oldFillByPage
+            Try
+                Me.FillData()
+            Finally
+                Me.userControlDataGridvwLocationAll.DataGrid.FillByPage = oldFillByPage
+            End Try
         End If
 
     End Sub

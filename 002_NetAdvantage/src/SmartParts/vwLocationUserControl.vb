@@ -315,9 +315,12 @@ Partial Public Class vwLocationUserControl
             ' Paging is switched off only for this one fill, then the caller's setting is
             ' restored. If FillData throws, the flag stays False.
             userControlDataGridvwLocation.DataGrid.FillByPage = False
-            Me.FillData()
+            Try
+                Me.FillData()
 
-            userControlDataGridvwLocation.DataGrid.FillByPage = bPaging
+            Finally
+                userControlDataGridvwLocation.DataGrid.FillByPage = bPaging
+            End Try
 
         End If
     End Sub

@@ -238,8 +238,11 @@ Inherits System.Windows.Forms.UserControl
     End If
     Dim fillByPage As Boolean = Me.userControlDataGridvwMaintenanceCompany.DataGrid.FillByPage
     Me.userControlDataGridvwMaintenanceCompany.DataGrid.FillByPage = False
-    FillData()
-    Me.userControlDataGridvwMaintenanceCompany.DataGrid.FillByPage = fillByPage
+    Try
+      FillData()
+    Finally
+      Me.userControlDataGridvwMaintenanceCompany.DataGrid.FillByPage = fillByPage
+    End Try
   End Sub
 
   <LocalCommandHandler("Refresh")> _

@@ -334,8 +334,11 @@ Partial Public Class vwMaintenanceOccursUserControl
             ' setting is put back.
             Dim oldFillByPage As Boolean = Me.userControlDataGridvwMaintenanceOccurs.DataGrid.FillByPage
             Me.userControlDataGridvwMaintenanceOccurs.DataGrid.FillByPage = False
-            Me.FillData()
-            Me.userControlDataGridvwMaintenanceOccurs.DataGrid.FillByPage = oldFillByPage
+            Try
+                Me.FillData()
+            Finally
+                Me.userControlDataGridvwMaintenanceOccurs.DataGrid.FillByPage = oldFillByPage
+            End Try
         End If
 
     End Sub

@@ -229,8 +229,11 @@ Partial Public Class vwMaintenanceOverdueUserControl
             ' so later refreshes page again.
             Dim fillPage As Boolean = Me.userControlDataGridvwMaintenanceOverdue.DataGrid.FillByPage
             Me.userControlDataGridvwMaintenanceOverdue.DataGrid.FillByPage = False
-            FillData()
-            Me.userControlDataGridvwMaintenanceOverdue.DataGrid.FillByPage = fillPage
+            Try
+                FillData()
+            Finally
+                Me.userControlDataGridvwMaintenanceOverdue.DataGrid.FillByPage = fillPage
+            End Try
         End If
     End Sub
 

@@ -317,8 +317,11 @@ Partial Public Class vwMaintenanceReportUserControl
             ' Paging is switched off only for this one fill and then put back, so a later Refresh
             ' or RefreshGrid loads by page again.
             Me.userControlDataGridvwMaintenanceReport.DataGrid.FillByPage = False
-            Me.FillData()
-            Me.userControlDataGridvwMaintenanceReport.DataGrid.FillByPage = saveFillByPAge
+            Try
+                Me.FillData()
+            Finally
+                Me.userControlDataGridvwMaintenanceReport.DataGrid.FillByPage = saveFillByPAge
+            End Try
         End If
     End Sub
 

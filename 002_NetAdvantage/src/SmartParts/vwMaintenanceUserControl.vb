@@ -334,8 +334,11 @@ Partial Public Class vwMaintenanceUserControl
             ' setting is put back.
             Dim oldFillByPage As Boolean = Me.userControlDataGridvwMaintenance.DataGrid.FillByPage
             Me.userControlDataGridvwMaintenance.DataGrid.FillByPage = False
-            Me.FillData()
-            Me.userControlDataGridvwMaintenance.DataGrid.FillByPage = oldFillByPage
+            Try
+                Me.FillData()
+            Finally
+                Me.userControlDataGridvwMaintenance.DataGrid.FillByPage = oldFillByPage
+            End Try
         End If
 
     End Sub

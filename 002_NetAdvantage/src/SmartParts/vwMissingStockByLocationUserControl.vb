@@ -263,8 +263,11 @@ Partial Public Class vwMissingStockByLocationUserControl
 			' Paging is switched off for this one fill so every row loads, then the previous
 			' setting is restored.
 			Me.userControlDataGridvwMissingStockByLocation.DataGrid.FillByPage = False
-			FillData()
-			Me.userControlDataGridvwMissingStockByLocation.DataGrid.FillByPage = val
+			Try
+				FillData()
+			Finally
+				Me.userControlDataGridvwMissingStockByLocation.DataGrid.FillByPage = val
+			End Try
 		End If
 	End Sub
 

@@ -221,8 +221,11 @@ Namespace SmartParts
                 ' That way later Refresh calls page again if the form had paging on.
                 Dim fillByPageSetInForm As Boolean = userControlDataGridvwMobileAsset.DataGrid.FillByPage
                 userControlDataGridvwMobileAsset.DataGrid.FillByPage = False
-                FillData()
-                userControlDataGridvwMobileAsset.DataGrid.FillByPage = fillByPageSetInForm
+                Try
+                    FillData()
+                Finally
+                    userControlDataGridvwMobileAsset.DataGrid.FillByPage = fillByPageSetInForm
+                End Try
             End If
         End Sub
         <LocalCommandHandler("Refresh")> _

@@ -337,8 +337,11 @@ Partial Public Class vwMobileMoveUserControl
             ' is no Finally, so an exception other than Deklarit.Exception leaves paging off.
             Dim fillByPage As Boolean = Me.userControlDataGridvwMobileMove.DataGrid.FillByPage
             Me.userControlDataGridvwMobileMove.DataGrid.FillByPage = False
-            FillData()
-            Me.userControlDataGridvwMobileMove.DataGrid.FillByPage = fillByPage
+            Try
+                FillData()
+            Finally
+                Me.userControlDataGridvwMobileMove.DataGrid.FillByPage = fillByPage
+            End Try
         End If
     End Sub
 

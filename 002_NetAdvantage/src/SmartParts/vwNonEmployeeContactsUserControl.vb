@@ -334,8 +334,11 @@ Partial Public Class vwNonEmployeeContactsUserControl
             ' setting is put back.
             Dim oldFillByPage As Boolean = Me.userControlDataGridvwNonEmployeeContacts.DataGrid.FillByPage
             Me.userControlDataGridvwNonEmployeeContacts.DataGrid.FillByPage = False
-            Me.FillData()
-            Me.userControlDataGridvwNonEmployeeContacts.DataGrid.FillByPage = oldFillByPage
+            Try
+                Me.FillData()
+            Finally
+                Me.userControlDataGridvwNonEmployeeContacts.DataGrid.FillByPage = oldFillByPage
+            End Try
         End If
 
     End Sub

@@ -334,8 +334,11 @@ Partial Public Class vwPostcodesUserControl
             ' setting is put back.
             Dim oldFillByPage As Boolean = Me.userControlDataGridvwPostcodes.DataGrid.FillByPage
             Me.userControlDataGridvwPostcodes.DataGrid.FillByPage = False
-            Me.FillData()
-            Me.userControlDataGridvwPostcodes.DataGrid.FillByPage = oldFillByPage
+            Try
+                Me.FillData()
+            Finally
+                Me.userControlDataGridvwPostcodes.DataGrid.FillByPage = oldFillByPage
+            End Try
         End If
 
     End Sub

@@ -301,8 +301,11 @@ Public Sub AddSelectedRowProviderService()
         If Me.m_Controller.WorkItem.Status = WorkItemStatus.Active Then
             Dim fillByPage As Boolean = Me.userControlDataGridvwReason.DataGrid.FillByPage
             Me.userControlDataGridvwReason.DataGrid.FillByPage = False
-            FillData()
-            Me.userControlDataGridvwReason.DataGrid.FillByPage = fillByPage
+            Try
+                FillData()
+            Finally
+                Me.userControlDataGridvwReason.DataGrid.FillByPage = fillByPage
+            End Try
         End If
     End Sub
 

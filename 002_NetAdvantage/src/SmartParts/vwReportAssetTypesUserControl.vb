@@ -334,8 +334,11 @@ Partial Public Class vwReportAssetTypesUserControl
             ' setting is put back.
             Dim oldFillByPage As Boolean = Me.userControlDataGridvwReportAssetTypes.DataGrid.FillByPage
             Me.userControlDataGridvwReportAssetTypes.DataGrid.FillByPage = False
-            Me.FillData()
-            Me.userControlDataGridvwReportAssetTypes.DataGrid.FillByPage = oldFillByPage
+            Try
+                Me.FillData()
+            Finally
+                Me.userControlDataGridvwReportAssetTypes.DataGrid.FillByPage = oldFillByPage
+            End Try
         End If
 
     End Sub

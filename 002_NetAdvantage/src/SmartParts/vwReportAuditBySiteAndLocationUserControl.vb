@@ -290,8 +290,11 @@ Namespace SmartParts
                 ' setting is restored afterwards.
                 Dim state As Boolean = Me.userControlDataGridvwReportAuditBySiteAndLocation.DataGrid.FillByPage
                 Me.userControlDataGridvwReportAuditBySiteAndLocation.DataGrid.FillByPage = False
-                FillData()
-                Me.userControlDataGridvwReportAuditBySiteAndLocation.DataGrid.FillByPage = state
+                Try
+                    FillData()
+                Finally
+                    Me.userControlDataGridvwReportAuditBySiteAndLocation.DataGrid.FillByPage = state
+                End Try
             End If
         End Sub
 

@@ -334,8 +334,11 @@ Partial Public Class vwReportCheckOutCompanyUserControl
             ' setting is put back.
             Dim oldFillByPage As Boolean = Me.userControlDataGridvwReportCheckOutCompany.DataGrid.FillByPage
             Me.userControlDataGridvwReportCheckOutCompany.DataGrid.FillByPage = False
-            Me.FillData()
-            Me.userControlDataGridvwReportCheckOutCompany.DataGrid.FillByPage = oldFillByPage
+            Try
+                Me.FillData()
+            Finally
+                Me.userControlDataGridvwReportCheckOutCompany.DataGrid.FillByPage = oldFillByPage
+            End Try
         End If
 
     End Sub

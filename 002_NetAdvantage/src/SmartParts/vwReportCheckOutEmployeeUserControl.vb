@@ -254,8 +254,11 @@ Namespace SmartParts
                 ' setting is restored.
                 Dim currentFillByPage As Boolean = Me.userControlDataGridvwReportCheckOutEmployee.DataGrid.FillByPage
                 Me.userControlDataGridvwReportCheckOutEmployee.DataGrid.FillByPage = False
-                FillData()
-                Me.userControlDataGridvwReportCheckOutEmployee.DataGrid.FillByPage = currentFillByPage
+                Try
+                    FillData()
+                Finally
+                    Me.userControlDataGridvwReportCheckOutEmployee.DataGrid.FillByPage = currentFillByPage
+                End Try
             End If
         End Sub
 

@@ -258,8 +258,11 @@ Public Class vwReportCustomersUserControl
             ' later Refresh pages again as before.
             Dim reval As Boolean = userControlDataGridvwReportCustomers.DataGrid.FillByPage
             Me.userControlDataGridvwReportCustomers.DataGrid.FillByPage = False
-            FillData()
-            Me.userControlDataGridvwReportCustomers.DataGrid.FillByPage = reval
+            Try
+                FillData()
+            Finally
+                Me.userControlDataGridvwReportCustomers.DataGrid.FillByPage = reval
+            End Try
         End If
     End Sub
 

@@ -334,8 +334,11 @@ Partial Public Class vwReportLocationUserControl
             ' setting is put back.
             Dim oldFillByPage As Boolean = Me.userControlDataGridvwReportLocation.DataGrid.FillByPage
             Me.userControlDataGridvwReportLocation.DataGrid.FillByPage = False
-            Me.FillData()
-            Me.userControlDataGridvwReportLocation.DataGrid.FillByPage = oldFillByPage
+            Try
+                Me.FillData()
+            Finally
+                Me.userControlDataGridvwReportLocation.DataGrid.FillByPage = oldFillByPage
+            End Try
         End If
 
     End Sub

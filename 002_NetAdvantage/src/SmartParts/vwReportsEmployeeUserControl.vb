@@ -336,8 +336,11 @@ Public Class vwReportsEmployeeUserControl
             ' The saved FillByPage value is put back after the fill, so only this command loads
             ' every row.
             Me.userControlDataGridvwReportsEmployee.DataGrid.FillByPage = False
-            FillData()
-            Me.userControlDataGridvwReportsEmployee.DataGrid.FillByPage = fillByPage
+            Try
+                FillData()
+            Finally
+                Me.userControlDataGridvwReportsEmployee.DataGrid.FillByPage = fillByPage
+            End Try
         End If
 
     End Sub

@@ -334,8 +334,11 @@ Partial Public Class vwSaluteUserControl
             ' setting is put back.
             Dim oldFillByPage As Boolean = Me.userControlDataGridvwSalute.DataGrid.FillByPage
             Me.userControlDataGridvwSalute.DataGrid.FillByPage = False
-            Me.FillData()
-            Me.userControlDataGridvwSalute.DataGrid.FillByPage = oldFillByPage
+            Try
+                Me.FillData()
+            Finally
+                Me.userControlDataGridvwSalute.DataGrid.FillByPage = oldFillByPage
+            End Try
         End If
 
     End Sub

@@ -230,8 +230,11 @@ Public Class vwSiteUserControl
             ' setting so later Refresh calls page as before.
             Dim fillByPage = userControlDataGridvwSite.DataGrid.FillByPage
             userControlDataGridvwSite.DataGrid.FillByPage = False
-            FillData()
-            userControlDataGridvwSite.DataGrid.FillByPage = fillByPage
+            Try
+                FillData()
+            Finally
+                userControlDataGridvwSite.DataGrid.FillByPage = fillByPage
+            End Try
         End If
     End Sub
     <LocalCommandHandler("Refresh")> _

@@ -334,8 +334,11 @@ Partial Public Class vwStatesUserControl
             ' setting is put back.
             Dim oldFillByPage As Boolean = Me.userControlDataGridvwStates.DataGrid.FillByPage
             Me.userControlDataGridvwStates.DataGrid.FillByPage = False
-            Me.FillData()
-            Me.userControlDataGridvwStates.DataGrid.FillByPage = oldFillByPage
+            Try
+                Me.FillData()
+            Finally
+                Me.userControlDataGridvwStates.DataGrid.FillByPage = oldFillByPage
+            End Try
         End If
 
     End Sub

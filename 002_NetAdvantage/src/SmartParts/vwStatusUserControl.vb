@@ -334,8 +334,11 @@ Partial Public Class vwStatusUserControl
             ' setting is put back.
             Dim oldFillByPage As Boolean = Me.userControlDataGridvwStatus.DataGrid.FillByPage
             Me.userControlDataGridvwStatus.DataGrid.FillByPage = False
-            Me.FillData()
-            Me.userControlDataGridvwStatus.DataGrid.FillByPage = oldFillByPage
+            Try
+                Me.FillData()
+            Finally
+                Me.userControlDataGridvwStatus.DataGrid.FillByPage = oldFillByPage
+            End Try
         End If
 
     End Sub

@@ -334,8 +334,11 @@ Partial Public Class vwSuburbsUserControl
             ' setting is put back.
             Dim oldFillByPage As Boolean = Me.userControlDataGridvwSuburbs.DataGrid.FillByPage
             Me.userControlDataGridvwSuburbs.DataGrid.FillByPage = False
-            Me.FillData()
-            Me.userControlDataGridvwSuburbs.DataGrid.FillByPage = oldFillByPage
+            Try
+                Me.FillData()
+            Finally
+                Me.userControlDataGridvwSuburbs.DataGrid.FillByPage = oldFillByPage
+            End Try
         End If
 
     End Sub

@@ -334,8 +334,11 @@ Partial Public Class vwTransactionAllTypesUserControl
             ' setting is put back.
             Dim oldFillByPage As Boolean = Me.userControlDataGridvwTransactionAllTypes.DataGrid.FillByPage
             Me.userControlDataGridvwTransactionAllTypes.DataGrid.FillByPage = False
-            Me.FillData()
-            Me.userControlDataGridvwTransactionAllTypes.DataGrid.FillByPage = oldFillByPage
+            Try
+                Me.FillData()
+            Finally
+                Me.userControlDataGridvwTransactionAllTypes.DataGrid.FillByPage = oldFillByPage
+            End Try
         End If
 
     End Sub

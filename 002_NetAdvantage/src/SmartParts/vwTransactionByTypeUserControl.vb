@@ -308,10 +308,13 @@ Partial Public Class vwTransactionByTypeUserControl
             OldFillbyPage = userControlDataGridvwTransactionByType.DataGrid.FillByPage
             ' With FillByPage off, Fill loads every row instead of one page.
             userControlDataGridvwTransactionByType.DataGrid.FillByPage = False
-            FillData()
+            Try
+                FillData()
+            Finally
 
-            'Se setea con el mismo valor con el que estaba el control
-            userControlDataGridvwTransactionByType.DataGrid.FillByPage = OldFillbyPage
+                'Se setea con el mismo valor con el que estaba el control
+                userControlDataGridvwTransactionByType.DataGrid.FillByPage = OldFillbyPage
+            End Try
 
         End If
 

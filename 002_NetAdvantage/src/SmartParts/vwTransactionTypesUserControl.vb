@@ -247,8 +247,11 @@ Public Class vwTransactionTypesUserControl
             ' is put back afterwards, so Refresh keeps paging.
             Dim oldFillType As Boolean = userControlDataGridvwTransactionTypes.DataGrid.FillByPage
             userControlDataGridvwTransactionTypes.DataGrid.FillByPage = False
-            FillData()
-            userControlDataGridvwTransactionTypes.DataGrid.FillByPage = oldFillType
+            Try
+                FillData()
+            Finally
+                userControlDataGridvwTransactionTypes.DataGrid.FillByPage = oldFillType
+            End Try
         End If
     End Sub
 

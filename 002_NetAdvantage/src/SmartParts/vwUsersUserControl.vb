@@ -362,8 +362,11 @@ Partial Public Class vwUsersUserControl
             ' setting is put back.
             Dim oldFillByPage As Boolean = Me.userControlDataGridvwUsers.DataGrid.FillByPage
             Me.userControlDataGridvwUsers.DataGrid.FillByPage = False
-            Me.FillData()
-            Me.userControlDataGridvwUsers.DataGrid.FillByPage = oldFillByPage
+            Try
+                Me.FillData()
+            Finally
+                Me.userControlDataGridvwUsers.DataGrid.FillByPage = oldFillByPage
+            End Try
         End If
 
     End Sub
