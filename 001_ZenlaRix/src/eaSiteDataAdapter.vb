@@ -315,9 +315,9 @@ Public Class eaSiteDataAdapter
 
                 ' This runs inside the Try, so a failure here also rolls back. Accepting changes
                 ' removes deleted rows from the table.
-                dataSet.AcceptChanges()
-
                 Me.connDefault.Commit()
+
+                dataSet.AcceptChanges()
 
             Catch e As System.Exception
                 Me.connDefault.Rollback()
@@ -328,6 +328,7 @@ Public Class eaSiteDataAdapter
             End Try
 
         Else
+            Call Cleanup()
             Throw New ArgumentException(resourceManager.GetString("nulldset"))
         End If
 
@@ -524,6 +525,10 @@ Public Class eaSiteDataAdapter
         command.SetParameter(2, roweaSite("SiteNotes"))
         command.SetParameter(3, roweaSite("SiteIsActive"))
         Dim reader As IDataReader = command.FetchData
+        If command.DupKey Then
+            reader.Close()
+            Throw New System.Data.ConstraintException(String.Format(CultureInfo.InvariantCulture, "Duplicate key in {0}", resourceManagerTables.GetString("eaSite")))
+        End If
 
         ' The generated key is written back before the Updated event, so handlers see the stored
         ' SiteID.

@@ -266,12 +266,12 @@ Public Class xAddressTypesDataAdapter
     End Function
 
     ''' <summary>
-    ''' The IDataAdapter entry point. The dataset must be a xAddressTypesDataSet, or CType throws
-    ''' InvalidCastException.
+    ''' The IDataAdapter entry point. A DataSet of another type is filled through a new
+    ''' xAddressTypesDataSet that is then merged into it.
     ''' </summary>
     Public Overridable Function Fill(ByVal dataSet As System.Data.DataSet) As Integer Implements System.Data.IDataAdapter.Fill, IxAddressTypesDataAdapter.Fill
 
-        xAddressTypesSet = CType(dataSet, xAddressTypesDataSet)
+        xAddressTypesSet = TryCast(dataSet, xAddressTypesDataSet)
 
         If Not xAddressTypesSet Is Nothing Then
             Return Fill(xAddressTypesSet)
@@ -403,10 +403,10 @@ Public Class xAddressTypesDataAdapter
 
                 ' An exception skips this line, so a failed batch leaves all pending changes in the
                 ' dataset and they can be submitted again.
-                dataSet.AcceptChanges()
-
-
                 connDefault.Commit()
+
+
+                dataSet.AcceptChanges()
             Catch ex As Exception
                 connDefault.Rollback()
                 Throw ex
@@ -414,6 +414,7 @@ Public Class xAddressTypesDataAdapter
                 Cleanup()
             End Try
         Else
+            Cleanup()
             Throw New ArgumentException(resourceManager.GetString("nulldset"))
         End If
 
@@ -536,6 +537,11 @@ Public Class xAddressTypesDataAdapter
             ' new key after Update.
             rowxAddressTypes.AddressTypeID = Convert.ToInt64(maxidReader.GetDecimal(0))
             maxidReader.Close()
+        End If
+
+        If insertstmt.DupKey Then
+            maxidReader.Close()
+            Throw New ConstraintException(String.Format(CultureInfo.InvariantCulture, "Duplicate key in {0}", resourceManagerTables.GetString("xAddressTypes")))
         End If
 
         OnxAddressTypesUpdated(New xAddressTypesEventArgs(rowxAddressTypes, StatementType.Insert))

@@ -813,12 +813,12 @@ Public Class xAddressesDataAdapter
     End Function
 
     ''' <summary>
-    ''' The IDataAdapter entry point. The dataset must be a xAddressesDataSet, or CType throws
-    ''' InvalidCastException.
+    ''' The IDataAdapter entry point. A DataSet of another type is filled through a new
+    ''' xAddressesDataSet that is then merged into it.
     ''' </summary>
     Public Overridable Function Fill(ByVal dataSet As System.Data.DataSet) As Integer Implements System.Data.IDataAdapter.Fill, IxAddressesDataAdapter.Fill
 
-        xAddressesSet = CType(dataSet, xAddressesDataSet)
+        xAddressesSet = TryCast(dataSet, xAddressesDataSet)
 
         If Not xAddressesSet Is Nothing Then
             Return Fill(xAddressesSet)
@@ -950,10 +950,10 @@ Public Class xAddressesDataAdapter
 
                 ' An exception skips this line, so a failed batch leaves all pending changes in the
                 ' dataset and they can be submitted again.
-                dataSet.AcceptChanges()
-
-
                 connDefault.Commit()
+
+
+                dataSet.AcceptChanges()
             Catch ex As Exception
                 connDefault.Rollback()
                 Throw ex
@@ -961,6 +961,7 @@ Public Class xAddressesDataAdapter
                 Cleanup()
             End Try
         Else
+            Cleanup()
             Throw New ArgumentException(resourceManager.GetString("nulldset"))
         End If
 
@@ -1249,6 +1250,8 @@ Public Class xAddressesDataAdapter
             ' key after Update.
             rowxAddresses.AddressID = Convert.ToInt64(maxidReader.GetDecimal(0))
             maxidReader.Close()
+        Else
+            maxidReader.Close()
         End If
 
 
@@ -1256,6 +1259,10 @@ Public Class xAddressesDataAdapter
         ' never reaches the Updated event.
         If insertstmt.ForeignKeyError Then
             CheckIntegrityErrorsXaddresses()
+        End If
+
+        If insertstmt.DupKey Then
+            Throw New ConstraintException(String.Format(CultureInfo.InvariantCulture, "Duplicate key in {0}", resourceManagerTables.GetString("xAddresses")))
         End If
 
         OnxAddressesUpdated(New xAddressesEventArgs(rowxAddresses, StatementType.Insert))

@@ -363,12 +363,12 @@ Public Class xCompaniesDataAdapter
     End Function
 
     ''' <summary>
-    ''' The IDataAdapter entry point. The dataset must be a xCompaniesDataSet, or CType throws
-    ''' InvalidCastException.
+    ''' The IDataAdapter entry point. A DataSet of another type is filled through a new
+    ''' xCompaniesDataSet that is then merged into it.
     ''' </summary>
     Public Overridable Function Fill(ByVal dataSet As System.Data.DataSet) As Integer Implements System.Data.IDataAdapter.Fill, IxCompaniesDataAdapter.Fill
 
-        xCompaniesSet = CType(dataSet, xCompaniesDataSet)
+        xCompaniesSet = TryCast(dataSet, xCompaniesDataSet)
 
         If Not xCompaniesSet Is Nothing Then
             Return Fill(xCompaniesSet)
@@ -500,10 +500,10 @@ Public Class xCompaniesDataAdapter
 
                 ' An exception skips this line, so a failed batch leaves all pending changes in the
                 ' dataset and they can be submitted again.
-                dataSet.AcceptChanges()
-
-
                 connDefault.Commit()
+
+
+                dataSet.AcceptChanges()
             Catch ex As Exception
                 connDefault.Rollback()
                 Throw ex
@@ -511,6 +511,7 @@ Public Class xCompaniesDataAdapter
                 Cleanup()
             End Try
         Else
+            Cleanup()
             Throw New ArgumentException(resourceManager.GetString("nulldset"))
         End If
 
@@ -704,6 +705,8 @@ Public Class xCompaniesDataAdapter
             ' key after Update.
             rowxCompanies.CompanyID = Convert.ToInt64(maxidReader.GetDecimal(0))
             maxidReader.Close()
+        Else
+            maxidReader.Close()
         End If
 
 
@@ -711,6 +714,10 @@ Public Class xCompaniesDataAdapter
         ' never reaches the Updated event.
         If insertstmt.ForeignKeyError Then
             CheckIntegrityErrorsXcompanies()
+        End If
+
+        If insertstmt.DupKey Then
+            Throw New ConstraintException(String.Format(CultureInfo.InvariantCulture, "Duplicate key in {0}", resourceManagerTables.GetString("xCompanies")))
         End If
 
         OnxCompaniesUpdated(New xCompaniesEventArgs(rowxCompanies, StatementType.Insert))

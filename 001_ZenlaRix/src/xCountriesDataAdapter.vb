@@ -265,12 +265,12 @@ Public Class xCountriesDataAdapter
     End Function
 
     ''' <summary>
-    ''' The IDataAdapter entry point. The dataset must be a xCountriesDataSet, or CType throws
-    ''' InvalidCastException.
+    ''' The IDataAdapter entry point. A DataSet of another type is filled through a new
+    ''' xCountriesDataSet that is then merged into it.
     ''' </summary>
     Public Overridable Function Fill(ByVal dataSet As System.Data.DataSet) As Integer Implements System.Data.IDataAdapter.Fill, IxCountriesDataAdapter.Fill
 
-        xCountriesSet = CType(dataSet, xCountriesDataSet)
+        xCountriesSet = TryCast(dataSet, xCountriesDataSet)
 
         If Not xCountriesSet Is Nothing Then
             Return Fill(xCountriesSet)
@@ -402,10 +402,10 @@ Public Class xCountriesDataAdapter
 
                 ' An exception skips this line, so a failed batch leaves all pending changes in the
                 ' dataset and they can be submitted again.
-                dataSet.AcceptChanges()
-
-
                 connDefault.Commit()
+
+
+                dataSet.AcceptChanges()
             Catch ex As Exception
                 connDefault.Rollback()
                 Throw ex
@@ -413,6 +413,7 @@ Public Class xCountriesDataAdapter
                 Cleanup()
             End Try
         Else
+            Cleanup()
             Throw New ArgumentException(resourceManager.GetString("nulldset"))
         End If
 
@@ -535,6 +536,11 @@ Public Class xCountriesDataAdapter
             ' key after Update.
             rowxCountries.CountryID = Convert.ToInt64(maxidReader.GetDecimal(0))
             maxidReader.Close()
+        End If
+
+        If insertstmt.DupKey Then
+            maxidReader.Close()
+            Throw New ConstraintException(String.Format(CultureInfo.InvariantCulture, "Duplicate key in {0}", resourceManagerTables.GetString("xCountries")))
         End If
 
         OnxCountriesUpdated(New xCountriesEventArgs(rowxCountries, StatementType.Insert))

@@ -265,12 +265,12 @@ Public Class xDefaultsDataAdapter
     End Function
 
     ''' <summary>
-    ''' The IDataAdapter entry point. The dataset must be a xDefaultsDataSet, or CType throws
-    ''' InvalidCastException.
+    ''' The IDataAdapter entry point. A DataSet of another type is filled through a new
+    ''' xDefaultsDataSet that is then merged into it.
     ''' </summary>
     Public Overridable Function Fill(ByVal dataSet As System.Data.DataSet) As Integer Implements System.Data.IDataAdapter.Fill, IxDefaultsDataAdapter.Fill
 
-        xDefaultsSet = CType(dataSet, xDefaultsDataSet)
+        xDefaultsSet = TryCast(dataSet, xDefaultsDataSet)
 
         If Not xDefaultsSet Is Nothing Then
             Return Fill(xDefaultsSet)
@@ -402,10 +402,10 @@ Public Class xDefaultsDataAdapter
 
                 ' An exception skips this line, so a failed batch leaves all pending changes in the
                 ' dataset and they can be submitted again.
-                dataSet.AcceptChanges()
-
-
                 connDefault.Commit()
+
+
+                dataSet.AcceptChanges()
             Catch ex As Exception
                 connDefault.Rollback()
                 Throw ex
@@ -413,6 +413,7 @@ Public Class xDefaultsDataAdapter
                 Cleanup()
             End Try
         Else
+            Cleanup()
             Throw New ArgumentException(resourceManager.GetString("nulldset"))
         End If
 
@@ -535,6 +536,11 @@ Public Class xDefaultsDataAdapter
             ' key after Update.
             rowxDefaults.DefaultID = Convert.ToInt64(maxidReader.GetDecimal(0))
             maxidReader.Close()
+        End If
+
+        If insertstmt.DupKey Then
+            maxidReader.Close()
+            Throw New ConstraintException(String.Format(CultureInfo.InvariantCulture, "Duplicate key in {0}", resourceManagerTables.GetString("xDefaults")))
         End If
 
         OnxDefaultsUpdated(New xDefaultsEventArgs(rowxDefaults, StatementType.Insert))

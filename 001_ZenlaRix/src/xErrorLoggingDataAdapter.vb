@@ -358,12 +358,12 @@ Public Class xErrorLoggingDataAdapter
     End Function
 
     ''' <summary>
-    ''' The IDataAdapter entry point. The dataset must be a xErrorLoggingDataSet, or CType throws
-    ''' InvalidCastException.
+    ''' The IDataAdapter entry point. A DataSet of another type is filled through a new
+    ''' xErrorLoggingDataSet that is then merged into it.
     ''' </summary>
     Public Overridable Function Fill(ByVal dataSet As System.Data.DataSet) As Integer Implements System.Data.IDataAdapter.Fill, IxErrorLoggingDataAdapter.Fill
 
-        xErrorLoggingSet = CType(dataSet, xErrorLoggingDataSet)
+        xErrorLoggingSet = TryCast(dataSet, xErrorLoggingDataSet)
 
         If Not xErrorLoggingSet Is Nothing Then
             Return Fill(xErrorLoggingSet)
@@ -495,10 +495,10 @@ Public Class xErrorLoggingDataAdapter
 
                 ' An exception skips this line, so a failed batch leaves all pending changes in the
                 ' dataset and they can be submitted again.
-                dataSet.AcceptChanges()
-
-
                 connDefault.Commit()
+
+
+                dataSet.AcceptChanges()
             Catch ex As Exception
                 connDefault.Rollback()
                 Throw ex
@@ -506,6 +506,7 @@ Public Class xErrorLoggingDataAdapter
                 Cleanup()
             End Try
         Else
+            Cleanup()
             Throw New ArgumentException(resourceManager.GetString("nulldset"))
         End If
 
@@ -674,6 +675,8 @@ Public Class xErrorLoggingDataAdapter
             ' new key after Update.
             rowxErrorLogging.LogId = Convert.ToInt64(maxidReader.GetDecimal(0))
             maxidReader.Close()
+        Else
+            maxidReader.Close()
         End If
 
 
@@ -681,6 +684,10 @@ Public Class xErrorLoggingDataAdapter
         ' never reaches the Updated event.
         If insertstmt.ForeignKeyError Then
             CheckIntegrityErrorsXerrorlogging()
+        End If
+
+        If insertstmt.DupKey Then
+            Throw New ConstraintException(String.Format(CultureInfo.InvariantCulture, "Duplicate key in {0}", resourceManagerTables.GetString("xErrorLogging")))
         End If
 
         OnxErrorLoggingUpdated(New xErrorLoggingEventArgs(rowxErrorLogging, StatementType.Insert))

@@ -264,12 +264,12 @@ Public Class xLicenseServerDataAdapter
     End Function
 
     ''' <summary>
-    ''' The IDataAdapter entry point. The dataset must be a xLicenseServerDataSet, or CType throws
-    ''' InvalidCastException.
+    ''' The IDataAdapter entry point. A DataSet of another type is filled through a new
+    ''' xLicenseServerDataSet that is then merged into it.
     ''' </summary>
     Public Overridable Function Fill(ByVal dataSet As System.Data.DataSet) As Integer Implements System.Data.IDataAdapter.Fill, IxLicenseServerDataAdapter.Fill
 
-        xLicenseServerSet = CType(dataSet, xLicenseServerDataSet)
+        xLicenseServerSet = TryCast(dataSet, xLicenseServerDataSet)
 
         If Not xLicenseServerSet Is Nothing Then
             Return Fill(xLicenseServerSet)
@@ -401,10 +401,10 @@ Public Class xLicenseServerDataAdapter
 
                 ' An exception skips this line, so a failed batch leaves all pending changes in the
                 ' dataset and they can be submitted again.
-                dataSet.AcceptChanges()
-
-
                 connDefault.Commit()
+
+
+                dataSet.AcceptChanges()
             Catch ex As Exception
                 connDefault.Rollback()
                 Throw ex
@@ -412,6 +412,7 @@ Public Class xLicenseServerDataAdapter
                 Cleanup()
             End Try
         Else
+            Cleanup()
             Throw New ArgumentException(resourceManager.GetString("nulldset"))
         End If
 

@@ -264,12 +264,12 @@ Public Class xPostcodesDataAdapter
     End Function
 
     ''' <summary>
-    ''' The IDataAdapter entry point. The dataset must be a xPostcodesDataSet, or CType throws
-    ''' InvalidCastException.
+    ''' The IDataAdapter entry point. A DataSet of another type is filled through a new
+    ''' xPostcodesDataSet that is then merged into it.
     ''' </summary>
     Public Overridable Function Fill(ByVal dataSet As System.Data.DataSet) As Integer Implements System.Data.IDataAdapter.Fill, IxPostcodesDataAdapter.Fill
 
-        xPostcodesSet = CType(dataSet, xPostcodesDataSet)
+        xPostcodesSet = TryCast(dataSet, xPostcodesDataSet)
 
         If Not xPostcodesSet Is Nothing Then
             Return Fill(xPostcodesSet)
@@ -401,10 +401,10 @@ Public Class xPostcodesDataAdapter
 
                 ' An exception skips this line, so a failed batch leaves all pending changes in the
                 ' dataset and they can be submitted again.
-                dataSet.AcceptChanges()
-
-
                 connDefault.Commit()
+
+
+                dataSet.AcceptChanges()
             Catch ex As Exception
                 connDefault.Rollback()
                 Throw ex
@@ -412,6 +412,7 @@ Public Class xPostcodesDataAdapter
                 Cleanup()
             End Try
         Else
+            Cleanup()
             Throw New ArgumentException(resourceManager.GetString("nulldset"))
         End If
 
@@ -529,6 +530,11 @@ Public Class xPostcodesDataAdapter
             ' key after Update.
             rowxPostcodes.PostcodeID = Convert.ToInt64(maxidReader.GetDecimal(0))
             maxidReader.Close()
+        End If
+
+        If insertstmt.DupKey Then
+            maxidReader.Close()
+            Throw New ConstraintException(String.Format(CultureInfo.InvariantCulture, "Duplicate key in {0}", resourceManagerTables.GetString("xPostcodes")))
         End If
 
         OnxPostcodesUpdated(New xPostcodesEventArgs(rowxPostcodes, StatementType.Insert))

@@ -265,12 +265,12 @@ Public Class xPrivilegesDataAdapter
     End Function
 
     ''' <summary>
-    ''' The IDataAdapter entry point. The dataset must be a xPrivilegesDataSet, or CType throws
-    ''' InvalidCastException.
+    ''' The IDataAdapter entry point. A DataSet of another type is filled through a new
+    ''' xPrivilegesDataSet that is then merged into it.
     ''' </summary>
     Public Overridable Function Fill(ByVal dataSet As System.Data.DataSet) As Integer Implements System.Data.IDataAdapter.Fill, IxPrivilegesDataAdapter.Fill
 
-        xPrivilegesSet = CType(dataSet, xPrivilegesDataSet)
+        xPrivilegesSet = TryCast(dataSet, xPrivilegesDataSet)
 
         If Not xPrivilegesSet Is Nothing Then
             Return Fill(xPrivilegesSet)
@@ -402,10 +402,10 @@ Public Class xPrivilegesDataAdapter
 
                 ' An exception skips this line, so a failed batch leaves all pending changes in the
                 ' dataset and they can be submitted again.
-                dataSet.AcceptChanges()
-
-
                 connDefault.Commit()
+
+
+                dataSet.AcceptChanges()
             Catch ex As Exception
                 connDefault.Rollback()
                 Throw ex
@@ -413,6 +413,7 @@ Public Class xPrivilegesDataAdapter
                 Cleanup()
             End Try
         Else
+            Cleanup()
             Throw New ArgumentException(resourceManager.GetString("nulldset"))
         End If
 
@@ -535,6 +536,11 @@ Public Class xPrivilegesDataAdapter
             ' key after Update.
             rowxPrivileges.PrivilegeID = Convert.ToInt64(maxidReader.GetDecimal(0))
             maxidReader.Close()
+        End If
+
+        If insertstmt.DupKey Then
+            maxidReader.Close()
+            Throw New ConstraintException(String.Format(CultureInfo.InvariantCulture, "Duplicate key in {0}", resourceManagerTables.GetString("xPrivileges")))
         End If
 
         OnxPrivilegesUpdated(New xPrivilegesEventArgs(rowxPrivileges, StatementType.Insert))

@@ -264,12 +264,12 @@ Public Class xSalutationDataAdapter
     End Function
 
     ''' <summary>
-    ''' The IDataAdapter entry point. The dataset must be a xSalutationDataSet, or CType throws
-    ''' InvalidCastException.
+    ''' The IDataAdapter entry point. A DataSet of another type is filled through a new
+    ''' xSalutationDataSet that is then merged into it.
     ''' </summary>
     Public Overridable Function Fill(ByVal dataSet As System.Data.DataSet) As Integer Implements System.Data.IDataAdapter.Fill, IxSalutationDataAdapter.Fill
 
-        xSalutationSet = CType(dataSet, xSalutationDataSet)
+        xSalutationSet = TryCast(dataSet, xSalutationDataSet)
 
         If Not xSalutationSet Is Nothing Then
             Return Fill(xSalutationSet)
@@ -401,10 +401,10 @@ Public Class xSalutationDataAdapter
 
                 ' An exception skips this line, so a failed batch leaves all pending changes in the
                 ' dataset and they can be submitted again.
-                dataSet.AcceptChanges()
-
-
                 connDefault.Commit()
+
+
+                dataSet.AcceptChanges()
             Catch ex As Exception
                 connDefault.Rollback()
                 Throw ex
@@ -412,6 +412,7 @@ Public Class xSalutationDataAdapter
                 Cleanup()
             End Try
         Else
+            Cleanup()
             Throw New ArgumentException(resourceManager.GetString("nulldset"))
         End If
 
@@ -529,6 +530,11 @@ Public Class xSalutationDataAdapter
             ' key after Update.
             rowxSalutation.SalutationID = Convert.ToInt64(maxidReader.GetDecimal(0))
             maxidReader.Close()
+        End If
+
+        If insertstmt.DupKey Then
+            maxidReader.Close()
+            Throw New ConstraintException(String.Format(CultureInfo.InvariantCulture, "Duplicate key in {0}", resourceManagerTables.GetString("xSalutation")))
         End If
 
         OnxSalutationUpdated(New xSalutationEventArgs(rowxSalutation, StatementType.Insert))

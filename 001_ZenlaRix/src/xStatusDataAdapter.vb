@@ -264,12 +264,12 @@ Public Class xStatusDataAdapter
     End Function
 
     ''' <summary>
-    ''' The IDataAdapter entry point. The dataset must be a xStatusDataSet, or CType throws
-    ''' InvalidCastException.
+    ''' The IDataAdapter entry point. A DataSet of another type is filled through a new
+    ''' xStatusDataSet that is then merged into it.
     ''' </summary>
     Public Overridable Function Fill(ByVal dataSet As System.Data.DataSet) As Integer Implements System.Data.IDataAdapter.Fill, IxStatusDataAdapter.Fill
 
-        xStatusSet = CType(dataSet, xStatusDataSet)
+        xStatusSet = TryCast(dataSet, xStatusDataSet)
 
         If Not xStatusSet Is Nothing Then
             Return Fill(xStatusSet)
@@ -401,10 +401,10 @@ Public Class xStatusDataAdapter
 
                 ' An exception skips this line, so a failed batch leaves all pending changes in the
                 ' dataset and they can be submitted again.
-                dataSet.AcceptChanges()
-
-
                 connDefault.Commit()
+
+
+                dataSet.AcceptChanges()
             Catch ex As Exception
                 connDefault.Rollback()
                 Throw ex
@@ -412,6 +412,7 @@ Public Class xStatusDataAdapter
                 Cleanup()
             End Try
         Else
+            Cleanup()
             Throw New ArgumentException(resourceManager.GetString("nulldset"))
         End If
 
@@ -529,6 +530,11 @@ Public Class xStatusDataAdapter
             ' after Update.
             rowxStatus.StatusID = Convert.ToInt64(maxidReader.GetDecimal(0))
             maxidReader.Close()
+        End If
+
+        If insertstmt.DupKey Then
+            maxidReader.Close()
+            Throw New ConstraintException(String.Format(CultureInfo.InvariantCulture, "Duplicate key in {0}", resourceManagerTables.GetString("xStatus")))
         End If
 
         OnxStatusUpdated(New xStatusEventArgs(rowxStatus, StatementType.Insert))

@@ -264,12 +264,12 @@ Public Class xSuburbsDataAdapter
     End Function
 
     ''' <summary>
-    ''' The IDataAdapter entry point. The dataset must be a xSuburbsDataSet, or CType throws
-    ''' InvalidCastException.
+    ''' The IDataAdapter entry point. A DataSet of another type is filled through a new
+    ''' xSuburbsDataSet that is then merged into it.
     ''' </summary>
     Public Overridable Function Fill(ByVal dataSet As System.Data.DataSet) As Integer Implements System.Data.IDataAdapter.Fill, IxSuburbsDataAdapter.Fill
 
-        xSuburbsSet = CType(dataSet, xSuburbsDataSet)
+        xSuburbsSet = TryCast(dataSet, xSuburbsDataSet)
 
         If Not xSuburbsSet Is Nothing Then
             Return Fill(xSuburbsSet)
@@ -401,10 +401,10 @@ Public Class xSuburbsDataAdapter
 
                 ' An exception skips this line, so a failed batch leaves all pending changes in the
                 ' dataset and they can be submitted again.
-                dataSet.AcceptChanges()
-
-
                 connDefault.Commit()
+
+
+                dataSet.AcceptChanges()
             Catch ex As Exception
                 connDefault.Rollback()
                 Throw ex
@@ -412,6 +412,7 @@ Public Class xSuburbsDataAdapter
                 Cleanup()
             End Try
         Else
+            Cleanup()
             Throw New ArgumentException(resourceManager.GetString("nulldset"))
         End If
 
@@ -529,6 +530,11 @@ Public Class xSuburbsDataAdapter
             ' key after Update.
             rowxSuburbs.SuburbID = Convert.ToInt64(maxidReader.GetDecimal(0))
             maxidReader.Close()
+        End If
+
+        If insertstmt.DupKey Then
+            maxidReader.Close()
+            Throw New ConstraintException(String.Format(CultureInfo.InvariantCulture, "Duplicate key in {0}", resourceManagerTables.GetString("xSuburbs")))
         End If
 
         OnxSuburbsUpdated(New xSuburbsEventArgs(rowxSuburbs, StatementType.Insert))

@@ -358,12 +358,12 @@ Public Class xUsersDataAdapter
     End Function
 
     ''' <summary>
-    ''' The IDataAdapter entry point. The dataset must be a xUsersDataSet, or CType throws
-    ''' InvalidCastException.
+    ''' The IDataAdapter entry point. A DataSet of another type is filled through a new
+    ''' xUsersDataSet that is then merged into it.
     ''' </summary>
     Public Overridable Function Fill(ByVal dataSet As System.Data.DataSet) As Integer Implements System.Data.IDataAdapter.Fill, IxUsersDataAdapter.Fill
 
-        xUsersSet = CType(dataSet, xUsersDataSet)
+        xUsersSet = TryCast(dataSet, xUsersDataSet)
 
         If Not xUsersSet Is Nothing Then
             Return Fill(xUsersSet)
@@ -495,10 +495,10 @@ Public Class xUsersDataAdapter
 
                 ' An exception skips this line, so a failed batch leaves all pending changes in the
                 ' dataset and they can be submitted again.
-                dataSet.AcceptChanges()
-
-
                 connDefault.Commit()
+
+
+                dataSet.AcceptChanges()
             Catch ex As Exception
                 connDefault.Rollback()
                 Throw ex
@@ -506,6 +506,7 @@ Public Class xUsersDataAdapter
                 Cleanup()
             End Try
         Else
+            Cleanup()
             Throw New ArgumentException(resourceManager.GetString("nulldset"))
         End If
 
@@ -673,6 +674,8 @@ Public Class xUsersDataAdapter
             ' after Update.
             rowxUsers.UserID = Convert.ToInt64(maxidReader.GetDecimal(0))
             maxidReader.Close()
+        Else
+            maxidReader.Close()
         End If
 
 
@@ -680,6 +683,10 @@ Public Class xUsersDataAdapter
         ' reaches the Updated event.
         If insertstmt.ForeignKeyError Then
             CheckIntegrityErrorsXusers()
+        End If
+
+        If insertstmt.DupKey Then
+            Throw New ConstraintException(String.Format(CultureInfo.InvariantCulture, "Duplicate key in {0}", resourceManagerTables.GetString("xUsers")))
         End If
 
         OnxUsersUpdated(New xUsersEventArgs(rowxUsers, StatementType.Insert))

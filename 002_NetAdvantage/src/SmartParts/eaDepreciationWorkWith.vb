@@ -295,8 +295,11 @@ Public Class eaDepreciationWorkWith
             ' saved setting is then put back for later Refresh calls.
             Dim FillByPage As Boolean = userControlDataGrideaDepreciation.DataGrid.FillByPage
             userControlDataGrideaDepreciation.DataGrid.FillByPage = False
-            FillData()
-            userControlDataGrideaDepreciation.DataGrid.FillByPage = FillByPage
+            Try
+                FillData()
+            Finally
+                userControlDataGrideaDepreciation.DataGrid.FillByPage = FillByPage
+            End Try
         End If
     End Sub
     <LocalCommandHandler("Refresh")> _
@@ -345,7 +348,7 @@ Public Class eaDepreciationWorkWith
     <LocalCommandHandler("ExportExcel")> _
     Public Sub ExportExcelHandler(ByVal sender As Object, ByVal e As EventArgs)
         If m_Controller.WorkItem.Status = Microsoft.Practices.CompositeUI.WorkItemStatus.Running Then
-            Dim fSaveFile As New SaveFileDialog
+            Using fSaveFile As New SaveFileDialog
             fSaveFile.DefaultExt = "xls"
             fSaveFile.Filter = "Excel file (*.xls)|*.xls"
             If fSaveFile.ShowDialog().Equals(DialogResult.OK) Then
@@ -355,6 +358,7 @@ Public Class eaDepreciationWorkWith
                 ' files.
                 System.Diagnostics.Process.Start(fSaveFile.FileName)
             End If
+            End Using
         End If
     End Sub
 
@@ -374,7 +378,7 @@ Public Class eaDepreciationWorkWith
     End Sub
     <LocalCommandHandler("Select")> _
     Public Sub SelectHandler(ByVal sender As Object, ByVal e As EventArgs)
-        If m_Controller.WorkItem.Status = Microsoft.Practices.CompositeUI.WorkItemStatus.Running Then
+        If InValidState() Then
             m_RowSelected = Me.CurrentDataRow
             ' Setting DialogResult closes the hosting modal form. The caller then reads
             ' SelectedRow, which was stored on the line above.

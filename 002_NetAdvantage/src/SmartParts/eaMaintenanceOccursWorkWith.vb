@@ -176,7 +176,7 @@ End Sub
   '----------------------------------------------------------------------
   ReadOnly Property SelectedRow() As System.Data.DataRow Implements Deklarit.Practices.CompositeUI.IFilteredView.SelectedRow
     Get
-      ' Nothing until SelectHandler runs, and Nothing if no row was current at that time.
+      ' Nothing until SelectHandler runs.
       Return m_RowSelected
     End Get
   End Property
@@ -414,8 +414,11 @@ End Sub
       ' Paging is turned off for this one fill, then restored to its prior value, so later
       ' refreshes page again.
       Me.userControlDataGrideaMaintenanceOccurs.DataGrid.FillByPage = False
-      FillData()
-      Me.userControlDataGrideaMaintenanceOccurs.DataGrid.FillByPage = bChecked
+      Try
+        FillData()
+      Finally
+        Me.userControlDataGrideaMaintenanceOccurs.DataGrid.FillByPage = bChecked
+      End Try
     End If
   End Sub
 
@@ -540,7 +543,7 @@ End Sub
     ' Exports the grid as currently shown, then opens the saved file with the application
     ' registered for its type.
     If Me.Controller.WorkItem.Status = Microsoft.Practices.CompositeUI.WorkItemStatus.Active Then
-      Dim saveFile As New SaveFileDialog
+      Using saveFile As New SaveFileDialog
       saveFile.DefaultExt = "xls"
       saveFile.Filter = "Excel file (*.xls)|*.xls"
       If saveFile.ShowDialog = System.Windows.Forms.DialogResult.OK Then
@@ -552,6 +555,7 @@ End Sub
 
 
       End If
+      End Using
     End If
     End Sub
 
@@ -595,10 +599,9 @@ End Sub
     '----------------------------------------------------------------------
   <Deklarit.Practices.CompositeUI.LocalCommandHandlerAttribute("Select")> _
   Public Sub SelectHandler(ByVal sender As Object, ByVal e As System.EventArgs)
-    If Me.Controller.WorkItem.Status = Microsoft.Practices.CompositeUI.WorkItemStatus.Active Then
-      ' CurrentDataRow may be Nothing, but DialogResult is still set to OK. Callers of SelectedRow
-      ' must check for Nothing. ParentForm must exist, since setting its DialogResult is what
-      ' closes the dialog.
+    If InValidState() Then
+      ' With no current row nothing happens. ParentForm must exist, since setting its
+      ' DialogResult is what closes the dialog.
       m_RowSelected = CurrentDataRow
       Me.ParentForm.DialogResult = DialogResult.OK
     End If

@@ -282,8 +282,11 @@ Namespace SmartParts
             Dim fillByPage As Boolean = userControlDataGrideaMaintenance.DataGrid.FillByPage
 
             userControlDataGrideaMaintenance.DataGrid.FillByPage = False
-            FillData()
-            userControlDataGrideaMaintenance.DataGrid.FillByPage = fillByPage
+            Try
+                FillData()
+            Finally
+                userControlDataGrideaMaintenance.DataGrid.FillByPage = fillByPage
+            End Try
 
 
         End If
@@ -362,7 +365,7 @@ Namespace SmartParts
     Public Sub ExportExcelHandler(ByVal sender As Object, ByVal e As EventArgs)
         If (m_Controller.WorkItem.Status = WorkItemStatus.Active) Then
             '--Show a file dialog to ask for the output file
-            Dim sfd As New SaveFileDialog
+            Using sfd As New SaveFileDialog
             sfd.DefaultExt = "xls"
             sfd.Filter = "Excel file (*.xls)|*.xls"
             If sfd.ShowDialog() = DialogResult.OK Then
@@ -374,6 +377,7 @@ Namespace SmartParts
                 '--Open the file with its default application
                 System.Diagnostics.Process.Start(sfd.FileName)
             End If
+            End Using
         End If
     End Sub
 
@@ -399,12 +403,12 @@ Namespace SmartParts
     '----------------------------------------------------------------------
     <LocalCommandHandler("Select")> _
     Public Sub SelectHandler(ByVal sender As Object, ByVal e As EventArgs)
-        If (m_Controller.WorkItem.Status = WorkItemStatus.Active) Then
+        If InValidState() Then
 
             m_RowSelected = Me.CurrentDataRow
 
             ' Setting DialogResult on the parent form closes it when it was shown modally. The
-            ' caller then reads SelectedRow, which is Nothing if no row was current. This requires
+            ' caller then reads SelectedRow. This requires
             ' the control to be hosted in a form.
             Me.ParentForm.DialogResult = Windows.Forms.DialogResult.OK
         End If

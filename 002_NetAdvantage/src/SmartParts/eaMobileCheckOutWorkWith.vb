@@ -265,8 +265,11 @@ Namespace SmartParts
 				' those errors.
 				Dim fBP As Boolean = Me.userControlDataGrideaMobileCheckOut.DataGrid.FillByPage
 				Me.userControlDataGrideaMobileCheckOut.DataGrid.FillByPage = False
-				FillData()
-				Me.userControlDataGrideaMobileCheckOut.DataGrid.FillByPage = fBP
+				Try
+					FillData()
+				Finally
+					Me.userControlDataGrideaMobileCheckOut.DataGrid.FillByPage = fBP
+				End Try
 			End If
 		End Sub
 
@@ -309,7 +312,7 @@ Namespace SmartParts
 
 		<Deklarit.Practices.CompositeUI.LocalCommandHandler("ExportExcel")> Public Sub ExportExcelHandler(ByVal sender As Object, ByVal e As EventArgs)
             If m_Controller.WorkItem.Status = Microsoft.Practices.CompositeUI.WorkItemStatus.Active Then
-                Dim theSaveFileDialog As New System.Windows.Forms.SaveFileDialog
+                Using theSaveFileDialog As New System.Windows.Forms.SaveFileDialog
                 theSaveFileDialog.DefaultExt = "xls"
                 theSaveFileDialog.Filter = "Excel file (*.xls)|*.xls"
                 If theSaveFileDialog.ShowDialog = DialogResult.OK Then
@@ -318,6 +321,7 @@ Namespace SmartParts
                     ' Opens the exported file with whatever application is associated with .xls.
                     Process.Start(theSaveFileDialog.FileName)
                 End If
+                End Using
             End If
 
 		End Sub
@@ -336,10 +340,9 @@ Namespace SmartParts
 		End Sub
 
 		<Deklarit.Practices.CompositeUI.LocalCommandHandler("Select")> Public Sub SelectHandler(ByVal sender As Object, ByVal e As EventArgs)
-			If m_Controller.WorkItem.Status = Microsoft.Practices.CompositeUI.WorkItemStatus.Active Then
+			If InValidState() Then
 				m_RowSelected = CurrentDataRow
-				' Setting DialogResult closes the hosting modal form. Callers then read
-				' SelectedRow, which is Nothing if no row was current.
+				' Setting DialogResult closes the hosting modal form. Callers then read SelectedRow.
 				Me.ParentForm.DialogResult = DialogResult.OK
 			End If
 		End Sub

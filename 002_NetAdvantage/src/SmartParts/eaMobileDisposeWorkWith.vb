@@ -236,8 +236,11 @@ Partial Public Class eaMobileDisposeWorkWith
             ' afterwards.
             Dim fillbypage As Boolean = Me.userControlDataGrideaMobileDispose.DataGrid.FillByPage
             Me.userControlDataGrideaMobileDispose.DataGrid.FillByPage = False
-            FillData()
-            Me.userControlDataGrideaMobileDispose.DataGrid.FillByPage = fillbypage
+            Try
+                FillData()
+            Finally
+                Me.userControlDataGrideaMobileDispose.DataGrid.FillByPage = fillbypage
+            End Try
         End If
     End Sub
 
@@ -291,8 +294,7 @@ Partial Public Class eaMobileDisposeWorkWith
     <Deklarit.Practices.CompositeUI.LocalCommandHandler("ExportExcel")> _
     Public Sub ExportExcelHandler(ByVal sender As Object, ByVal e As System.EventArgs)
         If Me.m_Controller.WorkItem.Status = Microsoft.Practices.CompositeUI.WorkItemStatus.Active Then
-            Dim Dialog As SaveFileDialog
-            Dialog = New SaveFileDialog
+            Using Dialog As New SaveFileDialog
             Dialog.DefaultExt = "xls"
             Dialog.Filter = "Excel file (*.xls)|*.xls"
             If Dialog.ShowDialog = DialogResult.OK Then
@@ -301,6 +303,7 @@ Partial Public Class eaMobileDisposeWorkWith
                 ' Opens the exported file with the program Windows associates with .xls.
                 System.Diagnostics.Process.Start(Dialog.FileName)
             End If
+            End Using
         End If
     End Sub
     <Deklarit.Practices.CompositeUI.LocalCommandHandler("Print")> _
@@ -322,9 +325,9 @@ Partial Public Class eaMobileDisposeWorkWith
 
     <Deklarit.Practices.CompositeUI.LocalCommandHandler("Select")> _
     Public Sub SelectHandler(ByVal sender As Object, ByVal e As System.EventArgs)
-        If Me.m_Controller.WorkItem.Status = Microsoft.Practices.CompositeUI.WorkItemStatus.Active Then
+        If InValidState() Then
             ' Setting the parent form's DialogResult closes it when it is shown modally, and
-            ' callers read SelectedRow afterwards. The row is Nothing if none is current.
+            ' callers read SelectedRow afterwards.
             Me.m_RowSelected = CurrentDataRow()
             Me.ParentForm.DialogResult = DialogResult.OK
         End If

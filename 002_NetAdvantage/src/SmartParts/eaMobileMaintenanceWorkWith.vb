@@ -295,8 +295,11 @@ Public Class eaMobileMaintenanceWorkWith
             ' Paging is switched off only for this fill and the previous setting is restored
             ' afterwards, so later refreshes page again.
             userControlDataGrideaMobileMaintenance.DataGrid.FillByPage = False
-            Me.FillData()
-            userControlDataGrideaMobileMaintenance.DataGrid.FillByPage = pageFill
+            Try
+                Me.FillData()
+            Finally
+                userControlDataGrideaMobileMaintenance.DataGrid.FillByPage = pageFill
+            End Try
         End If
     End Sub
 
@@ -348,7 +351,7 @@ Public Class eaMobileMaintenanceWorkWith
     <LocalCommandHandler("ExportExcel")> _
     Public Sub ExportExcelHandler(ByVal sender As Object, ByVal e As System.EventArgs)
         If m_Controller.WorkItem.Status = Microsoft.Practices.CompositeUI.WorkItemStatus.Active Then
-            Dim sfd As SaveFileDialog = New SaveFileDialog()
+            Using sfd As SaveFileDialog = New SaveFileDialog()
 
             sfd.DefaultExt = "xls"
             sfd.Filter = "Excel file (*.xls)|*.xls"
@@ -359,6 +362,7 @@ Public Class eaMobileMaintenanceWorkWith
                 ' Opens the exported file with whatever program the system associates with .xls.
                 System.Diagnostics.Process.Start(sfd.FileName)
             End If
+            End Using
         End If
     End Sub
 
@@ -385,10 +389,9 @@ Public Class eaMobileMaintenanceWorkWith
     <LocalCommandHandler("Select")> _
     Public Sub SelectHandler(ByVal sender As Object, ByVal e As System.EventArgs)
 
-        If m_Controller.WorkItem.Status = Microsoft.Practices.CompositeUI.WorkItemStatus.Active Then
+        If InValidState() Then
             m_RowSelected = Me.CurrentDataRow
             ' Setting the parent form's DialogResult closes it when it is shown modally.
-            ' SelectedRow can be Nothing if no row was current.
             Me.ParentForm.DialogResult = DialogResult.OK
         End If
 

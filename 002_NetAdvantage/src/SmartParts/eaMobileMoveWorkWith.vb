@@ -224,8 +224,11 @@ Partial Public Class eaMobileMoveWorkWith
        		' previous setting is then restored. Later Refresh calls page again.
        		Dim fillByPage As Boolean = Me.userControlDataGrideaMobileMove.DataGrid.FillByPage
        		Me.userControlDataGrideaMobileMove.DataGrid.FillByPage = False
-       		Me.FillData()
-       		Me.userControlDataGrideaMobileMove.DataGrid.FillByPage = fillByPage
+       		Try
+       			Me.FillData()
+       		Finally
+       			Me.userControlDataGrideaMobileMove.DataGrid.FillByPage = fillByPage
+       		End Try
 		End If
     End Sub
 
@@ -276,7 +279,7 @@ Partial Public Class eaMobileMoveWorkWith
     Public Sub ExportExcelHandler(ByVal sender As Object, ByVal e As EventArgs)
 
         If Me.m_Controller.WorkItem.Status = WorkItemStatus.Active Then
-            Dim saveFileDialog As New SaveFileDialog
+            Using saveFileDialog As New SaveFileDialog
             saveFileDialog.DefaultExt = "xls"
             saveFileDialog.Filter = "Excel file (*.xls)|*.xls"
 
@@ -286,6 +289,7 @@ Partial Public Class eaMobileMoveWorkWith
                 ' Opens the exported file with whatever application is associated with .xls.
                 System.Diagnostics.Process.Start(saveFileDialog.FileName)
             End If
+            End Using
         End If
 
     End Sub
@@ -312,10 +316,10 @@ Partial Public Class eaMobileMoveWorkWith
 
     <LocalCommandHandler("Select")> _
     Public Sub SelectHandler(ByVal sender As Object, ByVal e As EventArgs)
-        If Me.m_Controller.WorkItem.Status = WorkItemStatus.Active Then
+        If InValidState() Then
             m_RowSelected = CurrentDataRow
             ' Setting the parent form's DialogResult closes it when it is shown modally. The
-            ' caller then reads SelectedRow, which is Nothing if no row was current.
+            ' caller then reads SelectedRow.
             ParentForm.DialogResult = DialogResult.OK
         End If
     End Sub

@@ -279,8 +279,11 @@ Namespace SmartParts
             If Me.m_Controller.WorkItem.Status = WorkItemStatus.Active Then
                 Dim l_FillByPage As Boolean = userControlDataGrideaMobileNewLocations.DataGrid.FillByPage
                 userControlDataGrideaMobileNewLocations.DataGrid.FillByPage = False
-                FillData()
-                userControlDataGrideaMobileNewLocations.DataGrid.FillByPage = l_FillByPage
+                Try
+                    FillData()
+                Finally
+                    userControlDataGrideaMobileNewLocations.DataGrid.FillByPage = l_FillByPage
+                End Try
             End If
         End Sub
 
@@ -334,7 +337,7 @@ Namespace SmartParts
         <LocalCommandHandler("ExportExcel")> _
         Public Sub ExportExcelHandler(ByVal sender As Object, ByVal e As EventArgs)
             If Me.m_Controller.WorkItem.Status = WorkItemStatus.Active Then
-                Dim fd As New System.Windows.Forms.SaveFileDialog
+                Using fd As New System.Windows.Forms.SaveFileDialog
 
                 fd.DefaultExt = "xls"
                 fd.Filter = "Excel file (*.xls)|*.xls"
@@ -348,6 +351,7 @@ Namespace SmartParts
                     System.Diagnostics.Process.Start(fd.FileName)
 
                 End If
+                End Using
             End If
 
         End Sub
@@ -378,9 +382,8 @@ Namespace SmartParts
 
         <LocalCommandHandler("Select")> _
         Public Sub SelectHandler(ByVal sender As Object, ByVal e As EventArgs)
-            If Me.m_Controller.WorkItem.Status = WorkItemStatus.Active Then
-                ' May store Nothing when no row is current. The caller reads SelectedRow after the
-                ' form closes.
+            If InValidState() Then
+                ' The caller reads SelectedRow after the form closes.
                 m_RowSelected = Me.CurrentDataRow
                 ' Setting DialogResult closes a modal parent form. ParentForm must not be Nothing.
                 Me.ParentForm.DialogResult = System.Windows.Forms.DialogResult.OK

@@ -273,8 +273,11 @@ Public Class eaSiteWorkWith
             ' setting is put back.
             Dim fillByPage As Boolean = userControlDataGrideaSite.DataGrid.FillByPage
             userControlDataGrideaSite.DataGrid.FillByPage = False
-            FillData()
-            userControlDataGrideaSite.DataGrid.FillByPage = fillByPage
+            Try
+                FillData()
+            Finally
+                userControlDataGrideaSite.DataGrid.FillByPage = fillByPage
+            End Try
         End If
     End Sub
 
@@ -326,7 +329,7 @@ Public Class eaSiteWorkWith
     <LocalCommandHandler("ExportExcel")> _
     Public Sub ExportExcelHandler(ByVal sender As Object, ByVal e As System.EventArgs)
         If m_Controller.WorkItem.Status = Microsoft.Practices.CompositeUI.WorkItemStatus.Active Then
-            Dim saveFileDialog1 As New SaveFileDialog()
+            Using saveFileDialog1 As New SaveFileDialog()
             ' If the user leaves out the extension, .xls is added. After the export, the file is
             ' opened with the program the shell associates with it.
             saveFileDialog1.DefaultExt = "xls"
@@ -336,6 +339,7 @@ Public Class eaSiteWorkWith
                 exporter.Export(userControlDataGrideaSite.DataGrid, saveFileDialog1.FileName)
                 System.Diagnostics.Process.Start(saveFileDialog1.FileName)
             End If
+            End Using
         End If
     End Sub
 
@@ -360,11 +364,10 @@ Public Class eaSiteWorkWith
 
     <LocalCommandHandler("Select")> _
     Public Sub SelectHandler(ByVal sender As Object, ByVal e As System.EventArgs)
-        If m_Controller.WorkItem.Status = Microsoft.Practices.CompositeUI.WorkItemStatus.Active Then
+        If InValidState() Then
             Me.m_RowSelected = CurrentDataRow
             ' Setting DialogResult closes the modal parent form, so this control must be hosted in
-            ' a form. If there is no current row, SelectedRow is Nothing even though the result is
-            ' OK.
+            ' a form.
             Me.ParentForm.DialogResult = DialogResult.OK
         End If
     End Sub

@@ -425,8 +425,11 @@ Partial Public Class eaTransactionWorkWith
         ' handled inside FillData, so the flag is also restored after them.
         Dim isByPage As Boolean = userControlDataGrideaTransaction.DataGrid.FillByPage
         userControlDataGrideaTransaction.DataGrid.FillByPage = False
-        Me.FillData()
-        userControlDataGrideaTransaction.DataGrid.FillByPage = isByPage
+        Try
+            Me.FillData()
+        Finally
+            userControlDataGrideaTransaction.DataGrid.FillByPage = isByPage
+        End Try
     End Sub
 
     ''' <summary>
@@ -498,7 +501,7 @@ Partial Public Class eaTransactionWorkWith
     <Deklarit.Practices.CompositeUI.LocalCommandHandler("ExportExcel")> _
     Public Sub ExportExcelHandler(ByVal sender As Object, ByVal e As System.EventArgs)
         If m_Controller.WorkItem.Status <> Microsoft.Practices.CompositeUI.WorkItemStatus.Active Then Exit Sub
-        Dim saveFileDialogExcel As New SaveFileDialog
+        Using saveFileDialogExcel As New SaveFileDialog
         ' Export happens only if the user confirms the dialog; cancelling does nothing.
         saveFileDialogExcel.DefaultExt = "xls"
         saveFileDialogExcel.Filter = "Excel file (*.xls)|*.xls"
@@ -508,6 +511,7 @@ Partial Public Class eaTransactionWorkWith
             ' The exported file is opened with the program associated with .xls.
             System.Diagnostics.Process.Start(saveFileDialogExcel.FileName)
         End If
+        End Using
     End Sub
 
     ''' <summary>
@@ -539,10 +543,10 @@ Partial Public Class eaTransactionWorkWith
     ''' <remarks>Sets the return value selected by the User</remarks>
     <Deklarit.Practices.CompositeUI.LocalCommandHandler("Select")> _
     Public Sub SelectHandler(ByVal sender As Object, ByVal e As System.EventArgs)
-        If m_Controller.WorkItem.Status <> Microsoft.Practices.CompositeUI.WorkItemStatus.Active Then Exit Sub
+        If Not InValidState() Then Exit Sub
 
-        ' m_RowSelected is Nothing when the grid has no current row. Setting DialogResult closes
-        ' the parent form when it is shown modally, so this view must be hosted on a form.
+        ' Setting DialogResult closes the parent form when it is shown modally, so this view must
+        ' be hosted on a form.
         m_RowSelected = CurrentDataRow
         Me.ParentForm.DialogResult = DialogResult.OK
     End Sub

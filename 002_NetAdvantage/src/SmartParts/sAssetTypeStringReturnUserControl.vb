@@ -296,8 +296,11 @@ Namespace SmartParts
                 ' Paging is switched off only for this one fill so that every page is loaded. The
                 ' caller's FillByPage setting is restored afterwards.
                 Me.userControlDataGridsAssetTypeStringReturn.DataGrid.FillByPage = False
-                Me.FillData()
-                Me.userControlDataGridsAssetTypeStringReturn.DataGrid.FillByPage = bFillByPage
+                Try
+                    Me.FillData()
+                Finally
+                    Me.userControlDataGridsAssetTypeStringReturn.DataGrid.FillByPage = bFillByPage
+                End Try
             End If
 			
 		End Sub
@@ -315,16 +318,18 @@ Namespace SmartParts
 		Public Sub ExportExcelHandler(ByVal sender As Object, ByVal e As EventArgs)
 			
             If Me.m_Controller.WorkItem.Status = WorkItemStatus.Active Then
-                Dim saveFileDialog As New SaveFileDialog
+                Using saveFileDialog As New SaveFileDialog
                 saveFileDialog.DefaultExt = "xls"
                 saveFileDialog.Filter = "Excel file (*.xls)|*.xls"
                 ' After export the file is opened with whatever program the system associates with
                 ' .xls.
                 If (saveFileDialog.ShowDialog() = DialogResult.OK) Then
-                    Dim ultraGridExcelExporter As New Infragistics.Win.UltraWinGrid.ExcelExport.UltraGridExcelExporter
+                    Using ultraGridExcelExporter As New Infragistics.Win.UltraWinGrid.ExcelExport.UltraGridExcelExporter
                     ultraGridExcelExporter.Export(Me.userControlDataGridsAssetTypeStringReturn.DataGrid, saveFileDialog.FileName)
+                    End Using
                     System.Diagnostics.Process.Start(saveFileDialog.FileName)
                 End If
+                End Using
             End If
 			
 		End Sub
@@ -349,7 +354,7 @@ Namespace SmartParts
 		<LocalCommandHandler("Select")> _
 		Public Sub SelectHandler(ByVal sender As Object, ByVal e As EventArgs)
 			
-            If Me.m_Controller.WorkItem.Status = WorkItemStatus.Active Then
+            If InValidState() Then
                 ' Setting DialogResult on the parent form closes it when it is shown modally. This
                 ' requires the control to be hosted in a form.
                 m_RowSelected = Me.CurrentDataRow

@@ -308,8 +308,11 @@ Namespace SmartParts
             ' disable FillByPage for load all data
             Dim oldValue As Boolean = Me.userControlDataGridsAssetType.DataGrid.FillByPage
             Me.userControlDataGridsAssetType.DataGrid.FillByPage = False
-            Me.FillData()
-            Me.userControlDataGridsAssetType.DataGrid.FillByPage = oldValue
+            Try
+                Me.FillData()
+            Finally
+                Me.userControlDataGridsAssetType.DataGrid.FillByPage = oldValue
+            End Try
         End If
     End Sub
 
@@ -321,18 +324,19 @@ Namespace SmartParts
 
     <LocalCommandHandler("ExportExcel")> Public Sub ExportExcelHandler(ByVal sender As Object, ByVal e As System.EventArgs)
         If Me.m_Controller.WorkItem.Status = WorkItemStatus.Active Then
-            Dim saveFileDialog1 As SaveFileDialog
-            saveFileDialog1 = New SaveFileDialog
+            Using saveFileDialog1 As New SaveFileDialog
             saveFileDialog1.DefaultExt = "xls"
             saveFileDialog1.Filter = "Excel file (*.xls)|*.xls"
 
             If saveFileDialog1.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
-                Dim excelExporter1 As New UltraGridExcelExporter
+                Using excelExporter1 As New UltraGridExcelExporter
                 excelExporter1.Export(Me.userControlDataGridsAssetType.DataGrid, saveFileDialog1.FileName)
+                End Using
                 ' This opens the saved file with whatever program Windows associates with .xls
                 ' files.
                 Diagnostics.Process.Start(saveFileDialog1.FileName)
             End If
+            End Using
         End If
     End Sub
 
@@ -353,10 +357,9 @@ Namespace SmartParts
     End Sub
 
     <LocalCommandHandler("Select")> Public Sub SelectHandler(ByVal sender As Object, ByVal e As System.EventArgs)
-        If Me.m_Controller.WorkItem.Status = WorkItemStatus.Active Then
+        If InValidState() Then
             ' The row is stored before DialogResult is set, because setting DialogResult to OK
-            ' closes the modal parent form and the caller then reads SelectedRow. If no row is
-            ' current, SelectedRow is Nothing.
+            ' closes the modal parent form and the caller then reads SelectedRow.
             m_RowSelected = CurrentDataRow()
             Me.ParentForm.DialogResult = DialogResult.OK
         End If

@@ -377,8 +377,11 @@ Partial Public Class sAssetUserControl
             ' Paging is switched off for this one fill so every matching row loads. The caller's
             ' setting is then restored.
             userControlDataGridsAsset.DataGrid.FillByPage = False
-            FillData()
-            userControlDataGridsAsset.DataGrid.FillByPage = fillByPage
+            Try
+                FillData()
+            Finally
+                userControlDataGridsAsset.DataGrid.FillByPage = fillByPage
+            End Try
         End If
     End Sub
     <LocalCommandHandler("Refresh")> _
@@ -390,15 +393,17 @@ Partial Public Class sAssetUserControl
     <LocalCommandHandler("ExportExcel")> _
     Public Sub ExportExcelHandler(ByVal sender As Object, ByVal e As System.EventArgs)
         If m_Controller.WorkItem.Status = WorkItemStatus.Active Then
-            Dim _SaveFileDialog As New SaveFileDialog()
+            Using _SaveFileDialog As New SaveFileDialog()
             _SaveFileDialog.DefaultExt = "xls"
             _SaveFileDialog.Filter = "Excel file (*.xls)|*.xls"
             If _SaveFileDialog.ShowDialog() = DialogResult.OK Then
-                Dim grdExcelExporter As New Infragistics.Win.UltraWinGrid.ExcelExport.UltraGridExcelExporter
+                Using grdExcelExporter As New Infragistics.Win.UltraWinGrid.ExcelExport.UltraGridExcelExporter
                 grdExcelExporter.Export(userControlDataGridsAsset.DataGrid, _SaveFileDialog.FileName)
+                End Using
                 ' This opens the exported file with whatever program is associated with .xls.
                 Process.Start(_SaveFileDialog.FileName)
             End If
+            End Using
         End If
     End Sub
 
@@ -420,9 +425,9 @@ Partial Public Class sAssetUserControl
 
     <LocalCommandHandler("Select")> _
     Public Sub SelectHandler(ByVal sender As Object, ByVal e As System.EventArgs)
-        If m_Controller.WorkItem.Status = WorkItemStatus.Active Then
-            ' m_RowSelected is Nothing when the grid has no current row. Setting DialogResult on
-            ' the parent form closes it when it was shown with ShowDialog.
+        If InValidState() Then
+            ' Setting DialogResult on the parent form closes it when it was shown with
+            ' ShowDialog.
             m_RowSelected = CurrentDataRow
             Me.ParentForm.DialogResult = DialogResult.OK
         End If

@@ -438,8 +438,11 @@ Partial Public Class sAssetViewUserControl
             Dim val As Boolean
             val = userControlDataGridsAssetView.DataGrid.FillByPage
             userControlDataGridsAssetView.DataGrid.FillByPage = False
-            FillData()
-            userControlDataGridsAssetView.DataGrid.FillByPage = val
+            Try
+                FillData()
+            Finally
+                userControlDataGridsAssetView.DataGrid.FillByPage = val
+            End Try
         End If
     End Sub
 
@@ -455,15 +458,17 @@ Partial Public Class sAssetViewUserControl
     Public Sub ExportExcelHandler(ByVal sender As Object, ByVal e As System.EventArgs)
         ' We only fill when the smartPart is the active one
         If m_Controller.WorkItem.Status = Microsoft.Practices.CompositeUI.WorkItemStatus.Active Then
-            Dim dlgExcel As SaveFileDialog = New SaveFileDialog
+            Using dlgExcel As SaveFileDialog = New SaveFileDialog
             dlgExcel.DefaultExt = "xls"
             dlgExcel.Filter = "Excel file (*.xls)|*.xls"
             If (dlgExcel.ShowDialog() = DialogResult.OK) Then
-                Dim excelExporter As New Infragistics.Win.UltraWinGrid.ExcelExport.UltraGridExcelExporter()
+                Using excelExporter As New Infragistics.Win.UltraWinGrid.ExcelExport.UltraGridExcelExporter()
                 excelExporter.Export(userControlDataGridsAssetView.DataGrid, dlgExcel.FileName)
+                End Using
                 ' This opens the exported file with whatever application is associated with .xls.
                 System.Diagnostics.Process.Start(dlgExcel.FileName)
             End If
+            End Using
         End If
     End Sub
 
@@ -487,7 +492,7 @@ Partial Public Class sAssetViewUserControl
     <Deklarit.Practices.CompositeUI.LocalCommandHandler("Select")> _
     Public Sub SelectHandler(ByVal sender As Object, ByVal e As System.EventArgs)
 
-        If m_Controller.WorkItem.Status = Microsoft.Practices.CompositeUI.WorkItemStatus.Active Then
+        If InValidState() Then
             ' The row is captured before the dialog result is set, so the caller can read
             ' SelectedRow once the form closes. This needs a ParentForm. Setting DialogResult on a
             ' modal form closes it.

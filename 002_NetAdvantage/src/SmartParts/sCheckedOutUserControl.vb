@@ -412,8 +412,11 @@ Partial Public Class sCheckedOutUserControl
             ' therefore keep the paging mode they had before.
             Dim hasToFillByPage As Boolean = Me.userControlDataGridsCheckedOut.DataGrid.FillByPage
             Me.userControlDataGridsCheckedOut.DataGrid.FillByPage = False
-            FillData()
-            Me.userControlDataGridsCheckedOut.DataGrid.FillByPage = hasToFillByPage
+            Try
+                FillData()
+            Finally
+                Me.userControlDataGridsCheckedOut.DataGrid.FillByPage = hasToFillByPage
+            End Try
         End If
 
     End Sub
@@ -434,7 +437,7 @@ Partial Public Class sCheckedOutUserControl
     Public Sub ExportExcelHandler(ByVal sender As Object, ByVal e As System.EventArgs)
         If Me.m_Controller.WorkItem.Status = WorkItemStatus.Active Then
 
-            Dim saveFileDialog As New SaveFileDialog
+            Using saveFileDialog As New SaveFileDialog
 
             ' DefaultExt is appended when the user types a name without an extension.
             saveFileDialog.DefaultExt = "xls"
@@ -442,13 +445,15 @@ Partial Public Class sCheckedOutUserControl
 
             If saveFileDialog.ShowDialog() = DialogResult.OK Then
 
-                Dim excelExport As Infragistics.Win.UltraWinGrid.ExcelExport.UltraGridExcelExporter = New Infragistics.Win.UltraWinGrid.ExcelExport.UltraGridExcelExporter
+                Using excelExport As Infragistics.Win.UltraWinGrid.ExcelExport.UltraGridExcelExporter = New Infragistics.Win.UltraWinGrid.ExcelExport.UltraGridExcelExporter
                 ' The export overwrites the chosen file. Process.Start then opens it with whatever
                 ' program is associated with .xls files.
                 excelExport.Export(Me.userControlDataGridsCheckedOut.DataGrid, saveFileDialog.FileName)
+                End Using
                 System.Diagnostics.Process.Start(saveFileDialog.FileName)
 
             End If
+            End Using
         End If
     End Sub
 
@@ -478,7 +483,7 @@ Partial Public Class sCheckedOutUserControl
     <DeKlarit.Practices.CompositeUI.LocalCommandHandler("Select")> _
     Public Sub SelectHandler(ByVal sender As Object, ByVal e As System.EventArgs)
 
-        If Me.m_Controller.WorkItem.Status = WorkItemStatus.Active Then
+        If InValidState() Then
             ' The row is stored before the dialog result is set. Callers read SelectedRow after
             ' the dialog closes, and setting DialogResult closes a modal parent form.
             m_RowSelected = Me.CurrentDataRow

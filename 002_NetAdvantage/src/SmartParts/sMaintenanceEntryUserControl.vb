@@ -372,8 +372,11 @@ Public Class sMaintenanceEntryUserControl
             ' afterwards, so later refreshes page again if they did before.
             Dim fillByPage As Boolean = userControlDataGridsMaintenanceEntry.DataGrid.FillByPage
             userControlDataGridsMaintenanceEntry.DataGrid.FillByPage = False
-            FillData()
-            userControlDataGridsMaintenanceEntry.DataGrid.FillByPage = fillByPage
+            Try
+                FillData()
+            Finally
+                userControlDataGridsMaintenanceEntry.DataGrid.FillByPage = fillByPage
+            End Try
         End If
     End Sub
 
@@ -386,16 +389,18 @@ Public Class sMaintenanceEntryUserControl
     <LocalCommandHandler("ExportExcel")> _
     Public Sub ExportExcelHandler(ByVal sender As Object, ByVal e As System.EventArgs)
         If m_Controller.WorkItem.Status = WorkItemStatus.Active Then
-            Dim save As New SaveFileDialog()
+            Using save As New SaveFileDialog()
             save.DefaultExt = "xls"
             save.Filter = "Excel file (*.xls)|*.xls"
             ' A cancelled dialog exports nothing.
             If save.ShowDialog = DialogResult.OK Then
-                Dim excelDocument As New Infragistics.Win.UltraWinGrid.ExcelExport.UltraGridExcelExporter()
+                Using excelDocument As New Infragistics.Win.UltraWinGrid.ExcelExport.UltraGridExcelExporter()
                 excelDocument.Export(Me.userControlDataGridsMaintenanceEntry.DataGrid, save.FileName)
+                End Using
                 ' This opens the exported file with whatever program Windows associates with .xls.
                 System.Diagnostics.Process.Start(save.FileName)
             End If
+            End Using
         End If
     End Sub
     <LocalCommandHandler("Print")> _
@@ -417,9 +422,9 @@ Public Class sMaintenanceEntryUserControl
 
     <LocalCommandHandler("Select")> _
     Public Sub SelectHandler(ByVal sender As Object, ByVal e As System.EventArgs)
-        If m_Controller.WorkItem.Status = WorkItemStatus.Active Then
-            ' The selected row may be Nothing when the grid has no current row. Setting
-            ' DialogResult closes the modal parent form, and the caller then reads SelectedRow.
+        If InValidState() Then
+            ' Setting DialogResult closes the modal parent form, and the caller then reads
+            ' SelectedRow.
             ' ParentForm must not be Nothing here.
             m_RowSelected = CurrentDataRow
             Me.ParentForm.DialogResult = DialogResult.OK

@@ -403,8 +403,11 @@ Public Class sMoveUserControl
             ' The previous FillByPage value is saved so that paging is off for this one fill only.
             Dim FillByPage As Boolean = userControlDataGridsMove.DataGrid.FillByPage
             userControlDataGridsMove.DataGrid.FillByPage = False
-            FillData()
-            userControlDataGridsMove.DataGrid.FillByPage = FillByPage
+            Try
+                FillData()
+            Finally
+                userControlDataGridsMove.DataGrid.FillByPage = FillByPage
+            End Try
         End If
     End Sub
 
@@ -418,16 +421,18 @@ Public Class sMoveUserControl
     <LocalCommandHandler("ExportExcel")> _
     Public Sub ExportExcelHandler(ByVal sender As Object, ByVal e As System.EventArgs)
         If m_Controller.WorkItem.Status = WorkItemStatus.Active Then
-            Dim filedialog As New System.Windows.Forms.SaveFileDialog
+            Using filedialog As New System.Windows.Forms.SaveFileDialog
             ' Export writes the .xls format, and the saved file is then opened with the program
             ' the shell has registered for that extension.
             filedialog.DefaultExt = "xls"
             filedialog.Filter = "Excel file (*.xls)|*.xls"
             If filedialog.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
-                Dim excelExp As New Infragistics.Win.UltraWinGrid.ExcelExport.UltraGridExcelExporter()
+                Using excelExp As New Infragistics.Win.UltraWinGrid.ExcelExport.UltraGridExcelExporter()
                 excelExp.Export(Me.userControlDataGridsMove.DataGrid, filedialog.FileName)
+                End Using
                 System.Diagnostics.Process.Start(filedialog.FileName)
             End If
+            End Using
         End If
     End Sub
 
@@ -449,9 +454,7 @@ Public Class sMoveUserControl
 
     <LocalCommandHandler("Select")> _
     Public Sub SelectHandler(ByVal sender As Object, ByVal e As System.EventArgs)
-        If m_Controller.WorkItem.Status = WorkItemStatus.Active Then
-            ' A Nothing row is stored when the grid has no current row, yet the dialog still
-            ' closes with OK.
+        If InValidState() Then
             m_RowSelected = Me.CurrentDataRow
             ' Setting DialogResult on a modal parent form closes it; ParentForm must not be
             ' Nothing here.

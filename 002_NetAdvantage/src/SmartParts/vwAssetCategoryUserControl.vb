@@ -299,8 +299,11 @@ Namespace SmartParts
             ' afterwards.
             Dim bFillByPage As Boolean = userControlDataGridvwAssetCategory.DataGrid.FillByPage
             userControlDataGridvwAssetCategory.DataGrid.FillByPage = False
-            FillData()
-            userControlDataGridvwAssetCategory.DataGrid.FillByPage = bFillByPage
+            Try
+                FillData()
+            Finally
+                userControlDataGridvwAssetCategory.DataGrid.FillByPage = bFillByPage
+            End Try
         End If
     End Sub
 
@@ -314,14 +317,16 @@ Namespace SmartParts
         If Controller.WorkItem.Status = Microsoft.Practices.CompositeUI.WorkItemStatus.Active Then
             ' The export uses the .xls format. Process.Start then opens the file with whatever
             ' application is associated with .xls.
-            Dim saveDialog As New SaveFileDialog
+            Using saveDialog As New SaveFileDialog
             saveDialog.DefaultExt = "xls"
             saveDialog.Filter = "Excel file (*.xls)|*.xls"
             If saveDialog.ShowDialog() = DialogResult.OK Then
-                Dim excExporter As New Infragistics.Win.UltraWinGrid.ExcelExport.UltraGridExcelExporter()
+                Using excExporter As New Infragistics.Win.UltraWinGrid.ExcelExport.UltraGridExcelExporter()
                 excExporter.Export(CType(userControlDataGridvwAssetCategory.DataGrid, Infragistics.Win.UltraWinGrid.UltraGrid), saveDialog.FileName)
+                End Using
                 Process.Start(saveDialog.FileName)
             End If
+            End Using
         End If
     End Sub
     <Deklarit.Practices.CompositeUI.LocalCommandHandler("Print")> Public Sub PrintHandler(ByVal sender As Object, ByVal e As EventArgs)
@@ -343,8 +348,8 @@ Namespace SmartParts
     End Sub
 
     <Deklarit.Practices.CompositeUI.LocalCommandHandler("Select")> Public Sub SelectHandler(ByVal sender As Object, ByVal e As EventArgs)
-        If Controller.WorkItem.Status = Microsoft.Practices.CompositeUI.WorkItemStatus.Active Then
-            ' This may be Nothing when no row is current. Callers read it through SelectedRow.
+        If InValidState() Then
+            ' Callers read it through SelectedRow.
             m_RowSelected = CurrentDataRow
             ' This assumes the control is hosted in a form. Setting DialogResult closes that form
             ' when it is shown modally.

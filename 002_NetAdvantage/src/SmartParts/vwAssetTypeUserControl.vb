@@ -287,8 +287,11 @@ Public Class vwAssetTypeUserControl
             ' afterwards. Later Refresh calls therefore page as they did before.
             Dim fill As Boolean = Me.userControlDataGridvwAssetType.DataGrid.FillByPage
             Me.userControlDataGridvwAssetType.DataGrid.FillByPage = False
-            FillData()
-            Me.userControlDataGridvwAssetType.DataGrid.FillByPage = fill
+            Try
+                FillData()
+            Finally
+                Me.userControlDataGridvwAssetType.DataGrid.FillByPage = fill
+            End Try
         End If
     End Sub
 
@@ -302,17 +305,19 @@ Public Class vwAssetTypeUserControl
     <LocalCommandHandler("ExportExcel")> _
     Public Sub ExportExcelHandler(ByVal sender As Object, ByVal e As System.EventArgs)
         If m_Controller.WorkItem.Status = Microsoft.Practices.CompositeUI.WorkItemStatus.Active Then
-            Dim dialogo As New SaveFileDialog()
+            Using dialogo As New SaveFileDialog()
             dialogo.DefaultExt = "xls"
             dialogo.Filter = "Excel file (*.xls)|*.xls"
 
             ' The file is written and then opened with the application that Windows associates
             ' with .xls. Cancelling the dialog exports nothing.
             If dialogo.ShowDialog() = DialogResult.OK Then
-                Dim Exportador As New Infragistics.Win.UltraWinGrid.ExcelExport.UltraGridExcelExporter
+                Using Exportador As New Infragistics.Win.UltraWinGrid.ExcelExport.UltraGridExcelExporter
                 Exportador.Export(Me.userControlDataGridvwAssetType.DataGrid, dialogo.FileName())
+                End Using
                 Process.Start(dialogo.FileName)
             End If
+            End Using
         End If
     End Sub
 
@@ -333,10 +338,9 @@ Public Class vwAssetTypeUserControl
 
     <LocalCommandHandler("Select")> _
     Public Sub SelectHandler(ByVal sender As Object, ByVal e As System.EventArgs)
-        If m_Controller.WorkItem.Status = Microsoft.Practices.CompositeUI.WorkItemStatus.Active Then
-            ' m_RowSelected is Nothing when no row is current. Setting the parent form's
-            ' DialogResult closes it when it is shown modally, and the caller then reads
-            ' SelectedRow.
+        If InValidState() Then
+            ' Setting the parent form's DialogResult closes it when it is shown modally, and the
+            ' caller then reads SelectedRow.
             m_RowSelected = CurrentDataRow
             Me.ParentForm.DialogResult = DialogResult.OK
         End If

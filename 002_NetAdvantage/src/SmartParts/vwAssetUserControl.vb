@@ -268,8 +268,11 @@ Public Class vwAssetUserControl
             userControlDataGridvwAsset.DataGrid.FillByPage = False
             ' FillByPage is turned off only for this fill, and the previous setting is put back
             ' afterwards.
-            FillData()
-            userControlDataGridvwAsset.DataGrid.FillByPage = FillByPageSet
+            Try
+                FillData()
+            Finally
+                userControlDataGridvwAsset.DataGrid.FillByPage = FillByPageSet
+            End Try
         End If
     End Sub
 
@@ -281,15 +284,17 @@ Public Class vwAssetUserControl
     <Deklarit.Practices.CompositeUI.LocalCommandHandler("ExportExcel")> _
     Public Sub ExportExcelHandler(ByVal sender As Object, ByVal e As System.EventArgs)
         If m_Controller.WorkItem.Status = WorkItemStatus.Active Then
-            Dim saveFileDialog As New SaveFileDialog
+            Using saveFileDialog As New SaveFileDialog
             saveFileDialog.DefaultExt = "xls"
             saveFileDialog.Filter = "Excel file (*.xls)|*.xls"
             If saveFileDialog.ShowDialog = DialogResult.OK Then
-                Dim excelExporter As New UltraGridExcelExporter
+                Using excelExporter As New UltraGridExcelExporter
                 excelExporter.Export(userControlDataGridvwAsset.DataGrid, saveFileDialog.FileName)
+                End Using
                 ' The saved file is opened with the program Windows associates with .xls.
                 System.Diagnostics.Process.Start(saveFileDialog.FileName)
             End If
+            End Using
         End If
     End Sub
 
@@ -309,8 +314,8 @@ Public Class vwAssetUserControl
 
     <Deklarit.Practices.CompositeUI.LocalCommandHandler("Select")> _
     Public Sub SelectHandler(ByVal sender As Object, ByVal e As System.EventArgs)
-        If m_Controller.WorkItem.Status = WorkItemStatus.Active Then
-            ' The row comes from CurrentDataRow and may be Nothing when no row is current.
+        If InValidState() Then
+            ' The row comes from CurrentDataRow.
             m_RowSelected = CurrentDataRow
             ' Setting the parent form's DialogResult closes it when it was shown as a dialog. The
             ' control must be hosted on a form.

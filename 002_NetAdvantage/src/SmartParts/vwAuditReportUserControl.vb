@@ -257,8 +257,11 @@ Public Class vwAuditReportUserControl
             ' full load.
             Dim fillByPage As Boolean = Me.userControlDataGridvwAuditReport.DataGrid.FillByPage
             Me.userControlDataGridvwAuditReport.DataGrid.FillByPage = False
-            FillData()
-            Me.userControlDataGridvwAuditReport.DataGrid.FillByPage = fillByPage
+            Try
+                FillData()
+            Finally
+                Me.userControlDataGridvwAuditReport.DataGrid.FillByPage = fillByPage
+            End Try
         End If
     End Sub
 #End Region
@@ -283,16 +286,18 @@ Public Class vwAuditReportUserControl
         Public Sub ExportExcelHandler(ByVal sender As Object, ByVal e As System.EventArgs)
 
         If Me.m_Controller.WorkItem.Status = Microsoft.Practices.CompositeUI.WorkItemStatus.Active Then
-            Dim SaveFileDialog1 As New System.Windows.Forms.SaveFileDialog()
+            Using SaveFileDialog1 As New System.Windows.Forms.SaveFileDialog()
             SaveFileDialog1.DefaultExt = "xls"
             SaveFileDialog1.Filter = "Excel file (*.xls)|*.xls"
             ' Cancel does nothing. On OK the grid is exported to .xls and the file is opened with
             ' whatever application the shell associates with it.
             If SaveFileDialog1.ShowDialog = DialogResult.OK Then
-                Dim ExcelExport As New Infragistics.Win.UltraWinGrid.ExcelExport.UltraGridExcelExporter()
+                Using ExcelExport As New Infragistics.Win.UltraWinGrid.ExcelExport.UltraGridExcelExporter()
                 ExcelExport.Export(Me.userControlDataGridvwAuditReport.DataGrid, SaveFileDialog1.FileName)
+                End Using
                 System.Diagnostics.Process.Start(SaveFileDialog1.FileName)
             End If
+            End Using
         End If
     End Sub
 
@@ -327,11 +332,10 @@ Public Class vwAuditReportUserControl
     <LocalCommandHandler("Select")> _
         Public Sub SelectHandler(ByVal sender As Object, ByVal e As EventArgs)
 
-        If Me.m_Controller.WorkItem.Status = Microsoft.Practices.CompositeUI.WorkItemStatus.Active Then
+        If InValidState() Then
 
             ' The row is stored before DialogResult is set, because setting it closes a modal
-            ' parent form. SelectedRow is Nothing when no row is current. ParentForm must not be
-            ' Nothing.
+            ' parent form. ParentForm must not be Nothing.
             Me.m_RowSelected = Me.CurrentDataRow
             Me.ParentForm.DialogResult = System.Windows.Forms.DialogResult.OK
         End If

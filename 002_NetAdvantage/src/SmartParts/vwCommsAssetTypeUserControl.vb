@@ -304,8 +304,11 @@ Partial Public Class vwCommsAssetTypeUserControl
         If Me.m_Controller.WorkItem.Status = WorkItemStatus.Active Then
             Dim fillByPage As Boolean = Me.userControlDataGridvwCommsAssetType.DataGrid.FillByPage
             Me.userControlDataGridvwCommsAssetType.DataGrid.FillByPage = False
-            Me.FillData()
-            Me.userControlDataGridvwCommsAssetType.DataGrid.FillByPage = fillByPage
+            Try
+                Me.FillData()
+            Finally
+                Me.userControlDataGridvwCommsAssetType.DataGrid.FillByPage = fillByPage
+            End Try
         End If
     End Sub
 
@@ -318,8 +321,7 @@ Partial Public Class vwCommsAssetTypeUserControl
 
     <LocalCommandHandler("ExportExcel")> Public Sub ExportExcelHandler(ByVal sender As Object, ByVal e As EventArgs)
         If Me.m_Controller.WorkItem.Status = WorkItemStatus.Active Then
-            Dim saveDialog As New SaveFileDialog
-            Dim exporter As Infragistics.Win.UltraWinGrid.ExcelExport.UltraGridExcelExporter
+            Using saveDialog As New SaveFileDialog
 
             'Export an excel
             saveDialog.DefaultExt = "xls"
@@ -329,14 +331,16 @@ Partial Public Class vwCommsAssetTypeUserControl
             ' whatever program the system associates with .xls.
             If saveDialog.ShowDialog = DialogResult.OK Then
                 ' Create a UltraGridExcelExporter
-                exporter = New Infragistics.Win.UltraWinGrid.ExcelExport.UltraGridExcelExporter
+                Using exporter As New Infragistics.Win.UltraWinGrid.ExcelExport.UltraGridExcelExporter
 
                 ' Perform the export 
                 exporter.Export(Me.userControlDataGridvwCommsAssetType.DataGrid, saveDialog.FileName)
+                End Using
 
                 ' Open the newly creeated document
                 System.Diagnostics.Process.Start(saveDialog.FileName)
             End If
+            End Using
         End If
     End Sub
 
@@ -367,7 +371,7 @@ Partial Public Class vwCommsAssetTypeUserControl
     ''' SelectedRow once the form closes. SelectedRow is Nothing if no row was current.
     ''' </summary>
     <LocalCommandHandler("Select")> Public Sub SelectHandler(ByVal sender As Object, ByVal e As EventArgs)
-        If Me.m_Controller.WorkItem.Status = WorkItemStatus.Active Then
+        If InValidState() Then
             'Select Action
             m_RowSelected = Me.CurrentDataRow
             Me.ParentForm.DialogResult = DialogResult.OK

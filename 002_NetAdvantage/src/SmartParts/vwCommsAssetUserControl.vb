@@ -317,8 +317,11 @@ Namespace SmartParts
                 ' put back.
                 Dim fillByPage As Boolean = userControlDataGridvwCommsAsset.DataGrid.FillByPage
                 userControlDataGridvwCommsAsset.DataGrid.FillByPage = False
-                FillData()
-                userControlDataGridvwCommsAsset.DataGrid.FillByPage = fillByPage
+                Try
+                    FillData()
+                Finally
+                    userControlDataGridvwCommsAsset.DataGrid.FillByPage = fillByPage
+                End Try
 
             End If
         End Sub
@@ -334,16 +337,18 @@ Namespace SmartParts
         <LocalCommandHandler("ExportExcel")> _
         Public Sub ExportExcelHandler(ByVal sender As Object, ByVal e As EventArgs)
             If m_Controller.WorkItem.Status = WorkItemStatus.Active Then
-                Dim saveFileDialog1 As New SaveFileDialog()
+                Using saveFileDialog1 As New SaveFileDialog()
                 saveFileDialog1.DefaultExt = "xls"
                 saveFileDialog1.Filter = "Excel file (*.xls)|*.xls"
                 ' After a successful export the file is opened with whatever program Windows
                 ' associates with .xls.
                 If (saveFileDialog1.ShowDialog() = DialogResult.OK) Then
-                    Dim excelExporter As UltraGridExcelExporter = New UltraGridExcelExporter()
+                    Using excelExporter As UltraGridExcelExporter = New UltraGridExcelExporter()
                     excelExporter.Export(userControlDataGridvwCommsAsset.DataGrid, saveFileDialog1.FileName)
+                    End Using
                     Process.Start(saveFileDialog1.FileName)
                 End If
+                End Using
             End If
         End Sub
 
@@ -366,10 +371,8 @@ Namespace SmartParts
 
         <LocalCommandHandler("Select")> _
         Public Sub SelectHandler(ByVal sender As Object, ByVal e As EventArgs)
-            If m_Controller.WorkItem.Status = WorkItemStatus.Active Then
-                ' CurrentDataRow is Nothing when the grid has no current row, and the dialog still
-                ' closes with OK. ParentForm must be set, so the control has to be hosted in a
-                ' form.
+            If InValidState() Then
+                ' ParentForm must be set, so the control has to be hosted in a form.
                 m_RowSelected = CurrentDataRow
                 Me.ParentForm.DialogResult = DialogResult.OK
             End If

@@ -227,8 +227,11 @@ Namespace SmartParts
                 ' FillData returns normally.
                 Dim oldFillByPage As Boolean = Me.userControlDataGridvwCommsLocation.DataGrid.FillByPage
                 Me.userControlDataGridvwCommsLocation.DataGrid.FillByPage = False
-                FillData()
-                Me.userControlDataGridvwCommsLocation.DataGrid.FillByPage = oldFillByPage
+                Try
+                    FillData()
+                Finally
+                    Me.userControlDataGridvwCommsLocation.DataGrid.FillByPage = oldFillByPage
+                End Try
             End If
         End Sub
 
@@ -243,17 +246,19 @@ Namespace SmartParts
         <Deklarit.Practices.CompositeUI.LocalCommandHandlerAttribute("ExportExcel")> Public Sub ExportExcelHandler(ByVal sender As System.Object, ByVal e As System.EventArgs)
             Dim controllerActive As Boolean = m_Controller.WorkItem.Status = WorkItemStatus.Active
             If controllerActive Then
-                Dim sf As New SaveFileDialog
+                Using sf As New SaveFileDialog
                 sf.DefaultExt = "xls"
                 sf.Filter = "Excel file (*.xls)|*.xls"
                 ' Cancelling the save dialog skips the export. After exporting, the file is opened
                 ' with whatever application the shell associates with .xls.
                 controllerActive = sf.ShowDialog = DialogResult.OK
                 If controllerActive Then
-                    Dim export As New Infragistics.Win.UltraWinGrid.ExcelExport.UltraGridExcelExporter
+                    Using export As New Infragistics.Win.UltraWinGrid.ExcelExport.UltraGridExcelExporter
                     export.Export(Me.userControlDataGridvwCommsLocation.DataGrid, sf.FileName)
+                    End Using
                     System.Diagnostics.Process.Start(sf.FileName)
                 End If
+                End Using
             End If
         End Sub
 
@@ -275,9 +280,7 @@ Namespace SmartParts
         End Sub
 
         <Deklarit.Practices.CompositeUI.LocalCommandHandlerAttribute("Select")> Public Sub SelectHandler(ByVal sender As Object, ByVal e As System.EventArgs)
-            If m_Controller.WorkItem.Status = WorkItemStatus.Active Then
-                ' Stores Nothing when no row is current, so callers of SelectedRow must allow for
-                ' that.
+            If InValidState() Then
                 m_RowSelected = CurrentDataRow
                 ' Requires the control to be hosted on a form. Setting DialogResult closes a modal
                 ' parent, which then reads SelectedRow.

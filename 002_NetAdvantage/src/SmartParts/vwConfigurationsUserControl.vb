@@ -329,8 +329,11 @@ Partial Public Class vwConfigurationsUserControl
             ' setting is put back afterwards.
             Dim FillByPage As Boolean = userControlDataGridvwConfigurations.DataGrid.FillByPage
             userControlDataGridvwConfigurations.DataGrid.FillByPage = False
-            FillData()
-            userControlDataGridvwConfigurations.DataGrid.FillByPage = FillByPage
+            Try
+                FillData()
+            Finally
+                userControlDataGridvwConfigurations.DataGrid.FillByPage = FillByPage
+            End Try
         End If
     End Sub
 
@@ -346,15 +349,17 @@ Partial Public Class vwConfigurationsUserControl
     Public Sub ExportExcelHandler(ByVal sender As Object, ByVal e As System.EventArgs)
         Dim status As Microsoft.Practices.CompositeUI.WorkItemStatus = m_Controller.WorkItem.Status
         If status = WorkItemStatus.Active Then
-            Dim sfd As New SaveFileDialog
+            Using sfd As New SaveFileDialog
             sfd.DefaultExt = "xls"
             sfd.Filter = "Excel file (*.xls)|*.xls"
             If sfd.ShowDialog() = DialogResult.OK Then
-                Dim ultraGridExcelExporter1 As New UltraGridExcelExporter
+                Using ultraGridExcelExporter1 As New UltraGridExcelExporter
                 ultraGridExcelExporter1.Export(userControlDataGridvwConfigurations.DataGrid, sfd.FileName)
+                End Using
                 ' Opens the exported file with the application associated with its extension.
                 System.Diagnostics.Process.Start(sfd.FileName)
             End If
+            End Using
         End If
     End Sub
 
@@ -379,10 +384,7 @@ Partial Public Class vwConfigurationsUserControl
 
     <LocalCommandHandler("Select")> _
     Public Sub SelectHandler(ByVal sender As Object, ByVal e As System.EventArgs)
-        Dim status As Microsoft.Practices.CompositeUI.WorkItemStatus = m_Controller.WorkItem.Status
-        If status = WorkItemStatus.Active Then
-            ' If no row is current, SelectedRow is Nothing, yet the parent form still closes with
-            ' OK.
+        If InValidState() Then
             m_RowSelected = CurrentDataRow
             ' Setting DialogResult on a form shown with ShowDialog closes it and returns control
             ' to the caller.

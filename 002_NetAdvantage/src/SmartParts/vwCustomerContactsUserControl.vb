@@ -359,8 +359,11 @@ Namespace SmartParts
                 ' afterwards, so later Refresh calls page again.
                 Dim oldFillByPage As Boolean = Me.userControlDataGridvwCustomerContacts.DataGrid.FillByPage
                 Me.userControlDataGridvwCustomerContacts.DataGrid.FillByPage = False
-                FillData()
-                Me.userControlDataGridvwCustomerContacts.DataGrid.FillByPage = oldFillByPage
+                Try
+                    FillData()
+                Finally
+                    Me.userControlDataGridvwCustomerContacts.DataGrid.FillByPage = oldFillByPage
+                End Try
             End If
         End Sub
 
@@ -381,16 +384,18 @@ Namespace SmartParts
         Public Sub ExportExcelHandler(ByVal sender As Object, ByVal e As EventArgs)
             If m_Controller.WorkItem.Status = Microsoft.Practices.CompositeUI.WorkItemStatus.Active Then
                 ' Only the .xls extension is offered. On Cancel nothing is exported.
-                Dim Xls As New SaveFileDialog
+                Using Xls As New SaveFileDialog
                 Xls.DefaultExt = "xls"
                 Xls.Filter = "Excel file (*.xls)|*.xls"
 
                 If Xls.ShowDialog() = DialogResult.OK Then
-                    Dim ExcelExporter As New UltraGridExcelExporter
+                    Using ExcelExporter As New UltraGridExcelExporter
                     ExcelExporter.Export(Me.userControlDataGridvwCustomerContacts.DataGrid, Xls.FileName)
+                    End Using
                     ' The exported file is opened with the program the system associates with it.
                     Process.Start(Xls.FileName)
                 End If
+                End Using
             End If
         End Sub
 
@@ -420,9 +425,8 @@ Namespace SmartParts
         ''' </summary>
         <LocalCommandHandler("Select")> _
         Public Sub SelectHandler(ByVal sender As Object, ByVal e As EventArgs)
-            If m_Controller.WorkItem.Status = Microsoft.Practices.CompositeUI.WorkItemStatus.Active Then
-                ' When no row is current, SelectedRow becomes Nothing, yet the parent form is
-                ' still closed with OK. A parent form must exist here.
+            If InValidState() Then
+                ' A parent form must exist here.
                 m_RowSelected = Me.CurrentDataRow
                 Me.ParentForm.DialogResult = DialogResult.OK
             End If

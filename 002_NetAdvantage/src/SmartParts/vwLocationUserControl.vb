@@ -315,9 +315,12 @@ Partial Public Class vwLocationUserControl
             ' Paging is switched off only for this one fill, then the caller's setting is
             ' restored. If FillData throws, the flag stays False.
             userControlDataGridvwLocation.DataGrid.FillByPage = False
-            Me.FillData()
+            Try
+                Me.FillData()
 
-            userControlDataGridvwLocation.DataGrid.FillByPage = bPaging
+            Finally
+                userControlDataGridvwLocation.DataGrid.FillByPage = bPaging
+            End Try
 
         End If
     End Sub
@@ -332,16 +335,17 @@ Partial Public Class vwLocationUserControl
     <Deklarit.Practices.CompositeUI.LocalCommandHandler("ExportExcel")> _
     Public Sub ExportExcelHandler(ByVal sender As Object, ByVal e As System.EventArgs)
         If m_Controller.WorkItem.Status = Microsoft.Practices.CompositeUI.WorkItemStatus.Active Then
-            Dim dgdExcel As New Windows.Forms.SaveFileDialog
-            Dim UltraGridExcelExporter As UltraGridExcelExporter
+            Using dgdExcel As New Windows.Forms.SaveFileDialog
             dgdExcel.DefaultExt = "xls"
             dgdExcel.Filter = "Excel file (*.xls)|*.xls"
             If dgdExcel.ShowDialog = Windows.Forms.DialogResult.OK Then
-                UltraGridExcelExporter = New UltraGridExcelExporter
+                Using UltraGridExcelExporter As New UltraGridExcelExporter
                 UltraGridExcelExporter.Export(userControlDataGridvwLocation.DataGrid, dgdExcel.FileName)
+                End Using
                 ' Opens the exported file with whatever program the shell associates with .xls.
                 Process.Start(dgdExcel.FileName)
             End If
+            End Using
         End If
     End Sub
 
@@ -365,7 +369,7 @@ Partial Public Class vwLocationUserControl
 
      <Deklarit.Practices.CompositeUI.LocalCommandHandler("Select")> _
     Public Sub SelectHandler(ByVal sender As Object, ByVal e As System.EventArgs)
-        If m_Controller.WorkItem.Status = Microsoft.Practices.CompositeUI.WorkItemStatus.Active Then
+        If InValidState() Then
 
             m_RowSelected = CurrentDataRow
             ' Setting DialogResult closes the parent form when it is shown modally. ParentForm

@@ -238,8 +238,11 @@ Inherits System.Windows.Forms.UserControl
     End If
     Dim fillByPage As Boolean = Me.userControlDataGridvwMaintenanceCompany.DataGrid.FillByPage
     Me.userControlDataGridvwMaintenanceCompany.DataGrid.FillByPage = False
-    FillData()
-    Me.userControlDataGridvwMaintenanceCompany.DataGrid.FillByPage = fillByPage
+    Try
+      FillData()
+    Finally
+      Me.userControlDataGridvwMaintenanceCompany.DataGrid.FillByPage = fillByPage
+    End Try
   End Sub
 
   <LocalCommandHandler("Refresh")> _
@@ -255,17 +258,19 @@ Inherits System.Windows.Forms.UserControl
     If Me.Controller.WorkItem.Status <> WorkItemStatus.Active Then
       Exit Sub
     End If
-    Dim ultraSaveFileDialog As System.Windows.Forms.SaveFileDialog = New System.Windows.Forms.SaveFileDialog
+    Using ultraSaveFileDialog As System.Windows.Forms.SaveFileDialog = New System.Windows.Forms.SaveFileDialog
     ultraSaveFileDialog.DefaultExt = "xls"
     ultraSaveFileDialog.Filter = "Excel file (*.xls)|*.xls"
     ' Cancelling the dialog exports nothing.
     If ultraSaveFileDialog.ShowDialog() <> DialogResult.OK Then
       Exit Sub
     End If
-    Dim excelExport As New Infragistics.Win.UltraWinGrid.ExcelExport.UltraGridExcelExporter
+    Using excelExport As New Infragistics.Win.UltraWinGrid.ExcelExport.UltraGridExcelExporter
     excelExport.Export(Me.userControlDataGridvwMaintenanceCompany.DataGrid, ultraSaveFileDialog.FileName)
+    End Using
     ' Opens the exported file with the program associated with .xls files.
     System.Diagnostics.Process.Start(ultraSaveFileDialog.FileName)
+    End Using
   End Sub
 
   <LocalCommandHandler("Print")> _
@@ -286,13 +291,12 @@ Inherits System.Windows.Forms.UserControl
 
 	<LocalCommandHandler("Select")> _
 	Public Sub SelectHandler(ByVal sender As Object, ByVal e As System.EventArgs)
-		If Me.Controller.WorkItem.Status <> WorkItemStatus.Active Then
+		If Not InValidState() Then
 			Exit Sub
 		End If
 
-		' Stores the current row, which is Nothing when the grid has no current row. Setting
-		' DialogResult closes the parent form if it was shown with ShowDialog; the control must
-		' sit on a form here.
+		' Stores the current row. Setting DialogResult closes the parent form if it was shown
+		' with ShowDialog; the control must sit on a form here.
 		m_RowSelected = Me.CurrentDataRow
 
 		Me.ParentForm.DialogResult = System.Windows.Forms.DialogResult.OK

@@ -229,8 +229,11 @@ Partial Public Class vwMaintenanceOverdueUserControl
             ' so later refreshes page again.
             Dim fillPage As Boolean = Me.userControlDataGridvwMaintenanceOverdue.DataGrid.FillByPage
             Me.userControlDataGridvwMaintenanceOverdue.DataGrid.FillByPage = False
-            FillData()
-            Me.userControlDataGridvwMaintenanceOverdue.DataGrid.FillByPage = fillPage
+            Try
+                FillData()
+            Finally
+                Me.userControlDataGridvwMaintenanceOverdue.DataGrid.FillByPage = fillPage
+            End Try
         End If
     End Sub
 
@@ -244,15 +247,17 @@ Partial Public Class vwMaintenanceOverdueUserControl
     <LocalCommandHandler("ExportExcel")> _
     Public Sub ExportExcelHandler(ByVal sender As Object, ByVal e As System.EventArgs)
         If Controller.WorkItem.Status = WorkItemStatus.Active Then
-            Dim dlg As New SaveFileDialog
+            Using dlg As New SaveFileDialog
             dlg.DefaultExt = "xls"
             dlg.Filter = "Excel file (*.xls)|*.xls"
             If dlg.ShowDialog = DialogResult.OK Then
-                Dim UGEE As New Infragistics.Win.UltraWinGrid.ExcelExport.UltraGridExcelExporter
+                Using UGEE As New Infragistics.Win.UltraWinGrid.ExcelExport.UltraGridExcelExporter
                 UGEE.Export(Me.userControlDataGridvwMaintenanceOverdue.DataGrid, dlg.FileName)
+                End Using
                 ' Open the Excel spreadsheet that was just created.
                 System.Diagnostics.Process.Start(dlg.FileName)
             End If
+            End Using
         End If
     End Sub
 
@@ -275,9 +280,7 @@ Partial Public Class vwMaintenanceOverdueUserControl
 
     <LocalCommandHandler("Select")> _
     Public Sub SelectHandler(ByVal sender As Object, ByVal e As EventArgs)
-        If Controller.WorkItem.Status = WorkItemStatus.Active Then
-            ' This is Nothing when the grid has no current row, and the form is still given an OK
-            ' result.
+        If InValidState() Then
             m_RowSelected = CurrentDataRow
             ' Setting DialogResult on a modally shown parent form closes it and returns OK to
             ' whoever opened it.

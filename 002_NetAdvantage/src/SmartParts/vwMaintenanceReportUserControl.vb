@@ -317,8 +317,11 @@ Partial Public Class vwMaintenanceReportUserControl
             ' Paging is switched off only for this one fill and then put back, so a later Refresh
             ' or RefreshGrid loads by page again.
             Me.userControlDataGridvwMaintenanceReport.DataGrid.FillByPage = False
-            Me.FillData()
-            Me.userControlDataGridvwMaintenanceReport.DataGrid.FillByPage = saveFillByPAge
+            Try
+                Me.FillData()
+            Finally
+                Me.userControlDataGridvwMaintenanceReport.DataGrid.FillByPage = saveFillByPAge
+            End Try
         End If
     End Sub
 
@@ -332,16 +335,18 @@ Partial Public Class vwMaintenanceReportUserControl
     <LocalCommandHandler("ExportExcel")> _
     Public Sub ExportExcelHandler(ByVal sender As Object, ByVal e As EventArgs)
         If Me.m_Controller.WorkItem.Status = WorkItemStatus.Active Then
-            Dim sfd As New SaveFileDialog
+            Using sfd As New SaveFileDialog
             sfd.DefaultExt = "xls"
             sfd.Filter = "Excel file (*.xls)|*.xls"
             If sfd.ShowDialog() = DialogResult.OK Then
                 ' The grid is exported as it is laid out, and the saved file is then opened with
                 ' the application associated with .xls.
-                Dim excelExporter As New UltraGridExcelExporter()
+                Using excelExporter As New UltraGridExcelExporter()
                 excelExporter.Export(Me.userControlDataGridvwMaintenanceReport.DataGrid, sfd.FileName)
+                End Using
                 System.Diagnostics.Process.Start(sfd.FileName)
             End If
+            End Using
         End If
     End Sub
 
@@ -365,10 +370,10 @@ Partial Public Class vwMaintenanceReportUserControl
 
     <LocalCommandHandler("Select")> _
     Public Sub SelectHandler(ByVal sender As Object, ByVal e As EventArgs)
-        If Me.m_Controller.WorkItem.Status = WorkItemStatus.Active Then
+        If InValidState() Then
             m_RowSelected = Me.CurrentDataRow
             ' The row is stored before DialogResult is set, so the caller can read SelectedRow
-            ' once the modal form closes. It is Nothing if no row was current.
+            ' once the modal form closes.
             Me.ParentForm.DialogResult = DialogResult.OK
         End If
     End Sub

@@ -263,8 +263,11 @@ Partial Public Class vwMissingStockByLocationUserControl
 			' Paging is switched off for this one fill so every row loads, then the previous
 			' setting is restored.
 			Me.userControlDataGridvwMissingStockByLocation.DataGrid.FillByPage = False
-			FillData()
-			Me.userControlDataGridvwMissingStockByLocation.DataGrid.FillByPage = val
+			Try
+				FillData()
+			Finally
+				Me.userControlDataGridvwMissingStockByLocation.DataGrid.FillByPage = val
+			End Try
 		End If
 	End Sub
 
@@ -277,15 +280,17 @@ Partial Public Class vwMissingStockByLocationUserControl
 
 	<Deklarit.Practices.CompositeUI.LocalCommandHandler("ExportExcel")> Public Sub ExportExcelHandler(ByVal sender As Object, ByVal e As EventArgs)
 		If Me.m_Controller.WorkItem.Status = WorkItemStatus.Active Then
-			Dim dlg As New SaveFileDialog()
+			Using dlg As New SaveFileDialog()
 			dlg.DefaultExt = "xls"
 			dlg.Filter = "Excel file (*.xls)|*.xls"
 			If dlg.ShowDialog() = DialogResult.OK Then
-				Dim excelExporter As New UltraGridExcelExporter()
+				Using excelExporter As New UltraGridExcelExporter()
 				excelExporter.Export(Me.userControlDataGridvwMissingStockByLocation.DataGrid, dlg.FileName)
+				End Using
 				' The exported file opens in the program the shell associates with .xls.
 				System.Diagnostics.Process.Start(dlg.FileName)
 			End If
+			End Using
 		End If
 	End Sub
 
@@ -304,8 +309,7 @@ Partial Public Class vwMissingStockByLocationUserControl
 	End Sub
 
 	<Deklarit.Practices.CompositeUI.LocalCommandHandler("Select")> Public Sub SelectHandler(ByVal sender As Object, ByVal e As EventArgs)
-		If Me.m_Controller.WorkItem.Status = WorkItemStatus.Active Then
-			' The row is Nothing when the grid has no current row.
+		If InValidState() Then
 			Me.m_RowSelected = Me.CurrentDataRow
 			' Setting the parent form's DialogResult closes a modally shown parent; a parent form
 			' is required.

@@ -221,8 +221,11 @@ Namespace SmartParts
                 ' That way later Refresh calls page again if the form had paging on.
                 Dim fillByPageSetInForm As Boolean = userControlDataGridvwMobileAsset.DataGrid.FillByPage
                 userControlDataGridvwMobileAsset.DataGrid.FillByPage = False
-                FillData()
-                userControlDataGridvwMobileAsset.DataGrid.FillByPage = fillByPageSetInForm
+                Try
+                    FillData()
+                Finally
+                    userControlDataGridvwMobileAsset.DataGrid.FillByPage = fillByPageSetInForm
+                End Try
             End If
         End Sub
         <LocalCommandHandler("Refresh")> _
@@ -234,16 +237,18 @@ Namespace SmartParts
         <LocalCommandHandler("ExportExcel")> _
         Public Sub ExportExcelHandler(ByVal sender As System.Object, ByVal e As System.EventArgs)
             If m_Controller.WorkItem.Status = WorkItemStatus.Active Then
-                Dim dlgSave As New SaveFileDialog
+                Using dlgSave As New SaveFileDialog
                 dlgSave.DefaultExt = "xls"
                 dlgSave.Filter = "Excel file (*.xls)|*.xls"
                 If dlgSave.ShowDialog() = DialogResult.OK Then
-                    Dim obj As New Infragistics.Win.UltraWinGrid.ExcelExport.UltraGridExcelExporter
+                    Using obj As New Infragistics.Win.UltraWinGrid.ExcelExport.UltraGridExcelExporter
                     obj.Export(Me.userControlDataGridvwMobileAsset.DataGrid, dlgSave.FileName)
+                    End Using
                     ' Opens the exported file with whatever application the system associates with
                     ' .xls.
                     System.Diagnostics.Process.Start(dlgSave.FileName)
                 End If
+                End Using
             End If
         End Sub
         <LocalCommandHandler("Print")> _
@@ -264,7 +269,7 @@ Namespace SmartParts
         <LocalCommandHandler("Select")> _
         Public Sub SelectHandler(ByVal sender As System.Object, ByVal e As System.EventArgs)
             ' Guardamos el Row seleccionado y cerramos el Form.
-            If m_Controller.WorkItem.Status = WorkItemStatus.Active Then
+            If InValidState() Then
                 m_RowSelected = CurrentDataRow
                 ' Setting DialogResult on the parent form closes it when it is shown modally. This
                 ' requires the control to be hosted in a form.

@@ -337,8 +337,11 @@ Partial Public Class vwMobileMoveUserControl
             ' is no Finally, so an exception other than Deklarit.Exception leaves paging off.
             Dim fillByPage As Boolean = Me.userControlDataGridvwMobileMove.DataGrid.FillByPage
             Me.userControlDataGridvwMobileMove.DataGrid.FillByPage = False
-            FillData()
-            Me.userControlDataGridvwMobileMove.DataGrid.FillByPage = fillByPage
+            Try
+                FillData()
+            Finally
+                Me.userControlDataGridvwMobileMove.DataGrid.FillByPage = fillByPage
+            End Try
         End If
     End Sub
 
@@ -361,16 +364,18 @@ Partial Public Class vwMobileMoveUserControl
     <LocalCommandHandler("ExportExcel")> _
     Public Sub ExportExcelHandler(ByVal sender As Object, ByVal e As System.EventArgs)
         If Me.m_Controller.WorkItem.Status = WorkItemStatus.Active Then
-            Dim dialog As New System.Windows.Forms.SaveFileDialog
+            Using dialog As New System.Windows.Forms.SaveFileDialog
             dialog.DefaultExt = "xls"
             dialog.Filter = "Excel file (*.xls)|*.xls"
             If dialog.ShowDialog() = DialogResult.OK Then
-                Dim ultraGridExcelExporter As New UltraGridExcelExporter
+                Using ultraGridExcelExporter As New UltraGridExcelExporter
                 ultraGridExcelExporter.Export(Me.userControlDataGridvwMobileMove.DataGrid, dialog.FileName)
+                End Using
                 ' This opens the exported file with whatever application the shell associates with
                 ' .xls.
                 System.Diagnostics.Process.Start(dialog.FileName)
             End If
+            End Using
         End If
     End Sub
 
@@ -405,9 +410,7 @@ Partial Public Class vwMobileMoveUserControl
     ''   <param name="e">The <see cref="System.EventArgs"></see> instance containing the event data.</param>
     <LocalCommandHandler("Select")> _
     Public Sub SelectHandler(ByVal sender As Object, ByVal e As System.EventArgs)
-        If Me.m_Controller.WorkItem.Status = WorkItemStatus.Active Then
-            ' CurrentDataRow may be Nothing when no row is current, and callers then read Nothing
-            ' from SelectedRow.
+        If InValidState() Then
             Me.m_RowSelected = Me.CurrentDataRow
             ' Setting the DialogResult closes the parent form when it is shown modally. This needs
             ' the control to be hosted in a form.

@@ -301,8 +301,11 @@ Public Sub AddSelectedRowProviderService()
         If Me.m_Controller.WorkItem.Status = WorkItemStatus.Active Then
             Dim fillByPage As Boolean = Me.userControlDataGridvwReason.DataGrid.FillByPage
             Me.userControlDataGridvwReason.DataGrid.FillByPage = False
-            FillData()
-            Me.userControlDataGridvwReason.DataGrid.FillByPage = fillByPage
+            Try
+                FillData()
+            Finally
+                Me.userControlDataGridvwReason.DataGrid.FillByPage = fillByPage
+            End Try
         End If
     End Sub
 
@@ -316,19 +319,21 @@ Public Sub AddSelectedRowProviderService()
     <LocalCommandHandler("ExportExcel")> _
     Public Sub ExportExcelHandler(ByVal sender As Object, ByVal e As EventArgs)
         If Me.m_Controller.WorkItem.Status = WorkItemStatus.Active Then
-            Dim saveDialog As New SaveFileDialog
+            Using saveDialog As New SaveFileDialog
             saveDialog.DefaultExt = "xls"
             saveDialog.Filter = "Excel file (*.xls)|*.xls"
             If saveDialog.ShowDialog() = DialogResult.OK Then
 
-                Dim u As New Infragistics.Win.UltraWinGrid.ExcelExport.UltraGridExcelExporter()
+                Using u As New Infragistics.Win.UltraWinGrid.ExcelExport.UltraGridExcelExporter()
 
                 u.Export(Me.userControlDataGridvwReason.DataGrid, saveDialog.FileName)
+                End Using
 
                 ' Opens the exported file with whatever program the shell associates with .xls.
                 System.Diagnostics.Process.Start(saveDialog.FileName)
 
             End If
+            End Using
         End If
     End Sub
 
@@ -351,9 +356,9 @@ Public Sub AddSelectedRowProviderService()
 
     <LocalCommandHandler("Select")> _
     Public Sub SelectHandler(ByVal sender As Object, ByVal e As EventArgs)
-        If Me.m_Controller.WorkItem.Status = WorkItemStatus.Active Then
-            ' SelectedRow may be Nothing if no row is current. Setting DialogResult to OK closes
-            ' the modal parent form, and the caller then reads SelectedRow.
+        If InValidState() Then
+            ' Setting DialogResult to OK closes the modal parent form, and the caller then reads
+            ' SelectedRow.
             Me.m_RowSelected = Me.CurrentDataRow()
             Me.ParentForm.DialogResult = System.Windows.Forms.DialogResult.OK
         End If

@@ -290,8 +290,11 @@ Namespace SmartParts
                 ' setting is restored afterwards.
                 Dim state As Boolean = Me.userControlDataGridvwReportAuditBySiteAndLocation.DataGrid.FillByPage
                 Me.userControlDataGridvwReportAuditBySiteAndLocation.DataGrid.FillByPage = False
-                FillData()
-                Me.userControlDataGridvwReportAuditBySiteAndLocation.DataGrid.FillByPage = state
+                Try
+                    FillData()
+                Finally
+                    Me.userControlDataGridvwReportAuditBySiteAndLocation.DataGrid.FillByPage = state
+                End Try
             End If
         End Sub
 
@@ -305,16 +308,18 @@ Namespace SmartParts
         <LocalCommandHandler("ExportExcel")> _
         Public Sub ExportExcelHandler(ByVal sender As Object, ByVal e As EventArgs)
             If Me.m_Controller.WorkItem.Status = WorkItemStatus.Active Then
-                Dim saveFileDialog1 As New System.Windows.Forms.SaveFileDialog()
+                Using saveFileDialog1 As New System.Windows.Forms.SaveFileDialog()
                 saveFileDialog1.DefaultExt = "xls"
                 saveFileDialog1.Filter = "Excel file (*.xls)|*.xls"
                 If saveFileDialog1.ShowDialog() = DialogResult.OK Then
-                    Dim exporter As New UltraGridExcelExporter()
+                    Using exporter As New UltraGridExcelExporter()
                     exporter.Export(userControlDataGridvwReportAuditBySiteAndLocation.DataGrid, saveFileDialog1.FileName)
+                    End Using
                     ' This opens the exported file with whatever program the system associates
                     ' with .xls.
                     System.Diagnostics.Process.Start(saveFileDialog1.FileName)
                 End If
+                End Using
             End If
         End Sub
 
@@ -337,10 +342,9 @@ Namespace SmartParts
 
         <LocalCommandHandler("Select")> _
         Public Sub SelectHandler(ByVal sender As Object, ByVal e As EventArgs)
-            If Me.m_Controller.WorkItem.Status = WorkItemStatus.Active Then
+            If InValidState() Then
                 ' The row must be stored before DialogResult is set, because setting DialogResult
-                ' closes the modal parent form and the caller then reads SelectedRow. It is
-                ' Nothing when no row is current.
+                ' closes the modal parent form and the caller then reads SelectedRow.
                 m_RowSelected = CurrentDataRow
                 Me.ParentForm.DialogResult = DialogResult.OK
             End If

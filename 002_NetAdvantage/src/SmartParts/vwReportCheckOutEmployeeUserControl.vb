@@ -254,8 +254,11 @@ Namespace SmartParts
                 ' setting is restored.
                 Dim currentFillByPage As Boolean = Me.userControlDataGridvwReportCheckOutEmployee.DataGrid.FillByPage
                 Me.userControlDataGridvwReportCheckOutEmployee.DataGrid.FillByPage = False
-                FillData()
-                Me.userControlDataGridvwReportCheckOutEmployee.DataGrid.FillByPage = currentFillByPage
+                Try
+                    FillData()
+                Finally
+                    Me.userControlDataGridvwReportCheckOutEmployee.DataGrid.FillByPage = currentFillByPage
+                End Try
             End If
         End Sub
 
@@ -271,17 +274,19 @@ Namespace SmartParts
         <LocalCommandHandler("ExportExcel")> _
         Public Sub ExportExcelHandler(ByVal sender As Object, ByVal e As System.EventArgs)
             If (Me.m_Controller.WorkItem.Status = Microsoft.Practices.CompositeUI.WorkItemStatus.Active) Then
-                Dim saveDialog As New SaveFileDialog
+                Using saveDialog As New SaveFileDialog
                 saveDialog.DefaultExt = "xls"
                 saveDialog.Filter = "Excel file (*.xls)|*.xls"
 
                 ' Cancelling the dialog writes no file. After export, Process.Start opens the file
                 ' with whatever application is associated with .xls.
                 If saveDialog.ShowDialog() = DialogResult.OK Then
-                    Dim ultraGridEx As New UltraGridExcelExporter()
+                    Using ultraGridEx As New UltraGridExcelExporter()
                     ultraGridEx.Export(CType(Me.userControlDataGridvwReportCheckOutEmployee.DataGrid, Infragistics.Win.UltraWinGrid.UltraGrid), saveDialog.FileName)
+                    End Using
                     System.Diagnostics.Process.Start(saveDialog.FileName)
                 End If
+                End Using
             End If
         End Sub
 #End Region
@@ -311,9 +316,9 @@ Namespace SmartParts
 
         <LocalCommandHandler("Select")> _
         Public Sub SelectHandler(ByVal sender As Object, ByVal e As System.EventArgs)
-            If (Me.m_Controller.WorkItem.Status = Microsoft.Practices.CompositeUI.WorkItemStatus.Active) Then
-                ' This stores Nothing when no row is current. Setting DialogResult on a modal
-                ' parent form closes it, so ParentForm must not be Nothing.
+            If InValidState() Then
+                ' Setting DialogResult on a modal parent form closes it, so ParentForm must not be
+                ' Nothing.
                 m_RowSelected = CurrentDataRow
                 Me.ParentForm.DialogResult = System.Windows.Forms.DialogResult.OK
             End If

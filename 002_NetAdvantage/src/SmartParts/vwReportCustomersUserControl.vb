@@ -258,8 +258,11 @@ Public Class vwReportCustomersUserControl
             ' later Refresh pages again as before.
             Dim reval As Boolean = userControlDataGridvwReportCustomers.DataGrid.FillByPage
             Me.userControlDataGridvwReportCustomers.DataGrid.FillByPage = False
-            FillData()
-            Me.userControlDataGridvwReportCustomers.DataGrid.FillByPage = reval
+            Try
+                FillData()
+            Finally
+                Me.userControlDataGridvwReportCustomers.DataGrid.FillByPage = reval
+            End Try
         End If
     End Sub
 
@@ -273,15 +276,17 @@ Public Class vwReportCustomersUserControl
     <LocalCommandHandler("ExportExcel")> _
     Public Sub ExportExcelHandler(ByVal sender As Object, ByVal e As System.EventArgs)
         If (m_Controller.WorkItem.Status = WorkItemStatus.Active) Then
-            Dim saveFileDialog1 As New SaveFileDialog
+            Using saveFileDialog1 As New SaveFileDialog
             saveFileDialog1.DefaultExt = "xls"
             saveFileDialog1.Filter = "Excel file (*.xls)|*.xls"
             If saveFileDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
-                Dim excelExporter As Infragistics.Win.UltraWinGrid.ExcelExport.UltraGridExcelExporter = New Infragistics.Win.UltraWinGrid.ExcelExport.UltraGridExcelExporter
+                Using excelExporter As Infragistics.Win.UltraWinGrid.ExcelExport.UltraGridExcelExporter = New Infragistics.Win.UltraWinGrid.ExcelExport.UltraGridExcelExporter
                 excelExporter.Export(userControlDataGridvwReportCustomers.DataGrid, saveFileDialog1.FileName)
+                End Using
                 ' Opens the exported file in whichever application is associated with .xls.
                 Process.Start(saveFileDialog1.FileName)
             End If
+            End Using
         End If
     End Sub
 
@@ -304,11 +309,10 @@ Public Class vwReportCustomersUserControl
 
     <LocalCommandHandler("Select")> _
     Public Sub SelectHandler(ByVal sender As Object, ByVal e As System.EventArgs)
-        If (m_Controller.WorkItem.Status = WorkItemStatus.Active) Then
+        If InValidState() Then
             m_RowSelected = Me.CurrentDataRow
             ' Setting DialogResult on the parent form closes the modal dialog, so the row is
-            ' stored first for callers reading SelectedRow afterwards. The stored row is Nothing
-            ' when no row is current.
+            ' stored first for callers reading SelectedRow afterwards.
             Me.ParentForm.DialogResult = Windows.Forms.DialogResult.OK
         End If
     End Sub

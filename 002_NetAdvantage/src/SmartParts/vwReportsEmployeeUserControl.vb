@@ -336,8 +336,11 @@ Public Class vwReportsEmployeeUserControl
             ' The saved FillByPage value is put back after the fill, so only this command loads
             ' every row.
             Me.userControlDataGridvwReportsEmployee.DataGrid.FillByPage = False
-            FillData()
-            Me.userControlDataGridvwReportsEmployee.DataGrid.FillByPage = fillByPage
+            Try
+                FillData()
+            Finally
+                Me.userControlDataGridvwReportsEmployee.DataGrid.FillByPage = fillByPage
+            End Try
         End If
 
     End Sub
@@ -359,17 +362,19 @@ Public Class vwReportsEmployeeUserControl
 
         If m_Controller.WorkItem.Status = WorkItemStatus.Active Then
 
-            Dim saveFileDialog As New SaveFileDialog
+            Using saveFileDialog As New SaveFileDialog
             saveFileDialog.DefaultExt = "xls"
             saveFileDialog.Filter = "Excel file (*.xls)|*.xls"
             If saveFileDialog.ShowDialog() = DialogResult.OK Then
-                Dim ultraExporter As New Infragistics.Win.UltraWinGrid.ExcelExport.UltraGridExcelExporter
+                Using ultraExporter As New Infragistics.Win.UltraWinGrid.ExcelExport.UltraGridExcelExporter
 
                 ultraExporter.Export(userControlDataGridvwReportsEmployee.DataGrid, saveFileDialog.FileName)
+                End Using
 
                 ' This opens the exported file with the application associated with .xls.
                 Process.Start(saveFileDialog.FileName)
             End If
+            End Using
 
         End If
 
@@ -406,7 +411,7 @@ Public Class vwReportsEmployeeUserControl
     <LocalCommandHandler("Select")> _
         Public Sub SelectHandler(ByVal sender As Object, ByVal e As System.EventArgs)
 
-        If m_Controller.WorkItem.Status = WorkItemStatus.Active Then
+        If InValidState() Then
             ' The row is stored before the dialog result is set, because the host reads
             ' SelectedRow after its modal form closes with OK.
             m_RowSelected = Me.CurrentDataRow

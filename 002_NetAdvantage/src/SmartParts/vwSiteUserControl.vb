@@ -230,8 +230,11 @@ Public Class vwSiteUserControl
             ' setting so later Refresh calls page as before.
             Dim fillByPage = userControlDataGridvwSite.DataGrid.FillByPage
             userControlDataGridvwSite.DataGrid.FillByPage = False
-            FillData()
-            userControlDataGridvwSite.DataGrid.FillByPage = fillByPage
+            Try
+                FillData()
+            Finally
+                userControlDataGridvwSite.DataGrid.FillByPage = fillByPage
+            End Try
         End If
     End Sub
     <LocalCommandHandler("Refresh")> _
@@ -243,15 +246,17 @@ Public Class vwSiteUserControl
     <LocalCommandHandler("ExportExcel")> _
     Public Sub ExportExcelHandler(ByVal sender As Object, ByVal e As System.EventArgs)
         If Not m_Controller.WorkItem.Status <> Microsoft.Practices.CompositeUI.WorkItemStatus.Active Then
-            Dim sv As New SaveFileDialog
+            Using sv As New SaveFileDialog
             sv.DefaultExt = "xls"
             sv.Filter = "Excel file (*.xls)|*.xls"
             If sv.ShowDialog() = DialogResult.OK Then
-                Dim x As New Infragistics.Win.UltraWinGrid.ExcelExport.UltraGridExcelExporter
+                Using x As New Infragistics.Win.UltraWinGrid.ExcelExport.UltraGridExcelExporter
                 x.Export(userControlDataGridvwSite.DataGrid, sv.FileName)
+                End Using
                 ' This opens the exported file with whatever program is associated with .xls.
                 Process.Start(sv.FileName)
             End If
+            End Using
         End If
     End Sub
     <LocalCommandHandler("Print")> _
@@ -269,7 +274,7 @@ Public Class vwSiteUserControl
     End Sub
     <LocalCommandHandler("Select")> _
     Public Sub SelectHandler(ByVal sender As Object, ByVal e As System.EventArgs)
-        If Not m_Controller.WorkItem.Status <> Microsoft.Practices.CompositeUI.WorkItemStatus.Active Then
+        If InValidState() Then
             ' Setting the parent form's DialogResult closes a modal host. Callers then read the
             ' chosen row through SelectedRow.
             m_RowSelected = CurrentDataRow

@@ -334,8 +334,11 @@ Partial Public Class vwStatesUserControl
             ' setting is put back.
             Dim oldFillByPage As Boolean = Me.userControlDataGridvwStates.DataGrid.FillByPage
             Me.userControlDataGridvwStates.DataGrid.FillByPage = False
-            Me.FillData()
-            Me.userControlDataGridvwStates.DataGrid.FillByPage = oldFillByPage
+            Try
+                Me.FillData()
+            Finally
+                Me.userControlDataGridvwStates.DataGrid.FillByPage = oldFillByPage
+            End Try
         End If
 
     End Sub
@@ -348,16 +351,18 @@ Partial Public Class vwStatesUserControl
 
     <LocalCommandHandler("ExportExcel")> Public Sub ExportExcelHandler(ByVal sender As System.Object, ByVal e As System.EventArgs)
         If m_Controller.WorkItem.Status = WorkItemStatus.Active Then
-            Dim saveFileDialog As New SaveFileDialog
+            Using saveFileDialog As New SaveFileDialog
             saveFileDialog.DefaultExt = "xls"
             saveFileDialog.Filter = "Excel file (*.xls)|*.xls"
             If saveFileDialog.ShowDialog = System.Windows.Forms.DialogResult.OK Then
-                Dim excelExporter As New Infragistics.Win.UltraWinGrid.ExcelExport.UltraGridExcelExporter
+                Using excelExporter As New Infragistics.Win.UltraWinGrid.ExcelExport.UltraGridExcelExporter
                 excelExporter.Export(Me.userControlDataGridvwStates.DataGrid, saveFileDialog.FileName)
+                End Using
                 ' Opens the saved file with the program associated with .xls.
                 System.Diagnostics.Process.Start(saveFileDialog.FileName)
 
             End If
+            End Using
         End If
     End Sub
 
@@ -387,10 +392,9 @@ Partial Public Class vwStatesUserControl
 
     'Select
     <LocalCommandHandler("Select")> Public Sub SelectHandler(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        If m_Controller.WorkItem.Status = WorkItemStatus.Active Then
+        If InValidState() Then
             ' The row is captured before DialogResult is set, because setting it closes a modal
-            ' parent form. If no row is current, SelectedRow is Nothing while the result is still
-            ' OK.
+            ' parent form.
             m_RowSelected = CurrentDataRow
             Me.ParentForm.DialogResult = System.Windows.Forms.DialogResult.OK
         End If

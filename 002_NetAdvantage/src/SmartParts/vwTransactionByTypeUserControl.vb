@@ -308,10 +308,13 @@ Partial Public Class vwTransactionByTypeUserControl
             OldFillbyPage = userControlDataGridvwTransactionByType.DataGrid.FillByPage
             ' With FillByPage off, Fill loads every row instead of one page.
             userControlDataGridvwTransactionByType.DataGrid.FillByPage = False
-            FillData()
+            Try
+                FillData()
+            Finally
 
-            'Se setea con el mismo valor con el que estaba el control
-            userControlDataGridvwTransactionByType.DataGrid.FillByPage = OldFillbyPage
+                'Se setea con el mismo valor con el que estaba el control
+                userControlDataGridvwTransactionByType.DataGrid.FillByPage = OldFillbyPage
+            End Try
 
         End If
 
@@ -327,16 +330,18 @@ Partial Public Class vwTransactionByTypeUserControl
     <Deklarit.Practices.CompositeUI.LocalCommandHandler("ExportExcel")> _
     Public Sub ExportExcelHandler(ByVal sender As System.Object, ByVal e As System.EventArgs)
         If m_Controller.WorkItem.Status = WorkItemStatus.Running Then
-            Dim saveFileDialog1 As New System.Windows.Forms.SaveFileDialog
+            Using saveFileDialog1 As New System.Windows.Forms.SaveFileDialog
             saveFileDialog1.DefaultExt = "xls"
             saveFileDialog1.Filter = "Excel file (*.xls)|*.xls"
             If saveFileDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
-                Dim Exporter As New Infragistics.Win.UltraWinGrid.ExcelExport.UltraGridExcelExporter()
+                Using Exporter As New Infragistics.Win.UltraWinGrid.ExcelExport.UltraGridExcelExporter()
                 Exporter.Export(userControlDataGridvwTransactionByType.DataGrid, saveFileDialog1.FileName)
+                End Using
                 ' This opens the saved file with whatever application the system associates with
                 ' .xls.
                 System.Diagnostics.Process.Start(saveFileDialog1.FileName)
             End If
+            End Using
         End If
     End Sub
 
@@ -364,9 +369,7 @@ Partial Public Class vwTransactionByTypeUserControl
 
     <Deklarit.Practices.CompositeUI.LocalCommandHandler("Select")> _
      Public Sub SelectHandler(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        If m_Controller.WorkItem.Status = WorkItemStatus.Running Then
-            ' CurrentDataRow is Nothing when there is no current row. SelectedRow then returns
-            ' Nothing, yet the parent form still gets DialogResult.OK.
+        If InValidState() Then
             m_RowSelected = CurrentDataRow
             ' Setting DialogResult closes the parent form when it is shown modally. ParentForm
             ' must not be Nothing here.

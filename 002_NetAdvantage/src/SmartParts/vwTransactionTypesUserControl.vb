@@ -247,8 +247,11 @@ Public Class vwTransactionTypesUserControl
             ' is put back afterwards, so Refresh keeps paging.
             Dim oldFillType As Boolean = userControlDataGridvwTransactionTypes.DataGrid.FillByPage
             userControlDataGridvwTransactionTypes.DataGrid.FillByPage = False
-            FillData()
-            userControlDataGridvwTransactionTypes.DataGrid.FillByPage = oldFillType
+            Try
+                FillData()
+            Finally
+                userControlDataGridvwTransactionTypes.DataGrid.FillByPage = oldFillType
+            End Try
         End If
     End Sub
 
@@ -263,17 +266,19 @@ Public Class vwTransactionTypesUserControl
     <LocalCommandHandler("ExportExcel")> _
     Public Sub ExportExcelHandler(ByVal sender As Object, ByVal e As EventArgs)
         If Me.Controller.WorkItem.Status = WorkItemStatus.Active Then
-            Dim saveDialog As SaveFileDialog = New SaveFileDialog()
+            Using saveDialog As SaveFileDialog = New SaveFileDialog()
             saveDialog.DefaultExt = "xls"
             saveDialog.Filter = "Excel file (*.xls)|*.xls"
 
             If saveDialog.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
-                Dim excelExporter As Infragistics.Win.UltraWinGrid.ExcelExport.UltraGridExcelExporter = New Infragistics.Win.UltraWinGrid.ExcelExport.UltraGridExcelExporter()
+                Using excelExporter As Infragistics.Win.UltraWinGrid.ExcelExport.UltraGridExcelExporter = New Infragistics.Win.UltraWinGrid.ExcelExport.UltraGridExcelExporter()
                 excelExporter.Export(userControlDataGridvwTransactionTypes.DataGrid, saveDialog.FileName)
+                End Using
                 ' This opens the exported file with whatever program the shell associates with
                 ' .xls.
                 Process.Start(saveDialog.FileName)
             End If
+            End Using
         End If
     End Sub
 
@@ -295,9 +300,7 @@ Public Class vwTransactionTypesUserControl
 
     <LocalCommandHandler("Select")> _
     Public Sub SelectHandler(ByVal sender As Object, ByVal e As EventArgs)
-        If Me.Controller.WorkItem.Status = WorkItemStatus.Active Then
-            ' If no row is current, this is Nothing, and SelectedRow then returns Nothing even
-            ' though the dialog closes with OK.
+        If InValidState() Then
             m_RowSelected = Me.CurrentDataRow
             ' Setting DialogResult closes the modal parent form. This needs the control to be
             ' hosted in a form.

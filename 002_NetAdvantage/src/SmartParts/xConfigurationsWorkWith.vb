@@ -209,8 +209,11 @@ Namespace SmartParts
                 ' Paging is switched off only for this fill, then restored to the previous setting.
                 Dim tmpFillByPage As Boolean = Me.userControlDataGridxConfigurations.DataGrid.FillByPage
                 Me.userControlDataGridxConfigurations.DataGrid.FillByPage = False
-                FillData()
-                Me.userControlDataGridxConfigurations.DataGrid.FillByPage = tmpFillByPage
+                Try
+                    FillData()
+                Finally
+                    Me.userControlDataGridxConfigurations.DataGrid.FillByPage = tmpFillByPage
+                End Try
             End If
         End Sub
 
@@ -253,8 +256,7 @@ Namespace SmartParts
         Public Sub ExportExcelHandler(ByVal sender As Object, ByVal e As System.EventArgs)
             If m_Controller.WorkItem.Status = Microsoft.Practices.CompositeUI.WorkItemStatus.Active Then
                 'define the save file dialog
-                Dim fileDialog As FileDialog
-                fileDialog = New SaveFileDialog
+                Using fileDialog As FileDialog = New SaveFileDialog
                 ' Cancelling the dialog does nothing. After export, the saved file is opened with
                 ' the application associated with .xls.
                 fileDialog.DefaultExt = "xls"
@@ -265,6 +267,7 @@ Namespace SmartParts
                     objUltraExcelExport.Export(Me.userControlDataGridxConfigurations.DataGrid, fileDialog.FileName)
                     System.Diagnostics.Process.Start(fileDialog.FileName)
                 End If
+                End Using
             End If
         End Sub
 
@@ -285,8 +288,8 @@ Namespace SmartParts
 
         <LocalCommandHandler("Select")> _
         Public Sub SelectHandler(ByVal sender As Object, ByVal e As System.EventArgs)
-            If m_Controller.WorkItem.Status = Microsoft.Practices.CompositeUI.WorkItemStatus.Active Then
-                ' SelectedRow is Nothing if no row was current. Setting DialogResult closes the
+            If InValidState() Then
+                ' Nothing happens when no row is current. Setting DialogResult closes the
                 ' modal parent form, so this part must be hosted on a form.
                 m_RowSelected = CurrentDataRow
                 Me.ParentForm.DialogResult = DialogResult.OK

@@ -246,8 +246,11 @@ Public Class xContactAttachmentWorkWith
             ' Paging is switched off for this fill and the user's setting is put back afterwards.
             Dim canUserFillByPage As Boolean = Me.userControlDataGridxContactAttachment.DataGrid.FillByPage
             Me.userControlDataGridxContactAttachment.DataGrid.FillByPage = False
-            FillData()
-            Me.userControlDataGridxContactAttachment.DataGrid.FillByPage = canUserFillByPage
+            Try
+                FillData()
+            Finally
+                Me.userControlDataGridxContactAttachment.DataGrid.FillByPage = canUserFillByPage
+            End Try
         End If
     End Sub
 
@@ -297,7 +300,7 @@ Public Class xContactAttachmentWorkWith
     <LocalCommandHandler("ExportExcel")> _
     Public Sub ExportExcelHandler(ByVal sender As System.Object, ByVal e As System.EventArgs)
         If m_Controller.WorkItem.Status = Microsoft.Practices.CompositeUI.WorkItemStatus.Active Then
-            Dim dlgSaveExcel As New SaveFileDialog
+            Using dlgSaveExcel As New SaveFileDialog
             dlgSaveExcel.DefaultExt = "xls"
             dlgSaveExcel.Filter = "Excel file (*.xls)|*.xls"
             If dlgSaveExcel.ShowDialog() = Windows.Forms.DialogResult.OK Then
@@ -307,6 +310,7 @@ Public Class xContactAttachmentWorkWith
                 ' Opens the exported file with whatever program is associated with .xls files.
                 Process.Start(dlgSaveExcel.FileName)
             End If
+            End Using
         End If
     End Sub
 
@@ -327,7 +331,7 @@ Public Class xContactAttachmentWorkWith
 
     <LocalCommandHandler("Select")> _
     Public Sub SelectHandler(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        If Me.m_Controller.WorkItem.Status = Microsoft.Practices.CompositeUI.WorkItemStatus.Active Then
+        If InValidState() Then
             m_RowSelected = Me.CurrentDataRow
             ' Setting the parent form's DialogResult closes it when it is shown modally. The
             ' caller then reads SelectedRow.

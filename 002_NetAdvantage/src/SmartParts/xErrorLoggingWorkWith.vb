@@ -269,10 +269,12 @@ Namespace SmartParts
                 Dim bFillByPage As Boolean = userControlDataGridxErrorLogging.DataGrid.FillByPage
                 userControlDataGridxErrorLogging.DataGrid.FillByPage = False
 
-                FillData()
-
-                ' Return FillByPage property.
-                userControlDataGridxErrorLogging.DataGrid.FillByPage = bFillByPage
+                Try
+                    FillData()
+                Finally
+                    ' Return FillByPage property.
+                    userControlDataGridxErrorLogging.DataGrid.FillByPage = bFillByPage
+                End Try
 
             End If
         End Sub
@@ -325,7 +327,7 @@ Namespace SmartParts
         <LocalCommandHandler("ExportExcel")> _
         Public Sub ExportExcelHandler(ByVal sender As Object, ByVal e As EventArgs)
             If m_Controller.WorkItem.Status = WorkItemStatus.Active Then
-                Dim dlgSave As New SaveFileDialog
+                Using dlgSave As New SaveFileDialog
                 dlgSave.DefaultExt = "xls"
                 dlgSave.Filter = "Excel file (*.xls)|*.xls"
                 If dlgSave.ShowDialog() = DialogResult.OK Then
@@ -335,6 +337,7 @@ Namespace SmartParts
                     ' .xls.
                     System.Diagnostics.Process.Start(dlgSave.FileName)
                 End If
+                End Using
             End If
         End Sub
         ' Op# 3081 20060222 End
@@ -361,7 +364,7 @@ Namespace SmartParts
 
         <LocalCommandHandler("Select")> _
         Public Sub SelectHandler(ByVal sender As Object, ByVal e As EventArgs)
-            If m_Controller.WorkItem.Status = WorkItemStatus.Active Then
+            If InValidState() Then
                 m_RowSelected = CurrentDataRow
                 ' Closes the hosting modal form; the caller then reads SelectedRow. ParentForm
                 ' must not be Nothing.
