@@ -16,7 +16,7 @@ Imports System.Threading
 Public Class eaDiscrepancyDataReader
     Implements IDisposable
 
-    ' Current Transaction (M10137)
+    ' Current Transaction
     Dim daCurrentTransaction As IDbTransaction
     Dim m_SlotTransaction As Boolean
     Dim scmdbuf As String
@@ -56,7 +56,7 @@ Public Class eaDiscrepancyDataReader
 
     ''' --- End UserCodeAfterInitializeReader Section "eaDiscrepancyDataReader" ---
 
-    ' Set Current Transaction (M10137)
+    ' Set Current Transaction
     Public Property Transaction() As IDbTransaction
         Get
             Return daCurrentTransaction
@@ -82,7 +82,7 @@ Public Class eaDiscrepancyDataReader
         ' NOLOCK reads rows that are not yet committed. The LEFT JOIN keeps discrepancies whose
         ' location has no eaLocation row, with SiteID returned as NULL.
         cmeaDiscrepancySelect7 = connDefault.GetCommand("SELECT TM1.[DiscrepancyID], TM1.[DiscrepancyAssetNo], TM1.[LocationID], T2.[SiteID], TM1.[DiscrepancyStatusID] FROM ([eaDiscrepancy] TM1 WITH (NOLOCK) LEFT JOIN [eaLocation] T2 WITH (NOLOCK) ON T2.[LocationID] = TM1.[LocationID]) ORDER BY TM1.[DiscrepancyID] ", False)
-        ' set default command behavior (M10137)
+        ' set default command behavior
         nsyeaDiscrepancySelect7 = IIf(daCurrentTransaction Is Nothing, Configuration.ReaderCommandBehavior, CommandBehavior.Default)
         ' Inside a transaction the reader runs with CommandBehavior.Default, so closing it does
         ' not close the connection the transaction uses.
@@ -100,7 +100,7 @@ Public Class eaDiscrepancyDataReader
         ' @DiscrepancyID does not get a second copy. Index 0 is then that parameter.
         If cmeaDiscrepancySelect7.IDbCommand.Parameters.Count = 0 Then cmeaDiscrepancySelect7.IDbCommand.Parameters.Add(dsDefault.GetDbParameter("@DiscrepancyID", DbType.Int64))
         cmeaDiscrepancySelect7.SetParameter(0, discrepancyID)
-        ' set default command behavior (M10137)
+        ' set default command behavior
         nsyeaDiscrepancySelect7 = IIf(daCurrentTransaction Is Nothing, Configuration.ReaderCommandBehavior, CommandBehavior.Default)
         eaDiscrepancySelect7 = cmeaDiscrepancySelect7.ExecuteReader(CType(nsyeaDiscrepancySelect7, System.Data.CommandBehavior))
         Return eaDiscrepancySelect7
@@ -114,7 +114,7 @@ Public Class eaDiscrepancyDataReader
         cmeaDiscrepancySelect7 = connDefault.GetCommand("SELECT TM1.[DiscrepancyID], TM1.[DiscrepancyAssetNo], TM1.[LocationID], T2.[SiteID], TM1.[DiscrepancyStatusID] FROM ([eaDiscrepancy] TM1 WITH (NOLOCK) LEFT JOIN [eaLocation] T2 WITH (NOLOCK) ON T2.[LocationID] = TM1.[LocationID]) WHERE TM1.[LocationID] = @LocationID ORDER BY TM1.[DiscrepancyID] ", False)
         If cmeaDiscrepancySelect7.IDbCommand.Parameters.Count = 0 Then cmeaDiscrepancySelect7.IDbCommand.Parameters.Add(dsDefault.GetDbParameter("@LocationID", DbType.Int64))
         cmeaDiscrepancySelect7.SetParameter(0, locationID)
-        ' set default command behavior (M10137)
+        ' set default command behavior
         nsyeaDiscrepancySelect7 = IIf(daCurrentTransaction Is Nothing, Configuration.ReaderCommandBehavior, CommandBehavior.Default)
         eaDiscrepancySelect7 = cmeaDiscrepancySelect7.ExecuteReader(CType(nsyeaDiscrepancySelect7, System.Data.CommandBehavior))
         Return eaDiscrepancySelect7
@@ -128,7 +128,7 @@ Public Class eaDiscrepancyDataReader
         cmeaDiscrepancySelect7 = connDefault.GetCommand("SELECT TM1.[DiscrepancyID], TM1.[DiscrepancyAssetNo], TM1.[LocationID], T2.[SiteID], TM1.[DiscrepancyStatusID] FROM ([eaDiscrepancy] TM1 WITH (NOLOCK) LEFT JOIN [eaLocation] T2 WITH (NOLOCK) ON T2.[LocationID] = TM1.[LocationID]) WHERE TM1.[DiscrepancyStatusID] = @DiscrepancyStatusID ORDER BY TM1.[DiscrepancyID] ", False)
         If cmeaDiscrepancySelect7.IDbCommand.Parameters.Count = 0 Then cmeaDiscrepancySelect7.IDbCommand.Parameters.Add(dsDefault.GetDbParameter("@DiscrepancyStatusID", DbType.Int64))
         cmeaDiscrepancySelect7.SetParameter(0, discrepancyStatusID)
-        ' set default command behavior (M10137)
+        ' set default command behavior
         nsyeaDiscrepancySelect7 = IIf(daCurrentTransaction Is Nothing, Configuration.ReaderCommandBehavior, CommandBehavior.Default)
         eaDiscrepancySelect7 = cmeaDiscrepancySelect7.ExecuteReader(CType(nsyeaDiscrepancySelect7, System.Data.CommandBehavior))
         Return eaDiscrepancySelect7
@@ -216,7 +216,7 @@ Public Class eaDiscrepancyDataReader
         ' A transaction that was already set is kept and the thread slot is not read. If the slot
         ' is empty, Transaction stays Nothing and the reader runs without a transaction.
         If Transaction Is Nothing OrElse m_SlotTransaction Then
-            ' get current transaction (M10137)
+            ' get current transaction
             daCurrentTransaction = CType(Thread.GetData(Thread.GetNamedDataSlot(DeklaritTransaction.TransactionSlotName)), IDbTransaction)
             m_SlotTransaction = True
         End If

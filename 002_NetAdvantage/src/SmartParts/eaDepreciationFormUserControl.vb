@@ -121,7 +121,7 @@ Public Class eaDepreciationFormUserControl
     End Sub
 
     Private Sub SetFocusInFirstField()
-        'Issue 1965: Put focus on first databound control
+        'Put focus on first databound control
         textDepreciationPurchaseOrder.Focus()
     End Sub
 
@@ -184,7 +184,7 @@ Public Class eaDepreciationFormUserControl
                 m_CurrentRow = m_Controller.DataSet.eaDepreciation(0)
                 'Add foreign key values
                 DataSetUtil.CopyForeignKeyValues(m_CurrentRow, m_ForeignKeys)
-                'Issue 1965: Put focus on first databound control
+                'Put focus on first databound control
                 SetFocusInFirstField()
             End If
         End If
