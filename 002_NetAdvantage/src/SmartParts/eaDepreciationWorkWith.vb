@@ -290,7 +290,7 @@ Public Class eaDepreciationWorkWith
 #Region " Local Command Handlers "
     <LocalCommandHandler("FillAll")> _
     Public Sub FillAll(ByVal sender As Object, ByVal e As EventArgs)
-        If m_Controller.WorkItem.Status = Microsoft.Practices.CompositeUI.WorkItemStatus.Running Then
+        If m_Controller.WorkItem.Status = Microsoft.Practices.CompositeUI.WorkItemStatus.Active Then
             ' FillByPage is turned off only for this one reload, so FillData loads every row. The
             ' saved setting is then put back for later Refresh calls.
             Dim FillByPage As Boolean = userControlDataGrideaDepreciation.DataGrid.FillByPage
@@ -304,14 +304,14 @@ Public Class eaDepreciationWorkWith
     End Sub
     <LocalCommandHandler("Refresh")> _
     Public Sub RefreshHandler(ByVal sender As Object, ByVal e As EventArgs)
-        If m_Controller.WorkItem.Status = Microsoft.Practices.CompositeUI.WorkItemStatus.Running Then
+        If m_Controller.WorkItem.Status = Microsoft.Practices.CompositeUI.WorkItemStatus.Active Then
             FillData()
         End If
     End Sub
 
     <LocalCommandHandler("Insert")> _
     Public Sub InsertHandler(ByVal sender As Object, ByVal e As EventArgs)
-        If m_Controller.WorkItem.Status = Microsoft.Practices.CompositeUI.WorkItemStatus.Running Then
+        If m_Controller.WorkItem.Status = Microsoft.Practices.CompositeUI.WorkItemStatus.Active Then
             ' Insert receives the filter row, which is Nothing when the list is unfiltered.
             m_Controller.Insert(m_FillByRow)
         End If
@@ -347,7 +347,7 @@ Public Class eaDepreciationWorkWith
 
     <LocalCommandHandler("ExportExcel")> _
     Public Sub ExportExcelHandler(ByVal sender As Object, ByVal e As EventArgs)
-        If m_Controller.WorkItem.Status = Microsoft.Practices.CompositeUI.WorkItemStatus.Running Then
+        If m_Controller.WorkItem.Status = Microsoft.Practices.CompositeUI.WorkItemStatus.Active Then
             Using fSaveFile As New SaveFileDialog
             fSaveFile.DefaultExt = "xls"
             fSaveFile.Filter = "Excel file (*.xls)|*.xls"
@@ -372,7 +372,7 @@ Public Class eaDepreciationWorkWith
             ultraPrintPreviewDialog1.Document.DocumentName = ""
             ultraPrintPreviewDialog1.Text = ""
         End If
-        If m_Controller.WorkItem.Status = Microsoft.Practices.CompositeUI.WorkItemStatus.Running Then
+        If m_Controller.WorkItem.Status = Microsoft.Practices.CompositeUI.WorkItemStatus.Active Then
             ultraPrintPreviewDialog1.ShowDialog(Me)
         End If
     End Sub
@@ -401,7 +401,7 @@ Public Class eaDepreciationWorkWith
     ''' Row commands need the WorkItem to be running and a current row to exist.
     ''' </summary>
     Private Function InValidState() As Boolean
-        Return (Controller.WorkItem.Status = Microsoft.Practices.CompositeUI.WorkItemStatus.Running AndAlso Not Me.CurrentDataRow Is Nothing)
+        Return (Controller.WorkItem.Status = Microsoft.Practices.CompositeUI.WorkItemStatus.Active AndAlso Not Me.CurrentDataRow Is Nothing)
     End Function
 
     Private ReadOnly Property CurrentDataRow() As DataRow

@@ -301,7 +301,7 @@ Partial Public Class vwTransactionByTypeUserControl
     <Deklarit.Practices.CompositeUI.LocalCommandHandler("FillAll")> _
     Public Sub FillAll(ByVal sender As System.Object, ByVal e As System.EventArgs)
         ' Commands are ignored unless the WorkItem is running.
-        If m_Controller.WorkItem.Status = WorkItemStatus.Running Then
+        If m_Controller.WorkItem.Status = WorkItemStatus.Active Then
 
             Dim OldFillbyPage As Boolean
 
@@ -322,14 +322,14 @@ Partial Public Class vwTransactionByTypeUserControl
 
     <Deklarit.Practices.CompositeUI.LocalCommandHandler("Refresh")> _
     Public Sub RefreshHandler(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        If m_Controller.WorkItem.Status = WorkItemStatus.Running Then
+        If m_Controller.WorkItem.Status = WorkItemStatus.Active Then
             FillData()
         End If
     End Sub
 
     <Deklarit.Practices.CompositeUI.LocalCommandHandler("ExportExcel")> _
     Public Sub ExportExcelHandler(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        If m_Controller.WorkItem.Status = WorkItemStatus.Running Then
+        If m_Controller.WorkItem.Status = WorkItemStatus.Active Then
             Using saveFileDialog1 As New System.Windows.Forms.SaveFileDialog
             saveFileDialog1.DefaultExt = "xls"
             saveFileDialog1.Filter = "Excel file (*.xls)|*.xls"
@@ -360,7 +360,7 @@ Partial Public Class vwTransactionByTypeUserControl
             ultraPrintPreviewDialog1.Text = ""
         End If
 
-        If m_Controller.WorkItem.Status = WorkItemStatus.Running Then
+        If m_Controller.WorkItem.Status = WorkItemStatus.Active Then
             ultraPrintPreviewDialog1.ShowDialog(Me)
         End If
 
@@ -384,7 +384,7 @@ Partial Public Class vwTransactionByTypeUserControl
     End Sub
 
     Private Function InValidState() As Boolean
-        Return m_Controller.WorkItem.Status = WorkItemStatus.Running AndAlso Not (CurrentDataRow Is Nothing)
+        Return m_Controller.WorkItem.Status = WorkItemStatus.Active AndAlso Not (CurrentDataRow Is Nothing)
     End Function
 
     Private ReadOnly Property CurrentDataRow() As DataRow

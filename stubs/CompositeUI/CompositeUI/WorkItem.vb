@@ -14,13 +14,11 @@ Namespace Microsoft.Practices.CompositeUI
 
     ''' <summary>
     ''' Inactive until run or activated; Active while it holds the user's focus (activating a work
-    ''' item deactivates its active siblings); Terminated for good. Running names the same state as
-    ''' Active: the callers test one or the other for the same guard.
+    ''' item deactivates its active siblings); Terminated for good.
     ''' </summary>
     Public Enum WorkItemStatus
         Inactive = 0
         Active = 1
-        Running = Active
         Terminated = 2
     End Enum
 
