@@ -315,10 +315,10 @@ Implements System.Data.IDataAdapter
                 ' so far and is rethrown to the caller.
                 Me.connDefault.BeginTransaction()
 
-                Dim inexevaLocation As ZenlaRix.eaLocationDataSet.eaLocationRow
+                Dim locationRow As ZenlaRix.eaLocationDataSet.eaLocationRow
 
-                For Each inexevaLocation In Me.eaLocationSet.eaLocation
-                    Me.roweaLocation = inexevaLocation
+                For Each locationRow In Me.eaLocationSet.eaLocation
+                    Me.roweaLocation = locationRow
                     ' Unchanged rows are skipped, so they raise no events and get no concurrency
                     ' check.
                     If Deklarit.Data.Helpers.IsRowChanged(Me.roweaLocation) Then

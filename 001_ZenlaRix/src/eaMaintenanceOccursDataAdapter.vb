@@ -409,30 +409,30 @@ Public Class eaMaintenanceOccursDataAdapter
 	Private Sub InsertEamaintenanceoccurs()
 		CheckOptimisticConcurrencyEamaintenanceoccurs()
 		AfterConfirmEamaintenanceoccurs()
-		Dim cmt1 As ReadWriteCommand
-		cmt1 = connDefault.GetCommand("INSERT INTO [eaMaintenanceOccurs] ([MaintenanceOccursDescription], [MaintenanceOccursNoOfDays], [MaintenanceOccursNoOfMonths], [MaintenanceOccursIsActive], [MaintenanceOccursDayOfTheWeek], [MaintenanceOccursNoOfWeeks], [MaintenanceOccursUseMonthMethod1], [MaintenanceOccursTabSelected]) VALUES (@MaintenanceOccursDescription, @MaintenanceOccursNoOfDays, @MaintenanceOccursNoOfMonths, @MaintenanceOccursIsActive, @MaintenanceOccursDayOfTheWeek, @MaintenanceOccursNoOfWeeks, @MaintenanceOccursUseMonthMethod1, @MaintenanceOccursTabSelected); SELECT SCOPE_IDENTITY()", False)
-		If (cmt1.IDbCommand.Parameters.Count = 0) Then
+		Dim cmInsert1 As ReadWriteCommand
+		cmInsert1 = connDefault.GetCommand("INSERT INTO [eaMaintenanceOccurs] ([MaintenanceOccursDescription], [MaintenanceOccursNoOfDays], [MaintenanceOccursNoOfMonths], [MaintenanceOccursIsActive], [MaintenanceOccursDayOfTheWeek], [MaintenanceOccursNoOfWeeks], [MaintenanceOccursUseMonthMethod1], [MaintenanceOccursTabSelected]) VALUES (@MaintenanceOccursDescription, @MaintenanceOccursNoOfDays, @MaintenanceOccursNoOfMonths, @MaintenanceOccursIsActive, @MaintenanceOccursDayOfTheWeek, @MaintenanceOccursNoOfWeeks, @MaintenanceOccursUseMonthMethod1, @MaintenanceOccursTabSelected); SELECT SCOPE_IDENTITY()", False)
+		If (cmInsert1.IDbCommand.Parameters.Count = 0) Then
 			' The description is sent as a string parameter of size 50.
-			cmt1.IDbCommand.Parameters.Add(dsDefault.GetDbParameter("@MaintenanceOccursDescription", DbType.String, 50))
-			cmt1.IDbCommand.Parameters.Add(dsDefault.GetDbParameter("@MaintenanceOccursNoOfDays", DbType.Int32))
-			cmt1.IDbCommand.Parameters.Add(dsDefault.GetDbParameter("@MaintenanceOccursNoOfMonths", DbType.Int32))
-			cmt1.IDbCommand.Parameters.Add(dsDefault.GetDbParameter("@MaintenanceOccursIsActive", DbType.Boolean))
-			cmt1.IDbCommand.Parameters.Add(dsDefault.GetDbParameter("@MaintenanceOccursDayOfTheWeek", DbType.Int32))
-			cmt1.IDbCommand.Parameters.Add(dsDefault.GetDbParameter("@MaintenanceOccursNoOfWeeks", DbType.Int32))
-			cmt1.IDbCommand.Parameters.Add(dsDefault.GetDbParameter("@MaintenanceOccursUseMonthMethod1", DbType.Boolean))
-			cmt1.IDbCommand.Parameters.Add(dsDefault.GetDbParameter("@MaintenanceOccursTabSelected", DbType.Int32))
+			cmInsert1.IDbCommand.Parameters.Add(dsDefault.GetDbParameter("@MaintenanceOccursDescription", DbType.String, 50))
+			cmInsert1.IDbCommand.Parameters.Add(dsDefault.GetDbParameter("@MaintenanceOccursNoOfDays", DbType.Int32))
+			cmInsert1.IDbCommand.Parameters.Add(dsDefault.GetDbParameter("@MaintenanceOccursNoOfMonths", DbType.Int32))
+			cmInsert1.IDbCommand.Parameters.Add(dsDefault.GetDbParameter("@MaintenanceOccursIsActive", DbType.Boolean))
+			cmInsert1.IDbCommand.Parameters.Add(dsDefault.GetDbParameter("@MaintenanceOccursDayOfTheWeek", DbType.Int32))
+			cmInsert1.IDbCommand.Parameters.Add(dsDefault.GetDbParameter("@MaintenanceOccursNoOfWeeks", DbType.Int32))
+			cmInsert1.IDbCommand.Parameters.Add(dsDefault.GetDbParameter("@MaintenanceOccursUseMonthMethod1", DbType.Boolean))
+			cmInsert1.IDbCommand.Parameters.Add(dsDefault.GetDbParameter("@MaintenanceOccursTabSelected", DbType.Int32))
 		End If
-		cmt1.ErrorMask = cmt1.ErrorMask Or ErrorMask.DuplicateKeyError
-		cmt1.SetParameter(0, roweaMaintenanceOccurs("MaintenanceOccursDescription"))
-		cmt1.SetParameter(1, roweaMaintenanceOccurs("MaintenanceOccursNoOfDays"))
-		cmt1.SetParameter(2, roweaMaintenanceOccurs("MaintenanceOccursNoOfMonths"))
-		cmt1.SetParameter(3, roweaMaintenanceOccurs("MaintenanceOccursIsActive"))
-		cmt1.SetParameter(4, roweaMaintenanceOccurs("MaintenanceOccursDayOfTheWeek"))
-		cmt1.SetParameter(5, roweaMaintenanceOccurs("MaintenanceOccursNoOfWeeks"))
-		cmt1.SetParameter(6, roweaMaintenanceOccurs("MaintenanceOccursUseMonthMethod1"))
-		cmt1.SetParameter(7, roweaMaintenanceOccurs("MaintenanceOccursTabSelected"))
-		Dim identityReader1 As System.Data.IDataReader = cmt1.FetchData()
-		If cmt1.DupKey Then
+		cmInsert1.ErrorMask = cmInsert1.ErrorMask Or ErrorMask.DuplicateKeyError
+		cmInsert1.SetParameter(0, roweaMaintenanceOccurs("MaintenanceOccursDescription"))
+		cmInsert1.SetParameter(1, roweaMaintenanceOccurs("MaintenanceOccursNoOfDays"))
+		cmInsert1.SetParameter(2, roweaMaintenanceOccurs("MaintenanceOccursNoOfMonths"))
+		cmInsert1.SetParameter(3, roweaMaintenanceOccurs("MaintenanceOccursIsActive"))
+		cmInsert1.SetParameter(4, roweaMaintenanceOccurs("MaintenanceOccursDayOfTheWeek"))
+		cmInsert1.SetParameter(5, roweaMaintenanceOccurs("MaintenanceOccursNoOfWeeks"))
+		cmInsert1.SetParameter(6, roweaMaintenanceOccurs("MaintenanceOccursUseMonthMethod1"))
+		cmInsert1.SetParameter(7, roweaMaintenanceOccurs("MaintenanceOccursTabSelected"))
+		Dim identityReader1 As System.Data.IDataReader = cmInsert1.FetchData()
+		If cmInsert1.DupKey Then
 			identityReader1.Close()
 			Throw New System.Data.ConstraintException(String.Format(CultureInfo.InvariantCulture, "Duplicate key in {0}", resourceManagerTables.GetString("eaMaintenanceOccurs")))
 		End If
@@ -448,33 +448,33 @@ Public Class eaMaintenanceOccursDataAdapter
 	Private Sub UpdateEamaintenanceoccurs()
 		CheckOptimisticConcurrencyEamaintenanceoccurs()
 		AfterConfirmEamaintenanceoccurs()
-		Dim cmt2 As ReadWriteCommand
-		cmt2 = connDefault.GetCommand("UPDATE [eaMaintenanceOccurs] SET [MaintenanceOccursDescription]=@MaintenanceOccursDescription, [MaintenanceOccursNoOfDays]=@MaintenanceOccursNoOfDays, [MaintenanceOccursNoOfMonths]=@MaintenanceOccursNoOfMonths, [MaintenanceOccursIsActive]=@MaintenanceOccursIsActive, [MaintenanceOccursDayOfTheWeek]=@MaintenanceOccursDayOfTheWeek, [MaintenanceOccursNoOfWeeks]=@MaintenanceOccursNoOfWeeks, [MaintenanceOccursUseMonthMethod1]=@MaintenanceOccursUseMonthMethod1, [MaintenanceOccursTabSelected]=@MaintenanceOccursTabSelected  WHERE [MaintenanceOccursID] = @MaintenanceOccursID", False)
-		If (cmt2.IDbCommand.Parameters.Count = 0) Then
+		Dim cmUpdate1 As ReadWriteCommand
+		cmUpdate1 = connDefault.GetCommand("UPDATE [eaMaintenanceOccurs] SET [MaintenanceOccursDescription]=@MaintenanceOccursDescription, [MaintenanceOccursNoOfDays]=@MaintenanceOccursNoOfDays, [MaintenanceOccursNoOfMonths]=@MaintenanceOccursNoOfMonths, [MaintenanceOccursIsActive]=@MaintenanceOccursIsActive, [MaintenanceOccursDayOfTheWeek]=@MaintenanceOccursDayOfTheWeek, [MaintenanceOccursNoOfWeeks]=@MaintenanceOccursNoOfWeeks, [MaintenanceOccursUseMonthMethod1]=@MaintenanceOccursUseMonthMethod1, [MaintenanceOccursTabSelected]=@MaintenanceOccursTabSelected  WHERE [MaintenanceOccursID] = @MaintenanceOccursID", False)
+		If (cmUpdate1.IDbCommand.Parameters.Count = 0) Then
 			' Parameter order must match the SetParameter indexes below, with the key last at
 			' index 8.
-			cmt2.IDbCommand.Parameters.Add(dsDefault.GetDbParameter("@MaintenanceOccursDescription", DbType.String, 50))
-			cmt2.IDbCommand.Parameters.Add(dsDefault.GetDbParameter("@MaintenanceOccursNoOfDays", DbType.Int32))
-			cmt2.IDbCommand.Parameters.Add(dsDefault.GetDbParameter("@MaintenanceOccursNoOfMonths", DbType.Int32))
-			cmt2.IDbCommand.Parameters.Add(dsDefault.GetDbParameter("@MaintenanceOccursIsActive", DbType.Boolean))
-			cmt2.IDbCommand.Parameters.Add(dsDefault.GetDbParameter("@MaintenanceOccursDayOfTheWeek", DbType.Int32))
-			cmt2.IDbCommand.Parameters.Add(dsDefault.GetDbParameter("@MaintenanceOccursNoOfWeeks", DbType.Int32))
-			cmt2.IDbCommand.Parameters.Add(dsDefault.GetDbParameter("@MaintenanceOccursUseMonthMethod1", DbType.Boolean))
-			cmt2.IDbCommand.Parameters.Add(dsDefault.GetDbParameter("@MaintenanceOccursTabSelected", DbType.Int32))
-			cmt2.IDbCommand.Parameters.Add(dsDefault.GetDbParameter("@MaintenanceOccursID", DbType.Int64))
+			cmUpdate1.IDbCommand.Parameters.Add(dsDefault.GetDbParameter("@MaintenanceOccursDescription", DbType.String, 50))
+			cmUpdate1.IDbCommand.Parameters.Add(dsDefault.GetDbParameter("@MaintenanceOccursNoOfDays", DbType.Int32))
+			cmUpdate1.IDbCommand.Parameters.Add(dsDefault.GetDbParameter("@MaintenanceOccursNoOfMonths", DbType.Int32))
+			cmUpdate1.IDbCommand.Parameters.Add(dsDefault.GetDbParameter("@MaintenanceOccursIsActive", DbType.Boolean))
+			cmUpdate1.IDbCommand.Parameters.Add(dsDefault.GetDbParameter("@MaintenanceOccursDayOfTheWeek", DbType.Int32))
+			cmUpdate1.IDbCommand.Parameters.Add(dsDefault.GetDbParameter("@MaintenanceOccursNoOfWeeks", DbType.Int32))
+			cmUpdate1.IDbCommand.Parameters.Add(dsDefault.GetDbParameter("@MaintenanceOccursUseMonthMethod1", DbType.Boolean))
+			cmUpdate1.IDbCommand.Parameters.Add(dsDefault.GetDbParameter("@MaintenanceOccursTabSelected", DbType.Int32))
+			cmUpdate1.IDbCommand.Parameters.Add(dsDefault.GetDbParameter("@MaintenanceOccursID", DbType.Int64))
 		End If
-		cmt2.SetParameter(0, roweaMaintenanceOccurs("MaintenanceOccursDescription"))
-		cmt2.SetParameter(1, roweaMaintenanceOccurs("MaintenanceOccursNoOfDays"))
-		cmt2.SetParameter(2, roweaMaintenanceOccurs("MaintenanceOccursNoOfMonths"))
-		cmt2.SetParameter(3, roweaMaintenanceOccurs("MaintenanceOccursIsActive"))
-		cmt2.SetParameter(4, roweaMaintenanceOccurs("MaintenanceOccursDayOfTheWeek"))
-		cmt2.SetParameter(5, roweaMaintenanceOccurs("MaintenanceOccursNoOfWeeks"))
-		cmt2.SetParameter(6, roweaMaintenanceOccurs("MaintenanceOccursUseMonthMethod1"))
-		cmt2.SetParameter(7, roweaMaintenanceOccurs("MaintenanceOccursTabSelected"))
+		cmUpdate1.SetParameter(0, roweaMaintenanceOccurs("MaintenanceOccursDescription"))
+		cmUpdate1.SetParameter(1, roweaMaintenanceOccurs("MaintenanceOccursNoOfDays"))
+		cmUpdate1.SetParameter(2, roweaMaintenanceOccurs("MaintenanceOccursNoOfMonths"))
+		cmUpdate1.SetParameter(3, roweaMaintenanceOccurs("MaintenanceOccursIsActive"))
+		cmUpdate1.SetParameter(4, roweaMaintenanceOccurs("MaintenanceOccursDayOfTheWeek"))
+		cmUpdate1.SetParameter(5, roweaMaintenanceOccurs("MaintenanceOccursNoOfWeeks"))
+		cmUpdate1.SetParameter(6, roweaMaintenanceOccurs("MaintenanceOccursUseMonthMethod1"))
+		cmUpdate1.SetParameter(7, roweaMaintenanceOccurs("MaintenanceOccursTabSelected"))
 		' The WHERE key comes from the row's current value, which for a deleted row is the
 		' original value.
-		cmt2.SetParameter(8, roweaMaintenanceOccurs("MaintenanceOccursID"))
-		cmt2.ExecuteStmt()
+		cmUpdate1.SetParameter(8, roweaMaintenanceOccurs("MaintenanceOccursID"))
+		cmUpdate1.ExecuteStmt()
 
 		OneaMaintenanceOccursUpdated(New eaMaintenanceOccursEventArgs(roweaMaintenanceOccurs, StatementType.Update))
 		EndLevelEamaintenanceoccurs()

@@ -307,59 +307,59 @@ Public Class eaMobileCheckInDataAdapter
 	End Sub
 
 	Private Sub GetByPrimaryKey()
-		Dim command60 as Deklarit.Data.ReadWriteCommand
-		Dim data60 as IDataReader
+		Dim command as Deklarit.Data.ReadWriteCommand
+		Dim dataReader as IDataReader
 
 		' NOLOCK here may return uncommitted values. Writes are checked again under UPDLOCK in
 		' CheckOptimisticConcurrencyeaMobileCheckIn.
-		command60 = connDefault.GetCommand("SELECT [MobileCheckInID], [MobileCheckInAssetNo], [MobileCheckInScannedDate] FROM [eaMobileCheckIn] WITH (NOLOCK) WHERE [MobileCheckInID] = @MobileCheckInID ", False)
-		If command60.IDbCommand.Parameters.Count = 0 Then
-			command60.IDbCommand.Parameters.Add(dsDefault.GetDbParameter("@MobileCheckInID", System.Data.DbType.Int64))
+		command = connDefault.GetCommand("SELECT [MobileCheckInID], [MobileCheckInAssetNo], [MobileCheckInScannedDate] FROM [eaMobileCheckIn] WITH (NOLOCK) WHERE [MobileCheckInID] = @MobileCheckInID ", False)
+		If command.IDbCommand.Parameters.Count = 0 Then
+			command.IDbCommand.Parameters.Add(dsDefault.GetDbParameter("@MobileCheckInID", System.Data.DbType.Int64))
 		End If
-		command60.SetParameter(0, roweaMobileCheckIn("MobileCheckInID"))
-		data60 = command60.FetchData()
-		If command60.HasMoreRows Then
+		command.SetParameter(0, roweaMobileCheckIn("MobileCheckInID"))
+		dataReader = command.FetchData()
+		If command.HasMoreRows Then
 			RcdFound60 = 1
-			roweaMobileCheckIn("MobileCheckInID") = dsDefault.Db.GetInt64(data60, 0)
-			roweaMobileCheckIn("MobileCheckInAssetNo") = dsDefault.Db.GetString(data60, 1)
-			roweaMobileCheckIn("MobileCheckInScannedDate") = dsDefault.Db.GetDateTime(data60, 2)
+			roweaMobileCheckIn("MobileCheckInID") = dsDefault.Db.GetInt64(dataReader, 0)
+			roweaMobileCheckIn("MobileCheckInAssetNo") = dsDefault.Db.GetString(dataReader, 1)
+			roweaMobileCheckIn("MobileCheckInScannedDate") = dsDefault.Db.GetDateTime(dataReader, 2)
 			sMode60 = Gx_mode
 			Gx_mode = StatementType.Select
 			Gx_mode = sMode60
 		Else
 			RcdFound60 = 0
 		End If
-		data60.Close()
+		dataReader.Close()
 	End Sub
 
 	Private Sub CheckOptimisticConcurrencyeaMobileCheckIn()
 		' There is no stored row to compare against for an insert, so the check is skipped
 		' when Gx_mode is Insert.
 		If Gx_mode <> StatementType.Insert Then
-			Dim command60 as Deklarit.Data.ReadWriteCommand
-			Dim data60 as IDataReader
+			Dim command as Deklarit.Data.ReadWriteCommand
+			Dim dataReader as IDataReader
 			' UPDLOCK keeps the row locked until the transaction ends. This stops another
 			' writer from changing it between this check and the UPDATE or DELETE that
 			' follows.
-			command60 = connDefault.GetCommand("SELECT [MobileCheckInID], [MobileCheckInAssetNo], [MobileCheckInScannedDate] FROM [eaMobileCheckIn] WITH (UPDLOCK) WHERE [MobileCheckInID] = @MobileCheckInID ", False)
-			If command60.IDbCommand.Parameters.Count = 0 Then
-				command60.IDbCommand.Parameters.Add(dsDefault.GetDbParameter("@MobileCheckInID", System.Data.DbType.Int64))
+			command = connDefault.GetCommand("SELECT [MobileCheckInID], [MobileCheckInAssetNo], [MobileCheckInScannedDate] FROM [eaMobileCheckIn] WITH (UPDLOCK) WHERE [MobileCheckInID] = @MobileCheckInID ", False)
+			If command.IDbCommand.Parameters.Count = 0 Then
+				command.IDbCommand.Parameters.Add(dsDefault.GetDbParameter("@MobileCheckInID", System.Data.DbType.Int64))
 			End If
-			command60.SetParameter(0, roweaMobileCheckIn("MobileCheckInID"))
-			data60 = command60.FetchData()
+			command.SetParameter(0, roweaMobileCheckIn("MobileCheckInID"))
+			dataReader = command.FetchData()
 			' Another session holds a lock on the row. The reader is closed before throwing so
 			' the connection stays usable for the rollback.
-			If command60.Locked Then
-				data60.Close()
+			If command.Locked Then
+				dataReader.Close()
 				Throw New eaMobileCheckInDataLockedException(System.String.Format(System.Globalization.CultureInfo.InvariantCulture, messageResourceManager.GetString("lock"), resourceManagerTables.GetString("eaMobileCheckIn")))
 			End If
 			' A missing row, or an asset number or scan date that differs from the value first
 			' read, means someone else changed or deleted the record since it was loaded.
-			If (Not command60.HasMoreRows) OrElse (Not Deklarit.Utils.StringUtil.ObjectStringEquals(me.m__MobileCheckInAssetNoOriginal , dsDefault.Db.GetString(data60, 1) )) OrElse (Not Deklarit.Utils.DateTimeUtil.ObjectDateTimeEquals(me.m__MobileCheckInScannedDateOriginal , dsDefault.Db.GetDateTime(data60, 2) )) Then
-				data60.Close()
+			If (Not command.HasMoreRows) OrElse (Not Deklarit.Utils.StringUtil.ObjectStringEquals(me.m__MobileCheckInAssetNoOriginal , dsDefault.Db.GetString(dataReader, 1) )) OrElse (Not Deklarit.Utils.DateTimeUtil.ObjectDateTimeEquals(me.m__MobileCheckInScannedDateOriginal , dsDefault.Db.GetDateTime(dataReader, 2) )) Then
+				dataReader.Close()
 				Throw New eaMobileCheckInDataChangedException(System.String.Format(System.Globalization.CultureInfo.InvariantCulture, messageResourceManager.GetString("waschg"), resourceManagerTables.GetString("eaMobileCheckIn")))
 			End If
-			data60.Close()
+			dataReader.Close()
 		End If
 	End Sub
 
@@ -529,13 +529,13 @@ Public Class eaMobileCheckInDataAdapter
 	End Sub
 
 	Private Sub LoadDataeaMobileCheckIn(ByVal maxRows As Integer)
-		Dim count60 As Integer = 0
+		Dim loadCount As Integer = 0
 		If RcdFound60 <> 0 Then
 			ScanLoadeaMobileCheckIn()
-			' count60 starts at 0 and only grows, so with a negative maxRows it never equals
+			' loadCount starts at 0 and only grows, so with a negative maxRows it never equals
 			' maxRows and the loop runs until the reader is exhausted.
-			Do While (RcdFound60 <> 0) AndAlso (count60 <> maxRows)
-				count60 += 1
+			Do While (RcdFound60 <> 0) AndAlso (loadCount <> maxRows)
+				loadCount += 1
 				LoadRoweaMobileCheckIn()
 				' A fresh row is created after each add so the next read does not overwrite
 				' the row just added. After the loop one unattached spare row is left over.
@@ -543,7 +543,7 @@ Public Class eaMobileCheckInDataAdapter
 				ScanNexteaMobileCheckIn()
 			Loop
 		End If
-		If count60 > 0 Then
+		If loadCount > 0 Then
 			RcdFound60 = 1
 		End If
 		ScanEndeaMobileCheckIn()

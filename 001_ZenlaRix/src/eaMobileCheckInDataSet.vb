@@ -388,11 +388,11 @@ Imports System.Xml.Schema
         ''' The ID is not passed in; the auto-increment column supplies it when the row is created.
         ''' </summary>
         Public Function AddeaMobileCheckInRow(ByVal mobileCheckInAssetNo As String, ByVal mobileCheckInScannedDate As Date) As eaMobileCheckInRow
-            Dim rowee As eaMobileCheckInRow = CType(Me.NewRow, eaMobileCheckInRow)
-            rowee("MobileCheckInAssetNo") = mobileCheckInAssetNo
-            rowee("MobileCheckInScannedDate") = mobileCheckInScannedDate
-            Me.Rows.Add(rowee)
-            Return rowee
+            Dim roweaMobileCheckInRow As eaMobileCheckInRow = CType(Me.NewRow, eaMobileCheckInRow)
+            roweaMobileCheckInRow("MobileCheckInAssetNo") = mobileCheckInAssetNo
+            roweaMobileCheckInRow("MobileCheckInScannedDate") = mobileCheckInScannedDate
+            Me.Rows.Add(roweaMobileCheckInRow)
+            Return roweaMobileCheckInRow
         End Function
 
         ''' <summary>

@@ -520,14 +520,14 @@ Public Class eaMobileDisposeDataAdapter
 		Gx_mode = StatementType.Delete
 		CheckOptimisticConcurrencyEamobiledispose
 		AfterConfirmEamobiledispose()
-        Dim eaMobileDisposedlc = connDefault.GetCommand("DELETE FROM [eaMobileDispose]  WHERE [MobileDisposeID] = @MobileDisposeID", false)
-		If eaMobileDisposedlc.IDbCommand.Parameters.Count = 0 Then
-			eaMobileDisposedlc.IDbCommand.Parameters.Add(dsDefault.GetDbParameter("@MobileDisposeID", System.Data.DbType.Int64))
+        Dim eaMobileDisposeDeleteCmd = connDefault.GetCommand("DELETE FROM [eaMobileDispose]  WHERE [MobileDisposeID] = @MobileDisposeID", false)
+		If eaMobileDisposeDeleteCmd.IDbCommand.Parameters.Count = 0 Then
+			eaMobileDisposeDeleteCmd.IDbCommand.Parameters.Add(dsDefault.GetDbParameter("@MobileDisposeID", System.Data.DbType.Int64))
 		End If
-		eaMobileDisposedlc.ErrorMask = eaMobileDisposedlc.ErrorMask Or Deklarit.Data.ErrorMask.Foreignkey
-		eaMobileDisposedlc.SetParameter(0,roweaMobileDispose("MobileDisposeID"))
-		eaMobileDisposedlc.ExecuteStmt()
-		If eaMobileDisposedlc.ForeignKeyError Then
+		eaMobileDisposeDeleteCmd.ErrorMask = eaMobileDisposeDeleteCmd.ErrorMask Or Deklarit.Data.ErrorMask.Foreignkey
+		eaMobileDisposeDeleteCmd.SetParameter(0,roweaMobileDispose("MobileDisposeID"))
+		eaMobileDisposeDeleteCmd.ExecuteStmt()
+		If eaMobileDisposeDeleteCmd.ForeignKeyError Then
 			Throw New ForeignKeyNotFoundException(resourceManager.GetString("refinterror"))
 		End If
 		OneaMobileDisposeUpdated(New eaMobileDisposeEventArgs(roweaMobileDispose, StatementType.Delete))

@@ -792,24 +792,24 @@ Public Class eaMobileMaintenanceDataAdapter
                 ' The five columns are compared in a fixed order, and the first mismatch ends
                 ' the checks. A missing row counts as changed. OrElse keeps the reader from
                 ' being read when no row came back.
-                Dim exit_flag636 As Boolean
-                exit_flag636 = False
+                Dim rowChanged As Boolean
+                rowChanged = False
                 If Not (cmoptimistic.HasMoreRows) OrElse Not (StringUtil.ObjectStringEquals(m__MobileMaintenanceAssetNoOriginal, dsDefault.Db.GetString(rdrOptimistic, 1))) Then
-                    exit_flag636 = True
+                    rowChanged = True
                 End If
-                If Not (exit_flag636) AndAlso Not (StringUtil.ObjectStringEquals(m__MobileMaintenanceNotesOriginal, dsDefault.Db.GetString(rdrOptimistic, 2))) Then
-                    exit_flag636 = True
+                If Not (rowChanged) AndAlso Not (StringUtil.ObjectStringEquals(m__MobileMaintenanceNotesOriginal, dsDefault.Db.GetString(rdrOptimistic, 2))) Then
+                    rowChanged = True
                 End If
-                If Not (exit_flag636) AndAlso Not (DateTimeUtil.ObjectDateEquals(m__MobileMaintenanceCompletionDateOriginal, dsDefault.Db.GetDateTime(rdrOptimistic, 3))) Then
-                    exit_flag636 = True
+                If Not (rowChanged) AndAlso Not (DateTimeUtil.ObjectDateEquals(m__MobileMaintenanceCompletionDateOriginal, dsDefault.Db.GetDateTime(rdrOptimistic, 3))) Then
+                    rowChanged = True
                 End If
-                If Not (exit_flag636) AndAlso Not (m__ConditionIDOriginal.Equals(dsDefault.Db.GetInt64(rdrOptimistic, 4))) Then
-                    exit_flag636 = True
+                If Not (rowChanged) AndAlso Not (m__ConditionIDOriginal.Equals(dsDefault.Db.GetInt64(rdrOptimistic, 4))) Then
+                    rowChanged = True
                 End If
-                If Not (exit_flag636) AndAlso Not (m__ContactIDOriginal.Equals(dsDefault.Db.GetInt64(rdrOptimistic, 5))) Then
-                    exit_flag636 = True
+                If Not (rowChanged) AndAlso Not (m__ContactIDOriginal.Equals(dsDefault.Db.GetInt64(rdrOptimistic, 5))) Then
+                    rowChanged = True
                 End If
-                If exit_flag636 Then
+                If rowChanged Then
                     rdrOptimistic.Close()
                     Throw New eaMobileMaintenanceDataChangedException(String.Format(System.Globalization.CultureInfo.InvariantCulture, resourceManagerMessages.GetString("waschg"), resourceManagerTables.GetString("eaMobileMaintenance")))
                 End If

@@ -258,8 +258,8 @@ Public Class eaSiteDataAdapter
         If (fillDataParameters Is Nothing) Then
             ' The parameter is built once and reused. Its Value stays Nothing until the caller
             ' sets it.
-            Dim foo As DbProviderFactory = DbProviderFactories.GetFactory("System.Data.SqlClient")
-            Dim cmd As DbParameter = foo.CreateParameter
+            Dim factory As DbProviderFactory = DbProviderFactories.GetFactory("System.Data.SqlClient")
+            Dim cmd As DbParameter = factory.CreateParameter
             cmd.ParameterName = "SiteID"
             cmd.DbType = DbType.Int64
             Me.fillDataParameters = New DbParameter() {cmd}

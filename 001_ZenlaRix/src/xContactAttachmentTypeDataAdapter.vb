@@ -490,10 +490,10 @@ Public Class xContactAttachmentTypeDataAdapter
     Private Sub CheckDeleteErrorsXattachmenttype()
         Dim cmxAttachmentTypeCheck As ReadWriteCommand
 
-        Dim cmxxAttachmentCheck As ReadWriteCommand
+        Dim cmxAttachmentCheck As ReadWriteCommand
 
         Dim xAttachmentTypeCheck As IDataReader
-        Dim xxAttachmentCheck As IDataReader
+        Dim xAttachmentCheck As IDataReader
 
         ' Tables are checked in order: eaAssetAttachment first, then xAttachment. The first
         ' one that has a match throws.
@@ -512,20 +512,20 @@ Public Class xContactAttachmentTypeDataAdapter
 
         xAttachmentTypeCheck.Close()
 
-        cmxxAttachmentCheck = connDefault.GetCommand("SELECT TOP 1 [AttachmentID] FROM [xAttachment] WITH (NOLOCK) WHERE [AttachmentTypeID] = @AttachmentTypeID ", False)
+        cmxAttachmentCheck = connDefault.GetCommand("SELECT TOP 1 [AttachmentID] FROM [xAttachment] WITH (NOLOCK) WHERE [AttachmentTypeID] = @AttachmentTypeID ", False)
 
-        If (cmxxAttachmentCheck.IDbCommand.Parameters.Count = 0) Then
-            cmxxAttachmentCheck.IDbCommand.Parameters.Add(dsDefault.GetDbParameter("@AttachmentTypeID", DbType.Int64))
+        If (cmxAttachmentCheck.IDbCommand.Parameters.Count = 0) Then
+            cmxAttachmentCheck.IDbCommand.Parameters.Add(dsDefault.GetDbParameter("@AttachmentTypeID", DbType.Int64))
         End If
-        cmxxAttachmentCheck.SetParameter(0, Me.rowxAttachmentType("AttachmentTypeID"))
-        xxAttachmentCheck = cmxxAttachmentCheck.FetchData
+        cmxAttachmentCheck.SetParameter(0, Me.rowxAttachmentType("AttachmentTypeID"))
+        xAttachmentCheck = cmxAttachmentCheck.FetchData
 
-        If (cmxxAttachmentCheck.HasMoreRows) Then
-            xxAttachmentCheck.Close()
+        If (cmxAttachmentCheck.HasMoreRows) Then
+            xAttachmentCheck.Close()
             Throw New xAttachmentInvalidDeleteException(String.Format(resourceManager.GetString("del"), "xAttachment"))
         End If
 
-        xxAttachmentCheck.Close()
+        xAttachmentCheck.Close()
     End Sub
 
     Private Sub EndLevelXattachmenttype()
@@ -630,13 +630,13 @@ Public Class xContactAttachmentTypeDataAdapter
         ' BeginLoadData suspends constraints and notifications while rows are loaded.
         ' EndLoadData re-applies them and can throw if the loaded rows break a constraint. The
         ' saved setting is restored afterwards.
-        Dim olde213 As Boolean = xContactAttachmentTypeSet.EnforceConstraints
+        Dim oldEnforceConstraints As Boolean = xContactAttachmentTypeSet.EnforceConstraints
 
         xContactAttachmentTypeSet.xAttachmentType.BeginLoadData()
         Me.ScanStartXattachmenttype(startRow, maxRows)
         xContactAttachmentTypeSet.xAttachmentType.EndLoadData()
 
-        xContactAttachmentTypeSet.EnforceConstraints = olde213
+        xContactAttachmentTypeSet.EnforceConstraints = oldEnforceConstraints
     End Sub
 
     Private Sub LoadDataXattachmenttype(ByVal maxRows As Integer)
@@ -673,13 +673,13 @@ Public Class xContactAttachmentTypeDataAdapter
 
     Private Sub LoadByAttachmentTypeID(ByVal startRow As Integer, ByVal maxRows As Integer)
 
-        Dim olde200 As Boolean = xContactAttachmentTypeSet.EnforceConstraints
+        Dim oldEnforceConstraints As Boolean = xContactAttachmentTypeSet.EnforceConstraints
 
         xContactAttachmentTypeSet.xAttachmentType.BeginLoadData()
         Me.ScanByAttachmentTypeID(startRow, maxRows)
         xContactAttachmentTypeSet.xAttachmentType.EndLoadData()
 
-        xContactAttachmentTypeSet.EnforceConstraints = olde200
+        xContactAttachmentTypeSet.EnforceConstraints = oldEnforceConstraints
 
         If xContactAttachmentTypeSet.xAttachmentType.Count > 0 Then
             Me.rowxAttachmentType = xContactAttachmentTypeSet.xAttachmentType.Item(xContactAttachmentTypeSet.xAttachmentType.Count - 1)
