@@ -554,12 +554,12 @@ Public Class eaAssetAttachmentDataAdapter
         End If
         eaAssetcommand.SetParameter(0, roweaAssetAttachment("AssetID"))
         
-        Dim eaAssetRow As System.Data.IDataReader = eaAssetcommand.FetchData
+        Dim eaAssetReader As System.Data.IDataReader = eaAssetcommand.FetchData
         If (Not eaAssetcommand.HasMoreRows) Then
-            eaAssetRow.Close
+            eaAssetReader.Close
             Throw New eaAssetForeignKeyNotFoundException(String.Format(System.Globalization.CultureInfo.InvariantCulture, resourceManager.GetString("inex"), New Object() {resourceManagerTables.GetString("eaAsset")}))
         End If
-        eaAssetRow.Close
+        eaAssetReader.Close
         
         Dim xAttachmentTypecommand As Deklarit.Data.ReadWriteCommand = connDefault.GetCommand("SELECT [AttachmentTypeID] FROM [xAttachmentType] WITH (NOLOCK) WHERE [AttachmentTypeID] = @AttachmentTypeID ", false)
         
@@ -569,12 +569,12 @@ Public Class eaAssetAttachmentDataAdapter
         End If
         xAttachmentTypecommand.SetParameter(0, roweaAssetAttachment("AttachmentTypeID"))
         
-        Dim xAttachmentTypeRow As System.Data.IDataReader = xAttachmentTypecommand.FetchData
+        Dim xAttachmentTypeReader As System.Data.IDataReader = xAttachmentTypecommand.FetchData
         If (Not xAttachmentTypecommand.HasMoreRows) Then
-            xAttachmentTypeRow.Close
+            xAttachmentTypeReader.Close
             Throw New xAttachmentTypeForeignKeyNotFoundException(String.Format(System.Globalization.CultureInfo.InvariantCulture, resourceManager.GetString("inex"), New Object() {resourceManagerTables.GetString("xAttachmentType")}))
         End If
-        xAttachmentTypeRow.Close
+        xAttachmentTypeReader.Close
         
         ' This line is only reached when both referenced rows exist but the database still
         ' reported a foreign key error, so a general error is thrown. This method therefore always
@@ -661,15 +661,15 @@ Public Class eaAssetAttachmentDataAdapter
         eaAssetAttachmentInsert1.SetParameter(0, roweaAssetAttachment("AssetAttachmentFileName"))
         eaAssetAttachmentInsert1.SetParameter(1, roweaAssetAttachment("AssetID"))
         eaAssetAttachmentInsert1.SetParameter(2, roweaAssetAttachment("AttachmentTypeID"))
-        Dim eaAssetAttachmentRow61 As System.Data.IDataReader = eaAssetAttachmentInsert1.FetchData
+        Dim insertReader As System.Data.IDataReader = eaAssetAttachmentInsert1.FetchData
         ' The new key is read only when the insert succeeded. After an error
         ' there is no identity value to read.
         If (Not (eaAssetAttachmentInsert1.ForeignKeyError OrElse eaAssetAttachmentInsert1.DupKey)) Then
             ' The generated key is written back into the caller's row, so after AcceptChanges the
             ' data set holds the database key.
-            roweaAssetAttachment.AssetAttachmentID = System.Convert.ToInt64(eaAssetAttachmentRow61.GetDecimal(0))
+            roweaAssetAttachment.AssetAttachmentID = System.Convert.ToInt64(insertReader.GetDecimal(0))
         End If
-        eaAssetAttachmentRow61.Close
+        insertReader.Close
         
         If (eaAssetAttachmentInsert1.ForeignKeyError) Then
             CheckIntegrityErrorsEaassetattachment()

@@ -501,12 +501,12 @@ Public Class eaAssetTypeDataAdapter
         If Me.fillDataParameters is Nothing Then
             Dim factory As System.Data.Common.DbProviderFactory = System.Data.Common.DbProviderFactories.GetFactory("System.Data.SqlClient")
 
-		    Dim customerIDParm As System.Data.Common.DbParameter = factory.CreateParameter()
-            customerIDParm.ParameterName = "AssetTypeID"
-            customerIDParm.DbType = System.Data.DbType.Int64
+		    Dim assetTypeIDParameter As System.Data.Common.DbParameter = factory.CreateParameter()
+            assetTypeIDParameter.ParameterName = "AssetTypeID"
+            assetTypeIDParameter.DbType = System.Data.DbType.Int64
             ' The parameter array is created once and then reused. Its existence switches
             ' Fill(dataSet) from loading all rows to loading one row by key.
-            Me.fillDataParameters = New System.Data.Common.DbParameter() {customerIDParm}
+            Me.fillDataParameters = New System.Data.Common.DbParameter() {assetTypeIDParameter}
         End If
 
         Return fillDataParameters

@@ -228,11 +228,11 @@ Public Class eaMaintenanceOccursDataAdapter
 			' The parameter is created once and cached, and later calls return the same array.
 			' Fill reads its Value.
 			Dim factory As System.Data.Common.DbProviderFactory = System.Data.Common.DbProviderFactories.GetFactory("System.Data.SqlClient")
-			Dim fillDataParameterITEMSessionID As System.Data.Common.DbParameter = factory.CreateParameter()
-			fillDataParameterITEMSessionID.ParameterName = "MaintenanceOccursID"
-			fillDataParameterITEMSessionID.DbType = DbType.Int64
+			Dim maintenanceOccursIDParameter As System.Data.Common.DbParameter = factory.CreateParameter()
+			maintenanceOccursIDParameter.ParameterName = "MaintenanceOccursID"
+			maintenanceOccursIDParameter.DbType = DbType.Int64
 
-			fillDataParameters = New System.Data.Common.DbParameter() {fillDataParameterITEMSessionID}
+			fillDataParameters = New System.Data.Common.DbParameter() {maintenanceOccursIDParameter}
 
 		End If
 		Return fillDataParameters

@@ -653,11 +653,11 @@ Public Class eaMobileDisposeDataAdapter
 		CreateNewRowEamobiledispose
 		' The caller's EnforceConstraints setting is read first and written back after loading, so
 		' the load does not change it.
-		Dim eaMobileDispose = eaMobileDisposeSet.EnforceConstraints
+		Dim enforceConstraints = eaMobileDisposeSet.EnforceConstraints
 		eaMobileDisposeSet.eaMobileDispose.BeginLoadData
 		ScanStartEamobiledispose(startRow, maxRows)
 		eaMobileDisposeSet.eaMobileDispose.EndLoadData
-		eaMobileDisposeSet.EnforceConstraints = eaMobileDispose
+		eaMobileDisposeSet.EnforceConstraints = enforceConstraints
 	End Sub
 
 	Private Sub LoadDataEamobiledispose(maxRows As Integer)
@@ -690,22 +690,22 @@ Public Class eaMobileDisposeDataAdapter
 #Region "Load Records based on PrimaryKey"
 
 	Private Sub LoadByMobileDisposeID(startRow As Integer, maxRows As Integer)
-		Dim eaMobileDispose = eaMobileDisposeSet.EnforceConstraints
+		Dim enforceConstraints = eaMobileDisposeSet.EnforceConstraints
 		eaMobileDisposeSet.eaMobileDispose.BeginLoadData
 		ScanByMobileDisposeID(startRow, maxRows)
 		eaMobileDisposeSet.eaMobileDispose.EndLoadData
-		eaMobileDisposeSet.EnforceConstraints = eaMobileDispose
+		eaMobileDisposeSet.EnforceConstraints = enforceConstraints
 		If eaMobileDisposeSet.eaMobileDispose.Count > 0 Then
 			roweaMobileDispose = eaMobileDisposeSet.eaMobileDispose(eaMobileDisposeSet.eaMobileDispose.Count - 1)
 		End If
 	End Sub
 
 	Private Sub LoadByReasonID(startRow As Integer, maxRows As Integer)
-		Dim eaMobileDispose = eaMobileDisposeSet.EnforceConstraints
+		Dim enforceConstraints = eaMobileDisposeSet.EnforceConstraints
 		eaMobileDisposeSet.eaMobileDispose.BeginLoadData
 		ScanByReasonID(startRow, maxRows)
 		eaMobileDisposeSet.eaMobileDispose.EndLoadData
-		eaMobileDisposeSet.EnforceConstraints = eaMobileDispose
+		eaMobileDisposeSet.EnforceConstraints = enforceConstraints
 		If eaMobileDisposeSet.eaMobileDispose.Count > 0 Then
 			roweaMobileDispose = eaMobileDisposeSet.eaMobileDispose(eaMobileDisposeSet.eaMobileDispose.Count - 1)
 		End If

@@ -401,7 +401,7 @@ Public Class eaMobileNewLocationsDataAdapter
     ' *********************************
     Private Sub GetByPrimaryKey()
         Dim cmdBuffer As ReadWriteCommand
-        Dim RowEamobilenewlocations As System.Data.IDataReader
+        Dim eaMobileNewLocationsReader As System.Data.IDataReader
 
         cmdBuffer = connDefault.GetCommand("SELECT [MobileNewLocationID], [MobileNewLocationCode], [SiteID] FROM [eaMobileNewLocations] WITH (NOLOCK) WHERE [MobileNewLocationID] = @MobileNewLocationID ", False)
         If (cmdBuffer.IDbCommand.Parameters.Count = 0) Then
@@ -409,14 +409,14 @@ Public Class eaMobileNewLocationsDataAdapter
         End If
         cmdBuffer.SetParameter(0, Me.roweaMobileNewLocations("MobileNewLocationID"))
 
-        RowEamobilenewlocations = cmdBuffer.FetchData
+        eaMobileNewLocationsReader = cmdBuffer.FetchData
 
         If cmdBuffer.HasMoreRows Then
             RcdFound55 = 1
 
-            Me.roweaMobileNewLocations("MobileNewLocationID") = dsDefault.Db.GetInt64(RowEamobilenewlocations, 0)
-            Me.roweaMobileNewLocations("MobileNewLocationCode") = dsDefault.Db.GetString(RowEamobilenewlocations, 1)
-            Me.roweaMobileNewLocations("SiteID") = dsDefault.Db.GetInt64(RowEamobilenewlocations, 2)
+            Me.roweaMobileNewLocations("MobileNewLocationID") = dsDefault.Db.GetInt64(eaMobileNewLocationsReader, 0)
+            Me.roweaMobileNewLocations("MobileNewLocationCode") = dsDefault.Db.GetString(eaMobileNewLocationsReader, 1)
+            Me.roweaMobileNewLocations("SiteID") = dsDefault.Db.GetInt64(eaMobileNewLocationsReader, 2)
 
             sMode55 = Gx_mode
             Gx_mode = StatementType.Select
@@ -424,7 +424,7 @@ Public Class eaMobileNewLocationsDataAdapter
         Else
             RcdFound55 = 0
         End If
-        RowEamobilenewlocations.Close()
+        eaMobileNewLocationsReader.Close()
     End Sub
 
     ' *********************************
@@ -433,7 +433,7 @@ Public Class eaMobileNewLocationsDataAdapter
 
     Private Sub CheckOptimisticConcurrencyEamobilenewlocations()
         Dim cmdBuffer As ReadWriteCommand
-        Dim RowEamobilenewlocations As System.Data.IDataReader
+        Dim eaMobileNewLocationsReader As System.Data.IDataReader
 
         If Not Gx_mode = StatementType.Insert Then
             ' UPDLOCK holds an update lock for the rest of the transaction. Another writer cannot
@@ -443,12 +443,12 @@ Public Class eaMobileNewLocationsDataAdapter
                 cmdBuffer.IDbCommand.Parameters.Add(dsDefault.GetDbParameter("@MobileNewLocationID", DbType.Int64))
             End If
             cmdBuffer.SetParameter(0, Me.roweaMobileNewLocations("MobileNewLocationID"))
-            RowEamobilenewlocations = cmdBuffer.FetchData
+            eaMobileNewLocationsReader = cmdBuffer.FetchData
 
             ' The row is locked by another session, so the change is refused before anything is
             ' compared.
             If (cmdBuffer.Locked) Then
-                RowEamobilenewlocations.Close()
+                eaMobileNewLocationsReader.Close()
                 Throw New eaMobileNewLocationsDataLockedException( _
                                             String.Format(Globalization.CultureInfo.InvariantCulture, _
                                                             resourceManager.GetString("lock"), _
@@ -456,22 +456,22 @@ Public Class eaMobileNewLocationsDataAdapter
             End If
             ' The record counts as changed when it no longer exists, or when its code or SiteID
             ' differs from the values this row was originally read with.
-            If (Not cmdBuffer.HasMoreRows OrElse Not [Utils].StringUtil.ObjectStringEquals(m__MobileNewLocationCodeOriginal, dsDefault.Db.GetString(RowEamobilenewlocations, 1)) OrElse Not m__SiteIDOriginal.Equals(dsDefault.Db.GetInt64(RowEamobilenewlocations, 2))) Then
-                RowEamobilenewlocations.Close()
+            If (Not cmdBuffer.HasMoreRows OrElse Not [Utils].StringUtil.ObjectStringEquals(m__MobileNewLocationCodeOriginal, dsDefault.Db.GetString(eaMobileNewLocationsReader, 1)) OrElse Not m__SiteIDOriginal.Equals(dsDefault.Db.GetInt64(eaMobileNewLocationsReader, 2))) Then
+                eaMobileNewLocationsReader.Close()
                 Throw New eaMobileNewLocationsDataChangedException( _
                                             String.Format(Globalization.CultureInfo.InvariantCulture, _
                                                             resourceManager.GetString("waschg"), _
                                                             resourceManagerTables.GetString("eaMobileNewLocations")))
             End If
 
-            RowEamobilenewlocations.Close()
+            eaMobileNewLocationsReader.Close()
         End If
 
     End Sub
 
     Private Sub InsertEamobilenewlocations()
         Dim cmdBuffer As ReadWriteCommand
-        Dim RowEamobilenewlocations As System.Data.IDataReader
+        Dim eaMobileNewLocationsReader As System.Data.IDataReader
 
         ' For an Added row Gx_mode is Insert, so this call does no work. It is kept so that all
         ' three write paths share the same order.
@@ -492,13 +492,13 @@ Public Class eaMobileNewLocationsDataAdapter
         ' then SiteID.
         cmdBuffer.SetParameter(0, Me.roweaMobileNewLocations("MobileNewLocationCode"))
         cmdBuffer.SetParameter(1, Me.roweaMobileNewLocations("SiteID"))
-        RowEamobilenewlocations = cmdBuffer.FetchData
+        eaMobileNewLocationsReader = cmdBuffer.FetchData
         If Not (cmdBuffer.ForeignKeyError OrElse cmdBuffer.DupKey) Then
             ' SCOPE_IDENTITY comes back as numeric, which is why it is read as Decimal and then
             ' converted to Long. The generated key is written back into the DataSet row.
-            Me.roweaMobileNewLocations.MobileNewLocationID = Convert.ToInt64(RowEamobilenewlocations.GetDecimal(0))
+            Me.roweaMobileNewLocations.MobileNewLocationID = Convert.ToInt64(eaMobileNewLocationsReader.GetDecimal(0))
         End If
-        RowEamobilenewlocations.Close()
+        eaMobileNewLocationsReader.Close()
         If cmdBuffer.ForeignKeyError Then
             CheckIntegrityErrorsEamobilenewlocations()
         End If

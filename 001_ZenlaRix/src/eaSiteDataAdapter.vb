@@ -259,10 +259,10 @@ Public Class eaSiteDataAdapter
             ' The parameter is built once and reused. Its Value stays Nothing until the caller
             ' sets it.
             Dim factory As DbProviderFactory = DbProviderFactories.GetFactory("System.Data.SqlClient")
-            Dim cmd As DbParameter = factory.CreateParameter
-            cmd.ParameterName = "SiteID"
-            cmd.DbType = DbType.Int64
-            Me.fillDataParameters = New DbParameter() {cmd}
+            Dim siteIDParameter As DbParameter = factory.CreateParameter
+            siteIDParameter.ParameterName = "SiteID"
+            siteIDParameter.DbType = DbType.Int64
+            Me.fillDataParameters = New DbParameter() {siteIDParameter}
         End If
 
         Return fillDataParameters
