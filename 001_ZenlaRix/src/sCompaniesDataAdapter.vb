@@ -410,10 +410,10 @@ Public Class sCompaniesDataAdapter
         cmxCompaniesSelect2.ErrorMask = cmxCompaniesSelect2.ErrorMask Or Deklarit.Data.ErrorMask.NoDataFound
         xCompaniesSelect2 = cmxCompaniesSelect2.FetchData()
 
-        Dim cicloFill As Integer = 0
+        Dim rowCount As Integer = 0
 
         ' With maxRows -1 the counter never equals it, so every row is read.
-        While cmxCompaniesSelect2.HasMoreRows AndAlso (cicloFill <> maxRows)
+        While cmxCompaniesSelect2.HasMoreRows AndAlso (rowCount <> maxRows)
 
             m_CompanyID = dsDefault.Db.GetInt64(xCompaniesSelect2, 0, m__CompanyIDIsNull)
 
@@ -423,7 +423,7 @@ Public Class sCompaniesDataAdapter
             rowxCompanies("CompanyID") = IIf(m__CompanyIDIsNull, Convert.DBNull, m_CompanyID)
 
             AddRowXcompanies()
-            cicloFill += 1
+            rowCount += 1
             cmxCompaniesSelect2.HasMoreRows = xCompaniesSelect2.Read()
         End While
 

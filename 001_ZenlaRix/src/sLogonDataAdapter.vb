@@ -419,10 +419,10 @@ Public Class sLogonDataAdapter
         cmxUsersSelect2.ErrorMask = cmxUsersSelect2.ErrorMask Or Deklarit.Data.ErrorMask.NoDataFound
         xUsersSelect2 = cmxUsersSelect2.FetchData()
 
-        Dim cicloFill As Integer = 0
+        Dim rowCount As Integer = 0
 
         ' With maxRows -1 the counter never equals it, so every row is read.
-        While cmxUsersSelect2.HasMoreRows AndAlso (cicloFill <> maxRows)
+        While cmxUsersSelect2.HasMoreRows AndAlso (rowCount <> maxRows)
 
             m_UserID = dsDefault.Db.GetInt64(xUsersSelect2, 0, m__UserIDIsNull)
             m_UserIsActive = dsDefault.Db.GetBoolean(xUsersSelect2, 1, m__UserIsActiveIsNull)
@@ -438,7 +438,7 @@ Public Class sLogonDataAdapter
             rowxUsers("PrivilegeDescription") = IIf(m__PrivilegeDescriptionIsNull, Convert.DBNull, m_PrivilegeDescription)
 
             AddRowXusers()
-            cicloFill += 1
+            rowCount += 1
             cmxUsersSelect2.HasMoreRows = xUsersSelect2.Read()
         End While
 
