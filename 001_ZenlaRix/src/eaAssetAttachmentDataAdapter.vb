@@ -656,8 +656,8 @@ Public Class eaAssetAttachmentDataAdapter
         End If
         ' With these masks the foreign key and duplicate key outcomes are read from the command's
         ' flags after the call instead of being thrown here.
-        eaAssetAttachmentInsert1.ErrorMask = (eaAssetAttachmentInsert1.ErrorMask Or CType(Deklarit.Data.ErrorMask.ERR_FK, Deklarit.Data.ErrorMask))
-        eaAssetAttachmentInsert1.ErrorMask = (eaAssetAttachmentInsert1.ErrorMask Or CType(Deklarit.Data.ErrorMask.ERR_DUP_KEY, Deklarit.Data.ErrorMask))
+        eaAssetAttachmentInsert1.ErrorMask = (eaAssetAttachmentInsert1.ErrorMask Or Deklarit.Data.ErrorMask.ERR_FK)
+        eaAssetAttachmentInsert1.ErrorMask = (eaAssetAttachmentInsert1.ErrorMask Or Deklarit.Data.ErrorMask.ERR_DUP_KEY)
         eaAssetAttachmentInsert1.SetParameter(0, roweaAssetAttachment("AssetAttachmentFileName"))
         eaAssetAttachmentInsert1.SetParameter(1, roweaAssetAttachment("AssetID"))
         eaAssetAttachmentInsert1.SetParameter(2, roweaAssetAttachment("AttachmentTypeID"))
@@ -697,7 +697,7 @@ Public Class eaAssetAttachmentDataAdapter
             eaAssetAttachmentUpdate1.IDbCommand.Parameters.Add(dsDefault.GetDbParameter("@AttachmentTypeID", System.Data.DbType.Int64))
             eaAssetAttachmentUpdate1.IDbCommand.Parameters.Add(dsDefault.GetDbParameter("@AssetAttachmentID", System.Data.DbType.Int64))
         End If
-        eaAssetAttachmentUpdate1.ErrorMask = (eaAssetAttachmentUpdate1.ErrorMask Or CType(Deklarit.Data.ErrorMask.ERR_FK, Deklarit.Data.ErrorMask))
+        eaAssetAttachmentUpdate1.ErrorMask = (eaAssetAttachmentUpdate1.ErrorMask Or Deklarit.Data.ErrorMask.ERR_FK)
         eaAssetAttachmentUpdate1.SetParameter(0, roweaAssetAttachment("AssetAttachmentFileName"))
         eaAssetAttachmentUpdate1.SetParameter(1, roweaAssetAttachment("AssetID"))
         eaAssetAttachmentUpdate1.SetParameter(2, roweaAssetAttachment("AttachmentTypeID"))
@@ -728,7 +728,7 @@ Public Class eaAssetAttachmentDataAdapter
         If (eaAssetAttachmentDelete1.IDbCommand.Parameters.Count = 0) Then
             eaAssetAttachmentDelete1.IDbCommand.Parameters.Add(dsDefault.GetDbParameter("@AssetAttachmentID", System.Data.DbType.Int64))
         End If
-        eaAssetAttachmentDelete1.ErrorMask = (eaAssetAttachmentDelete1.ErrorMask Or CType(Deklarit.Data.ErrorMask.ERR_FK, Deklarit.Data.ErrorMask))
+        eaAssetAttachmentDelete1.ErrorMask = (eaAssetAttachmentDelete1.ErrorMask Or Deklarit.Data.ErrorMask.ERR_FK)
         eaAssetAttachmentDelete1.SetParameter(0, roweaAssetAttachment("AssetAttachmentID"))
         eaAssetAttachmentDelete1.ExecuteStmt()
         

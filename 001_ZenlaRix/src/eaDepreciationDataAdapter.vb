@@ -208,7 +208,7 @@ Public Class eaDepreciationDataAdapter
         ' Once GetFillParameters has been called, Fill loads only the record whose ID is in the
         ' first parameter. Its Value must be set first, and must parse as a Long.
         If Not fillDataParameters Is Nothing Then
-            Fill(dataSet, CLng(Long.Parse(fillDataParameters(0).Value.ToString)))
+            Fill(dataSet, Long.Parse(fillDataParameters(0).Value.ToString))
         Else
             Try
                 InitializeMembers()

@@ -432,13 +432,13 @@ Public Class eaDepreciationDataSet
             xs.Add(ds.GetSchemaSerializable)
             Dim any1 As XmlSchemaAny = New XmlSchemaAny
             any1.Namespace = "http://www.w3.org/2001/XMLSchema"
-            any1.MinOccurs = CType(New Decimal(0), Decimal)
+            any1.MinOccurs = New Decimal(0)
             any1.MaxOccurs = Decimal.MaxValue
             any1.ProcessContents = System.Xml.Schema.XmlSchemaContentProcessing.Lax
             sequence.Items.Add(any1)
             Dim any2 As XmlSchemaAny = New XmlSchemaAny
             any2.Namespace = "urn:schemas-microsoft-com:xml-diffgram-v1"
-            any2.MinOccurs = CType(New Decimal(1), Decimal)
+            any2.MinOccurs = New Decimal(1)
             any2.ProcessContents = System.Xml.Schema.XmlSchemaContentProcessing.Lax
             sequence.Items.Add(any2)
             Dim attribute1 As XmlSchemaAttribute = New XmlSchemaAttribute

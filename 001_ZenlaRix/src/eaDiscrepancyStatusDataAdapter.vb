@@ -312,14 +312,14 @@ Public Class eaDiscrepancyStatusDataAdapter
 		Dim DiscrepancyStatusSelect As IDataReader
 
 		cmDiscrepancyStatusSelect = connDefault.GetCommand("SELECT [DiscrepancyStatusID], [DiscrepancyStatusDescription] FROM [DiscrepancyStatus] WITH (NOLOCK) WHERE [DiscrepancyStatusID] = @DiscrepancyStatusID ", False)
-		If CType(cmDiscrepancyStatusSelect, Deklarit.Data.Command).IDbCommand.Parameters.Count = 0 Then
-			CType(cmDiscrepancyStatusSelect, Deklarit.Data.Command).IDbCommand.Parameters.Add(dsDefault.GetDbParameter("@DiscrepancyStatusID", System.Data.DbType.Int64))
+		If cmDiscrepancyStatusSelect.IDbCommand.Parameters.Count = 0 Then
+			cmDiscrepancyStatusSelect.IDbCommand.Parameters.Add(dsDefault.GetDbParameter("@DiscrepancyStatusID", System.Data.DbType.Int64))
 		End If
-		CType(cmDiscrepancyStatusSelect, Deklarit.Data.Command).SetParameter(0, rowDiscrepancyStatus("DiscrepancyStatusID"))
+		cmDiscrepancyStatusSelect.SetParameter(0, rowDiscrepancyStatus("DiscrepancyStatusID"))
 
 		DiscrepancyStatusSelect = cmDiscrepancyStatusSelect.FetchData()
 
-		If CType(cmDiscrepancyStatusSelect, Deklarit.Data.Command).HasMoreRows Then
+		If cmDiscrepancyStatusSelect.HasMoreRows Then
 			RcdFound42 = 1
 			rowDiscrepancyStatus("DiscrepancyStatusID") = dsDefault.Db.GetInt64(DiscrepancyStatusSelect, 0)
 			rowDiscrepancyStatus("DiscrepancyStatusDescription") = dsDefault.Db.GetString(DiscrepancyStatusSelect, 1)
@@ -347,13 +347,13 @@ Public Class eaDiscrepancyStatusDataAdapter
 			' UPDLOCK holds an update lock on the row until the surrounding transaction ends, so
 			' no other writer can change it between this check and the write that follows.
 			cmDiscrepancyStatusSelect2 = connDefault.GetCommand("SELECT [DiscrepancyStatusID], [DiscrepancyStatusDescription] FROM [DiscrepancyStatus] WITH (UPDLOCK) WHERE [DiscrepancyStatusID] = @DiscrepancyStatusID ", False)
-			If CType(cmDiscrepancyStatusSelect2, Deklarit.Data.Command).IDbCommand.Parameters.Count = 0 Then
-				CType(cmDiscrepancyStatusSelect2, Deklarit.Data.Command).IDbCommand.Parameters.Add(dsDefault.GetDbParameter("@DiscrepancyStatusID", System.Data.DbType.Int64))
+			If cmDiscrepancyStatusSelect2.IDbCommand.Parameters.Count = 0 Then
+				cmDiscrepancyStatusSelect2.IDbCommand.Parameters.Add(dsDefault.GetDbParameter("@DiscrepancyStatusID", System.Data.DbType.Int64))
 			End If
-			CType(cmDiscrepancyStatusSelect2, Deklarit.Data.Command).SetParameter(0, rowDiscrepancyStatus("DiscrepancyStatusID"))
+			cmDiscrepancyStatusSelect2.SetParameter(0, rowDiscrepancyStatus("DiscrepancyStatusID"))
 			DiscrepancyStatusSelect2 = cmDiscrepancyStatusSelect2.FetchData()
 
-			If CType(cmDiscrepancyStatusSelect2, Deklarit.Data.Command).Locked Then
+			If cmDiscrepancyStatusSelect2.Locked Then
 				DiscrepancyStatusSelect2.Close()
 				Throw New DiscrepancyStatusDataLockedException(System.String.Format(System.Globalization.CultureInfo.InvariantCulture, resourceManager.GetString("lock"), resourceManagerTables.GetString("DiscrepancyStatus")))
 			End If
@@ -361,7 +361,7 @@ Public Class eaDiscrepancyStatusDataAdapter
 			' If the row is missing, or its description differs from the one captured by
 			' ReadRowDiscrepancystatus, another writer changed or removed the record after it was
 			' loaded.
-			If CType(cmDiscrepancyStatusSelect2, Deklarit.Data.Command).HasMoreRows = False OrElse (Not Deklarit.Utils.StringUtil.ObjectStringEquals(m__DiscrepancyStatusDescriptionOriginal, dsDefault.Db.GetString(DiscrepancyStatusSelect2, 1))) Then
+			If cmDiscrepancyStatusSelect2.HasMoreRows = False OrElse (Not Deklarit.Utils.StringUtil.ObjectStringEquals(m__DiscrepancyStatusDescriptionOriginal, dsDefault.Db.GetString(DiscrepancyStatusSelect2, 1))) Then
 				DiscrepancyStatusSelect2.Close()
 				Throw New DiscrepancyStatusDataChangedException(System.String.Format(System.Globalization.CultureInfo.InvariantCulture, resourceManager.GetString("waschg"), resourceManagerTables.GetString("DiscrepancyStatus")))
 			End If
@@ -374,12 +374,12 @@ Public Class eaDiscrepancyStatusDataAdapter
 		AfterConfirmDiscrepancystatus()
 		Dim cmDiscrepancyStatusInsert As Deklarit.Data.ReadWriteCommand
 		cmDiscrepancyStatusInsert = connDefault.GetCommand("INSERT INTO [DiscrepancyStatus] ([DiscrepancyStatusDescription]) VALUES (@DiscrepancyStatusDescription); SELECT SCOPE_IDENTITY()", False)
-		If CType(cmDiscrepancyStatusInsert, Deklarit.Data.Command).IDbCommand.Parameters.Count = 0 Then
+		If cmDiscrepancyStatusInsert.IDbCommand.Parameters.Count = 0 Then
 			' The description is bound as a string parameter of size 50.
-			CType(cmDiscrepancyStatusInsert, Deklarit.Data.Command).IDbCommand.Parameters.Add(dsDefault.GetDbParameter("@DiscrepancyStatusDescription", System.Data.DbType.String, 50))
+			cmDiscrepancyStatusInsert.IDbCommand.Parameters.Add(dsDefault.GetDbParameter("@DiscrepancyStatusDescription", System.Data.DbType.String, 50))
 		End If
-		CType(cmDiscrepancyStatusInsert, Deklarit.Data.Command).ErrorMask = CType(CType(cmDiscrepancyStatusInsert, Deklarit.Data.Command).ErrorMask Or Deklarit.Data.ErrorMask.STMT_DUPLICATE_KEY, Deklarit.Data.ErrorMask)
-		CType(cmDiscrepancyStatusInsert, Deklarit.Data.Command).SetParameter(0, rowDiscrepancyStatus("DiscrepancyStatusDescription"))
+		cmDiscrepancyStatusInsert.ErrorMask = cmDiscrepancyStatusInsert.ErrorMask Or Deklarit.Data.ErrorMask.STMT_DUPLICATE_KEY
+		cmDiscrepancyStatusInsert.SetParameter(0, rowDiscrepancyStatus("DiscrepancyStatusDescription"))
 		Dim dr As IDataReader = cmDiscrepancyStatusInsert.FetchData
 		If cmDiscrepancyStatusInsert.DupKey Then
 			dr.Close()
@@ -402,12 +402,12 @@ Public Class eaDiscrepancyStatusDataAdapter
 		cmDiscrepancyStatusUpdate = connDefault.GetCommand("UPDATE [DiscrepancyStatus] SET [DiscrepancyStatusDescription]=@DiscrepancyStatusDescription  WHERE [DiscrepancyStatusID] = @DiscrepancyStatusID", False)
 		' SetParameter addresses parameters by position, so the order of these Add calls must
 		' match the indexes 0 and 1 used below.
-		If CType(cmDiscrepancyStatusUpdate, Deklarit.Data.Command).IDbCommand.Parameters.Count = 0 Then
-			CType(cmDiscrepancyStatusUpdate, Deklarit.Data.Command).IDbCommand.Parameters.Add(dsDefault.GetDbParameter("@DiscrepancyStatusDescription", System.Data.DbType.String, 50))
-			CType(cmDiscrepancyStatusUpdate, Deklarit.Data.Command).IDbCommand.Parameters.Add(dsDefault.GetDbParameter("@DiscrepancyStatusID", System.Data.DbType.Int64))
+		If cmDiscrepancyStatusUpdate.IDbCommand.Parameters.Count = 0 Then
+			cmDiscrepancyStatusUpdate.IDbCommand.Parameters.Add(dsDefault.GetDbParameter("@DiscrepancyStatusDescription", System.Data.DbType.String, 50))
+			cmDiscrepancyStatusUpdate.IDbCommand.Parameters.Add(dsDefault.GetDbParameter("@DiscrepancyStatusID", System.Data.DbType.Int64))
 		End If
-		CType(cmDiscrepancyStatusUpdate, Deklarit.Data.Command).SetParameter(0, rowDiscrepancyStatus("DiscrepancyStatusDescription"))
-		CType(cmDiscrepancyStatusUpdate, Deklarit.Data.Command).SetParameter(1, rowDiscrepancyStatus("DiscrepancyStatusID"))
+		cmDiscrepancyStatusUpdate.SetParameter(0, rowDiscrepancyStatus("DiscrepancyStatusDescription"))
+		cmDiscrepancyStatusUpdate.SetParameter(1, rowDiscrepancyStatus("DiscrepancyStatusID"))
 		cmDiscrepancyStatusUpdate.ExecuteStmt()
 		OnDiscrepancyStatusUpdated(New DiscrepancyStatusEventArgs(rowDiscrepancyStatus, System.Data.StatementType.Update))
 		EndLevelDiscrepancystatus()
@@ -422,11 +422,11 @@ Public Class eaDiscrepancyStatusDataAdapter
 		Dim cmDiscrepancyStatusDelete As Deklarit.Data.ReadWriteCommand
 
 		cmDiscrepancyStatusDelete = connDefault.GetCommand("DELETE FROM [DiscrepancyStatus]  WHERE [DiscrepancyStatusID] = @DiscrepancyStatusID", False)
-		If CType(cmDiscrepancyStatusDelete, Deklarit.Data.Command).IDbCommand.Parameters.Count = 0 Then
-			CType(cmDiscrepancyStatusDelete, Deklarit.Data.Command).IDbCommand.Parameters.Add(dsDefault.GetDbParameter("@DiscrepancyStatusID", System.Data.DbType.Int64))
+		If cmDiscrepancyStatusDelete.IDbCommand.Parameters.Count = 0 Then
+			cmDiscrepancyStatusDelete.IDbCommand.Parameters.Add(dsDefault.GetDbParameter("@DiscrepancyStatusID", System.Data.DbType.Int64))
 		End If
-		CType(cmDiscrepancyStatusDelete, Deklarit.Data.Command).ErrorMask = CType(CType(cmDiscrepancyStatusDelete, Deklarit.Data.Command).ErrorMask Or Deklarit.Data.ErrorMask.STMT_FK, Deklarit.Data.ErrorMask)
-		CType(cmDiscrepancyStatusDelete, Deklarit.Data.Command).SetParameter(0, rowDiscrepancyStatus("DiscrepancyStatusID"))
+		cmDiscrepancyStatusDelete.ErrorMask = cmDiscrepancyStatusDelete.ErrorMask Or Deklarit.Data.ErrorMask.STMT_FK
+		cmDiscrepancyStatusDelete.SetParameter(0, rowDiscrepancyStatus("DiscrepancyStatusID"))
 		cmDiscrepancyStatusDelete.ExecuteStmt()
 		' The delete statement reports a foreign key failure through ForeignKeyError. Only in that
 		' case is the referencing table queried, so the exception can name eaDiscrepancy.
@@ -450,13 +450,13 @@ Public Class eaDiscrepancyStatusDataAdapter
 
 		' One referencing eaDiscrepancy row is enough to block the delete, hence TOP 1.
 		cmDiscrepancyStatusSelect3 = connDefault.GetCommand("SELECT TOP 1 [DiscrepancyID] FROM [eaDiscrepancy] WITH (NOLOCK) WHERE [DiscrepancyStatusID] = @DiscrepancyStatusID ", False)
-		If CType(cmDiscrepancyStatusSelect3, Deklarit.Data.Command).IDbCommand.Parameters.Count = 0 Then
-			CType(cmDiscrepancyStatusSelect3, Deklarit.Data.Command).IDbCommand.Parameters.Add(dsDefault.GetDbParameter("@DiscrepancyStatusID", System.Data.DbType.Int64))
+		If cmDiscrepancyStatusSelect3.IDbCommand.Parameters.Count = 0 Then
+			cmDiscrepancyStatusSelect3.IDbCommand.Parameters.Add(dsDefault.GetDbParameter("@DiscrepancyStatusID", System.Data.DbType.Int64))
 		End If
-		CType(cmDiscrepancyStatusSelect3, Deklarit.Data.Command).SetParameter(0, rowDiscrepancyStatus("DiscrepancyStatusID"))
+		cmDiscrepancyStatusSelect3.SetParameter(0, rowDiscrepancyStatus("DiscrepancyStatusID"))
 		DiscrepancyStatusSelect3 = cmDiscrepancyStatusSelect3.FetchData()
 
-		If CType(cmDiscrepancyStatusSelect3, Deklarit.Data.Command).HasMoreRows Then
+		If cmDiscrepancyStatusSelect3.HasMoreRows Then
 			DiscrepancyStatusSelect3.Close()
 			Throw New eaDiscrepancyInvalidDeleteException(System.String.Format(resourceManager.GetString("del"), "eaDiscrepancy"))
 		End If
@@ -489,10 +489,10 @@ Public Class eaDiscrepancyStatusDataAdapter
 
 		End If
 		cmDiscrepancyStatusSelect4 = connDefault.GetCommand(scmdbuf, False)
-		If CType(cmDiscrepancyStatusSelect4, Deklarit.Data.Command).IDbCommand.Parameters.Count = 0 Then
-			CType(cmDiscrepancyStatusSelect4, Deklarit.Data.Command).IDbCommand.Parameters.Add(dsDefault.GetDbParameter("@DiscrepancyStatusID", System.Data.DbType.Int64))
+		If cmDiscrepancyStatusSelect4.IDbCommand.Parameters.Count = 0 Then
+			cmDiscrepancyStatusSelect4.IDbCommand.Parameters.Add(dsDefault.GetDbParameter("@DiscrepancyStatusID", System.Data.DbType.Int64))
 		End If
-		CType(cmDiscrepancyStatusSelect4, Deklarit.Data.Command).SetParameter(0, rowDiscrepancyStatus("DiscrepancyStatusID"))
+		cmDiscrepancyStatusSelect4.SetParameter(0, rowDiscrepancyStatus("DiscrepancyStatusID"))
 		DiscrepancyStatusSelect4 = cmDiscrepancyStatusSelect4.FetchData()
 		RcdFound42 = 0
 		ScanLoadDiscrepancystatus()
@@ -522,14 +522,14 @@ Public Class eaDiscrepancyStatusDataAdapter
 	End Sub
 
 	Private Sub ScanNextDiscrepancystatus()
-		CType(cmDiscrepancyStatusSelect4, Deklarit.Data.Command).HasMoreRows = DiscrepancyStatusSelect4.Read
+		cmDiscrepancyStatusSelect4.HasMoreRows = DiscrepancyStatusSelect4.Read
 		RcdFound42 = 0
 		ScanLoadDiscrepancystatus()
 	End Sub
 
 	Private Sub ScanLoadDiscrepancystatus()
 		Gx_mode = System.Data.StatementType.Select
-		If CType(cmDiscrepancyStatusSelect4, Deklarit.Data.Command).HasMoreRows Then
+		If cmDiscrepancyStatusSelect4.HasMoreRows Then
 			RcdFound42 = 1
 			rowDiscrepancyStatus("DiscrepancyStatusID") = dsDefault.Db.GetInt64(DiscrepancyStatusSelect4, 0)
 			rowDiscrepancyStatus("DiscrepancyStatusDescription") = dsDefault.Db.GetString(DiscrepancyStatusSelect4, 1)

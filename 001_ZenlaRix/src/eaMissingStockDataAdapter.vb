@@ -953,7 +953,7 @@ Public Class eaMissingStockDataAdapter
         ' is pointed back at the last loaded row. When nothing was loaded, it stays on that
         ' detached row.
         If eaMissingStockSet.eaMissingStock.Count > 0 Then
-            roweaMissingStock = DirectCast(eaMissingStockSet.eaMissingStock(eaMissingStockSet.eaMissingStock.Count - 1), eaMissingStockDataSet.eaMissingStockRow)
+            roweaMissingStock = eaMissingStockSet.eaMissingStock(eaMissingStockSet.eaMissingStock.Count - 1)
         End If
     End Sub
 
@@ -970,7 +970,7 @@ Public Class eaMissingStockDataAdapter
         eaMissingStockSet.eaMissingStock.EndLoadData()
         eaMissingStockSet.EnforceConstraints = enforceConstraints
         If eaMissingStockSet.eaMissingStock.Count > 0 Then
-            roweaMissingStock = DirectCast(eaMissingStockSet.eaMissingStock(eaMissingStockSet.eaMissingStock.Count - 1), eaMissingStockDataSet.eaMissingStockRow)
+            roweaMissingStock = eaMissingStockSet.eaMissingStock(eaMissingStockSet.eaMissingStock.Count - 1)
         End If
     End Sub
 
@@ -983,7 +983,7 @@ Public Class eaMissingStockDataAdapter
         eaMissingStockSet.eaMissingStock.EndLoadData()
         eaMissingStockSet.EnforceConstraints = enforceConstraints
         If eaMissingStockSet.eaMissingStock.Count > 0 Then
-            roweaMissingStock = DirectCast(eaMissingStockSet.eaMissingStock(eaMissingStockSet.eaMissingStock.Count - 1), eaMissingStockDataSet.eaMissingStockRow)
+            roweaMissingStock = eaMissingStockSet.eaMissingStock(eaMissingStockSet.eaMissingStock.Count - 1)
         End If
     End Sub
 

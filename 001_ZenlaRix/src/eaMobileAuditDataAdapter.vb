@@ -188,7 +188,7 @@ Public Class eaMobileAuditDataAdapter
         Else
             eaMobileAuditSet = New eaMobileAuditDataSet
             Fill(eaMobileAuditSet)
-            DirectCast(dataSet, System.Data.DataSet).Merge(DirectCast(eaMobileAuditSet, System.Data.DataSet))
+            dataSet.Merge(eaMobileAuditSet)
             Return 0
         End If
     End Function 'Fill
@@ -288,7 +288,7 @@ Public Class eaMobileAuditDataAdapter
                     roweaMobileAudit = row
                     ' Unchanged rows are skipped. Added rows are inserted, Deleted rows are
                     ' removed, and the rest are updated.
-                    If Helpers.IsRowChanged(CType(roweaMobileAudit, System.Data.DataRow) ) Then
+                    If Helpers.IsRowChanged(roweaMobileAudit) Then
                         ReadRowEamobileaudit() 
                         If roweaMobileAudit.RowState = DataRowState.Added Then 
 

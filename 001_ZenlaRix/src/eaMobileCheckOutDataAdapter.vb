@@ -472,14 +472,14 @@ Public Class eaMobileCheckOutDataAdapter
             cmeaMobileCheckOutSelect1.IDbCommand.Parameters.Add( _
               dsDefault.GetDbParameter("@ContactID", DbType.Int64))
         End If
-        cmeaMobileCheckOutSelect1.SetParameter(0, CType(contactID, Int64))
+        cmeaMobileCheckOutSelect1.SetParameter(0, contactID)
 
         eaMobileCheckOutSelect1 = cmeaMobileCheckOutSelect1.FetchData()
         isDBNull = eaMobileCheckOutSelect1.IsDBNull(0)
         If (isDBNull) Then
             Me.recordCount = 0
         Else
-            Me.recordCount = CType(eaMobileCheckOutSelect1.GetInt32(0), Integer)
+            Me.recordCount = eaMobileCheckOutSelect1.GetInt32(0)
         End If
         eaMobileCheckOutSelect1.Close()
 
@@ -608,7 +608,7 @@ Public Class eaMobileCheckOutDataAdapter
         If (isDBNull) Then
             Me.recordCount = 0
         Else
-            Me.recordCount = CType(eaMobileCheckOutSelect2.GetInt32(0), Integer)
+            Me.recordCount = eaMobileCheckOutSelect2.GetInt32(0)
         End If
         eaMobileCheckOutSelect2.Close()
 

@@ -338,7 +338,7 @@ Public Class eaMobileDisposeDataAdapter
 		If _Gxremove Then
 			' A deleted DataRow throws when its current values are read, so a clone of its
 			' original values stands in for it from here on.
-			roweaMobileDispose = CType(DataSetUtil.CloneOriginalDataRow(CType(roweaMobileDispose, DataRow)), eaMobileDisposeDataSet.eaMobileDisposeRow)
+			roweaMobileDispose = CType(DataSetUtil.CloneOriginalDataRow(roweaMobileDispose), eaMobileDisposeDataSet.eaMobileDisposeRow)
 		End If
 	End Sub
 #End Region

@@ -852,7 +852,7 @@ Public Class eaMobileNewAssetDataAdapter
         ' Afterwards the current row points at the last row in the table, which may be a row that
         ' was there before this fill.
         If (eaMobileNewAssetSet.eaMobileNewAsset.Count > 0) Then
-            roweaMobileNewAsset = CType(eaMobileNewAssetSet.eaMobileNewAsset(eaMobileNewAssetSet.eaMobileNewAsset.Count - 1), eaMobileNewAssetDataSet.eaMobileNewAssetRow)
+            roweaMobileNewAsset = eaMobileNewAssetSet.eaMobileNewAsset(eaMobileNewAssetSet.eaMobileNewAsset.Count - 1)
         End If
     End Sub
 
@@ -866,7 +866,7 @@ Public Class eaMobileNewAssetDataAdapter
         eaMobileNewAssetSet.EnforceConstraints = constraintEnforcement
 
         If (eaMobileNewAssetSet.eaMobileNewAsset.Count > 0) Then
-            roweaMobileNewAsset = CType(eaMobileNewAssetSet.eaMobileNewAsset(eaMobileNewAssetSet.eaMobileNewAsset.Count - 1), eaMobileNewAssetDataSet.eaMobileNewAssetRow)
+            roweaMobileNewAsset = eaMobileNewAssetSet.eaMobileNewAsset(eaMobileNewAssetSet.eaMobileNewAsset.Count - 1)
         End If
     End Sub
 #End Region ' Structure subs

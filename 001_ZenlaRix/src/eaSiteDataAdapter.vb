@@ -165,7 +165,7 @@ Public Class eaSiteDataAdapter
         ' and matching data is loaded into it and then added.
         Me.roweaSite = eaSiteSet.eaSite.NeweaSiteRow()
 
-        Me.roweaSite.SiteID = CType(siteID, System.Int64)
+        Me.roweaSite.SiteID = siteID
 
         Try
 

@@ -355,7 +355,7 @@ End Sub
         cmeaAssetSelect1.SetParameter(5, lV12strDep)
         cmeaAssetSelect1.SetParameter(6, lV13strCat)
         cmeaAssetSelect1.SetParameter(7, boolIsDisposed)
-        CType(cmeaAssetSelect1, Command).ErrorMask = CType(cmeaAssetSelect1, Command).ErrorMask Or ErrorMask.IgnoreRowAlreadyExists
+        cmeaAssetSelect1.ErrorMask = cmeaAssetSelect1.ErrorMask Or ErrorMask.IgnoreRowAlreadyExists
         eaAssetSelect1 = cmeaAssetSelect1.FetchData()
         ' A NULL count is treated as zero matches.
         If eaAssetSelect1.IsDBNull(0) Then
@@ -487,7 +487,7 @@ End Sub
         cmeaAssetSelect2.SetParameter(5, lV12strDep)
         cmeaAssetSelect2.SetParameter(6, lV13strCat)
         cmeaAssetSelect2.SetParameter(7, Me.AV15boolIs)
-        CType(cmeaAssetSelect2, Command).ErrorMask = CType(cmeaAssetSelect2, Command).ErrorMask Or ErrorMask.IgnoreRowAlreadyExists
+        cmeaAssetSelect2.ErrorMask = cmeaAssetSelect2.ErrorMask Or ErrorMask.IgnoreRowAlreadyExists
         eaAssetSelect2 = cmeaAssetSelect2.FetchData()
 
     Dim i_no_Eaasset As Integer = 0

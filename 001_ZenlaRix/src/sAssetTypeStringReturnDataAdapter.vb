@@ -306,7 +306,7 @@ Public Class sAssetTypeStringReturnDataAdapter
         Else
             sAssetTypeStringReturnSet = New sAssetTypeStringReturnDataSet
             Fill(sAssetTypeStringReturnSet)
-            dataSet.Merge(CType(sAssetTypeStringReturnSet, DataSet))
+            dataSet.Merge(sAssetTypeStringReturnSet)
             Return 0
         End If
 
@@ -319,7 +319,7 @@ Public Class sAssetTypeStringReturnDataAdapter
         Else
             sAssetTypeStringReturnSet = New sAssetTypeStringReturnDataSet
             FillPage(sAssetTypeStringReturnSet, startRow, maxRows)
-            dataSet.Merge(CType(sAssetTypeStringReturnSet, DataSet))
+            dataSet.Merge(sAssetTypeStringReturnSet)
             Return 0
         End If
 

@@ -412,7 +412,7 @@ Public Class sAssetViewDataAdapter
         Else
             sAssetViewSet = New sAssetViewDataSet
             Fill(sAssetViewSet)
-            dataSet.Merge(CType(sAssetViewSet, DataSet))
+            dataSet.Merge(sAssetViewSet)
             Return 0
         End If
 
@@ -425,7 +425,7 @@ Public Class sAssetViewDataAdapter
         Else
             sAssetViewSet = New sAssetViewDataSet
             FillPage(sAssetViewSet, startRow, maxRows)
-            dataSet.Merge(CType(sAssetViewSet, DataSet))
+            dataSet.Merge(sAssetViewSet)
             Return 0
         End If
 

@@ -271,7 +271,7 @@ Public Class sAttachmentDataAdapter
         Else
             sAttachmentSet = New sAttachmentDataSet
             Fill(sAttachmentSet)
-            dataSet.Merge(CType(sAttachmentSet, DataSet))
+            dataSet.Merge(sAttachmentSet)
             Return 0
         End If
 
@@ -284,7 +284,7 @@ Public Class sAttachmentDataAdapter
         Else
             sAttachmentSet = New sAttachmentDataSet
             FillPage(sAttachmentSet, startRow, maxRows)
-            dataSet.Merge(CType(sAttachmentSet, DataSet))
+            dataSet.Merge(sAttachmentSet)
             Return 0
         End If
 

@@ -423,7 +423,7 @@ Public Class sCheckedOutDataAdapter
         Else
             sCheckedOutSet = New sCheckedOutDataSet
             Fill(sCheckedOutSet)
-            dataSet.Merge(CType(sCheckedOutSet, DataSet))
+            dataSet.Merge(sCheckedOutSet)
             Return 0
         End If
 
@@ -436,7 +436,7 @@ Public Class sCheckedOutDataAdapter
         Else
             sCheckedOutSet = New sCheckedOutDataSet
             FillPage(sCheckedOutSet, startRow, maxRows)
-            dataSet.Merge(CType(sCheckedOutSet, DataSet))
+            dataSet.Merge(sCheckedOutSet)
             Return 0
         End If
 

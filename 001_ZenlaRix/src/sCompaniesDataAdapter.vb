@@ -312,7 +312,7 @@ Public Class sCompaniesDataAdapter
         Else
             sCompaniesSet = New sCompaniesDataSet
             Fill(sCompaniesSet)
-            dataSet.Merge(CType(sCompaniesSet, DataSet))
+            dataSet.Merge(sCompaniesSet)
             Return 0
         End If
 
@@ -325,7 +325,7 @@ Public Class sCompaniesDataAdapter
         Else
             sCompaniesSet = New sCompaniesDataSet
             FillPage(sCompaniesSet, startRow, maxRows)
-            dataSet.Merge(CType(sCompaniesSet, DataSet))
+            dataSet.Merge(sCompaniesSet)
             Return 0
         End If
 

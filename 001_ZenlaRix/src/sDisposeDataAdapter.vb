@@ -409,7 +409,7 @@ Public Class sDisposeDataAdapter
         Else
             sDisposeSet = New sDisposeDataSet
             Fill(sDisposeSet)
-            dataSet.Merge(CType(sDisposeSet, DataSet))
+            dataSet.Merge(sDisposeSet)
             Return 0
         End If
 
@@ -422,7 +422,7 @@ Public Class sDisposeDataAdapter
         Else
             sDisposeSet = New sDisposeDataSet
             FillPage(sDisposeSet, startRow, maxRows)
-            dataSet.Merge(CType(sDisposeSet, DataSet))
+            dataSet.Merge(sDisposeSet)
             Return 0
         End If
 

@@ -324,7 +324,7 @@ Public Class sLogonDataAdapter
         Else
             sLogonSet = New sLogonDataSet
             Fill(sLogonSet)
-            dataSet.Merge(CType(sLogonSet, DataSet))
+            dataSet.Merge(sLogonSet)
             Return 0
         End If
 
@@ -337,7 +337,7 @@ Public Class sLogonDataAdapter
         Else
             sLogonSet = New sLogonDataSet
             FillPage(sLogonSet, startRow, maxRows)
-            dataSet.Merge(CType(sLogonSet, DataSet))
+            dataSet.Merge(sLogonSet)
             Return 0
         End If
 

@@ -297,7 +297,7 @@ Public Class sMaintenanceDataAdapter
         Else
             sMaintenanceSet = New sMaintenanceDataSet
             Fill(sMaintenanceSet)
-            dataSet.Merge(CType(sMaintenanceSet, DataSet))
+            dataSet.Merge(sMaintenanceSet)
             Return 0
         End If
 
@@ -310,7 +310,7 @@ Public Class sMaintenanceDataAdapter
         Else
             sMaintenanceSet = New sMaintenanceDataSet
             FillPage(sMaintenanceSet, startRow, maxRows)
-            dataSet.Merge(CType(sMaintenanceSet, DataSet))
+            dataSet.Merge(sMaintenanceSet)
             Return 0
         End If
 

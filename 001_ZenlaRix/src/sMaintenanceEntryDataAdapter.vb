@@ -419,7 +419,7 @@ Public Class sMaintenanceEntryDataAdapter
         Else
             sMaintenanceEntrySet = New sMaintenanceEntryDataSet
             Fill(sMaintenanceEntrySet)
-            dataSet.Merge(CType(sMaintenanceEntrySet, DataSet))
+            dataSet.Merge(sMaintenanceEntrySet)
             Return 0
         End If
 
@@ -432,7 +432,7 @@ Public Class sMaintenanceEntryDataAdapter
         Else
             sMaintenanceEntrySet = New sMaintenanceEntryDataSet
             FillPage(sMaintenanceEntrySet, startRow, maxRows)
-            dataSet.Merge(CType(sMaintenanceEntrySet, DataSet))
+            dataSet.Merge(sMaintenanceEntrySet)
             Return 0
         End If
 

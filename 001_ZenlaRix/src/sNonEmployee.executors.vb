@@ -422,10 +422,10 @@ Private Shared attributeNames As String() = {"TM1.[ContactFirstName]", "TM1.[Con
 
           ' The null flags from the Get calls turn SQL NULLs into DBNull rather than "" or
           ' 0.
-          rowxContacts("ContactFirstName") = IIf(m__ContactFirstNameIsNull, CType(DBNull.Value, Object), m_ContactFirstName)
-          rowxContacts("ContactLastName") = IIf(m__ContactLastNameIsNull, CType(DBNull.Value, Object), m_ContactLastName)
-          rowxContacts("ContactID") = IIf(m__ContactIDIsNull, CType(DBNull.Value, Object), m_ContactID)
-          rowxContacts("CompanyID") = IIf(m__CompanyIDIsNull, CType(DBNull.Value, Object), m_CompanyID)
+          rowxContacts("ContactFirstName") = IIf(m__ContactFirstNameIsNull, DBNull.Value, m_ContactFirstName)
+          rowxContacts("ContactLastName") = IIf(m__ContactLastNameIsNull, DBNull.Value, m_ContactLastName)
+          rowxContacts("ContactID") = IIf(m__ContactIDIsNull, DBNull.Value, m_ContactID)
+          rowxContacts("CompanyID") = IIf(m__CompanyIDIsNull, DBNull.Value, m_CompanyID)
           AddRowXcontacts()
           nRecsCount += 1
           cmxContactsSelect2.HasMoreRows = xContactsSelect2.Read()

@@ -211,7 +211,7 @@ Public Class xCompanyTypesDataAdapter
         ' key is in the parameters' Value, and it throws xCompanyTypesNotFoundException when there
         ' is none.
         If (Not (fillDataParameters) Is Nothing) Then
-            Return Fill(dataSet, CLng(Int64.Parse(fillDataParameters(0).Value.ToString())))
+            Return Fill(dataSet, Int64.Parse(fillDataParameters(0).Value.ToString()))
         End If
 
         Try

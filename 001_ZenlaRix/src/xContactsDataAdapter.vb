@@ -235,7 +235,7 @@ Public Class xContactsDataAdapter
         ' when there is none. Value must be set and is parsed from its string form, for example
         ' "42" becomes 42.
         If (Not (fillDataParameters) Is Nothing) Then
-            Return Fill(dataSet, CLng(Int64.Parse(fillDataParameters(0).Value.ToString())))
+            Return Fill(dataSet, Int64.Parse(fillDataParameters(0).Value.ToString()))
         End If
 
         Try

@@ -210,7 +210,7 @@ Public Class xDepartmentDataAdapter
         ' key is in the parameters' Value, and it throws xDepartmentNotFoundException when there is
         ' none.
         If (Not (fillDataParameters) Is Nothing) Then
-            Return Fill(dataSet, CLng(Int64.Parse(fillDataParameters(0).Value.ToString())))
+            Return Fill(dataSet, Int64.Parse(fillDataParameters(0).Value.ToString()))
         End If
 
         Try

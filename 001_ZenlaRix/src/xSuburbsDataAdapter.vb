@@ -209,7 +209,7 @@ Public Class xSuburbsDataAdapter
         ' key is in the parameters' Value, and it throws xSuburbsNotFoundException when there is
         ' none.
         If (Not (fillDataParameters) Is Nothing) Then
-            Return Fill(dataSet, CLng(Int64.Parse(fillDataParameters(0).Value.ToString())))
+            Return Fill(dataSet, Int64.Parse(fillDataParameters(0).Value.ToString()))
         End If
 
         Try

@@ -214,7 +214,7 @@ Public Class xUsersDataAdapter
         ' Once GetFillParameters has been called, this overload always loads the single row whose
         ' key is in the parameters' Value, and it throws xUsersNotFoundException when there is none.
         If (Not (fillDataParameters) Is Nothing) Then
-            Return Fill(dataSet, CLng(Int64.Parse(fillDataParameters(0).Value.ToString())))
+            Return Fill(dataSet, Int64.Parse(fillDataParameters(0).Value.ToString()))
         End If
 
         Try
