@@ -122,8 +122,7 @@ Public Class eaAssetAttachmentDataAdapter
     ''' </summary>
     Public ReadOnly Property TableMappings() As System.Data.ITableMappingCollection Implements System.Data.IDataAdapter.TableMappings
         Get
-            Dim tableMaps As System.Data.Common.DataTableMappingCollection = New System.Data.Common.DataTableMappingCollection
-            Return tableMaps
+            Return New System.Data.Common.DataTableMappingCollection
         End Get
     End Property
     

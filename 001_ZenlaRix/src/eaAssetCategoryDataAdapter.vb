@@ -84,10 +84,7 @@ Public Class eaAssetCategoryDataAdapter
   End Property
   Public ReadOnly Property TableMappings() As ITableMappingCollection Implements System.Data.IDataAdapter.TableMappings
     Get
-      Dim dtm As System.Data.Common.DataTableMappingCollection
-      dtm = New DataTableMappingCollection
-
-      Return dtm
+      Return New DataTableMappingCollection
     End Get
   End Property
   Public Overridable Function FillSchema(ByVal dataSet As System.Data.DataSet, ByVal schemaType As System.Data.SchemaType) As System.Data.DataTable() Implements System.Data.IDataAdapter.FillSchema

@@ -165,8 +165,7 @@ Public Class eaAssetDataAdapter
     ''' </summary>
     Public ReadOnly Property TableMappings() As ITableMappingCollection Implements IDataAdapter.TableMappings
         Get
-            Dim mapping As New DataTableMappingCollection
-            Return mapping
+            Return New DataTableMappingCollection
         End Get
     End Property
     ' FillSchema is not implemented in deklarit dataproviders.

@@ -98,13 +98,9 @@ Public Class eaAssetTypeDataAdapter
 
     Public ReadOnly Property TableMappings() As System.Data.ITableMappingCollection Implements System.Data.IDataAdapter.TableMappings
         Get
-            Dim TableMapping As System.Data.Common.DataTableMappingCollection
-
             ' A new, empty collection is returned on every call, so mappings added to it are not
             ' kept.
-            TableMapping = New System.Data.Common.DataTableMappingCollection
-
-            Return TableMapping
+            Return New System.Data.Common.DataTableMappingCollection
         End Get
     End Property
 

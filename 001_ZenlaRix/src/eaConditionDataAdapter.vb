@@ -217,8 +217,7 @@ Public Class eaConditionDataAdapter
   Public ReadOnly Property TableMappings() As System.Data.ITableMappingCollection Implements System.Data.IDataAdapter.TableMappings
     Get
       ' Each call returns a new empty collection, so mappings added to it are not kept.
-      Dim tbms As New System.Data.Common.DataTableMappingCollection
-      Return tbms
+      Return New System.Data.Common.DataTableMappingCollection
     End Get
   End Property
 

@@ -108,8 +108,7 @@ Implements IeaDepreciationClassDataAdapter
 	Public ReadOnly Property TableMappings() As System.Data.ITableMappingCollection Implements System.Data.IDataAdapter.TableMappings
            Get
                ' A new empty collection is returned on each read, so changes to it are not kept.
-               Dim myTableMapping As New System.Data.Common.DataTableMappingCollection
-               Return myTableMapping
+               Return New System.Data.Common.DataTableMappingCollection
            End Get
 	End Property
 

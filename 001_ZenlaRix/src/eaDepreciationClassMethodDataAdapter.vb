@@ -48,8 +48,7 @@ Public Class eaDepreciationClassMethodDataAdapter
     ''' </summary>
     Public ReadOnly Property TableMappings() As ITableMappingCollection Implements IDataAdapter.TableMappings
         Get
-            Dim ta As New System.Data.Common.DataTableMappingCollection
-            Return ta
+            Return New System.Data.Common.DataTableMappingCollection
         End Get
     End Property
     Public Overridable Function FillSchema(ByVal dataSet As DataSet, ByVal schemaType As SchemaType) As DataTable() Implements IDataAdapter.FillSchema

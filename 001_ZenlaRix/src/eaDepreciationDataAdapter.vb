@@ -155,9 +155,7 @@ Public Class eaDepreciationDataAdapter
     Public ReadOnly Property TableMappings() As System.Data.ITableMappingCollection Implements System.Data.IDataAdapter.TableMappings
         Get
             ' We support no table mapping
-            Dim c As DataTableMappingCollection
-            c = New DataTableMappingCollection
-            Return c
+            Return New DataTableMappingCollection
         End Get
     End Property
 

@@ -51,8 +51,7 @@ Public Class eaDiscrepancyStatusDataAdapter
 	''' </summary>
 	ReadOnly Property TableMappings() As System.Data.ITableMappingCollection Implements System.Data.IDataAdapter.TableMappings
 		Get
-			Dim oCollection As New System.Data.Common.DataTableMappingCollection
-			Return oCollection
+			Return New System.Data.Common.DataTableMappingCollection
 		End Get
 	End Property
 

@@ -106,8 +106,7 @@ Public Class eaMaintenanceDataAdapter
 	Public ReadOnly Property TableMappings As ITableMappingCollection Implements System.Data.IDataAdapter.TableMappings
 		Get
 			' A new empty collection is returned on every call.
-			Dim tableMappings1 As ITableMappingCollection = New DataTableMappingCollection()
-			Return tableMappings1
+			Return New DataTableMappingCollection()
 		End Get
 	End Property
 

@@ -92,8 +92,7 @@ Public Class eaMaintenanceOccursDataAdapter
 	Public ReadOnly Property TableMappings() As System.Data.ITableMappingCollection Implements System.Data.IDataAdapter.TableMappings
 		Get
 			' Each read returns a new, empty collection, so mappings added to it are not kept.
-			Dim NewTableMappingCollection As ITableMappingCollection = New System.Data.Common.DataTableMappingCollection()
-			Return NewTableMappingCollection
+			Return New System.Data.Common.DataTableMappingCollection()
 		End Get
 	End Property
 

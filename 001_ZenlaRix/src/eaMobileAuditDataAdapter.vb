@@ -98,8 +98,7 @@ Public Class eaMobileAuditDataAdapter
     ''' </summary>
     Public Readonly Property TableMappings() As ITableMappingCollection Implements IDataAdapter.TableMappings
         Get
-            dim tableMappingCollection As DataTableMappingCollection = new DataTableMappingCollection
-            Return tableMappingCollection
+            Return New DataTableMappingCollection
         End Get
     End Property
 

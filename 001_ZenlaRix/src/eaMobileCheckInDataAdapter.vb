@@ -92,8 +92,7 @@ Public Class eaMobileCheckInDataAdapter
 	''' </summary>
 	Public ReadOnly Property TableMappings() As System.Data.ITableMappingCollection Implements System.Data.IDataAdapter.TableMappings
 		Get
-			Dim tableMappingCollection As System.Data.Common.DataTableMappingCollection = New System.Data.Common.DataTableMappingCollection()
-			Return tableMappingCollection
+			Return New System.Data.Common.DataTableMappingCollection()
 		End Get
 	End Property
 

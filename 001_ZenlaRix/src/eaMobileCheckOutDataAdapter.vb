@@ -239,8 +239,7 @@ Public Class eaMobileCheckOutDataAdapter
         Get
             ' A new empty collection is returned on every call, so mappings added to it are not
             ' kept.
-            Dim mappings As New Data.Common.DataTableMappingCollection
-            Return mappings
+            Return New Data.Common.DataTableMappingCollection
         End Get
     End Property
 

@@ -77,8 +77,7 @@ Public Class eaMobileDisposeDataAdapter
     Public ReadOnly Property TableMappings As System.Data.ITableMappingCollection Implements System.Data.IDataAdapter.TableMappings
         Get
             ' A new empty collection is returned on each call, so mappings added to it are lost.
-            Dim mappings = New DataTableMappingCollection()
-            Return mappings
+            Return New DataTableMappingCollection()
         End Get
     End Property
 

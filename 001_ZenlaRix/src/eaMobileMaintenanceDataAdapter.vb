@@ -270,9 +270,7 @@ Public Class eaMobileMaintenanceDataAdapter
         Get
             ' A new empty collection is returned on each call, so mappings added to it are not
             ' kept.
-            Dim tableMaps As DataTableMappingCollection
-            tableMaps = New DataTableMappingCollection()
-            Return tableMaps
+            Return New DataTableMappingCollection()
         End Get
     End Property
 

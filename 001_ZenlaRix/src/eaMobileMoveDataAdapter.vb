@@ -67,8 +67,7 @@ Public Class eaMobileMoveDataAdapter
 	''' </summary>
 	ReadOnly Property TableMappings() As System.Data.ITableMappingCollection Implements System.Data.IDataAdapter.TableMappings
 		Get
-			Dim tablemap As New System.Data.Common.DataTableMappingCollection
-			Return tablemap
+			Return New System.Data.Common.DataTableMappingCollection
 		End Get
 	End Property
 

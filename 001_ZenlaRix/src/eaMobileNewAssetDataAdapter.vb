@@ -183,9 +183,7 @@ Public Class eaMobileNewAssetDataAdapter
     ReadOnly Property TableMappings() As System.Data.ITableMappingCollection Implements System.Data.IDataAdapter.TableMappings
         Get
             ' A new empty collection is returned on each call, so mappings added to it are lost.
-            Dim Tables As New System.Data.Common.DataTableMappingCollection()
-
-            Return Tables
+            Return New System.Data.Common.DataTableMappingCollection()
         End Get
     End Property
 

@@ -75,8 +75,7 @@ Public Class eaMobileNewLocationsDataAdapter
         Get
             ' A new empty collection is built on each read, so mappings added to the result are
             ' not kept.
-            Dim tableMap As DataTableMappingCollection = New DataTableMappingCollection()
-            Return tableMap
+            Return New DataTableMappingCollection()
         End Get
     End Property
 

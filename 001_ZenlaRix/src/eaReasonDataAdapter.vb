@@ -120,8 +120,7 @@ Public Class eaReasonDataAdapter
 	''' </summary>
 	ReadOnly Property TableMappings() As System.Data.ITableMappingCollection Implements System.Data.IDataAdapter.TableMappings
 		Get
-			Dim mappings As New System.Data.Common.DataTableMappingCollection
-			Return mappings
+			Return New System.Data.Common.DataTableMappingCollection
 		End Get
 	End Property
 	Public Overridable Function FillSchema(ByVal dataSet As DataSet, ByVal schemaType As SchemaType) As DataTable() Implements System.Data.IDataAdapter.FillSchema

@@ -82,9 +82,7 @@ Public Class eaSiteDataAdapter
         Get
             ' A new empty collection is returned on every call, so mappings added to it are not
             ' kept.
-            Dim dnetColl As DataTableMappingCollection = New DataTableMappingCollection
-
-            Return dnetColl
+            Return New DataTableMappingCollection
         End Get
     End Property
     Public Overridable Function FillSchema(ByVal dataSet As DataSet, ByVal schemaType As SchemaType) As DataTable() Implements IDataAdapter.FillSchema

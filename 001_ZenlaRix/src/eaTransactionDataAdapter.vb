@@ -127,9 +127,7 @@ Public Class eaTransactionDataAdapter
 	''' </summary>
 	Public ReadOnly Property TableMappings As ITableMappingCollection Implements IDataAdapter.TableMappings
 		Get
-            Dim tableMappingCollection As Common.DataTableMappingCollection
-            tableMappingCollection = New Common.DataTableMappingCollection()
-            Return tableMappingCollection
+            Return New Common.DataTableMappingCollection()
 		End Get
 	End Property
 

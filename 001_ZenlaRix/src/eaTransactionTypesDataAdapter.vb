@@ -117,8 +117,7 @@ Public Class eaTransactionTypesDataAdapter
     ''' </summary>
     Public ReadOnly Property TableMappings() As ITableMappingCollection Implements IDataAdapter.TableMappings
         Get
-            Dim mappings As DataTableMappingCollection = New DataTableMappingCollection()
-            Return mappings
+            Return New DataTableMappingCollection()
         End Get
     End Property
 

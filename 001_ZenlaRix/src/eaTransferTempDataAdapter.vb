@@ -140,8 +140,7 @@ Public Class eaTransferTempDataAdapter
         Get
             ' A new empty collection is returned on each call, so mappings added to it are not
             ' kept.
-            Dim collection As New System.Data.Common.DataTableMappingCollection()
-            Return collection
+            Return New System.Data.Common.DataTableMappingCollection()
         End Get
     End Property
 

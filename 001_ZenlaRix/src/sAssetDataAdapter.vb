@@ -159,8 +159,7 @@ Public Class sAssetDataAdapter
   Public ReadOnly Property TableMappings() As System.Data.ITableMappingCollection Implements System.Data.IDataAdapter.TableMappings
     Get
       ' A new empty collection is returned on each call, so mappings added to it are not kept.
-      Dim tm As New System.Data.Common.DataTableMappingCollection
-      Return tm
+      Return New System.Data.Common.DataTableMappingCollection
     End Get
   End Property
 

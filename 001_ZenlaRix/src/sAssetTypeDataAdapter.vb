@@ -261,8 +261,7 @@ Public Class sAssetTypeDataAdapter
     ''' </summary>
     Public ReadOnly Property TableMappings() As ITableMappingCollection Implements System.Data.IDataAdapter.TableMappings
         Get
-            Dim tmc As System.Data.Common.DataTableMappingCollection = New System.Data.Common.DataTableMappingCollection
-            Return tmc
+            Return New System.Data.Common.DataTableMappingCollection
         End Get
     End Property
 

@@ -144,9 +144,7 @@ Private Shared attributeNames As String() = {"TM1.[ContactFirstName]", "TM1.[Con
   ''' </summary>
   Public ReadOnly Property TableMappings() As System.Data.ITableMappingCollection Implements System.Data.IDataAdapter.TableMappings
       Get
-          Dim mapping As New System.Data.Common.DataTableMappingCollection()
-
-          Return mapping
+          Return New System.Data.Common.DataTableMappingCollection()
       End Get
   End Property
 

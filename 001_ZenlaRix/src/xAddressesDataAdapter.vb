@@ -162,10 +162,7 @@ Public Class xAddressesDataAdapter
     ''' </summary>
     Public ReadOnly Property TableMappings() As System.Data.ITableMappingCollection Implements IDataAdapter.TableMappings, IxAddressesDataAdapter.TableMappings
         Get
-            Dim mappings As New DataTableMappingCollection()
-
-
-            Return mappings
+            Return New DataTableMappingCollection()
         End Get
     End Property
 

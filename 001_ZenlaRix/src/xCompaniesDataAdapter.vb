@@ -147,10 +147,7 @@ Public Class xCompaniesDataAdapter
     ''' </summary>
     Public ReadOnly Property TableMappings() As System.Data.ITableMappingCollection Implements IDataAdapter.TableMappings, IxCompaniesDataAdapter.TableMappings
         Get
-            Dim mappings As New DataTableMappingCollection()
-
-
-            Return mappings
+            Return New DataTableMappingCollection()
         End Get
     End Property
 

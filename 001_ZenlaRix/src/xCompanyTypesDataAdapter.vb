@@ -138,10 +138,7 @@ Public Class xCompanyTypesDataAdapter
     ''' </summary>
     Public ReadOnly Property TableMappings() As System.Data.ITableMappingCollection Implements IDataAdapter.TableMappings, IxCompanyTypesDataAdapter.TableMappings
         Get
-            Dim mappings As New DataTableMappingCollection()
-
-
-            Return mappings
+            Return New DataTableMappingCollection()
         End Get
     End Property
 

@@ -137,10 +137,7 @@ Public Class xConfigurationsDataAdapter
     ''' </summary>
     Public ReadOnly Property TableMappings() As System.Data.ITableMappingCollection Implements IDataAdapter.TableMappings, IxConfigurationsDataAdapter.TableMappings
         Get
-            Dim mappings As New DataTableMappingCollection()
-
-
-            Return mappings
+            Return New DataTableMappingCollection()
         End Get
     End Property
 

@@ -96,8 +96,7 @@ Public Class xContactAttachmentDataAdapter
 		Get
 			' A new empty collection is returned on each call, so mappings added to it are not
 			' kept.
-			Dim t As DataTableMappingCollection = New DataTableMappingCollection()
-			Return t
+			Return New DataTableMappingCollection()
 		End Get
 	End Property
 	'-------------------------------------------------------------------------------

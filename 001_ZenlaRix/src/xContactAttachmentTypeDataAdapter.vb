@@ -97,10 +97,7 @@ Public Class xContactAttachmentTypeDataAdapter
     ''' </summary>
     ReadOnly Property TableMappings() As ITableMappingCollection Implements IDataAdapter.TableMappings, IxContactAttachmentTypeDataAdapter.TableMappings
         Get
-            Dim collection As ITableMappingCollection
-
-            collection = New DataTableMappingCollection()
-            Return collection
+            Return New DataTableMappingCollection()
         End Get
     End Property
 

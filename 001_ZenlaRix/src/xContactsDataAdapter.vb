@@ -163,10 +163,7 @@ Public Class xContactsDataAdapter
     ''' </summary>
     Public ReadOnly Property TableMappings() As System.Data.ITableMappingCollection Implements IDataAdapter.TableMappings
         Get
-            Dim mappings As New DataTableMappingCollection()
-
-
-            Return mappings
+            Return New DataTableMappingCollection()
         End Get
     End Property
 
