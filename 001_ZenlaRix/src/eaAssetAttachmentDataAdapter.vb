@@ -473,10 +473,7 @@ Public Class eaAssetAttachmentDataAdapter
                 
                 tempEnumerator = eaAssetAttachmentSet.eaAssetAttachment.GetEnumerator
                 Do While tempEnumerator.MoveNext
-                    Dim changedRow As eaAssetAttachmentDataSet.eaAssetAttachmentRow = CType(tempEnumerator.Current, eaAssetAttachmentDataSet.eaAssetAttachmentRow)
-                    
-                    
-                    roweaAssetAttachment = changedRow
+                    roweaAssetAttachment = CType(tempEnumerator.Current, eaAssetAttachmentDataSet.eaAssetAttachmentRow)
                     
                     ' Unchanged rows are skipped, so no statement is sent for them and no event is
                     ' raised.

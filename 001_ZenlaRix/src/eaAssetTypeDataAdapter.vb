@@ -512,8 +512,6 @@ Public Class eaAssetTypeDataAdapter
 #Region "Update"
 	Public Overridable Function Update(ByVal dataSet As System.Data.DataSet) As Integer Implements System.Data.IDataAdapter.Update, IeaAssetTypeDataAdapter.Update
         Dim eaAssetTypeRowEnumerator As System.Collections.IEnumerator
-        Dim eaAssetTypeRowCurrent As eaAssetTypeDataSet.eaAssetTypeRow
-        Dim exceptionThrown As system.exception
 
         InitializeMembers()
 
@@ -529,8 +527,7 @@ Public Class eaAssetTypeDataAdapter
 
                 eaAssetTypeRowEnumerator = eaAssetTypeSet.eaAssetType.GetEnumerator
                 While eaAssetTypeRowEnumerator.MoveNext
-                    eaAssetTypeRowCurrent = CType(eaAssetTypeRowEnumerator.Current, eaAssetTypeDataSet.eaAssetTypeRow)
-                    roweaAssetType = eaAssetTypeRowCurrent
+                    roweaAssetType = CType(eaAssetTypeRowEnumerator.Current, eaAssetTypeDataSet.eaAssetTypeRow)
 
                     ' Unchanged rows are skipped. Added rows are inserted, deleted rows are
                     ' deleted, and every other changed row is updated.
@@ -559,8 +556,7 @@ Public Class eaAssetTypeDataAdapter
                 dataSet.AcceptChanges()
             Catch ex As Exception
                 connDefault.Rollback()
-                exceptionThrown = ex
-                Throw exceptionThrown
+                Throw ex
             Finally
                 Me.Cleanup()
             End Try

@@ -437,8 +437,7 @@ Public Class eaAssetTypeDataSet
             ' The row stays detached until it is added. It already holds its AssetTypeID from the
             ' auto-increment. Every other column defaults to DBNull but does not allow it, so each
             ' one must be set first or Rows.Add raises NoNullAllowedException.
-            Dim r As eaAssetTypeRow = CType(Me.NewRow, eaAssetTypeRow)
-            Return r
+            Return CType(Me.NewRow, eaAssetTypeRow)
         End Function
         Protected Overrides Function NewRowFromBuilder(ByVal builder As System.Data.DataRowBuilder) As System.Data.DataRow
             ' Makes every new row typed. The casts in this class rely on it.

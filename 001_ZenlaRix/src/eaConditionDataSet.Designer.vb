@@ -279,8 +279,7 @@ Partial Public Class eaConditionDataSet
         End Sub
 
         Public Function NeweaConditionRow() As eaConditionRow
-            Dim roweaConditionRow As eaConditionRow = CType(NewRow, eaConditionRow)
-            Return roweaConditionRow
+            Return CType(NewRow, eaConditionRow)
         End Function
 
         Protected Overrides Function NewRowFromBuilder(ByVal builder As DataRowBuilder) As DataRow

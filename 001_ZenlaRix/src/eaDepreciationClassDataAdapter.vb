@@ -444,10 +444,8 @@ Implements IeaDepreciationClassDataAdapter
        End Sub
 
        Private Sub CheckIntegrityErrorsEadepreciationclass()
-           Dim pdaDepreciationClassMethodForeignKeyNotFound As eaDepreciationClassMethodForeignKeyNotFoundException
            Dim cmdeaDepreciationClass As ReadWriteCommand
            Dim eadepreciationclassDPCMTID As IDataReader
-           Dim pdaForeignKeyNotFound As ForeignKeyNotFoundException
 
            ' The method lookup uses NOLOCK, so it also sees methods inserted by transactions that
            ' have not committed.
@@ -461,16 +459,14 @@ Implements IeaDepreciationClassDataAdapter
            ' its own exception type.
            If Not cmdeaDepreciationClass.HasMoreRows Then
                eadepreciationclassDPCMTID.Close()
-               pdaDepreciationClassMethodForeignKeyNotFound = New eaDepreciationClassMethodForeignKeyNotFoundException(String.Format(CultureInfo.InvariantCulture, resourceManagerErrors.GetString("inex"), resourceManagerTables.GetString("eaDepreciationClassMethod")))
-               Throw pdaDepreciationClassMethodForeignKeyNotFound
+               Throw New eaDepreciationClassMethodForeignKeyNotFoundException(String.Format(CultureInfo.InvariantCulture, resourceManagerErrors.GetString("inex"), resourceManagerTables.GetString("eaDepreciationClassMethod")))
            End If
            eadepreciationclassDPCMTID.Close()
 
            ' The method row exists, so the foreign-key failure is reported without naming the
            ' table. Inside this class, ForeignKeyNotFoundException resolves to the nested class,
            ' not to the Deklarit type.
-           pdaForeignKeyNotFound = New ForeignKeyNotFoundException(resourceManagerErrors.GetString("refinterror"))
-           Throw pdaForeignKeyNotFound
+           Throw New ForeignKeyNotFoundException(resourceManagerErrors.GetString("refinterror"))
        End Sub
 
        Private Sub GetByPrimaryKey()
@@ -507,8 +503,6 @@ Implements IeaDepreciationClassDataAdapter
        Private Sub CheckOptimisticConcurrencyEadepreciationclass()
            Dim cmdeaDepreciationClass As ReadWriteCommand
            Dim eadepreciationclassDPC As IDataReader
-           Dim pdaDepreciationClassDataLock As eaDepreciationClassDataLockedException
-           Dim pdaDepreciationClassDataChanged As eaDepreciationClassDataChangedException
 
            If Not Me.Gx_mode = StatementType.Insert Then
                ' UPDLOCK, unlike the NOLOCK reads elsewhere, holds an update lock until the
@@ -524,8 +518,7 @@ Implements IeaDepreciationClassDataAdapter
                ' compared. The reader is closed first on every exit path of this method.
                If cmdeaDepreciationClass.Locked Then
                    eadepreciationclassDPC.Close()
-                   pdaDepreciationClassDataLock = New eaDepreciationClassDataLockedException(String.Format(CultureInfo.InvariantCulture, resourceManagerErrors.GetString("lock"), resourceManagerTables.GetString("eaDepreciationClass")))
-                   Throw pdaDepreciationClassDataLock
+                   Throw New eaDepreciationClassDataLockedException(String.Format(CultureInfo.InvariantCulture, resourceManagerErrors.GetString("lock"), resourceManagerTables.GetString("eaDepreciationClass")))
                End If
                ' Any column that differs from the value captured in ReadRowEadepreciationclass
                ' raises DataChanged. So does a row that no longer exists. The name is compared as
@@ -533,8 +526,7 @@ Implements IeaDepreciationClassDataAdapter
                ' percentage, years and months, Int64 for the method id.
                If (Not cmdeaDepreciationClass.HasMoreRows) OrElse (Not StringUtil.ObjectStringEquals(Me.m__DepreciationClassNameOriginal, dsDefault.Db.GetString(eadepreciationclassDPC, 1))) OrElse (Not Me.m__DepreciationClassPercentageOriginal.Equals(dsDefault.Db.GetInt32(eadepreciationclassDPC, 2))) OrElse (Not Me.m__DepreciationClassYearsOriginal.Equals(dsDefault.Db.GetInt32(eadepreciationclassDPC, 3))) OrElse (Not Me.m__DepreciationClassMonthsOriginal.Equals(dsDefault.Db.GetInt32(eadepreciationclassDPC, 4))) OrElse (Not Me.m__DepreciationClassMethodIDOriginal.Equals(dsDefault.Db.GetInt64(eadepreciationclassDPC, 5))) Then
                    eadepreciationclassDPC.Close()
-                   pdaDepreciationClassDataChanged = New eaDepreciationClassDataChangedException(String.Format(CultureInfo.InvariantCulture, resourceManagerErrors.GetString("waschg"), resourceManagerTables.GetString("eaDepreciationClass")))
-                   Throw pdaDepreciationClassDataChanged
+                   Throw New eaDepreciationClassDataChangedException(String.Format(CultureInfo.InvariantCulture, resourceManagerErrors.GetString("waschg"), resourceManagerTables.GetString("eaDepreciationClass")))
                End If
                eadepreciationclassDPC.Close()
            End If

@@ -397,8 +397,7 @@ Public Class eaDepreciationDataSet
         ''' number.
         ''' </summary>
         Public Overloads Function NeweaDepreciationRow() As eaDepreciationRow
-            Dim row As eaDepreciationRow = CType(Me.NewRow, eaDepreciationRow)
-            Return row
+            Return CType(Me.NewRow, eaDepreciationRow)
         End Function
 
         ''' <summary>

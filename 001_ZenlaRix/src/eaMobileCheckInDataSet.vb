@@ -316,8 +316,7 @@ Imports System.Xml.Schema
         End Sub
 
         Public Function NeweaMobileCheckInRow() As eaMobileCheckInRow
-            Dim rowee As eaMobileCheckInRow = CType(Me.NewRow, eaMobileCheckInRow)
-            Return rowee
+            Return CType(Me.NewRow, eaMobileCheckInRow)
         End Function
 
         Protected Overrides Function NewRowFromBuilder(ByVal builder As DataRowBuilder) As DataRow

@@ -371,8 +371,7 @@ Public Class eaMobileDisposeDataSet
         End Sub
 
         Public Function NeweaMobileDisposeRow() As eaMobileDisposeRow
-            Dim x As eaMobileDisposeRow = CType(Me.NewRow, eaMobileDisposeRow)
-            Return x
+            Return CType(Me.NewRow, eaMobileDisposeRow)
         End Function
 
         Protected Overrides Function NewRowFromBuilder(ByVal builder As DataRowBuilder) As DataRow

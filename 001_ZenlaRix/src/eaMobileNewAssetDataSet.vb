@@ -363,8 +363,7 @@ Public Class eaMobileNewAssetDataSet
         Public Overloads Function NeweaMobileNewAssetRow() As eaMobileNewAssetRow
             ' The returned row is detached, and its string columns are DBNull, which they
             ' disallow; set them all before passing it to AddeaMobileNewAssetRow.
-            Dim rowNeweaMobileNewAssetRow As eaMobileNewAssetRow = CType(Me.NewRow, eaMobileNewAssetRow)
-            Return rowNeweaMobileNewAssetRow
+            Return CType(Me.NewRow, eaMobileNewAssetRow)
         End Function
 
         Protected Overrides Function NewRowFromBuilder(ByVal builder As DataRowBuilder) As DataRow

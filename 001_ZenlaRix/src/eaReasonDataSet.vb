@@ -355,8 +355,7 @@ Public Class eaReasonDataSet
         End Sub
 
         Public Function NeweaReasonRow() As eaReasonRow
-            Dim rowobj As eaReasonRow = CType(Me.NewRow, eaReasonRow)
-            Return rowobj
+            Return CType(Me.NewRow, eaReasonRow)
         End Function
 
         ''' <summary>

@@ -406,8 +406,7 @@ Public Class eaSiteDataSet
         Public Function NeweaSiteRow() As eaSiteRow
             ' The row is detached and its value columns are null until set. It only joins the
             ' table through AddeaSiteRow.
-            Dim r As eaSiteRow = CType(Me.NewRow, eaSiteRow)
-            Return r
+            Return CType(Me.NewRow, eaSiteRow)
         End Function
 
         Protected Overrides Function NewRowFromBuilder(ByVal builder As DataRowBuilder) As DataRow

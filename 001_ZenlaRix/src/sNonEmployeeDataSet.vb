@@ -370,8 +370,7 @@ Public Class sNonEmployeeDataSet
         ''' to AddxContactsRow.
         ''' </summary>
         Public Function NewxContactsRow() As xContactsRow
-            Dim rowxContactsRow As xContactsRow = CType(Me.NewRow, xContactsRow)
-            Return rowxContactsRow
+            Return CType(Me.NewRow, xContactsRow)
         End Function
 
         ''' <summary>
