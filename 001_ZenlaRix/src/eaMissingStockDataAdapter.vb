@@ -660,15 +660,15 @@ Public Class eaMissingStockDataAdapter
         ' the row so that event handlers see it.
         CheckExtendedTableEamissingstock()
         AfterConfirmEamissingstock()
-        Dim TM As ReadWriteCommand = connDefault.GetCommand("INSERT INTO [eaMissingStock] ([MissingStockLocationID], [AssetID]) VALUES (@MissingStockLocationID, @AssetID); SELECT SCOPE_IDENTITY()", False)
-        If TM.IDbCommand.Parameters.Count = 0 Then
-            TM.IDbCommand.Parameters.Add(dsDefault.GetDbParameter("@MissingStockLocationID", System.Data.DbType.Int32))
-            TM.IDbCommand.Parameters.Add(dsDefault.GetDbParameter("@AssetID", System.Data.DbType.Int64))
+        Dim command As ReadWriteCommand = connDefault.GetCommand("INSERT INTO [eaMissingStock] ([MissingStockLocationID], [AssetID]) VALUES (@MissingStockLocationID, @AssetID); SELECT SCOPE_IDENTITY()", False)
+        If command.IDbCommand.Parameters.Count = 0 Then
+            command.IDbCommand.Parameters.Add(dsDefault.GetDbParameter("@MissingStockLocationID", System.Data.DbType.Int32))
+            command.IDbCommand.Parameters.Add(dsDefault.GetDbParameter("@AssetID", System.Data.DbType.Int64))
         End If
-        TM.ErrorMask = TM.ErrorMask Or Deklarit.Data.ErrorMask.NullConstraint
-        TM.SetParameter(0, roweaMissingStock("MissingStockLocationID"))
-        TM.SetParameter(1, roweaMissingStock("AssetID"))
-        Dim reader As System.Data.IDataReader = TM.FetchData()
+        command.ErrorMask = command.ErrorMask Or Deklarit.Data.ErrorMask.NullConstraint
+        command.SetParameter(0, roweaMissingStock("MissingStockLocationID"))
+        command.SetParameter(1, roweaMissingStock("AssetID"))
+        Dim reader As System.Data.IDataReader = command.FetchData()
         ' SCOPE_IDENTITY returns a numeric value, so it is read as Decimal and converted. The
         ' new key is written back into the row, so the DataSet holds the server-generated
         ' MissingStockID once changes are accepted.
@@ -682,16 +682,16 @@ Public Class eaMissingStockDataAdapter
         CheckOptimisticConcurrencyEamissingstock()
         CheckExtendedTableEamissingstock()
         AfterConfirmEamissingstock()
-        Dim TM As ReadWriteCommand = connDefault.GetCommand("UPDATE [eaMissingStock] SET [MissingStockLocationID]=@MissingStockLocationID, [AssetID]=@AssetID  WHERE [MissingStockID] = @MissingStockID", False)
-        If TM.IDbCommand.Parameters.Count = 0 Then
-            TM.IDbCommand.Parameters.Add(dsDefault.GetDbParameter("@MissingStockLocationID", System.Data.DbType.Int32))
-            TM.IDbCommand.Parameters.Add(dsDefault.GetDbParameter("@AssetID", System.Data.DbType.Int64))
-            TM.IDbCommand.Parameters.Add(dsDefault.GetDbParameter("@MissingStockID", System.Data.DbType.Int64))
+        Dim command As ReadWriteCommand = connDefault.GetCommand("UPDATE [eaMissingStock] SET [MissingStockLocationID]=@MissingStockLocationID, [AssetID]=@AssetID  WHERE [MissingStockID] = @MissingStockID", False)
+        If command.IDbCommand.Parameters.Count = 0 Then
+            command.IDbCommand.Parameters.Add(dsDefault.GetDbParameter("@MissingStockLocationID", System.Data.DbType.Int32))
+            command.IDbCommand.Parameters.Add(dsDefault.GetDbParameter("@AssetID", System.Data.DbType.Int64))
+            command.IDbCommand.Parameters.Add(dsDefault.GetDbParameter("@MissingStockID", System.Data.DbType.Int64))
         End If
-        TM.SetParameter(0, roweaMissingStock("MissingStockLocationID"))
-        TM.SetParameter(1, roweaMissingStock("AssetID"))
-        TM.SetParameter(2, roweaMissingStock("MissingStockID"))
-        TM.ExecuteStmt()
+        command.SetParameter(0, roweaMissingStock("MissingStockLocationID"))
+        command.SetParameter(1, roweaMissingStock("AssetID"))
+        command.SetParameter(2, roweaMissingStock("MissingStockID"))
+        command.ExecuteStmt()
         OneaMissingStockUpdated(New eaMissingStockEventArgs(Me.roweaMissingStock, System.Data.StatementType.Update))
         EndLevelEamissingstock()
     End Sub
@@ -705,13 +705,13 @@ Public Class eaMissingStockDataAdapter
         ' ahead even when the asset is gone.
         OnDeleteControlsEamissingstock()
         AfterConfirmEamissingstock()
-        Dim TM As ReadWriteCommand = connDefault.GetCommand("DELETE FROM [eaMissingStock]  WHERE [MissingStockID] = @MissingStockID", False)
-        If TM.IDbCommand.Parameters.Count = 0 Then
-            TM.IDbCommand.Parameters.Add(dsDefault.GetDbParameter("@MissingStockID", System.Data.DbType.Int64))
+        Dim command As ReadWriteCommand = connDefault.GetCommand("DELETE FROM [eaMissingStock]  WHERE [MissingStockID] = @MissingStockID", False)
+        If command.IDbCommand.Parameters.Count = 0 Then
+            command.IDbCommand.Parameters.Add(dsDefault.GetDbParameter("@MissingStockID", System.Data.DbType.Int64))
         End If
-        TM.ErrorMask = TM.ErrorMask Or Deklarit.Data.ErrorMask.FKConstraint
-        TM.SetParameter(0, roweaMissingStock("MissingStockID"))
-        TM.ExecuteStmt()
+        command.ErrorMask = command.ErrorMask Or Deklarit.Data.ErrorMask.FKConstraint
+        command.SetParameter(0, roweaMissingStock("MissingStockID"))
+        command.ExecuteStmt()
         OneaMissingStockUpdated(New eaMissingStockEventArgs(Me.roweaMissingStock, System.Data.StatementType.Delete))
         roweaMissingStock.Delete()
         sMode44 = Gx_mode
