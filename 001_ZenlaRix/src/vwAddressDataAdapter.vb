@@ -409,10 +409,10 @@ Public Class vwAddressDataAdapter
         cmxAddressesSelect2.ErrorMask = cmxAddressesSelect2.ErrorMask Or Deklarit.Data.ErrorMask.NoDataFound
         xAddressesSelect2 = cmxAddressesSelect2.FetchData()
 
-        Dim cicloFill As Integer = 0
+        Dim rowCount As Integer = 0
 
         ' With maxRows -1 the counter never equals it, so every row is read.
-        While cmxAddressesSelect2.HasMoreRows AndAlso (cicloFill <> maxRows)
+        While cmxAddressesSelect2.HasMoreRows AndAlso (rowCount <> maxRows)
 
             m_AddressID = dsDefault.Db.GetInt64(xAddressesSelect2, 0, m__AddressIDIsNull)
             m_AddressTypeID = dsDefault.Db.GetInt64(xAddressesSelect2, 1, m__AddressTypeIDIsNull)
@@ -438,7 +438,7 @@ Public Class vwAddressDataAdapter
             rowxAddresses("CountryName") = IIf(m__CountryNameIsNull, Convert.DBNull, m_CountryName)
 
             AddRowXaddresses()
-            cicloFill += 1
+            rowCount += 1
             cmxAddressesSelect2.HasMoreRows = xAddressesSelect2.Read()
         End While
 

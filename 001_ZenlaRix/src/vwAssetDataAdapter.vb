@@ -493,10 +493,10 @@ Public Class vwAssetDataAdapter
         cmeaAssetSelect2.ErrorMask = cmeaAssetSelect2.ErrorMask Or Deklarit.Data.ErrorMask.NoDataFound
         eaAssetSelect2 = cmeaAssetSelect2.FetchData()
 
-        Dim cicloFill As Integer = 0
+        Dim rowCount As Integer = 0
 
         ' With maxRows -1 the counter never equals it, so every row is read.
-        While cmeaAssetSelect2.HasMoreRows AndAlso (cicloFill <> maxRows)
+        While cmeaAssetSelect2.HasMoreRows AndAlso (rowCount <> maxRows)
 
             m_AssetID = dsDefault.Db.GetInt64(eaAssetSelect2, 0, m__AssetIDIsNull)
             m_SiteID = dsDefault.Db.GetInt64(eaAssetSelect2, 1, m__SiteIDIsNull)
@@ -564,7 +564,7 @@ Public Class vwAssetDataAdapter
             roweaAsset("AssetIsCheckedOut") = IIf(m__AssetIsCheckedOutIsNull, Convert.DBNull, m_AssetIsCheckedOut)
 
             AddRowEaasset()
-            cicloFill += 1
+            rowCount += 1
             cmeaAssetSelect2.HasMoreRows = eaAssetSelect2.Read()
         End While
 

@@ -443,10 +443,10 @@ Public Class vwAssetTypeDataAdapter
         cmeaAssetTypeSelect2.ErrorMask = cmeaAssetTypeSelect2.ErrorMask Or Deklarit.Data.ErrorMask.NoDataFound
         eaAssetTypeSelect2 = cmeaAssetTypeSelect2.FetchData()
 
-        Dim cicloFill As Integer = 0
+        Dim rowCount As Integer = 0
 
         ' With maxRows -1 the counter never equals it, so every row is read.
-        While cmeaAssetTypeSelect2.HasMoreRows AndAlso (cicloFill <> maxRows)
+        While cmeaAssetTypeSelect2.HasMoreRows AndAlso (rowCount <> maxRows)
 
             m_AssetTypeID = dsDefault.Db.GetInt64(eaAssetTypeSelect2, 0, m__AssetTypeIDIsNull)
             m_AssetTypeName = dsDefault.Db.GetString(eaAssetTypeSelect2, 1, m__AssetTypeNameIsNull)
@@ -478,7 +478,7 @@ Public Class vwAssetTypeDataAdapter
             roweaAssetType("CompanyID") = IIf(m__CompanyIDIsNull, Convert.DBNull, m_CompanyID)
 
             AddRowEaassettype()
-            cicloFill += 1
+            rowCount += 1
             cmeaAssetTypeSelect2.HasMoreRows = eaAssetTypeSelect2.Read()
         End While
 

@@ -472,10 +472,10 @@ Public Class vwCommsAssetDataAdapter
         cmeaAssetSelect2.ErrorMask = cmeaAssetSelect2.ErrorMask Or Deklarit.Data.ErrorMask.NoDataFound
         eaAssetSelect2 = cmeaAssetSelect2.FetchData()
 
-        Dim cicloFill As Integer = 0
+        Dim rowCount As Integer = 0
 
         ' With maxRows -1 the counter never equals it, so every row is read.
-        While cmeaAssetSelect2.HasMoreRows AndAlso (cicloFill <> maxRows)
+        While cmeaAssetSelect2.HasMoreRows AndAlso (rowCount <> maxRows)
 
             m_AssetNo = dsDefault.Db.GetString(eaAssetSelect2, 0, m__AssetNoIsNull)
             m_AssetSerialNo = dsDefault.Db.GetString(eaAssetSelect2, 1, m__AssetSerialNoIsNull)
@@ -497,7 +497,7 @@ Public Class vwCommsAssetDataAdapter
             roweaAsset("DepartmentCode") = IIf(m__DepartmentCodeIsNull, Convert.DBNull, m_DepartmentCode)
 
             AddRowEaasset()
-            cicloFill += 1
+            rowCount += 1
             cmeaAssetSelect2.HasMoreRows = eaAssetSelect2.Read()
         End While
 

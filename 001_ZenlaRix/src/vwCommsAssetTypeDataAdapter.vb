@@ -338,10 +338,10 @@ Public Class vwCommsAssetTypeDataAdapter
         cmeaAssetTypeSelect2.ErrorMask = cmeaAssetTypeSelect2.ErrorMask Or Deklarit.Data.ErrorMask.NoDataFound
         eaAssetTypeSelect2 = cmeaAssetTypeSelect2.FetchData()
 
-        Dim cicloFill As Integer = 0
+        Dim rowCount As Integer = 0
 
         ' With maxRows -1 the counter never equals it, so every row is read.
-        While cmeaAssetTypeSelect2.HasMoreRows AndAlso (cicloFill <> maxRows)
+        While cmeaAssetTypeSelect2.HasMoreRows AndAlso (rowCount <> maxRows)
 
             m_AssetTypeName = dsDefault.Db.GetString(eaAssetTypeSelect2, 0, m__AssetTypeNameIsNull)
             m_AssetTypeDescription = dsDefault.Db.GetString(eaAssetTypeSelect2, 1, m__AssetTypeDescriptionIsNull)
@@ -357,7 +357,7 @@ Public Class vwCommsAssetTypeDataAdapter
             roweaAssetType("AssetTypeCheckoutLength") = IIf(m__AssetTypeCheckoutLengthIsNull, Convert.DBNull, m_AssetTypeCheckoutLength)
 
             AddRowEaassettype()
-            cicloFill += 1
+            rowCount += 1
             cmeaAssetTypeSelect2.HasMoreRows = eaAssetTypeSelect2.Read()
         End While
 

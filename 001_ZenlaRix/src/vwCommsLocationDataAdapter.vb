@@ -335,10 +335,10 @@ Public Class vwCommsLocationDataAdapter
         cmeaLocationSelect2.ErrorMask = cmeaLocationSelect2.ErrorMask Or Deklarit.Data.ErrorMask.NoDataFound
         eaLocationSelect2 = cmeaLocationSelect2.FetchData()
 
-        Dim cicloFill As Integer = 0
+        Dim rowCount As Integer = 0
 
         ' With maxRows -1 the counter never equals it, so every row is read.
-        While cmeaLocationSelect2.HasMoreRows AndAlso (cicloFill <> maxRows)
+        While cmeaLocationSelect2.HasMoreRows AndAlso (rowCount <> maxRows)
 
             m_LocationName = dsDefault.Db.GetString(eaLocationSelect2, 0, m__LocationNameIsNull)
             m_SiteID = dsDefault.Db.GetInt64(eaLocationSelect2, 1, m__SiteIDIsNull)
@@ -352,7 +352,7 @@ Public Class vwCommsLocationDataAdapter
             roweaLocation("SiteName") = IIf(m__SiteNameIsNull, Convert.DBNull, m_SiteName)
 
             AddRowEalocation()
-            cicloFill += 1
+            rowCount += 1
             cmeaLocationSelect2.HasMoreRows = eaLocationSelect2.Read()
         End While
 

@@ -474,10 +474,10 @@ Public Class vwCompaniesDataAdapter
         cmxCompaniesSelect2.ErrorMask = cmxCompaniesSelect2.ErrorMask Or Deklarit.Data.ErrorMask.NoDataFound
         xCompaniesSelect2 = cmxCompaniesSelect2.FetchData()
 
-        Dim cicloFill As Integer = 0
+        Dim rowCount As Integer = 0
 
         ' With maxRows -1 the counter never equals it, so every row is read.
-        While cmxCompaniesSelect2.HasMoreRows AndAlso (cicloFill <> maxRows)
+        While cmxCompaniesSelect2.HasMoreRows AndAlso (rowCount <> maxRows)
 
             m_CompanyID = dsDefault.Db.GetInt64(xCompaniesSelect2, 0, m__CompanyIDIsNull)
             m_CompanyCode = dsDefault.Db.GetString(xCompaniesSelect2, 1, m__CompanyCodeIsNull)
@@ -503,7 +503,7 @@ Public Class vwCompaniesDataAdapter
             rowxCompanies("CompanyIsActive") = IIf(m__CompanyIsActiveIsNull, Convert.DBNull, m_CompanyIsActive)
 
             AddRowXcompanies()
-            cicloFill += 1
+            rowCount += 1
             cmxCompaniesSelect2.HasMoreRows = xCompaniesSelect2.Read()
         End While
 

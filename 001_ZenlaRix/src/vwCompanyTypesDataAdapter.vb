@@ -409,10 +409,10 @@ Public Class vwCompanyTypesDataAdapter
         cmxCompanyTypesSelect2.ErrorMask = cmxCompanyTypesSelect2.ErrorMask Or Deklarit.Data.ErrorMask.NoDataFound
         xCompanyTypesSelect2 = cmxCompanyTypesSelect2.FetchData()
 
-        Dim cicloFill As Integer = 0
+        Dim rowCount As Integer = 0
 
         ' With maxRows -1 the counter never equals it, so every row is read.
-        While cmxCompanyTypesSelect2.HasMoreRows AndAlso (cicloFill <> maxRows)
+        While cmxCompanyTypesSelect2.HasMoreRows AndAlso (rowCount <> maxRows)
 
             m_CompanyTypeID = dsDefault.Db.GetInt64(xCompanyTypesSelect2, 0, m__CompanyTypeIDIsNull)
             m_CompanyTypeName = dsDefault.Db.GetString(xCompanyTypesSelect2, 1, m__CompanyTypeNameIsNull)
@@ -424,7 +424,7 @@ Public Class vwCompanyTypesDataAdapter
             rowxCompanyTypes("CompanyTypeName") = IIf(m__CompanyTypeNameIsNull, Convert.DBNull, m_CompanyTypeName)
 
             AddRowXcompanytypes()
-            cicloFill += 1
+            rowCount += 1
             cmxCompanyTypesSelect2.HasMoreRows = xCompanyTypesSelect2.Read()
         End While
 

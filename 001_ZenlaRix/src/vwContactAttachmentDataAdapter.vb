@@ -391,10 +391,10 @@ Public Class vwContactAttachmentDataAdapter
         cmxAttachmentSelect2.ErrorMask = cmxAttachmentSelect2.ErrorMask Or Deklarit.Data.ErrorMask.NoDataFound
         xAttachmentSelect2 = cmxAttachmentSelect2.FetchData()
 
-        Dim cicloFill As Integer = 0
+        Dim rowCount As Integer = 0
 
         ' With maxRows -1 the counter never equals it, so every row is read.
-        While cmxAttachmentSelect2.HasMoreRows AndAlso (cicloFill <> maxRows)
+        While cmxAttachmentSelect2.HasMoreRows AndAlso (rowCount <> maxRows)
 
             m_AttachmentID = dsDefault.Db.GetInt64(xAttachmentSelect2, 0, m__AttachmentIDIsNull)
             m_AttachmentFileName = dsDefault.Db.GetString(xAttachmentSelect2, 1, m__AttachmentFileNameIsNull)
@@ -408,7 +408,7 @@ Public Class vwContactAttachmentDataAdapter
             rowxAttachment("AttachmentTypeID") = IIf(m__AttachmentTypeIDIsNull, Convert.DBNull, m_AttachmentTypeID)
 
             AddRowXattachment()
-            cicloFill += 1
+            rowCount += 1
             cmxAttachmentSelect2.HasMoreRows = xAttachmentSelect2.Read()
         End While
 

@@ -397,10 +397,10 @@ Public Class vwContactAttachmentTypeDataAdapter
         cmxAttachmentTypeSelect2.ErrorMask = cmxAttachmentTypeSelect2.ErrorMask Or Deklarit.Data.ErrorMask.NoDataFound
         xAttachmentTypeSelect2 = cmxAttachmentTypeSelect2.FetchData()
 
-        Dim cicloFill As Integer = 0
+        Dim rowCount As Integer = 0
 
         ' With maxRows -1 the counter never equals it, so every row is read.
-        While cmxAttachmentTypeSelect2.HasMoreRows AndAlso (cicloFill <> maxRows)
+        While cmxAttachmentTypeSelect2.HasMoreRows AndAlso (rowCount <> maxRows)
 
             m_AttachmentTypeID = dsDefault.Db.GetInt64(xAttachmentTypeSelect2, 0, m__AttachmentTypeIDIsNull)
             m_AttachmentTypeDescription = dsDefault.Db.GetString(xAttachmentTypeSelect2, 1, m__AttachmentTypeDescriptionIsNull)
@@ -412,7 +412,7 @@ Public Class vwContactAttachmentTypeDataAdapter
             rowxAttachmentType("AttachmentTypeDescription") = IIf(m__AttachmentTypeDescriptionIsNull, Convert.DBNull, m_AttachmentTypeDescription)
 
             AddRowXattachmenttype()
-            cicloFill += 1
+            rowCount += 1
             cmxAttachmentTypeSelect2.HasMoreRows = xAttachmentTypeSelect2.Read()
         End While
 

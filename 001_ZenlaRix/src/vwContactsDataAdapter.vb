@@ -483,10 +483,10 @@ Public Class vwContactsDataAdapter
         cmxContactsSelect2.ErrorMask = cmxContactsSelect2.ErrorMask Or Deklarit.Data.ErrorMask.NoDataFound
         xContactsSelect2 = cmxContactsSelect2.FetchData()
 
-        Dim cicloFill As Integer = 0
+        Dim rowCount As Integer = 0
 
         ' With maxRows -1 the counter never equals it, so every row is read.
-        While cmxContactsSelect2.HasMoreRows AndAlso (cicloFill <> maxRows)
+        While cmxContactsSelect2.HasMoreRows AndAlso (rowCount <> maxRows)
 
             m_ContactID = dsDefault.Db.GetInt64(xContactsSelect2, 0, m__ContactIDIsNull)
             m_ContactCode = dsDefault.Db.GetString(xContactsSelect2, 1, m__ContactCodeIsNull)
@@ -526,7 +526,7 @@ Public Class vwContactsDataAdapter
             rowxContacts("DepartmentID") = IIf(m__DepartmentIDIsNull, Convert.DBNull, m_DepartmentID)
 
             AddRowXcontacts()
-            cicloFill += 1
+            rowCount += 1
             cmxContactsSelect2.HasMoreRows = xContactsSelect2.Read()
         End While
 

@@ -415,10 +415,10 @@ Public Class vwCountriesDataAdapter
         cmxCountriesSelect2.ErrorMask = cmxCountriesSelect2.ErrorMask Or Deklarit.Data.ErrorMask.NoDataFound
         xCountriesSelect2 = cmxCountriesSelect2.FetchData()
 
-        Dim cicloFill As Integer = 0
+        Dim rowCount As Integer = 0
 
         ' With maxRows -1 the counter never equals it, so every row is read.
-        While cmxCountriesSelect2.HasMoreRows AndAlso (cicloFill <> maxRows)
+        While cmxCountriesSelect2.HasMoreRows AndAlso (rowCount <> maxRows)
 
             m_CountryID = dsDefault.Db.GetInt64(xCountriesSelect2, 0, m__CountryIDIsNull)
             m_CountryCode = dsDefault.Db.GetString(xCountriesSelect2, 1, m__CountryCodeIsNull)
@@ -432,7 +432,7 @@ Public Class vwCountriesDataAdapter
             rowxCountries("CountryName") = IIf(m__CountryNameIsNull, Convert.DBNull, m_CountryName)
 
             AddRowXcountries()
-            cicloFill += 1
+            rowCount += 1
             cmxCountriesSelect2.HasMoreRows = xCountriesSelect2.Read()
         End While
 

@@ -438,10 +438,10 @@ Public Class vwDiscrepancyDataAdapter
         cmeaDiscrepancySelect2.ErrorMask = cmeaDiscrepancySelect2.ErrorMask Or Deklarit.Data.ErrorMask.NoDataFound
         eaDiscrepancySelect2 = cmeaDiscrepancySelect2.FetchData()
 
-        Dim cicloFill As Integer = 0
+        Dim rowCount As Integer = 0
 
         ' With maxRows -1 the counter never equals it, so every row is read.
-        While cmeaDiscrepancySelect2.HasMoreRows AndAlso (cicloFill <> maxRows)
+        While cmeaDiscrepancySelect2.HasMoreRows AndAlso (rowCount <> maxRows)
 
             m_DiscrepancyID = dsDefault.Db.GetInt64(eaDiscrepancySelect2, 0, m__DiscrepancyIDIsNull)
             m_LocationID = dsDefault.Db.GetInt64(eaDiscrepancySelect2, 1, m__LocationIDIsNull)
@@ -461,7 +461,7 @@ Public Class vwDiscrepancyDataAdapter
             roweaDiscrepancy("DiscrepancyStatusDescription") = IIf(m__DiscrepancyStatusDescriptionIsNull, Convert.DBNull, m_DiscrepancyStatusDescription)
 
             AddRowEadiscrepancy()
-            cicloFill += 1
+            rowCount += 1
             cmeaDiscrepancySelect2.HasMoreRows = eaDiscrepancySelect2.Read()
         End While
 

@@ -394,10 +394,10 @@ Public Class vwLocationAllDataAdapter
         cmeaLocationSelect2.ErrorMask = cmeaLocationSelect2.ErrorMask Or Deklarit.Data.ErrorMask.NoDataFound
         eaLocationSelect2 = cmeaLocationSelect2.FetchData()
 
-        Dim cicloFill As Integer = 0
+        Dim rowCount As Integer = 0
 
         ' With maxRows -1 the counter never equals it, so every row is read.
-        While cmeaLocationSelect2.HasMoreRows AndAlso (cicloFill <> maxRows)
+        While cmeaLocationSelect2.HasMoreRows AndAlso (rowCount <> maxRows)
 
             m_LocationName = dsDefault.Db.GetString(eaLocationSelect2, 0, m__LocationNameIsNull)
 
@@ -407,7 +407,7 @@ Public Class vwLocationAllDataAdapter
             roweaLocation("LocationName") = IIf(m__LocationNameIsNull, Convert.DBNull, m_LocationName)
 
             AddRowEalocation()
-            cicloFill += 1
+            rowCount += 1
             cmeaLocationSelect2.HasMoreRows = eaLocationSelect2.Read()
         End While
 

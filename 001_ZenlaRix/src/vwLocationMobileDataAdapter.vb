@@ -335,10 +335,10 @@ Public Class vwLocationMobileDataAdapter
         cmeaMobileNewLocationsSelect2.ErrorMask = cmeaMobileNewLocationsSelect2.ErrorMask Or Deklarit.Data.ErrorMask.NoDataFound
         eaMobileNewLocationsSelect2 = cmeaMobileNewLocationsSelect2.FetchData()
 
-        Dim cicloFill As Integer = 0
+        Dim rowCount As Integer = 0
 
         ' With maxRows -1 the counter never equals it, so every row is read.
-        While cmeaMobileNewLocationsSelect2.HasMoreRows AndAlso (cicloFill <> maxRows)
+        While cmeaMobileNewLocationsSelect2.HasMoreRows AndAlso (rowCount <> maxRows)
 
             m_MobileNewLocationID = dsDefault.Db.GetInt64(eaMobileNewLocationsSelect2, 0, m__MobileNewLocationIDIsNull)
             m_MobileNewLocationCode = dsDefault.Db.GetString(eaMobileNewLocationsSelect2, 1, m__MobileNewLocationCodeIsNull)
@@ -352,7 +352,7 @@ Public Class vwLocationMobileDataAdapter
             roweaMobileNewLocations("SiteName") = IIf(m__SiteNameIsNull, Convert.DBNull, m_SiteName)
 
             AddRowEamobilenewlocations()
-            cicloFill += 1
+            rowCount += 1
             cmeaMobileNewLocationsSelect2.HasMoreRows = eaMobileNewLocationsSelect2.Read()
         End While
 

@@ -430,10 +430,10 @@ Public Class vwMaintenanceDataAdapter
         cmeaMaintenanceSelect2.ErrorMask = cmeaMaintenanceSelect2.ErrorMask Or Deklarit.Data.ErrorMask.NoDataFound
         eaMaintenanceSelect2 = cmeaMaintenanceSelect2.FetchData()
 
-        Dim cicloFill As Integer = 0
+        Dim rowCount As Integer = 0
 
         ' With maxRows -1 the counter never equals it, so every row is read.
-        While cmeaMaintenanceSelect2.HasMoreRows AndAlso (cicloFill <> maxRows)
+        While cmeaMaintenanceSelect2.HasMoreRows AndAlso (rowCount <> maxRows)
 
             m_MaintenanceID = dsDefault.Db.GetInt64(eaMaintenanceSelect2, 0, m__MaintenanceIDIsNull)
             m_MaintenanceOccursID = dsDefault.Db.GetInt64(eaMaintenanceSelect2, 1, m__MaintenanceOccursIDIsNull)
@@ -473,7 +473,7 @@ Public Class vwMaintenanceDataAdapter
             roweaMaintenance("MaintenanceOccursTabSelected") = IIf(m__MaintenanceOccursTabSelectedIsNull, Convert.DBNull, m_MaintenanceOccursTabSelected)
 
             AddRowEamaintenance()
-            cicloFill += 1
+            rowCount += 1
             cmeaMaintenanceSelect2.HasMoreRows = eaMaintenanceSelect2.Read()
         End While
 

@@ -409,10 +409,10 @@ Public Class vwMaintenanceOccursDataAdapter
         cmeaMaintenanceOccursSelect2.ErrorMask = cmeaMaintenanceOccursSelect2.ErrorMask Or Deklarit.Data.ErrorMask.NoDataFound
         eaMaintenanceOccursSelect2 = cmeaMaintenanceOccursSelect2.FetchData()
 
-        Dim cicloFill As Integer = 0
+        Dim rowCount As Integer = 0
 
         ' With maxRows -1 the counter never equals it, so every row is read.
-        While cmeaMaintenanceOccursSelect2.HasMoreRows AndAlso (cicloFill <> maxRows)
+        While cmeaMaintenanceOccursSelect2.HasMoreRows AndAlso (rowCount <> maxRows)
 
             m_MaintenanceOccursID = dsDefault.Db.GetInt64(eaMaintenanceOccursSelect2, 0, m__MaintenanceOccursIDIsNull)
             m_MaintenanceOccursDescription = dsDefault.Db.GetString(eaMaintenanceOccursSelect2, 1, m__MaintenanceOccursDescriptionIsNull)
@@ -432,7 +432,7 @@ Public Class vwMaintenanceOccursDataAdapter
             roweaMaintenanceOccurs("MaintenanceOccursNoOfWeeks") = IIf(m__MaintenanceOccursNoOfWeeksIsNull, Convert.DBNull, m_MaintenanceOccursNoOfWeeks)
 
             AddRowEamaintenanceoccurs()
-            cicloFill += 1
+            rowCount += 1
             cmeaMaintenanceOccursSelect2.HasMoreRows = eaMaintenanceOccursSelect2.Read()
         End While
 

@@ -347,10 +347,10 @@ Public Class vwMaintenanceReportDataAdapter
         cmeaAssetSelect2.ErrorMask = cmeaAssetSelect2.ErrorMask Or Deklarit.Data.ErrorMask.NoDataFound
         eaAssetSelect2 = cmeaAssetSelect2.FetchData()
 
-        Dim cicloFill As Integer = 0
+        Dim rowCount As Integer = 0
 
         ' With maxRows -1 the counter never equals it, so every row is read.
-        While cmeaAssetSelect2.HasMoreRows AndAlso (cicloFill <> maxRows)
+        While cmeaAssetSelect2.HasMoreRows AndAlso (rowCount <> maxRows)
 
             m_AssetNo = dsDefault.Db.GetString(eaAssetSelect2, 0, m__AssetNoIsNull)
             m_AssetSerialNo = dsDefault.Db.GetString(eaAssetSelect2, 1, m__AssetSerialNoIsNull)
@@ -372,7 +372,7 @@ Public Class vwMaintenanceReportDataAdapter
             roweaAsset("AssetIsDisposed") = IIf(m__AssetIsDisposedIsNull, Convert.DBNull, m_AssetIsDisposed)
 
             AddRowEaasset()
-            cicloFill += 1
+            rowCount += 1
             cmeaAssetSelect2.HasMoreRows = eaAssetSelect2.Read()
         End While
 

@@ -413,10 +413,10 @@ Public Class vwMissingStockByLocationDataAdapter
         cmeaMissingStockSelect2.ErrorMask = cmeaMissingStockSelect2.ErrorMask Or Deklarit.Data.ErrorMask.NoDataFound
         eaMissingStockSelect2 = cmeaMissingStockSelect2.FetchData()
 
-        Dim cicloFill As Integer = 0
+        Dim rowCount As Integer = 0
 
         ' With maxRows -1 the counter never equals it, so every row is read.
-        While cmeaMissingStockSelect2.HasMoreRows AndAlso (cicloFill <> maxRows)
+        While cmeaMissingStockSelect2.HasMoreRows AndAlso (rowCount <> maxRows)
 
             m_MissingStockID = dsDefault.Db.GetInt64(eaMissingStockSelect2, 0, m__MissingStockIDIsNull)
             m_AssetID = dsDefault.Db.GetInt64(eaMissingStockSelect2, 1, m__AssetIDIsNull)
@@ -444,7 +444,7 @@ Public Class vwMissingStockByLocationDataAdapter
             roweaMissingStock("AssetTypeName") = IIf(m__AssetTypeNameIsNull, Convert.DBNull, m_AssetTypeName)
 
             AddRowEamissingstock()
-            cicloFill += 1
+            rowCount += 1
             cmeaMissingStockSelect2.HasMoreRows = eaMissingStockSelect2.Read()
         End While
 

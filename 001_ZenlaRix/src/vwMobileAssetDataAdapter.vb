@@ -415,10 +415,10 @@ Public Class vwMobileAssetDataAdapter
         cmeaMobileNewAssetSelect2.ErrorMask = cmeaMobileNewAssetSelect2.ErrorMask Or Deklarit.Data.ErrorMask.NoDataFound
         eaMobileNewAssetSelect2 = cmeaMobileNewAssetSelect2.FetchData()
 
-        Dim cicloFill As Integer = 0
+        Dim rowCount As Integer = 0
 
         ' With maxRows -1 the counter never equals it, so every row is read.
-        While cmeaMobileNewAssetSelect2.HasMoreRows AndAlso (cicloFill <> maxRows)
+        While cmeaMobileNewAssetSelect2.HasMoreRows AndAlso (rowCount <> maxRows)
 
             m_MobileNewAssetID = dsDefault.Db.GetInt64(eaMobileNewAssetSelect2, 0, m__MobileNewAssetIDIsNull)
             m_NewAssetNo = dsDefault.Db.GetString(eaMobileNewAssetSelect2, 1, m__NewAssetNoIsNull)
@@ -442,7 +442,7 @@ Public Class vwMobileAssetDataAdapter
             roweaMobileNewAsset("NewAssetDepartmentCode") = IIf(m__NewAssetDepartmentCodeIsNull, Convert.DBNull, m_NewAssetDepartmentCode)
 
             AddRowEamobilenewasset()
-            cicloFill += 1
+            rowCount += 1
             cmeaMobileNewAssetSelect2.HasMoreRows = eaMobileNewAssetSelect2.Read()
         End While
 

@@ -403,10 +403,10 @@ Public Class vwMobileMoveDataAdapter
         cmeaMobileMoveSelect2.ErrorMask = cmeaMobileMoveSelect2.ErrorMask Or Deklarit.Data.ErrorMask.NoDataFound
         eaMobileMoveSelect2 = cmeaMobileMoveSelect2.FetchData()
 
-        Dim cicloFill As Integer = 0
+        Dim rowCount As Integer = 0
 
         ' With maxRows -1 the counter never equals it, so every row is read.
-        While cmeaMobileMoveSelect2.HasMoreRows AndAlso (cicloFill <> maxRows)
+        While cmeaMobileMoveSelect2.HasMoreRows AndAlso (rowCount <> maxRows)
 
             m_eaMobileMoveID = dsDefault.Db.GetInt64(eaMobileMoveSelect2, 0, m__eaMobileMoveIDIsNull)
             m_eaMobileMoveAssetNo = dsDefault.Db.GetString(eaMobileMoveSelect2, 1, m__eaMobileMoveAssetNoIsNull)
@@ -422,7 +422,7 @@ Public Class vwMobileMoveDataAdapter
             roweaMobileMove("eaMobileMoveLocationCode") = IIf(m__eaMobileMoveLocationCodeIsNull, Convert.DBNull, m_eaMobileMoveLocationCode)
 
             AddRowEamobilemove()
-            cicloFill += 1
+            rowCount += 1
             cmeaMobileMoveSelect2.HasMoreRows = eaMobileMoveSelect2.Read()
         End While
 

@@ -400,10 +400,10 @@ Public Class vwReasonDataAdapter
         cmeaReasonSelect2.ErrorMask = cmeaReasonSelect2.ErrorMask Or Deklarit.Data.ErrorMask.NoDataFound
         eaReasonSelect2 = cmeaReasonSelect2.FetchData()
 
-        Dim cicloFill As Integer = 0
+        Dim rowCount As Integer = 0
 
         ' With maxRows -1 the counter never equals it, so every row is read.
-        While cmeaReasonSelect2.HasMoreRows AndAlso (cicloFill <> maxRows)
+        While cmeaReasonSelect2.HasMoreRows AndAlso (rowCount <> maxRows)
 
             m_ReasonID = dsDefault.Db.GetInt64(eaReasonSelect2, 0, m__ReasonIDIsNull)
             m_ReasonDescription = dsDefault.Db.GetString(eaReasonSelect2, 1, m__ReasonDescriptionIsNull)
@@ -417,7 +417,7 @@ Public Class vwReasonDataAdapter
             roweaReason("ReasonNo") = IIf(m__ReasonNoIsNull, Convert.DBNull, m_ReasonNo)
 
             AddRowEareason()
-            cicloFill += 1
+            rowCount += 1
             cmeaReasonSelect2.HasMoreRows = eaReasonSelect2.Read()
         End While
 

@@ -402,10 +402,10 @@ Public Class vwReportCheckOutCompanyDataAdapter
         cmeaTransactionSelect2.ErrorMask = cmeaTransactionSelect2.ErrorMask Or Deklarit.Data.ErrorMask.NoDataFound
         eaTransactionSelect2 = cmeaTransactionSelect2.FetchData()
 
-        Dim cicloFill As Integer = 0
+        Dim rowCount As Integer = 0
 
         ' With maxRows -1 the counter never equals it, so every row is read.
-        While cmeaTransactionSelect2.HasMoreRows AndAlso (cicloFill <> maxRows)
+        While cmeaTransactionSelect2.HasMoreRows AndAlso (rowCount <> maxRows)
 
             m_TransactionDate = dsDefault.Db.GetDateTime(eaTransactionSelect2, 0, m__TransactionDateIsNull)
             m_TransactionComments = dsDefault.Db.GetString(eaTransactionSelect2, 1, m__TransactionCommentsIsNull)
@@ -419,7 +419,7 @@ Public Class vwReportCheckOutCompanyDataAdapter
             roweaTransaction("ContactID") = IIf(m__ContactIDIsNull, Convert.DBNull, m_ContactID)
 
             AddRowEatransaction()
-            cicloFill += 1
+            rowCount += 1
             cmeaTransactionSelect2.HasMoreRows = eaTransactionSelect2.Read()
         End While
 

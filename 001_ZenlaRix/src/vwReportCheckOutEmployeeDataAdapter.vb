@@ -343,10 +343,10 @@ Public Class vwReportCheckOutEmployeeDataAdapter
         cmeaTransactionSelect2.ErrorMask = cmeaTransactionSelect2.ErrorMask Or Deklarit.Data.ErrorMask.NoDataFound
         eaTransactionSelect2 = cmeaTransactionSelect2.FetchData()
 
-        Dim cicloFill As Integer = 0
+        Dim rowCount As Integer = 0
 
         ' With maxRows -1 the counter never equals it, so every row is read.
-        While cmeaTransactionSelect2.HasMoreRows AndAlso (cicloFill <> maxRows)
+        While cmeaTransactionSelect2.HasMoreRows AndAlso (rowCount <> maxRows)
 
             m_AssetNo = dsDefault.Db.GetString(eaTransactionSelect2, 0, m__AssetNoIsNull)
             m_AssetTypeDescription = dsDefault.Db.GetString(eaTransactionSelect2, 1, m__AssetTypeDescriptionIsNull)
@@ -364,7 +364,7 @@ Public Class vwReportCheckOutEmployeeDataAdapter
             roweaTransaction("TransactionComments") = IIf(m__TransactionCommentsIsNull, Convert.DBNull, m_TransactionComments)
 
             AddRowEatransaction()
-            cicloFill += 1
+            rowCount += 1
             cmeaTransactionSelect2.HasMoreRows = eaTransactionSelect2.Read()
         End While
 

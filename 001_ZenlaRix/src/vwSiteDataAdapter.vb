@@ -450,10 +450,10 @@ Implements IvwSiteDataAdapter
         cmeaSiteSelect2.ErrorMask = cmeaSiteSelect2.ErrorMask Or Deklarit.Data.ErrorMask.NoDataFound
         eaSiteSelect2 = cmeaSiteSelect2.FetchData()
 
-        Dim cicloFill As Integer = 0
+        Dim rowCount As Integer = 0
 
         ' With maxRows -1 the counter never equals it, so every row is read.
-        While cmeaSiteSelect2.HasMoreRows AndAlso (cicloFill <> maxRows)
+        While cmeaSiteSelect2.HasMoreRows AndAlso (rowCount <> maxRows)
 
             m_SiteID = dsDefault.Db.GetInt64(eaSiteSelect2, 0, m__SiteIDIsNull)
             m_SiteName = dsDefault.Db.GetString(eaSiteSelect2, 1, m__SiteNameIsNull)
@@ -471,7 +471,7 @@ Implements IvwSiteDataAdapter
             roweaSite("SiteNotes") = IIf(m__SiteNotesIsNull, Convert.DBNull, m_SiteNotes)
 
             AddRowEasite()
-            cicloFill += 1
+            rowCount += 1
             cmeaSiteSelect2.HasMoreRows = eaSiteSelect2.Read()
         End While
 

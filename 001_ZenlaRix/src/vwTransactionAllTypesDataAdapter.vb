@@ -406,10 +406,10 @@ Public Class vwTransactionAllTypesDataAdapter
         cmeaTransactionSelect2.ErrorMask = cmeaTransactionSelect2.ErrorMask Or Deklarit.Data.ErrorMask.NoDataFound
         eaTransactionSelect2 = cmeaTransactionSelect2.FetchData()
 
-        Dim cicloFill As Integer = 0
+        Dim rowCount As Integer = 0
 
         ' With maxRows -1 the counter never equals it, so every row is read.
-        While cmeaTransactionSelect2.HasMoreRows AndAlso (cicloFill <> maxRows)
+        While cmeaTransactionSelect2.HasMoreRows AndAlso (rowCount <> maxRows)
 
             m_TransactionDate = dsDefault.Db.GetDateTime(eaTransactionSelect2, 0, m__TransactionDateIsNull)
             m_TransactionLocationToID = dsDefault.Db.GetInt64(eaTransactionSelect2, 1, m__TransactionLocationToIDIsNull)
@@ -433,7 +433,7 @@ Public Class vwTransactionAllTypesDataAdapter
             roweaTransaction("TransactionTypeDescription") = IIf(m__TransactionTypeDescriptionIsNull, Convert.DBNull, m_TransactionTypeDescription)
 
             AddRowEatransaction()
-            cicloFill += 1
+            rowCount += 1
             cmeaTransactionSelect2.HasMoreRows = eaTransactionSelect2.Read()
         End While
 
