@@ -42,19 +42,19 @@ Public Class vwContactAssignedToDataAdapter
     End Property
 
     Public Shared Function GetOrderString(ByVal ListOrder As ArrayList, ByVal AscendingOrder As Boolean) As String
-        Dim OrderSring As String = ""
+        Dim OrderString As String = ""
         Dim OrderSep As String = ""
         Dim Attr As OrderAttribute
         If ListOrder.Count > 0 Then OrderSep = " ORDER BY "
         For Each Attr In ListOrder
             If Attr.OrderAttributeAscending = AscendingOrder Then
-                OrderSring = OrderSring & OrderSep & " " & Attr.OrderAttributeString
+                OrderString = OrderString & OrderSep & " " & Attr.OrderAttributeString
             Else
-                OrderSring = OrderSring & OrderSep & " " & Attr.OrderAttributeString & " DESC"
+                OrderString = OrderString & OrderSep & " " & Attr.OrderAttributeString & " DESC"
             End If
             OrderSep = ", "
         Next
-        Return OrderSring
+        Return OrderString
     End Function
 
     Public Class OrderAttribute

@@ -113,9 +113,9 @@ Public Shared Function GetOrderString(ByVal ListOrder As ArrayList, ByVal Ascend
     End Property
 
     Public Overridable Function FillSchema(ByVal dataSet As System.Data.DataSet, ByVal schemaType As System.Data.SchemaType) As System.Data.DataTable() Implements System.Data.IDataAdapter.FillSchema
-        Dim ds(dataSet.Tables.Count - 1) As DataTable
-        dataSet.Tables.CopyTo(ds, 0)
-        Return ds
+        Dim tables(dataSet.Tables.Count - 1) As DataTable
+        dataSet.Tables.CopyTo(tables, 0)
+        Return tables
     End Function
 
     ''' <summary>
@@ -217,13 +217,13 @@ reverseOrderString = GetOrderString(Order, False)
     ''' empty.
     ''' </summary>
     Public Overridable Function GetRecordCount() As Int32 Implements IvwMaintenanceCompanyDataAdapter.GetRecordCount
-        Dim oldRowCount As Int32
+        Dim recordCount As Int32
         Try
-            oldRowCount = GetInternalRecordCount()
+            recordCount = GetInternalRecordCount()
         Finally
           	Cleanup()
         End Try
-        Return oldRowCount
+        Return recordCount
     End Function
 
     Private Function GetInternalRecordCount() As Int32

@@ -171,7 +171,7 @@ Implements IDisposable
     ''' </summary>
     Public Shared Function GetOrderString( _
         ByVal ListOrder As ArrayList, ByVal AscendingOrder As Boolean) As String
-        Dim strOrderResultat As String = ""
+        Dim strOrderResult As String = ""
         Dim strSeparator As String = ""
         Dim oaOrderAttribute As OrderAttribute
 
@@ -179,16 +179,16 @@ Implements IDisposable
 
         For Each oaOrderAttribute In ListOrder
             If oaOrderAttribute.OrderAttributeAscending = AscendingOrder Then
-                strOrderResultat += strSeparator + " " + _
+                strOrderResult += strSeparator + " " + _
                 oaOrderAttribute.OrderAttributeString
             Else
-                strOrderResultat += strSeparator + " " + _
+                strOrderResult += strSeparator + " " + _
                 oaOrderAttribute.OrderAttributeString + " DESC"
             End If
             strSeparator = ", "
         Next oaOrderAttribute
 
-        Return strOrderResultat
+        Return strOrderResult
     End Function
 
 #End Region

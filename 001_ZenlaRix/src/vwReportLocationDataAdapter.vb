@@ -145,13 +145,13 @@ Public Class vwReportLocationDataAdapter
     Public Overridable Function GetFillParameters() As IDataParameter() Implements IDataAdapter.GetFillParameters
         If fillDataParameters Is Nothing Then
             Dim dbPF As DbProviderFactory = DbProviderFactories.GetFactory("System.Data.SqlClient")
-            Dim strSiteDescription As DbParameter
+            Dim paramstrSiteDescription As DbParameter
 
-            strSiteDescription = dbPF.CreateParameter
-            strSiteDescription.ParameterName = "strSiteDescription"
-            strSiteDescription.DbType = DbType.String
+            paramstrSiteDescription = dbPF.CreateParameter
+            paramstrSiteDescription.ParameterName = "strSiteDescription"
+            paramstrSiteDescription.DbType = DbType.String
 
-            fillDataParameters = New DbParameter() {strSiteDescription}
+            fillDataParameters = New DbParameter() {paramstrSiteDescription}
         End If
         Return fillDataParameters
     End Function

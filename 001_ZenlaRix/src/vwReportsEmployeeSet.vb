@@ -58,18 +58,18 @@ Public Class vwReportsEmployeeDataAdapter
 
 	Public Shared Function GetOrderString(ByVal ListOrder As ArrayList, ByVal AscendingOrder As Boolean) As String
 		Dim orderAtr As OrderAttribute
-		Dim sWhereSep As String = ""
+		Dim sOrderSep As String = ""
 		Dim strResult As String = ""
-		If (ListOrder.Count > 0) Then sWhereSep = " ORDER BY "
+		If (ListOrder.Count > 0) Then sOrderSep = " ORDER BY "
 		Dim OrderEnum As IEnumerator = ListOrder.GetEnumerator
 		While OrderEnum.MoveNext
 			orderAtr = CType(OrderEnum.Current, OrderAttribute)
 			If (orderAtr.OrderAttributeAscending = AscendingOrder) Then
-				strResult &= sWhereSep & " " & orderAtr.OrderAttributeString
+				strResult &= sOrderSep & " " & orderAtr.OrderAttributeString
 			Else
-				strResult &= sWhereSep & " " & orderAtr.OrderAttributeString & " DESC"
+				strResult &= sOrderSep & " " & orderAtr.OrderAttributeString & " DESC"
 			End If
-			sWhereSep = ", "
+			sOrderSep = ", "
 		End While
 		GetOrderString = strResult
 	End Function

@@ -315,12 +315,12 @@ Public Class vwTransactionTypesDataAdapter
 					sWhereSep = " AND "
 				End If
 
-                Dim m_Count As Integer = GetInternalRecordCount(AV8strType)
+                Dim recordCount As Integer = GetInternalRecordCount(AV8strType)
 
 				' Caps the page at the rows left after startRow. With 25 matches, startRow 20 and
 				' maxRows 10 this gives 5; with 40 matches it gives 10; with 15 matches it gives
 				' 0.
-				m_TopRowCount = IIf(m_Count >= startRow + maxRows, maxRows, IIf(m_Count >= startRow, m_Count - startRow, 0))
+				m_TopRowCount = IIf(recordCount >= startRow + maxRows, maxRows, IIf(recordCount >= startRow, recordCount - startRow, 0))
 
 				' Nothing is left to read past startRow, so no query is run. Cleanup still runs in
 				' the caller's Finally.
