@@ -318,7 +318,7 @@ Public Class vwAddressDataAdapter
         Else
             vwAddressSet = New vwAddressDataSet
             Fill(vwAddressSet)
-            dataSet.Merge(CType(vwAddressSet, DataSet))
+            dataSet.Merge(vwAddressSet)
             Return 0
         End If
 
@@ -331,7 +331,7 @@ Public Class vwAddressDataAdapter
         Else
             vwAddressSet = New vwAddressDataSet
             FillPage(vwAddressSet, startRow, maxRows)
-            dataSet.Merge(CType(vwAddressSet, DataSet))
+            dataSet.Merge(vwAddressSet)
             Return 0
         End If
 

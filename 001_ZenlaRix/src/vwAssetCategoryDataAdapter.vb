@@ -190,8 +190,8 @@ Public Class vwAssetCategoryDataAdapter
         End If
 
             ' set parameter values
-            fillDataParameters(0).Value = CType(strAssetCategoryDescription, String)
-            fillDataParameters(1).Value = CType(boolIsActive, Boolean)
+            fillDataParameters(0).Value = strAssetCategoryDescription
+            fillDataParameters(1).Value = boolIsActive
     End Sub
 
     ''' <summary>

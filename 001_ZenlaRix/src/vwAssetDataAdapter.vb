@@ -396,7 +396,7 @@ Public Class vwAssetDataAdapter
         Else
             vwAssetSet = New vwAssetDataSet
             Fill(vwAssetSet)
-            dataSet.Merge(CType(vwAssetSet, DataSet))
+            dataSet.Merge(vwAssetSet)
             Return 0
         End If
 
@@ -409,7 +409,7 @@ Public Class vwAssetDataAdapter
         Else
             vwAssetSet = New vwAssetDataSet
             FillPage(vwAssetSet, startRow, maxRows)
-            dataSet.Merge(CType(vwAssetSet, DataSet))
+            dataSet.Merge(vwAssetSet)
             Return 0
         End If
 

@@ -423,7 +423,7 @@ Public Class vwAssetIsCheckedOutDataAdapter
         Else
             vwAssetIsCheckedOutSet = New vwAssetIsCheckedOutDataSet
             Fill(vwAssetIsCheckedOutSet)
-            dataSet.Merge(CType(vwAssetIsCheckedOutSet, DataSet))
+            dataSet.Merge(vwAssetIsCheckedOutSet)
             Return 0
         End If
 
@@ -436,7 +436,7 @@ Public Class vwAssetIsCheckedOutDataAdapter
         Else
             vwAssetIsCheckedOutSet = New vwAssetIsCheckedOutDataSet
             FillPage(vwAssetIsCheckedOutSet, startRow, maxRows)
-            dataSet.Merge(CType(vwAssetIsCheckedOutSet, DataSet))
+            dataSet.Merge(vwAssetIsCheckedOutSet)
             Return 0
         End If
 

@@ -345,7 +345,7 @@ Public Class vwAssetTypeDataAdapter
         Else
             vwAssetTypeSet = New vwAssetTypeDataSet
             Fill(vwAssetTypeSet)
-            dataSet.Merge(CType(vwAssetTypeSet, DataSet))
+            dataSet.Merge(vwAssetTypeSet)
             Return 0
         End If
 
@@ -358,7 +358,7 @@ Public Class vwAssetTypeDataAdapter
         Else
             vwAssetTypeSet = New vwAssetTypeDataSet
             FillPage(vwAssetTypeSet, startRow, maxRows)
-            dataSet.Merge(CType(vwAssetTypeSet, DataSet))
+            dataSet.Merge(vwAssetTypeSet)
             Return 0
         End If
 

@@ -278,7 +278,7 @@ Public Class vwAuditReportDataAdapter
         Else
             vwAuditReportSet = New vwAuditReportDataSet
             Fill(vwAuditReportSet)
-            dataSet.Merge(CType(vwAuditReportSet, DataSet))
+            dataSet.Merge(vwAuditReportSet)
             Return 0
         End If
 
@@ -291,7 +291,7 @@ Public Class vwAuditReportDataAdapter
         Else
             vwAuditReportSet = New vwAuditReportDataSet
             FillPage(vwAuditReportSet, startRow, maxRows)
-            dataSet.Merge(CType(vwAuditReportSet, DataSet))
+            dataSet.Merge(vwAuditReportSet)
             Return 0
         End If
 

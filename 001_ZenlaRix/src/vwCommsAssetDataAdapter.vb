@@ -366,7 +366,7 @@ Public Class vwCommsAssetDataAdapter
         Else
             vwCommsAssetSet = New vwCommsAssetDataSet
             Fill(vwCommsAssetSet)
-            dataSet.Merge(CType(vwCommsAssetSet, DataSet))
+            dataSet.Merge(vwCommsAssetSet)
             Return 0
         End If
 
@@ -379,7 +379,7 @@ Public Class vwCommsAssetDataAdapter
         Else
             vwCommsAssetSet = New vwCommsAssetDataSet
             FillPage(vwCommsAssetSet, startRow, maxRows)
-            dataSet.Merge(CType(vwCommsAssetSet, DataSet))
+            dataSet.Merge(vwCommsAssetSet)
             Return 0
         End If
 

@@ -274,7 +274,7 @@ Public Class vwCommsAssetTypeDataAdapter
         Else
             vwCommsAssetTypeSet = New vwCommsAssetTypeDataSet
             Fill(vwCommsAssetTypeSet)
-            dataSet.Merge(CType(vwCommsAssetTypeSet, DataSet))
+            dataSet.Merge(vwCommsAssetTypeSet)
             Return 0
         End If
 
@@ -287,7 +287,7 @@ Public Class vwCommsAssetTypeDataAdapter
         Else
             vwCommsAssetTypeSet = New vwCommsAssetTypeDataSet
             FillPage(vwCommsAssetTypeSet, startRow, maxRows)
-            dataSet.Merge(CType(vwCommsAssetTypeSet, DataSet))
+            dataSet.Merge(vwCommsAssetTypeSet)
             Return 0
         End If
 

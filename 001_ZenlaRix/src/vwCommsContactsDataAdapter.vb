@@ -310,7 +310,7 @@ Public Class vwCommsContactsDataAdapter
         Else
             vwCommsContactsSet = New vwCommsContactsDataSet
             Fill(vwCommsContactsSet)
-            dataSet.Merge(CType(vwCommsContactsSet, DataSet))
+            dataSet.Merge(vwCommsContactsSet)
             Return 0
         End If
 
@@ -323,7 +323,7 @@ Public Class vwCommsContactsDataAdapter
         Else
             vwCommsContactsSet = New vwCommsContactsDataSet
             FillPage(vwCommsContactsSet, startRow, maxRows)
-            dataSet.Merge(CType(vwCommsContactsSet, DataSet))
+            dataSet.Merge(vwCommsContactsSet)
             Return 0
         End If
 

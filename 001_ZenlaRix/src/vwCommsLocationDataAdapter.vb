@@ -271,7 +271,7 @@ Public Class vwCommsLocationDataAdapter
         Else
             vwCommsLocationSet = New vwCommsLocationDataSet
             Fill(vwCommsLocationSet)
-            dataSet.Merge(CType(vwCommsLocationSet, DataSet))
+            dataSet.Merge(vwCommsLocationSet)
             Return 0
         End If
 
@@ -284,7 +284,7 @@ Public Class vwCommsLocationDataAdapter
         Else
             vwCommsLocationSet = New vwCommsLocationDataSet
             FillPage(vwCommsLocationSet, startRow, maxRows)
-            dataSet.Merge(CType(vwCommsLocationSet, DataSet))
+            dataSet.Merge(vwCommsLocationSet)
             Return 0
         End If
 

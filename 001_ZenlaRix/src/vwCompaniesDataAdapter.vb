@@ -369,7 +369,7 @@ Public Class vwCompaniesDataAdapter
         Else
             vwCompaniesSet = New vwCompaniesDataSet
             Fill(vwCompaniesSet)
-            dataSet.Merge(CType(vwCompaniesSet, DataSet))
+            dataSet.Merge(vwCompaniesSet)
             Return 0
         End If
 
@@ -382,7 +382,7 @@ Public Class vwCompaniesDataAdapter
         Else
             vwCompaniesSet = New vwCompaniesDataSet
             FillPage(vwCompaniesSet, startRow, maxRows)
-            dataSet.Merge(CType(vwCompaniesSet, DataSet))
+            dataSet.Merge(vwCompaniesSet)
             Return 0
         End If
 

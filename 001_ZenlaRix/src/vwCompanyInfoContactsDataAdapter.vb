@@ -341,7 +341,7 @@ Public Class vwCompanyInfoContactsDataAdapter
         Else
             vwCompanyInfoContactsSet = New vwCompanyInfoContactsDataSet
             Fill(vwCompanyInfoContactsSet)
-            dataSet.Merge(CType(vwCompanyInfoContactsSet, DataSet))
+            dataSet.Merge(vwCompanyInfoContactsSet)
             Return 0
         End If
 
@@ -354,7 +354,7 @@ Public Class vwCompanyInfoContactsDataAdapter
         Else
             vwCompanyInfoContactsSet = New vwCompanyInfoContactsDataSet
             FillPage(vwCompanyInfoContactsSet, startRow, maxRows)
-            dataSet.Merge(CType(vwCompanyInfoContactsSet, DataSet))
+            dataSet.Merge(vwCompanyInfoContactsSet)
             Return 0
         End If
 

@@ -312,7 +312,7 @@ Public Class vwCompanyTypesDataAdapter
         Else
             vwCompanyTypesSet = New vwCompanyTypesDataSet
             Fill(vwCompanyTypesSet)
-            dataSet.Merge(CType(vwCompanyTypesSet, DataSet))
+            dataSet.Merge(vwCompanyTypesSet)
             Return 0
         End If
 
@@ -325,7 +325,7 @@ Public Class vwCompanyTypesDataAdapter
         Else
             vwCompanyTypesSet = New vwCompanyTypesDataSet
             FillPage(vwCompanyTypesSet, startRow, maxRows)
-            dataSet.Merge(CType(vwCompanyTypesSet, DataSet))
+            dataSet.Merge(vwCompanyTypesSet)
             Return 0
         End If
 

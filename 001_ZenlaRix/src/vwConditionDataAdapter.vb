@@ -180,8 +180,8 @@ Public Class vwConditionDataAdapter
            If fillDataParameters Is Nothing Then
                GetFillParameters()
            End If
-           fillDataParameters(0).Value = CType(strDescription, String)
-           fillDataParameters(1).Value = CType(boolIsActive, Boolean)
+           fillDataParameters(0).Value = strDescription
+           fillDataParameters(1).Value = boolIsActive
        End Sub
 
        ''' <summary>

@@ -300,7 +300,7 @@ Public Class vwContactAttachmentDataAdapter
         Else
             vwContactAttachmentSet = New vwContactAttachmentDataSet
             Fill(vwContactAttachmentSet)
-            dataSet.Merge(CType(vwContactAttachmentSet, DataSet))
+            dataSet.Merge(vwContactAttachmentSet)
             Return 0
         End If
 
@@ -313,7 +313,7 @@ Public Class vwContactAttachmentDataAdapter
         Else
             vwContactAttachmentSet = New vwContactAttachmentDataSet
             FillPage(vwContactAttachmentSet, startRow, maxRows)
-            dataSet.Merge(CType(vwContactAttachmentSet, DataSet))
+            dataSet.Merge(vwContactAttachmentSet)
             Return 0
         End If
 

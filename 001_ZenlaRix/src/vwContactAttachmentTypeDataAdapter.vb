@@ -302,7 +302,7 @@ Public Class vwContactAttachmentTypeDataAdapter
         Else
             vwContactAttachmentTypeSet = New vwContactAttachmentTypeDataSet
             Fill(vwContactAttachmentTypeSet)
-            dataSet.Merge(CType(vwContactAttachmentTypeSet, DataSet))
+            dataSet.Merge(vwContactAttachmentTypeSet)
             Return 0
         End If
 
@@ -315,7 +315,7 @@ Public Class vwContactAttachmentTypeDataAdapter
         Else
             vwContactAttachmentTypeSet = New vwContactAttachmentTypeDataSet
             FillPage(vwContactAttachmentTypeSet, startRow, maxRows)
-            dataSet.Merge(CType(vwContactAttachmentTypeSet, DataSet))
+            dataSet.Merge(vwContactAttachmentTypeSet)
             Return 0
         End If
 

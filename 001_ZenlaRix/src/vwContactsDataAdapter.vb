@@ -380,7 +380,7 @@ Public Class vwContactsDataAdapter
         Else
             vwContactsSet = New vwContactsDataSet
             Fill(vwContactsSet)
-            dataSet.Merge(CType(vwContactsSet, DataSet))
+            dataSet.Merge(vwContactsSet)
             Return 0
         End If
 
@@ -393,7 +393,7 @@ Public Class vwContactsDataAdapter
         Else
             vwContactsSet = New vwContactsDataSet
             FillPage(vwContactsSet, startRow, maxRows)
-            dataSet.Merge(CType(vwContactsSet, DataSet))
+            dataSet.Merge(vwContactsSet)
             Return 0
         End If
 

@@ -317,7 +317,7 @@ Public Class vwCountriesDataAdapter
         Else
             vwCountriesSet = New vwCountriesDataSet
             Fill(vwCountriesSet)
-            dataSet.Merge(CType(vwCountriesSet, DataSet))
+            dataSet.Merge(vwCountriesSet)
             Return 0
         End If
 
@@ -330,7 +330,7 @@ Public Class vwCountriesDataAdapter
         Else
             vwCountriesSet = New vwCountriesDataSet
             FillPage(vwCountriesSet, startRow, maxRows)
-            dataSet.Merge(CType(vwCountriesSet, DataSet))
+            dataSet.Merge(vwCountriesSet)
             Return 0
         End If
 

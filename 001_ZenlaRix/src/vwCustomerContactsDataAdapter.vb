@@ -346,7 +346,7 @@ Public Class vwCustomerContactsDataAdapter
         Else
             vwCustomerContactsSet = New vwCustomerContactsDataSet
             Fill(vwCustomerContactsSet)
-            dataSet.Merge(CType(vwCustomerContactsSet, DataSet))
+            dataSet.Merge(vwCustomerContactsSet)
             Return 0
         End If
 
@@ -359,7 +359,7 @@ Public Class vwCustomerContactsDataAdapter
         Else
             vwCustomerContactsSet = New vwCustomerContactsDataSet
             FillPage(vwCustomerContactsSet, startRow, maxRows)
-            dataSet.Merge(CType(vwCustomerContactsSet, DataSet))
+            dataSet.Merge(vwCustomerContactsSet)
             Return 0
         End If
 

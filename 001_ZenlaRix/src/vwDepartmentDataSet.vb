@@ -236,7 +236,7 @@ Public Class vwDepartmentDataAdapter
 		xDepartmentSelect1 = cmxDepartmentSelect1.FetchData()
 
 		If xDepartmentSelect1.IsDBNull(0) Then
-			m_RecordCount = System.Convert.ToInt32(0)
+			m_RecordCount = 0
 		Else
 			m_RecordCount = xDepartmentSelect1.GetInt32(0)
 		End If
@@ -255,7 +255,7 @@ Public Class vwDepartmentDataAdapter
 		Else
 			vwDepartmentSet = New vwDepartmentDataSet
 			Fill(vwDepartmentSet)
-			dataSet.Merge(CType(vwDepartmentSet, DataSet))
+			dataSet.Merge(vwDepartmentSet)
 			Return 0
 		End If
 
@@ -269,7 +269,7 @@ Public Class vwDepartmentDataAdapter
 		Else
 			vwDepartmentSet = New vwDepartmentDataSet
 			FillPage(vwDepartmentSet, startRow, maxRows)
-			dataSet.Merge(CType(vwDepartmentSet, DataSet))
+			dataSet.Merge(vwDepartmentSet)
 			Return 0
 		End If
 

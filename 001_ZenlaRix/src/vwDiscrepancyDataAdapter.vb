@@ -338,7 +338,7 @@ Public Class vwDiscrepancyDataAdapter
         Else
             vwDiscrepancySet = New vwDiscrepancyDataSet
             Fill(vwDiscrepancySet)
-            dataSet.Merge(CType(vwDiscrepancySet, DataSet))
+            dataSet.Merge(vwDiscrepancySet)
             Return 0
         End If
 
@@ -351,7 +351,7 @@ Public Class vwDiscrepancyDataAdapter
         Else
             vwDiscrepancySet = New vwDiscrepancyDataSet
             FillPage(vwDiscrepancySet, startRow, maxRows)
-            dataSet.Merge(CType(vwDiscrepancySet, DataSet))
+            dataSet.Merge(vwDiscrepancySet)
             Return 0
         End If
 

@@ -299,7 +299,7 @@ Public Class vwLocationAllDataAdapter
         Else
             vwLocationAllSet = New vwLocationAllDataSet
             Fill(vwLocationAllSet)
-            dataSet.Merge(CType(vwLocationAllSet, DataSet))
+            dataSet.Merge(vwLocationAllSet)
             Return 0
         End If
 
@@ -312,7 +312,7 @@ Public Class vwLocationAllDataAdapter
         Else
             vwLocationAllSet = New vwLocationAllDataSet
             FillPage(vwLocationAllSet, startRow, maxRows)
-            dataSet.Merge(CType(vwLocationAllSet, DataSet))
+            dataSet.Merge(vwLocationAllSet)
             Return 0
         End If
 

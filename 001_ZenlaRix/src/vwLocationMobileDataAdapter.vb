@@ -271,7 +271,7 @@ Public Class vwLocationMobileDataAdapter
         Else
             vwLocationMobileSet = New vwLocationMobileDataSet
             Fill(vwLocationMobileSet)
-            dataSet.Merge(CType(vwLocationMobileSet, DataSet))
+            dataSet.Merge(vwLocationMobileSet)
             Return 0
         End If
 
@@ -284,7 +284,7 @@ Public Class vwLocationMobileDataAdapter
         Else
             vwLocationMobileSet = New vwLocationMobileDataSet
             FillPage(vwLocationMobileSet, startRow, maxRows)
-            dataSet.Merge(CType(vwLocationMobileSet, DataSet))
+            dataSet.Merge(vwLocationMobileSet)
             Return 0
         End If
 

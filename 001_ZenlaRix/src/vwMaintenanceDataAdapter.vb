@@ -339,7 +339,7 @@ Public Class vwMaintenanceDataAdapter
         Else
             vwMaintenanceSet = New vwMaintenanceDataSet
             Fill(vwMaintenanceSet)
-            dataSet.Merge(CType(vwMaintenanceSet, DataSet))
+            dataSet.Merge(vwMaintenanceSet)
             Return 0
         End If
 
@@ -352,7 +352,7 @@ Public Class vwMaintenanceDataAdapter
         Else
             vwMaintenanceSet = New vwMaintenanceDataSet
             FillPage(vwMaintenanceSet, startRow, maxRows)
-            dataSet.Merge(CType(vwMaintenanceSet, DataSet))
+            dataSet.Merge(vwMaintenanceSet)
             Return 0
         End If
 

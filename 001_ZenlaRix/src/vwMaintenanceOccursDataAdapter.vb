@@ -314,7 +314,7 @@ Public Class vwMaintenanceOccursDataAdapter
         Else
             vwMaintenanceOccursSet = New vwMaintenanceOccursDataSet
             Fill(vwMaintenanceOccursSet)
-            dataSet.Merge(CType(vwMaintenanceOccursSet, DataSet))
+            dataSet.Merge(vwMaintenanceOccursSet)
             Return 0
         End If
 
@@ -327,7 +327,7 @@ Public Class vwMaintenanceOccursDataAdapter
         Else
             vwMaintenanceOccursSet = New vwMaintenanceOccursDataSet
             FillPage(vwMaintenanceOccursSet, startRow, maxRows)
-            dataSet.Merge(CType(vwMaintenanceOccursSet, DataSet))
+            dataSet.Merge(vwMaintenanceOccursSet)
             Return 0
         End If
 

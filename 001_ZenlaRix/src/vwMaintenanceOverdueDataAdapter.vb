@@ -300,7 +300,7 @@ Public Class vwMaintenanceOverdueDataAdapter
         Else
             vwMaintenanceOverdueSet = New vwMaintenanceOverdueDataSet
             Fill(vwMaintenanceOverdueSet)
-            dataSet.Merge(CType(vwMaintenanceOverdueSet, DataSet))
+            dataSet.Merge(vwMaintenanceOverdueSet)
             Return 0
         End If
 
@@ -313,7 +313,7 @@ Public Class vwMaintenanceOverdueDataAdapter
         Else
             vwMaintenanceOverdueSet = New vwMaintenanceOverdueDataSet
             FillPage(vwMaintenanceOverdueSet, startRow, maxRows)
-            dataSet.Merge(CType(vwMaintenanceOverdueSet, DataSet))
+            dataSet.Merge(vwMaintenanceOverdueSet)
             Return 0
         End If
 

@@ -283,7 +283,7 @@ Public Class vwMaintenanceReportDataAdapter
         Else
             vwMaintenanceReportSet = New vwMaintenanceReportDataSet
             Fill(vwMaintenanceReportSet)
-            dataSet.Merge(CType(vwMaintenanceReportSet, DataSet))
+            dataSet.Merge(vwMaintenanceReportSet)
             Return 0
         End If
 
@@ -296,7 +296,7 @@ Public Class vwMaintenanceReportDataAdapter
         Else
             vwMaintenanceReportSet = New vwMaintenanceReportDataSet
             FillPage(vwMaintenanceReportSet, startRow, maxRows)
-            dataSet.Merge(CType(vwMaintenanceReportSet, DataSet))
+            dataSet.Merge(vwMaintenanceReportSet)
             Return 0
         End If
 

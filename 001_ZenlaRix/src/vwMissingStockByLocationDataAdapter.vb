@@ -322,7 +322,7 @@ Public Class vwMissingStockByLocationDataAdapter
         Else
             vwMissingStockByLocationSet = New vwMissingStockByLocationDataSet
             Fill(vwMissingStockByLocationSet)
-            dataSet.Merge(CType(vwMissingStockByLocationSet, DataSet))
+            dataSet.Merge(vwMissingStockByLocationSet)
             Return 0
         End If
 
@@ -335,7 +335,7 @@ Public Class vwMissingStockByLocationDataAdapter
         Else
             vwMissingStockByLocationSet = New vwMissingStockByLocationDataSet
             FillPage(vwMissingStockByLocationSet, startRow, maxRows)
-            dataSet.Merge(CType(vwMissingStockByLocationSet, DataSet))
+            dataSet.Merge(vwMissingStockByLocationSet)
             Return 0
         End If
 

@@ -320,7 +320,7 @@ Public Class vwMobileAssetDataAdapter
         Else
             vwMobileAssetSet = New vwMobileAssetDataSet
             Fill(vwMobileAssetSet)
-            dataSet.Merge(CType(vwMobileAssetSet, DataSet))
+            dataSet.Merge(vwMobileAssetSet)
             Return 0
         End If
 
@@ -333,7 +333,7 @@ Public Class vwMobileAssetDataAdapter
         Else
             vwMobileAssetSet = New vwMobileAssetDataSet
             FillPage(vwMobileAssetSet, startRow, maxRows)
-            dataSet.Merge(CType(vwMobileAssetSet, DataSet))
+            dataSet.Merge(vwMobileAssetSet)
             Return 0
         End If
 

@@ -308,7 +308,7 @@ Public Class vwMobileMoveDataAdapter
         Else
             vwMobileMoveSet = New vwMobileMoveDataSet
             Fill(vwMobileMoveSet)
-            dataSet.Merge(CType(vwMobileMoveSet, DataSet))
+            dataSet.Merge(vwMobileMoveSet)
             Return 0
         End If
 
@@ -321,7 +321,7 @@ Public Class vwMobileMoveDataAdapter
         Else
             vwMobileMoveSet = New vwMobileMoveDataSet
             FillPage(vwMobileMoveSet, startRow, maxRows)
-            dataSet.Merge(CType(vwMobileMoveSet, DataSet))
+            dataSet.Merge(vwMobileMoveSet)
             Return 0
         End If
 

@@ -305,7 +305,7 @@ Public Class vwReasonDataAdapter
         Else
             vwReasonSet = New vwReasonDataSet
             Fill(vwReasonSet)
-            dataSet.Merge(CType(vwReasonSet, DataSet))
+            dataSet.Merge(vwReasonSet)
             Return 0
         End If
 
@@ -318,7 +318,7 @@ Public Class vwReasonDataAdapter
         Else
             vwReasonSet = New vwReasonDataSet
             FillPage(vwReasonSet, startRow, maxRows)
-            dataSet.Merge(CType(vwReasonSet, DataSet))
+            dataSet.Merge(vwReasonSet)
             Return 0
         End If
 

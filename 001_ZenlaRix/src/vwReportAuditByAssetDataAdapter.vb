@@ -305,7 +305,7 @@ Public Class vwReportAuditByAssetDataAdapter
         Else
             vwReportAuditByAssetSet = New vwReportAuditByAssetDataSet
             Fill(vwReportAuditByAssetSet)
-            dataSet.Merge(CType(vwReportAuditByAssetSet, DataSet))
+            dataSet.Merge(vwReportAuditByAssetSet)
             Return 0
         End If
 
@@ -318,7 +318,7 @@ Public Class vwReportAuditByAssetDataAdapter
         Else
             vwReportAuditByAssetSet = New vwReportAuditByAssetDataSet
             FillPage(vwReportAuditByAssetSet, startRow, maxRows)
-            dataSet.Merge(CType(vwReportAuditByAssetSet, DataSet))
+            dataSet.Merge(vwReportAuditByAssetSet)
             Return 0
         End If
 

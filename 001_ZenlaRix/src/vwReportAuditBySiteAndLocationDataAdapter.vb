@@ -321,7 +321,7 @@ Public Class vwReportAuditBySiteAndLocationDataAdapter
         Else
             vwReportAuditBySiteAndLocationSet = New vwReportAuditBySiteAndLocationDataSet
             Fill(vwReportAuditBySiteAndLocationSet)
-            dataSet.Merge(CType(vwReportAuditBySiteAndLocationSet, DataSet))
+            dataSet.Merge(vwReportAuditBySiteAndLocationSet)
             Return 0
         End If
 
@@ -334,7 +334,7 @@ Public Class vwReportAuditBySiteAndLocationDataAdapter
         Else
             vwReportAuditBySiteAndLocationSet = New vwReportAuditBySiteAndLocationDataSet
             FillPage(vwReportAuditBySiteAndLocationSet, startRow, maxRows)
-            dataSet.Merge(CType(vwReportAuditBySiteAndLocationSet, DataSet))
+            dataSet.Merge(vwReportAuditBySiteAndLocationSet)
             Return 0
         End If
 

@@ -307,7 +307,7 @@ Public Class vwReportCheckOutCompanyDataAdapter
         Else
             vwReportCheckOutCompanySet = New vwReportCheckOutCompanyDataSet
             Fill(vwReportCheckOutCompanySet)
-            dataSet.Merge(CType(vwReportCheckOutCompanySet, DataSet))
+            dataSet.Merge(vwReportCheckOutCompanySet)
             Return 0
         End If
 
@@ -320,7 +320,7 @@ Public Class vwReportCheckOutCompanyDataAdapter
         Else
             vwReportCheckOutCompanySet = New vwReportCheckOutCompanyDataSet
             FillPage(vwReportCheckOutCompanySet, startRow, maxRows)
-            dataSet.Merge(CType(vwReportCheckOutCompanySet, DataSet))
+            dataSet.Merge(vwReportCheckOutCompanySet)
             Return 0
         End If
 

@@ -279,7 +279,7 @@ Public Class vwReportCheckOutEmployeeDataAdapter
         Else
             vwReportCheckOutEmployeeSet = New vwReportCheckOutEmployeeDataSet
             Fill(vwReportCheckOutEmployeeSet)
-            dataSet.Merge(CType(vwReportCheckOutEmployeeSet, DataSet))
+            dataSet.Merge(vwReportCheckOutEmployeeSet)
             Return 0
         End If
 
@@ -292,7 +292,7 @@ Public Class vwReportCheckOutEmployeeDataAdapter
         Else
             vwReportCheckOutEmployeeSet = New vwReportCheckOutEmployeeDataSet
             FillPage(vwReportCheckOutEmployeeSet, startRow, maxRows)
-            dataSet.Merge(CType(vwReportCheckOutEmployeeSet, DataSet))
+            dataSet.Merge(vwReportCheckOutEmployeeSet)
             Return 0
         End If
 

@@ -101,8 +101,8 @@ Implements IDisposable
 
         scmdbuf = "SELECT TM1.[AddressID], TM1.[CompanyID], T6.[CompanyCode], T6.[CompanyName], T6.[CompanyABN], T6.[CompanyDate], T6.[CompanyIsActive], T6.[CompanyNote], T7.[CompanyTypeName], T6.[CompanyWebsite], TM1.[AddressLine1], TM1.[AddressLine2], T2.[SuburbName], T4.[PostcodeNumber], T3.[StateName], T5.[CountryName], TM1.[SuburbID], TM1.[StateID], TM1.[PostcodeID], TM1.[CountryID], T6.[CompanyTypeID], T7.[CompanyTypeShow] FROM (((((([xAddresses] TM1 INNER JOIN [xSuburbs] T2 ON T2.[SuburbID] = TM1.[SuburbID]) INNER JOIN [xStates] T3 ON T3.[StateID] = TM1.[StateID]) INNER JOIN [xPostcodes] T4 ON T4.[PostcodeID] = TM1.[PostcodeID]) INNER JOIN [xCountries] T5 ON T5.[CountryID] = TM1.[CountryID]) INNER JOIN [xCompanies] T6 ON T6.[CompanyID] = TM1.[CompanyID]) INNER JOIN [xCompanyTypes] T7 ON T7.[CompanyTypeID] = T6.[CompanyTypeID])" + m_WhereString + " " + orderString + "  "
 
-        cmxAddressesSelect3 = CType(connDefault.GetCommand( _
-           scmdbuf, False), ReadWriteCommand)
+        cmxAddressesSelect3 = connDefault.GetCommand( _
+           scmdbuf, False)
         ' The parameter is added only when the command has none, so @strCompanyName is never
         ' declared twice.
         If cmxAddressesSelect3.IDbCommand.Parameters.Count = 0 Then

@@ -305,7 +305,7 @@ Public Class vwReportMaintenaceByAssetDataAdapter
         Else
             vwReportMaintenaceByAssetSet = New vwReportMaintenaceByAssetDataSet
             Fill(vwReportMaintenaceByAssetSet)
-            dataSet.Merge(CType(vwReportMaintenaceByAssetSet, DataSet))
+            dataSet.Merge(vwReportMaintenaceByAssetSet)
             Return 0
         End If
 
@@ -318,7 +318,7 @@ Public Class vwReportMaintenaceByAssetDataAdapter
         Else
             vwReportMaintenaceByAssetSet = New vwReportMaintenaceByAssetDataSet
             FillPage(vwReportMaintenaceByAssetSet, startRow, maxRows)
-            dataSet.Merge(CType(vwReportMaintenaceByAssetSet, DataSet))
+            dataSet.Merge(vwReportMaintenaceByAssetSet)
             Return 0
         End If
 

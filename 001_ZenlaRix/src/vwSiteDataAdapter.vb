@@ -349,7 +349,7 @@ Implements IvwSiteDataAdapter
         Else
             vwSiteSet = New vwSiteDataSet
             Fill(vwSiteSet)
-            dataSet.Merge(CType(vwSiteSet, DataSet))
+            dataSet.Merge(vwSiteSet)
             Return 0
         End If
 
@@ -362,7 +362,7 @@ Implements IvwSiteDataAdapter
         Else
             vwSiteSet = New vwSiteDataSet
             FillPage(vwSiteSet, startRow, maxRows)
-            dataSet.Merge(CType(vwSiteSet, DataSet))
+            dataSet.Merge(vwSiteSet)
             Return 0
         End If
 

@@ -315,7 +315,7 @@ Public Class vwTransactionAllTypesDataAdapter
         Else
             vwTransactionAllTypesSet = New vwTransactionAllTypesDataSet
             Fill(vwTransactionAllTypesSet)
-            dataSet.Merge(CType(vwTransactionAllTypesSet, DataSet))
+            dataSet.Merge(vwTransactionAllTypesSet)
             Return 0
         End If
 
@@ -328,7 +328,7 @@ Public Class vwTransactionAllTypesDataAdapter
         Else
             vwTransactionAllTypesSet = New vwTransactionAllTypesDataSet
             FillPage(vwTransactionAllTypesSet, startRow, maxRows)
-            dataSet.Merge(CType(vwTransactionAllTypesSet, DataSet))
+            dataSet.Merge(vwTransactionAllTypesSet)
             Return 0
         End If
 

@@ -329,7 +329,7 @@ Public Class vwTransactionByTypeDataAdapter
         Else
             vwTransactionByTypeSet = New vwTransactionByTypeDataSet
             Fill(vwTransactionByTypeSet)
-            dataSet.Merge(CType(vwTransactionByTypeSet, DataSet))
+            dataSet.Merge(vwTransactionByTypeSet)
             Return 0
         End If
 
@@ -342,7 +342,7 @@ Public Class vwTransactionByTypeDataAdapter
         Else
             vwTransactionByTypeSet = New vwTransactionByTypeDataSet
             FillPage(vwTransactionByTypeSet, startRow, maxRows)
-            dataSet.Merge(CType(vwTransactionByTypeSet, DataSet))
+            dataSet.Merge(vwTransactionByTypeSet)
             Return 0
         End If
 

@@ -562,7 +562,7 @@ Public Class vwTransactionTypesDataReader
 				If Not eaTransactionTypesSelect3 Is Nothing Then eaTransactionTypesSelect3.Close()
             Finally
 				Try
-                    If Not connDefault Is Nothing Then CType(connDefault, Deklarit.Data.Connection).Close()
+                    If Not connDefault Is Nothing Then connDefault.Close()
 				Finally
 					Cleanup()
 				End Try
