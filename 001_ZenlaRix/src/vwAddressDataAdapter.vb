@@ -161,8 +161,7 @@ Public Class vwAddressDataAdapter
 
     Public ReadOnly Property TableMappings As ITableMappingCollection Implements System.Data.IDataAdapter.TableMappings
         Get
-            Dim mappingCollection = New DataTableMappingCollection()
-            Return mappingCollection
+            Return New DataTableMappingCollection()
         End Get
     End Property
 

@@ -318,8 +318,7 @@ Public Class vwAssetAttachmentDataAdapter
                 ' totalRecordsFetched already equals maxRows.
                 scmdbuf = "SELECT TOP " + maxRows.ToString() & "  TM1.[AssetAttachmentID], TM1.[AssetID], TM1.[AssetAttachmentFileName], T2.[AttachmentTypeDescription], TM1.[AttachmentTypeID]  FROM ([eaAssetAttachment] TM1 INNER JOIN [xAttachmentType] T2 ON T2.[AttachmentTypeID] = TM1.[AttachmentTypeID])" + m_WhereString + "" & orderString + ""
             Else
-                Dim strippedWhereString As String = m_WhereString.TrimEnd(" "c)
-                If String.Compare(strippedWhereString, "".TrimEnd(" "c), False, System.Globalization.CultureInfo.CurrentCulture) = 0 Then
+                If String.Compare(m_WhereString.TrimEnd(" "c), "".TrimEnd(" "c), False, System.Globalization.CultureInfo.CurrentCulture) = 0 Then
                     sWhereSep = " WHERE "
                 Else
                     sWhereSep = " AND "

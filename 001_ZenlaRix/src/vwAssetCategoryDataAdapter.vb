@@ -264,14 +264,10 @@ Public Class vwAssetCategoryDataAdapter
     ''' </summary>
     Public Overridable Function GetRecordCount(ByVal strAssetCategoryDescription As String, ByVal boolIsActive As Boolean) As Integer Implements IvwAssetCategoryDataAdapter.GetRecordCount
         Try
-            Dim cnt As Integer
-
             SetFillParameters(strAssetCategoryDescription, boolIsActive)
 
 
-            cnt = GetInternalRecordCount(strAssetCategoryDescription, boolIsActive)
-
-            Return cnt
+            Return GetInternalRecordCount(strAssetCategoryDescription, boolIsActive)
         Finally
             Cleanup()
         End Try

@@ -178,8 +178,7 @@ Public Class vwAssetTypeMobileDataAdapter
     Public ReadOnly Property TableMappings() As System.Data.ITableMappingCollection Implements System.Data.IDataAdapter.TableMappings
         Get
             ' A new empty collection is returned on every call; mappings added to it are not kept.
-            Dim k_tableMap As DataTableMappingCollection = New DataTableMappingCollection()
-            Return k_tableMap
+            Return New DataTableMappingCollection()
         End Get
     End Property
 

@@ -148,8 +148,7 @@ Public Class vwAuditReportDataAdapter
 
     Public ReadOnly Property TableMappings As ITableMappingCollection Implements System.Data.IDataAdapter.TableMappings
         Get
-            Dim mappingCollection = New DataTableMappingCollection()
-            Return mappingCollection
+            Return New DataTableMappingCollection()
         End Get
     End Property
 

@@ -131,8 +131,7 @@ Public Class vwContactsCheckCodeDataAdapter
 	Public ReadOnly Property TableMappings() As ITableMappingCollection Implements  _
 			System.Data.IDataAdapter.TableMappings
 		Get
-			Dim CustomTableMapping As New DataTableMappingCollection
-			Return CustomTableMapping
+			Return New DataTableMappingCollection
 		End Get
 	End Property
 

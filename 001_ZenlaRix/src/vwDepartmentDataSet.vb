@@ -124,8 +124,7 @@ Public Class vwDepartmentDataAdapter
 
 	Public ReadOnly Property TableMappings() As ITableMappingCollection Implements IDataAdapter.TableMappings
 		Get
-			Dim map As New DataTableMappingCollection
-			Return map
+			Return New DataTableMappingCollection
 		End Get
 	End Property
 

@@ -217,8 +217,7 @@ Public Class vwDepreciationByAssetNoDataAdapter
   ReadOnly Property TableMappings() As ITableMappingCollection Implements IDataAdapter.TableMappings
     Get
       ' A new, empty collection is returned on each call, so mappings added to it are not kept.
-      Dim mappings As New DataTableMappingCollection()
-      Return (mappings)
+      Return New DataTableMappingCollection()
     End Get
   End Property
 
@@ -408,11 +407,9 @@ Public Class vwDepreciationByAssetNoDataAdapter
   ''' </summary>
   Public Sub executePrivate(ByVal startRow As Integer, ByVal maxRows As Integer)
     ' Check filter
-    Dim strFullFilterString As String
-    strFullFilterString = Me.filterString
     ' The text produced from Filter is placed between WHERE and the asset condition. An unset
     ' filter concatenates as an empty string.
-    Me.m_WhereString = " WHERE " & strFullFilterString & "  TM1.[AssetID] = @intAssetID"
+    Me.m_WhereString = " WHERE " & Me.filterString & "  TM1.[AssetID] = @intAssetID"
 
     ' Use MSSQL Top option if startRow = 0 and maxRows specified
 

@@ -508,8 +508,7 @@ Public Class vwEmployeeFilterByNameDataAdapter
     ''' </summary>
     Public ReadOnly Property TableMappings() As System.Data.ITableMappingCollection Implements System.Data.IDataAdapter.TableMappings
         Get
-            Dim tm As New Data.Common.DataTableMappingCollection()
-            Return tm
+            Return New Data.Common.DataTableMappingCollection()
         End Get
     End Property
 #End Region

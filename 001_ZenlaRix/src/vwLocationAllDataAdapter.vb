@@ -138,8 +138,7 @@ Public Class vwLocationAllDataAdapter
 
     Public ReadOnly Property TableMappings As ITableMappingCollection Implements System.Data.IDataAdapter.TableMappings
         Get
-            Dim mappingCollection = New DataTableMappingCollection()
-            Return mappingCollection
+            Return New DataTableMappingCollection()
         End Get
     End Property
 

@@ -131,10 +131,9 @@ Public Class vwLocationDataAdapter
         Get
             ' A new empty collection is returned on every call, so mappings added to it are not
             ' kept.
-            Dim tableMap As New System.Data.Common.DataTableMappingCollection
             'All dataset names will have the same name as the map as it is not possible
             'to rename or map the dataset names during a fill
-            Return tableMap
+            Return New System.Data.Common.DataTableMappingCollection
         End Get
     End Property
 

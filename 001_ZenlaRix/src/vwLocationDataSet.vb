@@ -338,8 +338,7 @@ Imports System.Xml
         Public Function NeweaLocationRow() As eaLocationRow
             ' The row is created with this table's schema but is not added. Call AddeaLocationRow
             ' to add it.
-            Dim rowLocation As eaLocationRow = CType(Me.NewRow, eaLocationRow)
-            Return rowLocation
+            Return CType(Me.NewRow, eaLocationRow)
         End Function
 
         Protected Overrides Function NewRowFromBuilder(ByVal builder As DataRowBuilder) As DataRow

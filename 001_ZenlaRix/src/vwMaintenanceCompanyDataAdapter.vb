@@ -107,8 +107,7 @@ Public Shared Function GetOrderString(ByVal ListOrder As ArrayList, ByVal Ascend
         Get
             ' A new empty collection is returned on each call, so mappings added to it are not
             ' kept.
-            Dim dtm As New System.Data.Common.DataTableMappingCollection
-            Return dtm
+            Return New System.Data.Common.DataTableMappingCollection
         End Get
     End Property
 

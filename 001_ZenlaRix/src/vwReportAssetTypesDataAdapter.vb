@@ -238,9 +238,7 @@ Public Class vwReportAssetTypesDataAdapter
     ''' </summary>
     Public ReadOnly Property TableMappings As ITableMappingCollection Implements IDataAdapter.TableMappings
         Get
-            Dim tableMappingCollection As DataTableMappingCollection = New DataTableMappingCollection
-
-            Return (tableMappingCollection)
+            Return New DataTableMappingCollection
         End Get
     End Property
 

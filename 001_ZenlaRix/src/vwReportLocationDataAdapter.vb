@@ -109,11 +109,7 @@ Public Class vwReportLocationDataAdapter
     ''' </summary>
     Public ReadOnly Property TableMappings() As ITableMappingCollection Implements IDataAdapter.TableMappings
         Get
-            Dim tmc As DataTableMappingCollection
-
-            tmc = New DataTableMappingCollection
-
-            Return tmc
+            Return New DataTableMappingCollection
         End Get
     End Property
 

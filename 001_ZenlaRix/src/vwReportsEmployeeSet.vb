@@ -98,8 +98,7 @@ Public Class vwReportsEmployeeDataAdapter
 		' This class does not support mapping.
 
 		Get
-			Dim mappings As DataTableMappingCollection = New DataTableMappingCollection
-			Return mappings
+			Return New DataTableMappingCollection
 		End Get
 	End Property
 
@@ -1015,8 +1014,7 @@ Public Class vwReportsEmployeeDataSet
 	End Sub
 
 	Friend Sub InitVars()
-		Dim ds As DataSet = Me
-		m_xContactsTable = CType(ds.Tables("xContacts"), xContactsDataTable)
+		m_xContactsTable = CType(Me.Tables("xContacts"), xContactsDataTable)
 	End Sub
 
 	Public ReadOnly Property xContacts() As xContactsDataTable

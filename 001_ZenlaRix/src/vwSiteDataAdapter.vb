@@ -165,8 +165,7 @@ Implements IvwSiteDataAdapter
     ''' </summary>
     Public ReadOnly Property TableMappings As ITableMappingCollection Implements System.Data.IDataAdapter.TableMappings
         Get
-            Dim mappingCollection = New DataTableMappingCollection()
-            Return mappingCollection
+            Return New DataTableMappingCollection()
         End Get
     End Property
 

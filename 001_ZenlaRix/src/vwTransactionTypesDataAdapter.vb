@@ -126,8 +126,7 @@ Public Class vwTransactionTypesDataAdapter
     ''' </summary>
     ReadOnly Property TableMappings() As ITableMappingCollection Implements IDataAdapter.TableMappings
         Get
-            Dim mappingCollection As New System.Data.Common.DataTableMappingCollection
-            Return mappingCollection
+            Return New System.Data.Common.DataTableMappingCollection
         End Get
     End Property
 

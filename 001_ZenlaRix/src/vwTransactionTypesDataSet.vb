@@ -347,8 +347,7 @@ Public Class vwTransactionTypesDataSet
         Public Function NeweaTransactionTypesRow() As eaTransactionTypesRow
             ' The row is detached until it is passed to AddeaTransactionTypesRow. Its columns
             ' start as DBNull.
-            Dim rowTable As eaTransactionTypesRow = CType(Me.NewRow, eaTransactionTypesRow)
-            Return rowTable
+            Return CType(Me.NewRow, eaTransactionTypesRow)
         End Function
 
         ''' <summary>
