@@ -20,7 +20,7 @@ Namespace SmartParts
         Private m_Mode As DeklaritMode
         Private m_DataGrids As New ArrayList
         'to insure compatibility with GenericForms, the name of the firstLevel must correspond to the first level of mayor instance
-        Private m_FirstLevelName As String = "eaMobileCheckIn" 'P120305-2
+        Private m_FirstLevelName As String = "eaMobileCheckIn"
         Private m_AutoNumber As Boolean = True
         Private m_ForeignKeys As DataRow
 
@@ -89,7 +89,7 @@ Namespace SmartParts
 
             Me.m_Mode = mode
 
-            Me.m_BaseMethods = New GenericFormClass(Me.m_FrameworkDescription, m_FirstLevelName, "eaMobileCheckIn", Me.m_Mode, Me.dseaMobileCheckInDataSet1, Me.dseaMobileCheckInDataSet1.eaMobileCheckIn.Columns, Me.Controls, Me.m_DataGrids, Me.m_AutoNumber) 'P100608-1
+            Me.m_BaseMethods = New GenericFormClass(Me.m_FrameworkDescription, m_FirstLevelName, "eaMobileCheckIn", Me.m_Mode, Me.dseaMobileCheckInDataSet1, Me.dseaMobileCheckInDataSet1.eaMobileCheckIn.Columns, Me.Controls, Me.m_DataGrids, Me.m_AutoNumber)
             Me.m_BaseMethods.FormLoadStyle()
 
             ' Update, delete, select and copy modes assume the data set already holds the record

@@ -32,9 +32,7 @@ Namespace SmartParts
 
             InitializeComponent()
 
-            ' BUG 9332 20061206 Begin
             smartPartInfo1 = New SmartPartInfo(String.Format(Deklarit.Resources.Resources.WorkWithTitle, StringResources.xErrorLoggingDescription), String.Format(Deklarit.Resources.Resources.WorkWithTitle, StringResources.xErrorLoggingDescription))
-            ' BUG 9332 20061206 End
 
             infoProvider = New SmartPartInfoProvider()
             infoProvider.Items.Add(smartPartInfo1)
@@ -44,14 +42,12 @@ Namespace SmartParts
 
         End Sub
 
-        ' BUG 9237 20061206 Begin
         Private smartPartInfo1 As SmartPartInfo
         Dim infoProvider As SmartPartInfoProvider
 
         Public Overloads Function GetSmartPartInfo(ByVal smartPartInfoType As Type) As ISmartPartInfo Implements ISmartPartInfoProvider.GetSmartPartInfo
             Return infoProvider.GetSmartPartInfo(smartPartInfoType)
         End Function
-        ' BUG 9237 20061206 End
 
 #Region " Controller Injection "
 
@@ -323,7 +319,6 @@ Namespace SmartParts
             End If
         End Sub
 
-        ' Op# 3081 20060222 Begin
         <LocalCommandHandler("ExportExcel")> _
         Public Sub ExportExcelHandler(ByVal sender As Object, ByVal e As EventArgs)
             If m_Controller.WorkItem.Status = WorkItemStatus.Active Then
@@ -340,9 +335,7 @@ Namespace SmartParts
                 End Using
             End If
         End Sub
-        ' Op# 3081 20060222 End
 
-        ' Op# 3088 20060228 Begin
         <LocalCommandHandler("Print")> _
         Public Sub PrintHandler(ByVal sender As Object, ByVal e As EventArgs)
             ' The preview document is attached on first use, even when the status check below then
@@ -358,7 +351,6 @@ Namespace SmartParts
                 ultraPrintPreviewDialog1.ShowDialog(Me)
             End If
         End Sub
-        ' Op# 3088 20060228 End
 
 #Region "Scenario Select xErrorLogging"
 
