@@ -263,12 +263,12 @@ Namespace SmartParts
 				' previous setting is restored afterwards so later refreshes page as before.
 				' FillData catches Deklarit.Exception itself, so the restore still runs after
 				' those errors.
-				Dim fBP As Boolean = Me.userControlDataGrideaMobileCheckOut.DataGrid.FillByPage
+				Dim oldFillByPage As Boolean = Me.userControlDataGrideaMobileCheckOut.DataGrid.FillByPage
 				Me.userControlDataGrideaMobileCheckOut.DataGrid.FillByPage = False
 				Try
 					FillData()
 				Finally
-					Me.userControlDataGrideaMobileCheckOut.DataGrid.FillByPage = fBP
+					Me.userControlDataGrideaMobileCheckOut.DataGrid.FillByPage = oldFillByPage
 				End Try
 			End If
 		End Sub

@@ -435,13 +435,13 @@ Partial Public Class sAssetViewUserControl
         If m_Controller.WorkItem.Status = Microsoft.Practices.CompositeUI.WorkItemStatus.Active Then
             ' Paging is switched off so that every matching row is loaded. The caller's FillByPage
             ' setting is then put back.
-            Dim val As Boolean
-            val = userControlDataGridsAssetView.DataGrid.FillByPage
+            Dim oldFillByPage As Boolean
+            oldFillByPage = userControlDataGridsAssetView.DataGrid.FillByPage
             userControlDataGridsAssetView.DataGrid.FillByPage = False
             Try
                 FillData()
             Finally
-                userControlDataGridsAssetView.DataGrid.FillByPage = val
+                userControlDataGridsAssetView.DataGrid.FillByPage = oldFillByPage
             End Try
         End If
     End Sub

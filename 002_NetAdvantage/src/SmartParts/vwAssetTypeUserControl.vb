@@ -285,12 +285,12 @@ Public Class vwAssetTypeUserControl
         If m_Controller.WorkItem.Status = Microsoft.Practices.CompositeUI.WorkItemStatus.Active Then
             ' Paging is switched off for this one fill and the previous setting is put back
             ' afterwards. Later Refresh calls therefore page as they did before.
-            Dim fill As Boolean = Me.userControlDataGridvwAssetType.DataGrid.FillByPage
+            Dim oldFillByPage As Boolean = Me.userControlDataGridvwAssetType.DataGrid.FillByPage
             Me.userControlDataGridvwAssetType.DataGrid.FillByPage = False
             Try
                 FillData()
             Finally
-                Me.userControlDataGridvwAssetType.DataGrid.FillByPage = fill
+                Me.userControlDataGridvwAssetType.DataGrid.FillByPage = oldFillByPage
             End Try
         End If
     End Sub

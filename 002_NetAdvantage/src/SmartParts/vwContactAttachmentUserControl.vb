@@ -287,13 +287,13 @@ Namespace SmartParts
             ' Paging is switched off only for this fill and then restored to its earlier value.
             ' Deklarit errors are caught inside FillData, so the restore still runs after them.
             If m_Controller.WorkItem.Status = WorkItemStatus.Active Then
-                Dim current As Boolean = userControlDataGridvwContactAttachment.DataGrid.FillByPage
+                Dim oldFillByPage As Boolean = userControlDataGridvwContactAttachment.DataGrid.FillByPage
                 userControlDataGridvwContactAttachment.DataGrid.FillByPage = False
 
                 Try
                     FillData()
                 Finally
-                    userControlDataGridvwContactAttachment.DataGrid.FillByPage = current
+                    userControlDataGridvwContactAttachment.DataGrid.FillByPage = oldFillByPage
                 End Try
             End If
         End Sub

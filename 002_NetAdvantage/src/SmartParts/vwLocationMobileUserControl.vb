@@ -254,12 +254,12 @@ Partial Public Class vwLocationMobileUserControl
         ' only if this is the active smart part right now
         If Me.m_Controller.WorkItem.Status = Microsoft.Practices.CompositeUI.WorkItemStatus.Active Then
 
-            Dim actual As Boolean = Me.userControlDataGridvwLocationMobile.DataGrid.FillByPage
+            Dim oldFillByPage As Boolean = Me.userControlDataGridvwLocationMobile.DataGrid.FillByPage
             Me.userControlDataGridvwLocationMobile.DataGrid.FillByPage = False
             Try
                 Me.FillData()
             Finally
-                Me.userControlDataGridvwLocationMobile.DataGrid.FillByPage = actual
+                Me.userControlDataGridvwLocationMobile.DataGrid.FillByPage = oldFillByPage
             End Try
 
         End If

@@ -313,14 +313,14 @@ Partial Public Class vwMaintenanceReportUserControl
     Public Sub FillAll(ByVal sender As Object, ByVal e As System.EventArgs)
         ' Commands are ignored unless this smart part's work item is active.
         If Me.m_Controller.WorkItem.Status = WorkItemStatus.Active Then
-            Dim saveFillByPAge As Boolean = Me.userControlDataGridvwMaintenanceReport.DataGrid.FillByPage
+            Dim oldFillByPage As Boolean = Me.userControlDataGridvwMaintenanceReport.DataGrid.FillByPage
             ' Paging is switched off only for this one fill and then put back, so a later Refresh
             ' or RefreshGrid loads by page again.
             Me.userControlDataGridvwMaintenanceReport.DataGrid.FillByPage = False
             Try
                 Me.FillData()
             Finally
-                Me.userControlDataGridvwMaintenanceReport.DataGrid.FillByPage = saveFillByPAge
+                Me.userControlDataGridvwMaintenanceReport.DataGrid.FillByPage = oldFillByPage
             End Try
         End If
     End Sub

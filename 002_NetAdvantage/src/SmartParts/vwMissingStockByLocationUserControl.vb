@@ -259,14 +259,14 @@ Partial Public Class vwMissingStockByLocationUserControl
 
 	<Deklarit.Practices.CompositeUI.LocalCommandHandler("FillAll")> Public Sub FillAll(ByVal sender As Object, ByVal e As EventArgs)
 		If Me.m_Controller.WorkItem.Status = WorkItemStatus.Active Then
-			Dim val As Boolean = Me.userControlDataGridvwMissingStockByLocation.DataGrid.FillByPage
+			Dim oldFillByPage As Boolean = Me.userControlDataGridvwMissingStockByLocation.DataGrid.FillByPage
 			' Paging is switched off for this one fill so every row loads, then the previous
 			' setting is restored.
 			Me.userControlDataGridvwMissingStockByLocation.DataGrid.FillByPage = False
 			Try
 				FillData()
 			Finally
-				Me.userControlDataGridvwMissingStockByLocation.DataGrid.FillByPage = val
+				Me.userControlDataGridvwMissingStockByLocation.DataGrid.FillByPage = oldFillByPage
 			End Try
 		End If
 	End Sub

@@ -288,12 +288,12 @@ Namespace SmartParts
             If Me.m_Controller.WorkItem.Status = WorkItemStatus.Active Then
                 ' Paging is switched off only for this one fill, and the previous FillByPage
                 ' setting is restored afterwards.
-                Dim state As Boolean = Me.userControlDataGridvwReportAuditBySiteAndLocation.DataGrid.FillByPage
+                Dim oldFillByPage As Boolean = Me.userControlDataGridvwReportAuditBySiteAndLocation.DataGrid.FillByPage
                 Me.userControlDataGridvwReportAuditBySiteAndLocation.DataGrid.FillByPage = False
                 Try
                     FillData()
                 Finally
-                    Me.userControlDataGridvwReportAuditBySiteAndLocation.DataGrid.FillByPage = state
+                    Me.userControlDataGridvwReportAuditBySiteAndLocation.DataGrid.FillByPage = oldFillByPage
                 End Try
             End If
         End Sub

@@ -256,12 +256,12 @@ Public Class vwReportCustomersUserControl
         If (m_Controller.WorkItem.Status = WorkItemStatus.Active) Then
             ' The paging setting is switched off only for this one fill and then put back, so a
             ' later Refresh pages again as before.
-            Dim reval As Boolean = userControlDataGridvwReportCustomers.DataGrid.FillByPage
+            Dim oldFillByPage As Boolean = userControlDataGridvwReportCustomers.DataGrid.FillByPage
             Me.userControlDataGridvwReportCustomers.DataGrid.FillByPage = False
             Try
                 FillData()
             Finally
-                Me.userControlDataGridvwReportCustomers.DataGrid.FillByPage = reval
+                Me.userControlDataGridvwReportCustomers.DataGrid.FillByPage = oldFillByPage
             End Try
         End If
     End Sub

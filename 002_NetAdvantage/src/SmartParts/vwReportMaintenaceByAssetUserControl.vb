@@ -315,7 +315,7 @@ Public Class vwReportMaintenaceByAssetUserControl
 
         ' Commands are ignored unless the WorkItem is active.
         If Me.m_Controller.WorkItem.Status = WorkItemStatus.Active Then
-            Dim save As Boolean = Me.userControlDataGridvwReportMaintenaceByAsset.DataGrid.FillByPage
+            Dim oldFillByPage As Boolean = Me.userControlDataGridvwReportMaintenaceByAsset.DataGrid.FillByPage
 
             Me.userControlDataGridvwReportMaintenaceByAsset.DataGrid.FillByPage = False
 
@@ -323,7 +323,7 @@ Public Class vwReportMaintenaceByAssetUserControl
                 Me.FillData()
 
             Finally
-                Me.userControlDataGridvwReportMaintenaceByAsset.DataGrid.FillByPage = save
+                Me.userControlDataGridvwReportMaintenaceByAsset.DataGrid.FillByPage = oldFillByPage
             End Try
         End If
     End Sub

@@ -245,12 +245,12 @@ Public Class vwTransactionTypesUserControl
         If Me.Controller.WorkItem.Status = WorkItemStatus.Active Then
             ' FillByPage is switched off only for this fill so that all rows load. The old setting
             ' is put back afterwards, so Refresh keeps paging.
-            Dim oldFillType As Boolean = userControlDataGridvwTransactionTypes.DataGrid.FillByPage
+            Dim oldFillByPage As Boolean = userControlDataGridvwTransactionTypes.DataGrid.FillByPage
             userControlDataGridvwTransactionTypes.DataGrid.FillByPage = False
             Try
                 FillData()
             Finally
-                userControlDataGridvwTransactionTypes.DataGrid.FillByPage = oldFillType
+                userControlDataGridvwTransactionTypes.DataGrid.FillByPage = oldFillByPage
             End Try
         End If
     End Sub

@@ -244,12 +244,12 @@ Public Class xContactAttachmentWorkWith
     Public Sub FillAll(ByVal sender As System.Object, ByVal e As System.EventArgs)
         If Me.m_Controller.WorkItem.Status = Microsoft.Practices.CompositeUI.WorkItemStatus.Active Then
             ' Paging is switched off for this fill and the user's setting is put back afterwards.
-            Dim canUserFillByPage As Boolean = Me.userControlDataGridxContactAttachment.DataGrid.FillByPage
+            Dim oldFillByPage As Boolean = Me.userControlDataGridxContactAttachment.DataGrid.FillByPage
             Me.userControlDataGridxContactAttachment.DataGrid.FillByPage = False
             Try
                 FillData()
             Finally
-                Me.userControlDataGridxContactAttachment.DataGrid.FillByPage = canUserFillByPage
+                Me.userControlDataGridxContactAttachment.DataGrid.FillByPage = oldFillByPage
             End Try
         End If
     End Sub
