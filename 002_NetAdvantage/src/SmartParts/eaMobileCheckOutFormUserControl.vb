@@ -277,10 +277,10 @@ Namespace SmartParts
 
         Private Sub numericEditor_Enter(ByVal sender As Object, ByVal e As EventArgs)
 
-            Dim c As UltraNumericEditor = DirectCast(sender, UltraNumericEditor)
+            Dim numericEditor As UltraNumericEditor = DirectCast(sender, UltraNumericEditor)
             ' Selecting all the text on entry lets typing replace the whole number instead of
             ' inserting into it.
-            c.SelectAll()
+            numericEditor.SelectAll()
         End Sub
 
         Private Sub CallPromptxContactsContactID(ByVal sender As Object, ByVal e As Infragistics.Win.UltraWinEditors.EditorButtonEventArgs)

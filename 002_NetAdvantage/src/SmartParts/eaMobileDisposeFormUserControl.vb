@@ -239,9 +239,9 @@ Partial Public Class eaMobileDisposeFormUserControl
     End Sub
 
     Private Sub numericEditor_Enter(ByVal sender As Object, ByVal e As EventArgs)
-        Dim number As Infragistics.Win.UltraWinEditors.UltraNumericEditor = CType(sender, Infragistics.Win.UltraWinEditors.UltraNumericEditor)
+        Dim numericEditor As Infragistics.Win.UltraWinEditors.UltraNumericEditor = CType(sender, Infragistics.Win.UltraWinEditors.UltraNumericEditor)
         ' Selecting all lets a typed number replace the old value.
-        number.SelectAll()
+        numericEditor.SelectAll()
     End Sub
 
     Private Sub CallPrompteaReasonReasonID(ByVal sender As Object, ByVal e As Infragistics.Win.UltraWinEditors.EditorButtonEventArgs)

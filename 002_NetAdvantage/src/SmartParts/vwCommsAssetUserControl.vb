@@ -248,9 +248,9 @@ Namespace SmartParts
         End Sub
 
         Private Sub numericEditor_Enter(ByVal sender As Object, ByVal e As System.EventArgs)
-            Dim numbericEditor As UltraNumericEditor = CType(sender, UltraNumericEditor)
+            Dim numericEditor As UltraNumericEditor = CType(sender, UltraNumericEditor)
             ' Selecting all on entry lets typing replace the whole value.
-            numbericEditor.SelectAll()
+            numericEditor.SelectAll()
         End Sub
 
         Private Function GetParameterRow() As DataRow

@@ -194,8 +194,8 @@ Partial Public Class vwLocationMobileUserControl
     ''' UltraNumericEditor, or CType throws.
     ''' </summary>
     Private Sub numericEditor_Enter(ByVal sender As Object, ByVal e As System.EventArgs)
-        Dim ultra As Infragistics.Win.UltraWinEditors.UltraNumericEditor = CType(sender, Infragistics.Win.UltraWinEditors.UltraNumericEditor)
-        ultra.SelectAll()
+        Dim numericEditor As Infragistics.Win.UltraWinEditors.UltraNumericEditor = CType(sender, Infragistics.Win.UltraWinEditors.UltraNumericEditor)
+        numericEditor.SelectAll()
     End Sub
 
     ''' <summary>

@@ -210,8 +210,8 @@ Partial Public Class vwMissingStockByLocationUserControl
 		MessageBox.Show(msg, smartPartInfo1.Description, MessageBoxButtons.OK, MessageBoxIcon.Information)
 	End Sub
 	Private Sub numericEditor_Enter(ByVal sender As Object, ByVal e As EventArgs)
-		Dim aux As UltraWinEditors.UltraNumericEditor = CType(sender, UltraWinEditors.UltraNumericEditor)
-		aux.SelectAll()
+		Dim numericEditor As UltraWinEditors.UltraNumericEditor = CType(sender, UltraWinEditors.UltraNumericEditor)
+		numericEditor.SelectAll()
 	End Sub
 
 	Private Function GetParameterRow() As DataRow

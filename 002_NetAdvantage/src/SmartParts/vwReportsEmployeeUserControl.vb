@@ -255,8 +255,8 @@ Public Class vwReportsEmployeeUserControl
 
         ' The cast throws if this handler is attached to anything other than an
         ' UltraNumericEditor.
-        Dim Num As Infragistics.Win.UltraWinEditors.UltraNumericEditor = CType(sender, Infragistics.Win.UltraWinEditors.UltraNumericEditor)
-        Num.SelectAll()
+        Dim numericEditor As Infragistics.Win.UltraWinEditors.UltraNumericEditor = CType(sender, Infragistics.Win.UltraWinEditors.UltraNumericEditor)
+        numericEditor.SelectAll()
 
     End Sub
 
