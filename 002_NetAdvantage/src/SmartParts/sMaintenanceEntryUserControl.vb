@@ -190,73 +190,73 @@ Public Class sMaintenanceEntryUserControl
         ' label are hidden so the user cannot change it, and its value is added to the title. A
         ' column that is missing or DBNull leaves its filter visible and empty.
         If Not m_FillByRow Is Nothing Then
-            Dim P As String = ""
+            Dim strInfoMsg As String = ""
             If m_FillByRow.Table.Columns.Contains("strLocationName") AndAlso m_FillByRow("strLocationName") IsNot System.DBNull.Value Then
                 FormHelperClass.SetValue(textstrLocationName, m_FillByRow("strLocationName").ToString, m_FillByRow.Table.Columns("strLocationName").DataType)
                 parameterSeted = True
                 textstrLocationName.Visible = False
                 label1strLocationName.Visible = False
-                ' Each value is added as "," + value + " ". For location "North" and site "A", P
+                ' Each value is added as "," + value + " ". For location "North" and site "A", strInfoMsg
                 ' becomes ",North ,A ". The Substring(1) below drops only the leading comma,
                 ' giving "North ,A ".
-                P += "," + m_FillByRow("strLocationName").ToString + " "
+                strInfoMsg += "," + m_FillByRow("strLocationName").ToString + " "
             End If
             If m_FillByRow.Table.Columns.Contains("strSiteName") AndAlso m_FillByRow("strSiteName") IsNot System.DBNull.Value Then
                 FormHelperClass.SetValue(textstrSiteName, m_FillByRow("strSiteName").ToString, m_FillByRow.Table.Columns("strSiteName").DataType)
                 parameterSeted = True
                 textstrSiteName.Visible = False
                 label1strSiteName.Visible = False
-                P += "," + m_FillByRow("strSiteName").ToString + " "
+                strInfoMsg += "," + m_FillByRow("strSiteName").ToString + " "
             End If
             If m_FillByRow.Table.Columns.Contains("strSerialNo") AndAlso m_FillByRow("strSerialNo") IsNot System.DBNull.Value Then
                 FormHelperClass.SetValue(textstrSerialNo, m_FillByRow("strSerialNo").ToString, m_FillByRow.Table.Columns("strSerialNo").DataType)
                 parameterSeted = True
                 textstrSerialNo.Visible = False
                 label1strSerialNo.Visible = False
-                P += "," + m_FillByRow("strSerialNo").ToString + " "
+                strInfoMsg += "," + m_FillByRow("strSerialNo").ToString + " "
             End If
             If m_FillByRow.Table.Columns.Contains("strDepartmentName") AndAlso m_FillByRow("strDepartmentName") IsNot System.DBNull.Value Then
                 FormHelperClass.SetValue(textstrDepartmentName, m_FillByRow("strDepartmentName").ToString, m_FillByRow.Table.Columns("strDepartmentName").DataType)
                 parameterSeted = True
                 textstrDepartmentName.Visible = False
                 label1strDepartmentName.Visible = False
-                P += "," + m_FillByRow("strDepartmentName").ToString + " "
+                strInfoMsg += "," + m_FillByRow("strDepartmentName").ToString + " "
             End If
             If m_FillByRow.Table.Columns.Contains("strCategoryDescription") AndAlso m_FillByRow("strCategoryDescription") IsNot System.DBNull.Value Then
                 FormHelperClass.SetValue(textstrCategoryDescription, m_FillByRow("strCategoryDescription").ToString, m_FillByRow.Table.Columns("strCategoryDescription").DataType)
                 parameterSeted = True
                 textstrCategoryDescription.Visible = False
                 label1strCategoryDescription.Visible = False
-                P += "," + m_FillByRow("strCategoryDescription").ToString + " "
+                strInfoMsg += "," + m_FillByRow("strCategoryDescription").ToString + " "
             End If
             If m_FillByRow.Table.Columns.Contains("strAssetNo") AndAlso m_FillByRow("strAssetNo") IsNot System.DBNull.Value Then
                 FormHelperClass.SetValue(textstrAssetNo, m_FillByRow("strAssetNo").ToString, m_FillByRow.Table.Columns("strAssetNo").DataType)
                 parameterSeted = True
                 textstrAssetNo.Visible = False
                 label1strAssetNo.Visible = False
-                P += "," + m_FillByRow("strAssetNo").ToString + " "
+                strInfoMsg += "," + m_FillByRow("strAssetNo").ToString + " "
             End If
             If m_FillByRow.Table.Columns.Contains("strAssetTypeDescription") AndAlso m_FillByRow("strAssetTypeDescription") IsNot System.DBNull.Value Then
                 FormHelperClass.SetValue(textstrAssetTypeDescription, m_FillByRow("strAssetTypeDescription").ToString, m_FillByRow.Table.Columns("strAssetTypeDescription").DataType)
                 parameterSeted = True
                 textstrAssetTypeDescription.Visible = False
                 label1strAssetTypeDescription.Visible = False
-                P += "," + m_FillByRow("strAssetTypeDescription").ToString + " "
+                strInfoMsg += "," + m_FillByRow("strAssetTypeDescription").ToString + " "
             End If
             If m_FillByRow.Table.Columns.Contains("boolIsCheckedOut") AndAlso m_FillByRow("boolIsCheckedOut") IsNot System.DBNull.Value Then
                 FormHelperClass.SetValue(checkboolIsCheckedOut, m_FillByRow("boolIsCheckedOut").ToString, m_FillByRow.Table.Columns("boolIsCheckedOut").DataType)
                 parameterSeted = True
                 checkboolIsCheckedOut.Visible = False
                 label1boolIsCheckedOut.Visible = False
-                P += "," + m_FillByRow("boolIsCheckedOut").ToString + " "
+                strInfoMsg += "," + m_FillByRow("boolIsCheckedOut").ToString + " "
             End If
-            ' The title changes only when at least one context value was applied, so P is never
+            ' The title changes only when at least one context value was applied, so strInfoMsg is never
             ' empty when Substring(1) runs.
             If parameterSeted Then
                 If m_WorkWithMode = Deklarit.Practices.CompositeUI.WorkWithMode.Select Then
-                    Text = Resources.Select & "sMaintenanceEntry " & Resources.For & " " & P.Substring(1)
+                    Text = Resources.Select & "sMaintenanceEntry " & Resources.For & " " & strInfoMsg.Substring(1)
                 Else
-                    Text = Resources.Workwith & "sMaintenanceEntry " & Resources.For & " " & P.Substring(1)
+                    Text = Resources.Workwith & "sMaintenanceEntry " & Resources.For & " " & strInfoMsg.Substring(1)
                 End If
             End If
         End If

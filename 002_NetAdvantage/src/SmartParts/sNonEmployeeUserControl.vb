@@ -157,7 +157,7 @@ Partial Public Class sNonEmployeeUserControl
         Me.textintCompanyId.Text = "0"
 
         If Not m_FillByRow Is Nothing Then
-            Dim str As String = ""
+            Dim strInfoMsg As String = ""
             ' parameter for key
             If m_FillByRow.Table.Columns.Contains("intCompanyId") AndAlso Not m_FillByRow("intCompanyId") Is System.DBNull.Value Then
                 FormHelperClass.SetValue(Me.textintCompanyId, m_FillByRow("intCompanyId").ToString, m_FillByRow.Table.Columns("intCompanyId").DataType)
@@ -168,15 +168,15 @@ Partial Public Class sNonEmployeeUserControl
                 Me.label1intCompanyId.Visible = False
                 ' Each key adds ",value ", so Substring(1) below drops the leading comma. For
                 ' example, id 42 gives ",42 ", and the title ends in "42 ".
-                str = str & "," & m_FillByRow("intCompanyId").ToString & " "
+                strInfoMsg = strInfoMsg & "," & m_FillByRow("intCompanyId").ToString & " "
             End If
             If parameterSeted Then
                 If m_WorkWithMode = Deklarit.Practices.CompositeUI.WorkWithMode.Select Then
                     Me.Text = Deklarit.Resources.Resources.Select & _
-                        "sNonEmployee" & " " & Deklarit.Resources.Resources.For & " " & str.Substring(1)
+                        "sNonEmployee" & " " & Deklarit.Resources.Resources.For & " " & strInfoMsg.Substring(1)
                 Else
                     Me.Text = Deklarit.Resources.Resources.Workwith & _
-                        "sNonEmployee" & " " & Deklarit.Resources.Resources.For & " " & str.Substring(1)
+                        "sNonEmployee" & " " & Deklarit.Resources.Resources.For & " " & strInfoMsg.Substring(1)
                 End If
             End If
         End If

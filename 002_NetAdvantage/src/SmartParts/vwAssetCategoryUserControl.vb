@@ -179,7 +179,7 @@ Namespace SmartParts
         textstrAssetCategoryDescription.Text = ""
 
         If Not m_FillByRow Is Nothing Then
-            Dim insertString As String = ""
+            Dim strInfoMsg As String = ""
             ' A value counts only when the column exists and is not DBNull. Its editor and label
             ' are then hidden, so the user cannot change the fixed filter.
             If m_FillByRow.Table.Columns.Contains("strAssetCategoryDescription") AndAlso m_FillByRow("strAssetCategoryDescription") IsNot System.DBNull.Value Then
@@ -191,7 +191,7 @@ Namespace SmartParts
                 ' Each value adds ",value ". For example, description "Tools" and active True give
                 ' ",Tools ,True ". Substring(1) drops the leading comma, and it is reached only
                 ' after at least one append in this call.
-                insertString = insertString & "," & m_FillByRow("strAssetCategoryDescription").ToString & " "
+                strInfoMsg = strInfoMsg & "," & m_FillByRow("strAssetCategoryDescription").ToString & " "
             End If
             If m_FillByRow.Table.Columns.Contains("boolIsActive") AndAlso m_FillByRow("boolIsActive") IsNot System.DBNull.Value Then
 
@@ -199,14 +199,14 @@ Namespace SmartParts
                 parameterSeted = True
                 checkboolIsActive.Visible = False
                 label1boolIsActive.Visible = False
-                insertString = insertString & "," & m_FillByRow("boolIsActive").ToString & " "
+                strInfoMsg = strInfoMsg & "," & m_FillByRow("boolIsActive").ToString & " "
             End If
 
             If parameterSeted Then
                 If m_WorkWithMode = Deklarit.Practices.CompositeUI.WorkWithMode.SelectMode Then
-                    Me.Text = Deklarit.Resources.Resources.Select + "vwAssetCategory " + Deklarit.Resources.Resources.For + " " + insertString.Substring(1)
+                    Me.Text = Deklarit.Resources.Resources.Select + "vwAssetCategory " + Deklarit.Resources.Resources.For + " " + strInfoMsg.Substring(1)
                 Else
-                    Text = Deklarit.Resources.Resources.Workwith + "vwAssetCategory " + Deklarit.Resources.Resources.For + " " + insertString.Substring(1)
+                    Text = Deklarit.Resources.Resources.Workwith + "vwAssetCategory " + Deklarit.Resources.Resources.For + " " + strInfoMsg.Substring(1)
                 End If
             End If
         End If

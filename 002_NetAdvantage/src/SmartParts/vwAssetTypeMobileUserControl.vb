@@ -191,7 +191,7 @@ Namespace SmartParts
             textstrAssetTypeName.Text = ""
             textstrAssetTypeDescription.Text = ""
             If Not m_FillByRow Is Nothing Then
-                Dim str1 As String = ""
+                Dim strInfoMsg As String = ""
                 ' A value is fixed only when the fill row has the column and it is not DBNull.
                 ' Otherwise the field stays visible and empty for the user to type in.
                 If m_FillByRow.Table.Columns.Contains("strAssetTypeName") AndAlso Not m_FillByRow.Item("strAssetTypeName") Is DBNull.Value Then
@@ -201,26 +201,26 @@ Namespace SmartParts
                     ' the filter the caller pinned.
                     textstrAssetTypeName.Visible = False
                     label1strAssetTypeName.Visible = False
-                    str1 = str1 + "," & m_FillByRow.Item("strAssetTypeName").ToString & " "
+                    strInfoMsg = strInfoMsg + "," & m_FillByRow.Item("strAssetTypeName").ToString & " "
                 End If
                 If m_FillByRow.Table.Columns.Contains("strAssetTypeDescription") AndAlso Not m_FillByRow.Item("strAssetTypeDescription") Is DBNull.Value Then
                     FormHelperClass.SetValue(textstrAssetTypeDescription, m_FillByRow.Item("strAssetTypeDescription").ToString(), m_FillByRow.Table.Columns("strAssetTypeDescription").DataType)
                     parameterSeted = True
                     textstrAssetTypeDescription.Visible = False
                     label1strAssetTypeDescription.Visible = False
-                    str1 = str1 + "," & m_FillByRow.Item("strAssetTypeDescription").ToString & " "
+                    strInfoMsg = strInfoMsg + "," & m_FillByRow.Item("strAssetTypeDescription").ToString & " "
                 End If
 
                 If parameterSeted Then
 
                     If m_WorkWithMode = Deklarit.Practices.CompositeUI.WorkWithMode.Select Then
                         ' Substring(1) drops the leading comma of the first value. With name
-                        ' "Truck" and description "Heavy", str1 is ",Truck ,Heavy " and the title
+                        ' "Truck" and description "Heavy", strInfoMsg is ",Truck ,Heavy " and the title
                         ' ends "Truck ,Heavy ". This branch runs only when at least one value was
-                        ' appended, so str1 is never empty here.
-                        Me.Text = Deklarit.Resources.Resources.Select & "vwAssetTypeMobile " & Deklarit.Resources.Resources.For & " " & str1.Substring(1)
+                        ' appended, so strInfoMsg is never empty here.
+                        Me.Text = Deklarit.Resources.Resources.Select & "vwAssetTypeMobile " & Deklarit.Resources.Resources.For & " " & strInfoMsg.Substring(1)
                     Else
-                        Me.Text = Deklarit.Resources.Resources.Workwith & "vwAssetTypeMobile " & Deklarit.Resources.Resources.For & " " & str1.Substring(1)
+                        Me.Text = Deklarit.Resources.Resources.Workwith & "vwAssetTypeMobile " & Deklarit.Resources.Resources.For & " " & strInfoMsg.Substring(1)
                     End If
                 End If
             End If

@@ -131,7 +131,7 @@ Namespace SmartParts
             ' The filter is cleared first, so only a value from FillByRow can prefill it.
             textstrAssetNo.Text = ""
             If Not m_FillByRow Is Nothing Then
-                Dim strOwner As String = ""
+                Dim strInfoMsg As String = ""
 
                 If m_FillByRow.Table.Columns.Contains("strAssetNo") AndAlso m_FillByRow("strAssetNo") IsNot DBNull.Value Then
                     FormHelperClass.SetValue(textstrAssetNo, m_FillByRow("strAssetNo").ToString(), m_FillByRow.Table.Columns("strAssetNo").DataType)
@@ -139,16 +139,16 @@ Namespace SmartParts
                     ' The filter is fixed by the parent row, so the user cannot edit it.
                     textstrAssetNo.Visible = False
                     label1strAssetNo.Visible = False
-                    strOwner &= "," & m_FillByRow("strAssetNo").ToString() & " "
+                    strInfoMsg &= "," & m_FillByRow("strAssetNo").ToString() & " "
                 End If
                 If parameterSeted Then
                     If m_WorkWithMode = Deklarit.Practices.CompositeUI.WorkWithMode.Select Then
-                        ' strOwner always starts with "," here, because the flag is set only next
+                        ' strInfoMsg always starts with "," here, because the flag is set only next
                         ' to the append. Substring(1) drops that comma, e.g. asset "A1" gives ",A1
                         ' " and then "A1 ".
-                        Me.Text = Resources.Select & "vwMobileAsset " & Resources.For & " " & strOwner.Substring(1)
+                        Me.Text = Resources.Select & "vwMobileAsset " & Resources.For & " " & strInfoMsg.Substring(1)
                     Else
-                        Me.Text = Resources.Workwith & "vwMobileAsset " & Resources.For & " " & strOwner.Substring(1)
+                        Me.Text = Resources.Workwith & "vwMobileAsset " & Resources.For & " " & strInfoMsg.Substring(1)
                     End If
                 End If
             End If

@@ -186,7 +186,7 @@ Partial Public Class vwMobileMoveUserControl
         Me.textstrAssetNo.Text = ""
         If Not Me.m_FillByRow Is Nothing Then
 
-            Dim whereCondition As String = ""
+            Dim strInfoMsg As String = ""
 
             ' Checking for the column first keeps the indexer from throwing when FillByRow comes
             ' from a table without strAssetNo.
@@ -200,7 +200,7 @@ Partial Public Class vwMobileMoveUserControl
                 Me.label1strAssetNo.Visible = False
                 ' Each value is prefixed with a comma so Substring(1) can drop the first one. For
                 ' example, asset "A12" gives ",A12 " and the title ends in "A12 ".
-                whereCondition &= "," & Me.m_FillByRow("strAssetNo").ToString() & " "
+                strInfoMsg &= "," & Me.m_FillByRow("strAssetNo").ToString() & " "
             End If
 
             If parameterSeted Then
@@ -208,9 +208,9 @@ Partial Public Class vwMobileMoveUserControl
                 If Me.m_WorkWithMode = Deklarit.Practices.CompositeUI.WorkWithMode.Select Then
                     ' Substring(1) is reached only after a value was appended above, so the string
                     ' is never empty here.
-                    Me.Text = Deklarit.Resources.Resources.Select & "vwMobileMove " & Deklarit.Resources.Resources.For & " " & whereCondition.Substring(1)
+                    Me.Text = Deklarit.Resources.Resources.Select & "vwMobileMove " & Deklarit.Resources.Resources.For & " " & strInfoMsg.Substring(1)
                 Else
-                    Me.Text = Deklarit.Resources.Resources.Workwith & "vwMobileMove " & Deklarit.Resources.Resources.For & " " & whereCondition.Substring(1)
+                    Me.Text = Deklarit.Resources.Resources.Workwith & "vwMobileMove " & Deklarit.Resources.Resources.For & " " & strInfoMsg.Substring(1)
                 End If
 
             End If

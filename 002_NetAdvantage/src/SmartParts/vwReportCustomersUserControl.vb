@@ -139,7 +139,7 @@ Public Class vwReportCustomersUserControl
     Private Sub LoadDefault()
         Me.textstrCompanyName.Text = ""
         If Me.m_FillByRow IsNot Nothing Then
-            Dim s As String = ""
+            Dim strInfoMsg As String = ""
             ' A missing column or a DBNull value leaves the filter empty and the filter editor
             ' visible.
             If Me.m_FillByRow.Table.Columns.Contains("strCompanyName") AndAlso Not Me.m_FillByRow("strCompanyName") Is DBNull.Value Then
@@ -149,15 +149,15 @@ Public Class vwReportCustomersUserControl
                 Me.label1strCompanyName.Visible = False
                 ' Each value is added with a leading comma and trailing space, e.g. "X" gives ",X
                 ' ", and Substring(1) later turns it into "X ".
-                s = s + "," + Me.m_FillByRow("strCompanyName").ToString() + " "
+                strInfoMsg = strInfoMsg + "," + Me.m_FillByRow("strCompanyName").ToString() + " "
             End If
             If parameterSeted Then
                 If Me.m_WorkWithMode = Deklarit.Practices.CompositeUI.WorkWithMode.FindView Then
-                    ' Substring(1) is only reached when a value was added, so s always holds at
+                    ' Substring(1) is only reached when a value was added, so strInfoMsg always holds at
                     ' least the leading comma here.
-                    Me.Text = Deklarit.Resources.Resources.Select + "vwReportCustomers " + Deklarit.Resources.Resources.For + " " + s.Substring(1)
+                    Me.Text = Deklarit.Resources.Resources.Select + "vwReportCustomers " + Deklarit.Resources.Resources.For + " " + strInfoMsg.Substring(1)
                 Else
-                    Me.Text = Deklarit.Resources.Resources.Workwith + "vwReportCustomers " + Deklarit.Resources.Resources.For + " " + s.Substring(1)
+                    Me.Text = Deklarit.Resources.Resources.Workwith + "vwReportCustomers " + Deklarit.Resources.Resources.For + " " + strInfoMsg.Substring(1)
                 End If
             End If
         End If

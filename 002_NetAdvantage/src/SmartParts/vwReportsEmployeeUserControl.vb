@@ -193,7 +193,7 @@ Public Class vwReportsEmployeeUserControl
         Me.textstrDepartmentCode.Text = ""
 
         If Not m_FillByRow Is Nothing Then
-            Dim tmpstr As String = ""
+            Dim strInfoMsg As String = ""
             ' A missing column or a DBNull value leaves the parameter unset, so the editor stays
             ' visible with the empty text set above.
             If m_FillByRow.Table.Columns.Contains("strDepartmentCode") AndAlso Not m_FillByRow("strDepartmentCode") Is DBNull.Value Then
@@ -203,16 +203,16 @@ Public Class vwReportsEmployeeUserControl
                 ' keep the user from changing the filter.
                 Me.textstrDepartmentCode.Visible = False
                 Me.label1strDepartmentCode.Visible = False
-                tmpstr += "," + m_FillByRow("strDepartmentCode").ToString() + " "
+                strInfoMsg += "," + m_FillByRow("strDepartmentCode").ToString() + " "
             End If
 
             If parameterSeted Then
                 If Me.m_WorkWithMode = Deklarit.Practices.CompositeUI.WorkWithMode.Select Then
-                    ' Substring(1) drops the leading comma. For example, code "D01" gives tmpstr
+                    ' Substring(1) drops the leading comma. For example, code "D01" gives strInfoMsg
                     ' ",D01 " and the title ends in "D01 ".
-                    Me.Text = Deklarit.Resources.Resources.Select + "vwReportsEmployee " + Deklarit.Resources.Resources.For + " " + tmpstr.Substring(1)
+                    Me.Text = Deklarit.Resources.Resources.Select + "vwReportsEmployee " + Deklarit.Resources.Resources.For + " " + strInfoMsg.Substring(1)
                 Else
-                    Me.Text = Deklarit.Resources.Resources.Workwith + "vwReportsEmployee " + Deklarit.Resources.Resources.For + " " + tmpstr.Substring(1)
+                    Me.Text = Deklarit.Resources.Resources.Workwith + "vwReportsEmployee " + Deklarit.Resources.Resources.For + " " + strInfoMsg.Substring(1)
                 End If
             End If
         End If
