@@ -75,8 +75,8 @@ Public Class eaDepreciationWorkWith
     ''' </summary>
     <OnBuiltUp()> _
     Public Sub AddSelectedRowProviderService()
-        Dim asp As New UltraGridSelectedRowsProviderService(Of eaDepreciationDataSet)(userControlDataGrideaDepreciation.DataGrid)
-        m_Controller.WorkItem.Services.Add(GetType(ISelectedRowsProviderService), asp)
+        Dim service As New UltraGridSelectedRowsProviderService(Of eaDepreciationDataSet)(userControlDataGrideaDepreciation.DataGrid)
+        m_Controller.WorkItem.Services.Add(GetType(ISelectedRowsProviderService), service)
     End Sub
 
 

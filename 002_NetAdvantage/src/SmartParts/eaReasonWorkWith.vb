@@ -91,10 +91,10 @@ Namespace SmartParts
     ''' </summary>
     <OnBuiltUp()> _
     Public Sub AddSelectedRowProviderService()
-        Dim cs As New _
+        Dim service As New _
             Deklarit.Practices.CompositeUI.NetAdvantage.Services.UltraGridSelectedRowsProviderService(Of ZenlaRix.eaReasonDataSet) _
                     (Me.userControlDataGrideaReason.DataGrid)
-        m_Controller.WorkItem.Services.Add(GetType(Deklarit.Practices.CompositeUI.Services.ISelectedRowsProviderService), cs)
+        m_Controller.WorkItem.Services.Add(GetType(Deklarit.Practices.CompositeUI.Services.ISelectedRowsProviderService), service)
     End Sub
 
 #End Region

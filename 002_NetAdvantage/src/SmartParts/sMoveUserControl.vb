@@ -132,8 +132,8 @@ Public Class sMoveUserControl
     Public Sub AddSelectedRowProviderService()
         ' Runs after the builder has injected Controller, which this method dereferences, so it
         ' cannot be called earlier.
-        Dim sp As New UltraGridSelectedRowsProviderService(Of sMoveDataSet)(userControlDataGridsMove.DataGrid)
-        Me.Controller.WorkItem.Services.Add(GetType(ISelectedRowsProviderService), sp)
+        Dim service As New UltraGridSelectedRowsProviderService(Of sMoveDataSet)(userControlDataGridsMove.DataGrid)
+        Me.Controller.WorkItem.Services.Add(GetType(ISelectedRowsProviderService), service)
     End Sub
 
     ''' <summary>

@@ -80,8 +80,8 @@ Namespace SmartParts
         ''' set. Registers the grid under ISelectedRowsProviderService in the work item's services.
         ''' </summary>
         <Deklarit.Practices.CompositeUI.BuilderStrategies.OnBuiltUp()> Public Sub AddSelectedRowProviderService()
-            Dim nameSelectedRowProviderService As New Deklarit.Practices.CompositeUI.NetAdvantage.Services.UltraGridSelectedRowsProviderService(Of vwCommsLocationDataSet)(Me.userControlDataGridvwCommsLocation.DataGrid)
-            m_Controller.WorkItem.Services.Add(GetType(Deklarit.Practices.CompositeUI.Services.ISelectedRowsProviderService), nameSelectedRowProviderService)
+            Dim service As New Deklarit.Practices.CompositeUI.NetAdvantage.Services.UltraGridSelectedRowsProviderService(Of vwCommsLocationDataSet)(Me.userControlDataGridvwCommsLocation.DataGrid)
+            m_Controller.WorkItem.Services.Add(GetType(Deklarit.Practices.CompositeUI.Services.ISelectedRowsProviderService), service)
         End Sub
 
         ''' <summary>

@@ -71,8 +71,8 @@ Partial Public Class vwLocationMobileUserControl
     <Deklarit.Practices.CompositeUI.BuilderStrategies.OnBuiltUp()> _
     Public Sub AddSelectedRowProviderService()
         'The UltraGridSelectedRowsProviderService provides Selected Row Provider To IfRowChangedHandlerCommand and AcceptCancelCommand
-        Dim s As New Deklarit.Practices.CompositeUI.NetAdvantage.Services.UltraGridSelectedRowsProviderService(Of ZenlaRix.vwLocationMobileDataSet)(userControlDataGridvwLocationMobile.DataGrid)
-        Me.m_Controller.WorkItem.Services.Add(GetType(Deklarit.Practices.CompositeUI.Services.ISelectedRowsProviderService), s)
+        Dim service As New Deklarit.Practices.CompositeUI.NetAdvantage.Services.UltraGridSelectedRowsProviderService(Of ZenlaRix.vwLocationMobileDataSet)(userControlDataGridvwLocationMobile.DataGrid)
+        Me.m_Controller.WorkItem.Services.Add(GetType(Deklarit.Practices.CompositeUI.Services.ISelectedRowsProviderService), service)
     End Sub
 
 

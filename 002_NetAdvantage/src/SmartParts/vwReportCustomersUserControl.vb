@@ -62,10 +62,10 @@ Public Class vwReportCustomersUserControl
     ''' </summary>
     <Deklarit.Practices.CompositeUI.BuilderStrategies.OnBuiltUp()> _
     Public Sub AddSelectedRowProviderService()
-        Dim s As UltraGridSelectedRowsProviderService(Of ZenlaRix.vwReportCustomersDataSet) = _
+        Dim service As UltraGridSelectedRowsProviderService(Of ZenlaRix.vwReportCustomersDataSet) = _
             New UltraGridSelectedRowsProviderService(Of ZenlaRix.vwReportCustomersDataSet)(userControlDataGridvwReportCustomers.DataGrid)
         ' Other parts of the work item find the grid's selected rows through this service.
-        m_Controller.WorkItem.Services.Add(GetType(Deklarit.Practices.CompositeUI.Services.ISelectedRowsProviderService), s)
+        m_Controller.WorkItem.Services.Add(GetType(Deklarit.Practices.CompositeUI.Services.ISelectedRowsProviderService), service)
     End Sub
 
     Public WriteOnly Property WorkWithMode() As WorkWithMode Implements IFilteredView.WorkWithMode

@@ -88,8 +88,8 @@ Public Class vwReportMaintenaceByAssetUserControl
     ''' </summary>
     <OnBuiltUp()> _
     Public Sub AddSelectedRowProviderService()
-        Dim MySer As New UltraGridSelectedRowsProviderService(Of vwReportMaintenaceByAssetDataSet)(Me.userControlDataGridvwReportMaintenaceByAsset.DataGrid)
-        Me.m_Controller.WorkItem.Services.Add(GetType(ISelectedRowsProviderService), MySer)
+        Dim service As New UltraGridSelectedRowsProviderService(Of vwReportMaintenaceByAssetDataSet)(Me.userControlDataGridvwReportMaintenaceByAsset.DataGrid)
+        Me.m_Controller.WorkItem.Services.Add(GetType(ISelectedRowsProviderService), service)
     End Sub
     Private m_WorkWithMode As WorkWithMode
     Private m_RowSelected As DataRow
