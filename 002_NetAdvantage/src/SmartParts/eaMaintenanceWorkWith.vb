@@ -370,10 +370,10 @@ Namespace SmartParts
             sfd.Filter = "Excel file (*.xls)|*.xls"
             If sfd.ShowDialog() = DialogResult.OK Then
                 '--Export the grid contents into an excel file
-                Dim Exp As New Infragistics.Win.UltraWinGrid.ExcelExport.UltraGridExcelExporter
+                Dim excelExporter As New Infragistics.Win.UltraWinGrid.ExcelExport.UltraGridExcelExporter
                 ' Process.Start on the file name opens the export with whatever application the
                 ' system associates with .xls.
-                Exp.Export(userControlDataGrideaMaintenance.DataGrid, sfd.FileName)
+                excelExporter.Export(userControlDataGrideaMaintenance.DataGrid, sfd.FileName)
                 '--Open the file with its default application
                 System.Diagnostics.Process.Start(sfd.FileName)
             End If

@@ -357,8 +357,8 @@ Public Class eaMobileMaintenanceWorkWith
             sfd.Filter = "Excel file (*.xls)|*.xls"
 
             If sfd.ShowDialog() = DialogResult.OK Then
-                Dim e2E As UltraGridExcelExporter = New UltraGridExcelExporter()
-                e2E.Export(userControlDataGrideaMobileMaintenance.DataGrid, sfd.FileName)
+                Dim excelExporter As UltraGridExcelExporter = New UltraGridExcelExporter()
+                excelExporter.Export(userControlDataGrideaMobileMaintenance.DataGrid, sfd.FileName)
                 ' Opens the exported file with whatever program the system associates with .xls.
                 System.Diagnostics.Process.Start(sfd.FileName)
             End If
