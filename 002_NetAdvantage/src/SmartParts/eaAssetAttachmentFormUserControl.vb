@@ -276,14 +276,14 @@ Public Class eaAssetAttachmentFormUserControl
 #Region "Navigate To Parents"
 
    Private Sub CallPrompteaAssetAssetID(ByVal sender As Object, ByVal e As Infragistics.Win.UltraWinEditors.EditorButtonEventArgs)
-      Dim assetID As String
+      Dim filter As String
       Dim result As DataRow
       Dim filteredRow As DataRow = Nothing
-      assetID = ""
+      filter = ""
 
       ' The prompt starts unfiltered. A Nothing result, as when the selection is cancelled, leaves
       ' the row unchanged.
-      result = eaAssetAttachmentController.SelecteaAssetAssetID(assetID, filteredRow)
+      result = eaAssetAttachmentController.SelecteaAssetAssetID(filter, filteredRow)
       UpdateValueseaAssetAssetID(result)
 
    End Sub
@@ -305,12 +305,12 @@ Public Class eaAssetAttachmentFormUserControl
    End Sub
 
    Private Sub CallPromptxContactAttachmentTypeAttachmentTypeID(ByVal sender As Object, ByVal e As Infragistics.Win.UltraWinEditors.EditorButtonEventArgs)
-      Dim AttachmentTypeID As String
+      Dim filter As String
       Dim result As DataRow
       Dim filteredRow As DataRow = Nothing
-      AttachmentTypeID = ""
+      filter = ""
 
-      result = eaAssetAttachmentController.SelectxContactAttachmentTypeAttachmentTypeID(AttachmentTypeID, filteredRow)
+      result = eaAssetAttachmentController.SelectxContactAttachmentTypeAttachmentTypeID(filter, filteredRow)
       UpdateValuesxContactAttachmentTypeAttachmentTypeID(result)
 
    End Sub

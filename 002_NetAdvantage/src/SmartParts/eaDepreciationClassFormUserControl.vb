@@ -306,9 +306,9 @@ Public Class eaDepreciationClassFormUserControl
         numeric.SelectAll()
     End Sub
     Private Sub CallPrompteaDepreciationClassMethodDepreciationClassMethodID(ByVal sender As Object, ByVal e As Infragistics.Win.UltraWinEditors.EditorButtonEventArgs)
-        Dim objectToMap As DataRow = Nothing
-        Dim ff As String = ""
-        Dim res As DataRow = eaDepreciationClassController.SelecteaDepreciationClassMethodDepreciationClassMethodID(ff, objectToMap)
+        Dim filterRow As DataRow = Nothing
+        Dim filter As String = ""
+        Dim res As DataRow = eaDepreciationClassController.SelecteaDepreciationClassMethodDepreciationClassMethodID(filter, filterRow)
         UpdateValueseaDepreciationClassMethodDepreciationClassMethodID(res)
 
     End Sub

@@ -305,10 +305,10 @@ Partial Public Class eaLocationFormUserControl
 #Region " Local Events and prompts"
 
     Private Sub CallPrompteaSiteSiteID(ByVal sender As System.Object, ByVal e As Infragistics.Win.UltraWinEditors.EditorButtonEventArgs)
-        Dim name As String = ""
+        Dim filter As String = ""
         Dim otherFields As DataRow = Nothing
-        ' The prompt starts with an empty name and no extra field values.
-        Dim result As DataRow = Me.eaLocationController.SelecteaSiteSiteID(name, otherFields)
+        ' The prompt starts with an empty filter and no extra field values.
+        Dim result As DataRow = Me.eaLocationController.SelecteaSiteSiteID(filter, otherFields)
         UpdateValueseaSiteSiteID(result)
     End Sub
 

@@ -278,8 +278,8 @@ Public Class eaMobileNewLocationsFormUserControl
     Private Sub CallPrompteaSiteSiteID(ByVal sender As Object, ByVal e As Infragistics.Win.UltraWinEditors.EditorButtonEventArgs)
         Dim result As DataRow
         Dim filter As String = ""
-        Dim column As DataRow = Nothing
-        result = eaMobileNewLocationsController.SelecteaSiteSiteID(filter, column)
+        Dim filterRow As DataRow = Nothing
+        result = eaMobileNewLocationsController.SelecteaSiteSiteID(filter, filterRow)
 
         UpdateValueseaSiteSiteID(result)
 
