@@ -150,7 +150,7 @@ Partial Public Class eaMobileMoveWorkWith
     ''' </summary>
     Public Overridable Sub FillData()
         Try
-            Dim aux As String = m_FillByMethod
+            Dim fillByMethod As String = m_FillByMethod
             userControlDataGrideaMobileMove.FillMethod = "Fill"
             userControlDataGrideaMobileMove.Fill()
             If m_WorkWithMode = Deklarit.Practices.CompositeUI.WorkWithMode.Select Then

@@ -337,8 +337,8 @@ Public Class sMoveUserControl
     ''' NewRow returns a detached row; it is never added to the table it came from.
     ''' </summary>
     Private Function GetParameterRow() As DataRow
-        Dim paramatersTable As DataTable = GetParameterDataTable()
-        Dim newRow As DataRow = paramatersTable.NewRow
+        Dim parametersTable As DataTable = GetParameterDataTable()
+        Dim newRow As DataRow = parametersTable.NewRow
         newRow("strLocationName") = textstrLocationName.Text
         newRow("strSiteName") = textstrSiteName.Text
         newRow("strSerialNo") = textstrSerialNo.Text

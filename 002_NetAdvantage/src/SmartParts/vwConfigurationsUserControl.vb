@@ -274,15 +274,15 @@ Partial Public Class vwConfigurationsUserControl
     End Sub
     
     Private Function GetParameterRow() As DataRow
-        Dim dtC As DataTable
-        Dim drC As DataRow
-        dtC = GetParameterDataTable()
+        Dim dt As DataTable
+        Dim dr As DataRow
+        dt = GetParameterDataTable()
         ' NewRow returns a detached row; it is never added to the table.
-        drC = dtC.NewRow()
-        drC("strKey") = Me.textstrKey.Text
-        drC("strValue") = Me.textstrValue.Text
-        drC("strPC") = Me.textstrPC.Text
-        Return drC
+        dr = dt.NewRow()
+        dr("strKey") = Me.textstrKey.Text
+        dr("strValue") = Me.textstrValue.Text
+        dr("strPC") = Me.textstrPC.Text
+        Return dr
     End Function
     
     ''' <summary>
@@ -290,15 +290,15 @@ Partial Public Class vwConfigurationsUserControl
     ''' column is a String.
     ''' </summary>
     Public Shared Function GetParameterDataTable() As DataTable
-        Dim dtC As New DataTable("Parameters")
-        Dim dcC As DataColumn
-        dcC = New DataColumn("strKey", GetType(String))
-        dtC.Columns.Add(dcC)
-        dcC = New DataColumn("strValue", GetType(String))
-        dtC.Columns.Add(dcC)
-        dcC = New DataColumn("strPC", GetType(String))
-        dtC.Columns.Add(dcC)
-        Return dtC
+        Dim dt As New DataTable("Parameters")
+        Dim dc As DataColumn
+        dc = New DataColumn("strKey", GetType(String))
+        dt.Columns.Add(dc)
+        dc = New DataColumn("strValue", GetType(String))
+        dt.Columns.Add(dc)
+        dc = New DataColumn("strPC", GetType(String))
+        dt.Columns.Add(dc)
+        Return dt
     End Function
 
 

@@ -153,22 +153,22 @@ Namespace SmartParts
 		End Sub
 
 		Private Shared Sub CreateValueList(ByVal dataGrid1 As UltraWinGrid.UltraGrid, ByVal valueListName As String, ByVal dataList As DataView, ByVal Id As String, ByVal Name As String)
-			Dim vvl As ValueList = Nothing
+			Dim gridValueList As ValueList = Nothing
 
 			' The list is rebuilt only when its item count differs from the view's row count. A
-			' list with the same count but different rows keeps its old items, and vvl stays
+			' list with the same count but different rows keeps its old items, and gridValueList stays
 			' Nothing, so nothing is added and Tag is not updated.
 			If dataGrid1.DisplayLayout.ValueLists.Exists(valueListName) AndAlso dataGrid1.DisplayLayout.ValueLists(valueListName).ValueListItems.Count <> dataList.Count Then
 				dataGrid1.DisplayLayout.ValueLists.Remove(valueListName)
-				vvl = dataGrid1.DisplayLayout.ValueLists.Add(valueListName)
+				gridValueList = dataGrid1.DisplayLayout.ValueLists.Add(valueListName)
 			End If
 
 			' After the rebuild above, Exists is True again, so this branch only creates a list
 			' that was never there.
 			If Not dataGrid1.DisplayLayout.ValueLists.Exists(valueListName) Then
-				vvl = dataGrid1.DisplayLayout.ValueLists.Add(valueListName)
+				gridValueList = dataGrid1.DisplayLayout.ValueLists.Add(valueListName)
 			End If
-			If Not vvl Is Nothing Then
+			If Not gridValueList Is Nothing Then
 				For Each dv As DataRowView In dataList
 					Dim dr As DataRow = dv.Row
 					Dim vli As New ValueListItem()
@@ -176,11 +176,11 @@ Namespace SmartParts
 					vli.DataValue = dr(Id)
 					vli.DisplayText = dr(Name).ToString()
 
-					vvl.ValueListItems.Add(vli)
+					gridValueList.ValueListItems.Add(vli)
 				Next
 
 				' Tag keeps the source view, so the rows behind the list items can be found later.
-				vvl.Tag = dataList
+				gridValueList.Tag = dataList
 			End If
 		End Sub
 
