@@ -248,12 +248,10 @@ Public Class eaDepreciationClassFormUserControl
     ''' </summary>
     Private Function InValidState() As Boolean
         If (m_Controller.WorkItem.Status = Microsoft.Practices.CompositeUI.WorkItemStatus.Active) Then
-            Dim f1 As Boolean = GenericFormClass.EndEditBindingSource(bindingSourceeaDepreciationClass, m_Controller.WorkItem, Me)
-            If (f1) Then
+            If (GenericFormClass.EndEditBindingSource(bindingSourceeaDepreciationClass, m_Controller.WorkItem, Me)) Then
                 ' Delete mode skips validation, so a record with invalid fields can still be
                 ' deleted.
-                Dim f As Boolean = (m_BaseMethods.IsDelete() OrElse Not Me.errorProviderValidator1.HasErrors)
-                Return f
+                Return (m_BaseMethods.IsDelete() OrElse Not Me.errorProviderValidator1.HasErrors)
             End If
         End If
 

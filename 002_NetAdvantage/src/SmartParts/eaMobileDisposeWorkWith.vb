@@ -128,8 +128,7 @@ Partial Public Class eaMobileDisposeWorkWith
     ''' </summary>
     Public Overridable Sub FillData()
         Try
-            Dim s As String = m_FillByMethod
-            Select Case s
+            Select Case m_FillByMethod
                 Case "FillByReasonID"
                     FillFillByReasonID()
 

@@ -261,9 +261,7 @@ Partial Public Class vwCommsAssetTypeUserControl
 
     Public Shared Function GetParameterDataTable() As DataTable
 
-        Dim dtResturn As DataTable = Nothing
-
-        Return dtResturn
+        Return Nothing
 
     End Function
 
