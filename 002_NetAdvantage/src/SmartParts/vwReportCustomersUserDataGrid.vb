@@ -122,18 +122,18 @@ Namespace SmartParts
 
         Public Property Description() As String Implements ISmartPartInfo.Description
             Get
-                Return CType(m_Description, String)
+                Return m_Description
             End Get
             Set(ByVal Value As String)
-                m_Description = CType(Value, String)
+                m_Description = Value
             End Set
         End Property
         Public Property Title() As String Implements ISmartPartInfo.Title
             Get
-                Return CType(m_Title, String)
+                Return m_Title
             End Get
             Set(ByVal Value As String)
-                m_Title = CType(Value, String)
+                m_Title = Value
             End Set
         End Property
 
