@@ -164,7 +164,7 @@ Public Class eaAssetTypeFormUserControl
         ' The binding source and dseaAssetTypeDataSet1 must both follow the controller's dataset;
         ' Delete and ResumeBindingPostUpdate read the typed field, not the binding source.
         bindingSourceeaAssetType.DataSource = m_Controller.DataSet
-        dseaAssetTypeDataSet1 = CType(m_Controller.DataSet, eaAssetTypeDataSet)
+        dseaAssetTypeDataSet1 = m_Controller.DataSet
     End Sub
 #End Region
 
@@ -232,7 +232,7 @@ Public Class eaAssetTypeFormUserControl
                 ' Order matters: a fresh dataset gets one empty row, then the binding source and
                 ' the typed field are repointed before row 0 is read as the current row.
                 m_Controller.DataSet = New eaAssetTypeDataSet
-                DataSetUtil.AddEmptyRow(CType(m_Controller.DataSet, DataSet))
+                DataSetUtil.AddEmptyRow(m_Controller.DataSet)
                 ChangeBinding()
                 m_CurrentRow = m_Controller.DataSet.eaAssetType(0)
                 ' The new row inherits the parent key values held in m_ForeignKeys, so

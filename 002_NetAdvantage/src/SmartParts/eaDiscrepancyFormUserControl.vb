@@ -146,7 +146,7 @@ Namespace SmartParts
     <LocalCommandHandler("Save")> _
     Public Sub Save(ByVal sender As Object, ByVal e As System.EventArgs)
         If (InValidState()) Then
-            m_Controller.Update(CType(Me, Control))
+            m_Controller.Update(Me)
         End If
     End Sub
 
@@ -154,7 +154,7 @@ Namespace SmartParts
     Public Sub SaveAndClose(ByVal sender As Object, ByVal e As System.EventArgs)
         If (InValidState()) Then
             ' A failed update leaves the form open with the user's edits intact.
-            If (m_Controller.Update(CType(Me, Control))) Then
+            If (m_Controller.Update(Me)) Then
                 Me.ParentForm.DialogResult = DialogResult.OK
             End If
         End If
@@ -163,7 +163,7 @@ Namespace SmartParts
     <LocalCommandHandler("SaveAndNew")> _
     Public Sub SaveAndNew(ByVal sender As Object, ByVal e As System.EventArgs)
         If (InValidState()) Then
-            If (m_Controller.Update(CType(Me, Control))) Then
+            If (m_Controller.Update(Me)) Then
                 ' After a successful save, a new dataset with one empty row replaces the old one.
                 ' The form is rebound to it and the parent keys are copied again.
                 m_Controller.DataSet = New eaDiscrepancyDataSet
@@ -186,7 +186,7 @@ Namespace SmartParts
                 row.Delete()
             Next
             ' The dialog closes only if the update succeeds. A failed update leaves the form open.
-            If (m_Controller.Update(CType(Me, Control))) Then
+            If (m_Controller.Update(Me)) Then
                 Me.ParentForm.DialogResult = DialogResult.OK
             End If
         End If
@@ -207,7 +207,7 @@ Namespace SmartParts
 
     Private Function InValidState() As Boolean
         ' Returns False if the work item is no longer active or pending edits cannot be committed.
-        If m_Controller.WorkItem.Status = WorkItemStatus.Active AndAlso GenericFormClass.EndEditBindingSource(bindingSourceeaDiscrepancy, m_Controller.WorkItem, CType(Me, Control)) Then
+        If m_Controller.WorkItem.Status = WorkItemStatus.Active AndAlso GenericFormClass.EndEditBindingSource(bindingSourceeaDiscrepancy, m_Controller.WorkItem, Me) Then
             ' Validation errors are ignored in delete mode, so a record with invalid fields can
             ' still be deleted.
             If (Not m_BaseMethods.IsDelete) AndAlso errorProviderValidator1.HasErrors Then

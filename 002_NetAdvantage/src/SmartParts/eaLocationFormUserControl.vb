@@ -59,7 +59,7 @@ Partial Public Class eaLocationFormUserControl
     <CreateNew(), Browsable(False)> _
     Public Property eaLocationController() As Controllers.eaLocationController
         Get
-            Return CType(m_Controller, Controllers.eaLocationController)
+            Return m_Controller
         End Get
         Set(ByVal value As Controllers.eaLocationController)
             m_Controller = value
@@ -129,7 +129,7 @@ Partial Public Class eaLocationFormUserControl
 
     Private Sub RegisterBindingSources()
         ' The binding source is registered under this key only once per work item.
-        If Not CType(Me.eaLocationController, Controllers.eaLocationController).WorkItem.Items.Contains("eaLocation|eaLocation") Then
+        If Not Me.eaLocationController.WorkItem.Items.Contains("eaLocation|eaLocation") Then
             Me.eaLocationController.WorkItem.Items.Add(Me.bindingSourceeaLocation, "eaLocation|eaLocation")
         End If
     End Sub

@@ -190,7 +190,7 @@ Namespace SmartParts
                     DataSetUtil.AddEmptyRow(Me.eaMobileCheckOutController.DataSet)
                     ChangeBinding()
                     Me.m_CurrentRow = Me.eaMobileCheckOutController.DataSet.eaMobileCheckOut(0)
-                    DataSetUtil.CopyForeignKeyValues(DirectCast(m_CurrentRow, DataRow), m_ForeignKeys)
+                    DataSetUtil.CopyForeignKeyValues(m_CurrentRow, m_ForeignKeys)
                     SetFocusInFirstField()
                 End If
             End If

@@ -127,7 +127,7 @@ Partial Public Class eaMobileDisposeFormUserControl
         ' Both the binding source and the typed field must point at the controller's data set.
         ' SaveAndNew replaces that data set, so it has to call this again.
         Me.bindingSourceeaMobileDispose.DataSource = Me.m_Controller.DataSet
-        Me.dseaMobileDisposeDataSet1 = DirectCast(m_Controller.DataSet, eaMobileDisposeDataSet)
+        Me.dseaMobileDisposeDataSet1 = m_Controller.DataSet
 
     End Sub
 

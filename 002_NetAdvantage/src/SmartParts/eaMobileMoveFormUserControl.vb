@@ -110,7 +110,7 @@ Partial Public Class eaMobileMoveFormUserControl
             ' the caller are copied into it, and their fields are locked and hidden so the user
             ' cannot change them.
             Me.m_CurrentRow = CType(Me.bindingSourceeaMobileMove.AddNew(), DataRowView).Row
-            For Each column As String In DataSetUtil.CopyForeignKeyValues(CType(Me.m_CurrentRow, DataRow), foreignKeys)
+            For Each column As String In DataSetUtil.CopyForeignKeyValues(Me.m_CurrentRow, foreignKeys)
                 m_BaseMethods.SetReadOnly(column, True)
                 m_BaseMethods.GetLabelControl(column).Visible = False
                 m_BaseMethods.GetControl(column).Visible = False

@@ -114,7 +114,7 @@ Namespace SmartParts
                 'primer registro
                 m_CurrentRow = DirectCast(bindingSourceeaMobileNewAssetType.AddNew, DataRowView).Row
                 'copiar la fk
-                For Each key As String In DataSetUtil.CopyForeignKeyValues(CType(m_CurrentRow, DataRow), foreignKeys)
+                For Each key As String In DataSetUtil.CopyForeignKeyValues(m_CurrentRow, foreignKeys)
                     m_BaseMethods.SetReadOnly(key, True)
                     m_BaseMethods.GetLabelControl(key).Visible = False
                     m_BaseMethods.GetControl(key).Visible = False

@@ -139,7 +139,7 @@ Public Partial Class eaSiteFormUserControl
         ' Both the binding source and dseaSiteDataSet1 must follow the controller's dataset,
         ' because Delete and ResumeBindingPostUpdate read dseaSiteDataSet1.
         bindingSourceeaSite.DataSource = m_Controller.DataSet
-        dseaSiteDataSet1 = DirectCast(m_Controller.DataSet, eaSiteDataSet)
+        dseaSiteDataSet1 = m_Controller.DataSet
     End Sub
 
     <LocalCommandHandler("Close")> _
@@ -179,7 +179,7 @@ Public Partial Class eaSiteFormUserControl
                 ChangeBinding()
                 m_CurrentRow = m_Controller.DataSet.eaSite(0)
                 ' The new site gets the same foreign key values as the one it replaces.
-                DataSetUtil.CopyForeignKeyValues(m_CurrentRow, DirectCast(m_ForeignKeys, System.Data.DataRow))
+                DataSetUtil.CopyForeignKeyValues(m_CurrentRow, m_ForeignKeys)
                 SetFocusInFirstField()
             End If
         End If

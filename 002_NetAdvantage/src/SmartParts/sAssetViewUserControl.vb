@@ -186,13 +186,13 @@ Partial Public Class sAssetViewUserControl
 
         ' The text criteria are cleared before FillByRow is applied. The check box is not reset
         ' here.
-        CType(Me.textstrLocationName, UltraTextEditor).Text = ""
-        CType(Me.textstrSiteName, UltraTextEditor).Text = ""
-        CType(Me.textstrConditionDescription, UltraTextEditor).Text = ""
-        CType(Me.textstrSerialNo, UltraTextEditor).Text = ""
-        CType(Me.textstrDepartmentName, UltraTextEditor).Text = ""
-        CType(Me.textstrCategoryDescription, UltraTextEditor).Text = ""
-        CType(Me.textstrAssetNo, UltraTextEditor).Text = ""
+        Me.textstrLocationName.Text = ""
+        Me.textstrSiteName.Text = ""
+        Me.textstrConditionDescription.Text = ""
+        Me.textstrSerialNo.Text = ""
+        Me.textstrDepartmentName.Text = ""
+        Me.textstrCategoryDescription.Text = ""
+        Me.textstrAssetNo.Text = ""
 
         If Not (m_FillByRow Is Nothing) Then
             Dim parameters As String
@@ -203,7 +203,7 @@ Partial Public Class sAssetViewUserControl
             ' FillData still reads the hidden editor. A missing column or DBNull leaves the editor
             ' empty and visible.
             If m_FillByRow.Table.Columns.Contains("strLocationName") AndAlso m_FillByRow("strLocationName") IsNot DBNull.Value Then
-                FormHelperClass.SetValue(CType(Me.textstrLocationName, UltraTextEditor), CType(m_FillByRow("strLocationName").ToString, String), CType(m_FillByRow.Table.Columns("strLocationName").DataType, Type))
+                FormHelperClass.SetValue(Me.textstrLocationName, m_FillByRow("strLocationName").ToString, m_FillByRow.Table.Columns("strLocationName").DataType)
                 parameterSeted = True
                 Me.textstrLocationName.Visible = False
                 Me.label1strLocationName.Visible = False
@@ -211,7 +211,7 @@ Partial Public Class sAssetViewUserControl
             End If
 
             If m_FillByRow.Table.Columns.Contains("strSiteName") AndAlso m_FillByRow("strSiteName") IsNot DBNull.Value Then
-                FormHelperClass.SetValue(CType(Me.textstrSiteName, UltraTextEditor), CType(m_FillByRow("strSiteName").ToString, String), CType(m_FillByRow.Table.Columns("strSiteName").DataType, Type))
+                FormHelperClass.SetValue(Me.textstrSiteName, m_FillByRow("strSiteName").ToString, m_FillByRow.Table.Columns("strSiteName").DataType)
                 parameterSeted = True
                 Me.textstrSiteName.Visible = False
                 Me.label1strSiteName.Visible = False
@@ -219,7 +219,7 @@ Partial Public Class sAssetViewUserControl
             End If
 
             If m_FillByRow.Table.Columns.Contains("strConditionDescription") AndAlso m_FillByRow("strConditionDescription") IsNot DBNull.Value Then
-                FormHelperClass.SetValue(CType(Me.textstrConditionDescription, UltraTextEditor), CType(m_FillByRow("strConditionDescription").ToString, String), CType(m_FillByRow.Table.Columns("strConditionDescription").DataType, Type))
+                FormHelperClass.SetValue(Me.textstrConditionDescription, m_FillByRow("strConditionDescription").ToString, m_FillByRow.Table.Columns("strConditionDescription").DataType)
                 parameterSeted = True
                 Me.textstrConditionDescription.Visible = False
                 Me.label1strConditionDescription.Visible = False
@@ -227,7 +227,7 @@ Partial Public Class sAssetViewUserControl
             End If
 
             If m_FillByRow.Table.Columns.Contains("strSerialNo") AndAlso m_FillByRow("strSerialNo") IsNot DBNull.Value Then
-                FormHelperClass.SetValue(CType(Me.textstrSerialNo, UltraTextEditor), CType(m_FillByRow("strSerialNo").ToString, String), CType(m_FillByRow.Table.Columns("strSerialNo").DataType, Type))
+                FormHelperClass.SetValue(Me.textstrSerialNo, m_FillByRow("strSerialNo").ToString, m_FillByRow.Table.Columns("strSerialNo").DataType)
                 parameterSeted = True
                 Me.textstrSerialNo.Visible = False
                 Me.label1strSerialNo.Visible = False
@@ -235,7 +235,7 @@ Partial Public Class sAssetViewUserControl
             End If
 
             If m_FillByRow.Table.Columns.Contains("strDepartmentName") AndAlso m_FillByRow("strDepartmentName") IsNot DBNull.Value Then
-                FormHelperClass.SetValue(CType(Me.textstrDepartmentName, UltraTextEditor), CType(m_FillByRow("strDepartmentName").ToString, String), CType(m_FillByRow.Table.Columns("strDepartmentName").DataType, Type))
+                FormHelperClass.SetValue(Me.textstrDepartmentName, m_FillByRow("strDepartmentName").ToString, m_FillByRow.Table.Columns("strDepartmentName").DataType)
                 parameterSeted = True
                 Me.textstrDepartmentName.Visible = False
                 Me.label1strDepartmentName.Visible = False
@@ -243,7 +243,7 @@ Partial Public Class sAssetViewUserControl
             End If
 
             If m_FillByRow.Table.Columns.Contains("strCategoryDescription") AndAlso m_FillByRow("strCategoryDescription") IsNot DBNull.Value Then
-                FormHelperClass.SetValue(CType(Me.textstrCategoryDescription, UltraTextEditor), CType(m_FillByRow("strCategoryDescription").ToString, String), CType(m_FillByRow.Table.Columns("strCategoryDescription").DataType, Type))
+                FormHelperClass.SetValue(Me.textstrCategoryDescription, m_FillByRow("strCategoryDescription").ToString, m_FillByRow.Table.Columns("strCategoryDescription").DataType)
                 parameterSeted = True
                 Me.textstrCategoryDescription.Visible = False
                 Me.label1strCategoryDescription.Visible = False
@@ -251,7 +251,7 @@ Partial Public Class sAssetViewUserControl
             End If
 
             If m_FillByRow.Table.Columns.Contains("strAssetNo") AndAlso m_FillByRow("strAssetNo") IsNot DBNull.Value Then
-                FormHelperClass.SetValue(CType(Me.textstrAssetNo, UltraTextEditor), CType(m_FillByRow("strAssetNo").ToString, String), CType(m_FillByRow.Table.Columns("strAssetNo").DataType, Type))
+                FormHelperClass.SetValue(Me.textstrAssetNo, m_FillByRow("strAssetNo").ToString, m_FillByRow.Table.Columns("strAssetNo").DataType)
                 parameterSeted = True
                 Me.textstrAssetNo.Visible = False
                 Me.label1strAssetNo.Visible = False
@@ -260,7 +260,7 @@ Partial Public Class sAssetViewUserControl
 
             ' The boolean goes through ToString and is converted back using the column's DataType.
             If m_FillByRow.Table.Columns.Contains("boolIsDisposed") AndAlso m_FillByRow("boolIsDisposed") IsNot DBNull.Value Then
-                FormHelperClass.SetValue(CType(Me.checkboolIsDisposed, UltraCheckEditor), CType(m_FillByRow("boolIsDisposed").ToString, String), CType(m_FillByRow.Table.Columns("boolIsDisposed").DataType, Type))
+                FormHelperClass.SetValue(Me.checkboolIsDisposed, m_FillByRow("boolIsDisposed").ToString, m_FillByRow.Table.Columns("boolIsDisposed").DataType)
                 parameterSeted = True
                 Me.checkboolIsDisposed.Visible = False
                 Me.label1boolIsDisposed.Visible = False
@@ -303,14 +303,14 @@ Partial Public Class sAssetViewUserControl
 
         Try
 
-            userControlDataGridsAssetView.ParameterstrLocationName = CType(Me.textstrLocationName, UltraTextEditor).Text
-            userControlDataGridsAssetView.ParameterstrSiteName = CType(Me.textstrSiteName, UltraTextEditor).Text
-            userControlDataGridsAssetView.ParameterstrConditionDescription = CType(Me.textstrConditionDescription, UltraTextEditor).Text
-            userControlDataGridsAssetView.ParameterstrSerialNo = CType(Me.textstrSerialNo, UltraTextEditor).Text
-            userControlDataGridsAssetView.ParameterstrDepartmentName = CType(Me.textstrDepartmentName, UltraTextEditor).Text
-            userControlDataGridsAssetView.ParameterstrCategoryDescription = CType(Me.textstrCategoryDescription, UltraTextEditor).Text
-            userControlDataGridsAssetView.ParameterstrAssetNo = CType(Me.textstrAssetNo, UltraTextEditor).Text
-            userControlDataGridsAssetView.ParameterboolIsDisposed = CType(Me.checkboolIsDisposed, UltraCheckEditor).Checked
+            userControlDataGridsAssetView.ParameterstrLocationName = Me.textstrLocationName.Text
+            userControlDataGridsAssetView.ParameterstrSiteName = Me.textstrSiteName.Text
+            userControlDataGridsAssetView.ParameterstrConditionDescription = Me.textstrConditionDescription.Text
+            userControlDataGridsAssetView.ParameterstrSerialNo = Me.textstrSerialNo.Text
+            userControlDataGridsAssetView.ParameterstrDepartmentName = Me.textstrDepartmentName.Text
+            userControlDataGridsAssetView.ParameterstrCategoryDescription = Me.textstrCategoryDescription.Text
+            userControlDataGridsAssetView.ParameterstrAssetNo = Me.textstrAssetNo.Text
+            userControlDataGridsAssetView.ParameterboolIsDisposed = Me.checkboolIsDisposed.Checked
 
             userControlDataGridsAssetView.Fill()
 
@@ -355,14 +355,14 @@ Partial Public Class sAssetViewUserControl
         dt = GetParameterDataTable()
         dr = dt.NewRow()
 
-        dr.Item("strLocationName") = CType(Me.textstrLocationName, UltraTextEditor).Text
-        dr.Item("strSiteName") = CType(Me.textstrSiteName, UltraTextEditor).Text
-        dr.Item("strConditionDescription") = CType(Me.textstrConditionDescription, UltraTextEditor).Text
-        dr.Item("strSerialNo") = CType(Me.textstrSerialNo, UltraTextEditor).Text
-        dr.Item("strDepartmentName") = CType(Me.textstrDepartmentName, UltraTextEditor).Text
-        dr.Item("strCategoryDescription") = CType(Me.textstrCategoryDescription, UltraTextEditor).Text
-        dr.Item("strAssetNo") = CType(Me.textstrAssetNo, UltraTextEditor).Text
-        dr.Item("boolIsDisposed") = CType(Me.checkboolIsDisposed, UltraCheckEditor).Checked
+        dr.Item("strLocationName") = Me.textstrLocationName.Text
+        dr.Item("strSiteName") = Me.textstrSiteName.Text
+        dr.Item("strConditionDescription") = Me.textstrConditionDescription.Text
+        dr.Item("strSerialNo") = Me.textstrSerialNo.Text
+        dr.Item("strDepartmentName") = Me.textstrDepartmentName.Text
+        dr.Item("strCategoryDescription") = Me.textstrCategoryDescription.Text
+        dr.Item("strAssetNo") = Me.textstrAssetNo.Text
+        dr.Item("boolIsDisposed") = Me.checkboolIsDisposed.Checked
 
         Return dr
 

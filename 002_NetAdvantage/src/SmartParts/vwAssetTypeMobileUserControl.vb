@@ -272,9 +272,9 @@ Namespace SmartParts
             Dim myDataTable As DataTable = GetParameterDataTable()
             myRow = myDataTable.NewRow()
 
-            myRow("strAssetTypeName") = CStr(textstrAssetTypeName.Text)
+            myRow("strAssetTypeName") = textstrAssetTypeName.Text
 
-            myRow("strAssetTypeDescription") = CStr(textstrAssetTypeDescription.Text)
+            myRow("strAssetTypeDescription") = textstrAssetTypeDescription.Text
 
             Return myRow
         End Function

@@ -151,7 +151,7 @@ Public Class vwTransactionTypesUserControl
                 label1strTypeDescription.Visible = False
                 ' Each value is added with a leading comma, which Substring(1) later strips. For
                 ' example, "Sale" becomes ",Sale " and then "Sale ".
-                parms = parms & "," & CStr(m_FillByRow.Item("strTypeDescription").ToString()) & " "
+                parms = parms & "," & m_FillByRow.Item("strTypeDescription").ToString() & " "
             End If
             If ParameterSeted Then
                 If m_WorkWithMode = Deklarit.Practices.CompositeUI.WorkWithMode.Select Then

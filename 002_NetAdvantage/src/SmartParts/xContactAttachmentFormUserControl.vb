@@ -146,7 +146,7 @@ Public Class xContactAttachmentFormUserControl
             m_CurrentRow = CType(Me.bindingSourcexAttachment.AddNew(), System.Data.DataRowView).Row
 
             'ask unsetted foreign keys
-            For Each foreignKeyFieldName As String In DataSetUtil.CopyForeignKeyValues(CType(m_CurrentRow, DataRow), foreignKeys)
+            For Each foreignKeyFieldName As String In DataSetUtil.CopyForeignKeyValues(m_CurrentRow, foreignKeys)
                 ' Fields filled from the caller's foreign keys are locked and hidden, so the user
                 ' cannot change the parent link.
                 m_BaseMethods.SetReadOnly(foreignKeyFieldName, True)
@@ -230,7 +230,7 @@ Public Class xContactAttachmentFormUserControl
 
                 ' One row exists (the one in DataSet). So the rest of the code will be
                 ' executed from the first binding value change: AddNew, PositionChange or ViewRowValueChanged
-                DataSetUtil.CopyForeignKeyValues(CType(m_CurrentRow, DataRow), m_ForeignKeys)
+                DataSetUtil.CopyForeignKeyValues(m_CurrentRow, m_ForeignKeys)
                 SetFocusInFirstField()
             End If
         End If
