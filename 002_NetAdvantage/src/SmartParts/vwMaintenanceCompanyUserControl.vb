@@ -142,7 +142,7 @@ Inherits System.Windows.Forms.UserControl
     Me.userControlDataGridvwMaintenanceCompany.DataGrid.DisplayLayout.Override.AllowRowFiltering = Infragistics.Win.DefaultableBoolean.True
     Me.userControlDataGridvwMaintenanceCompany.DataGrid.DisplayLayout.ViewStyleBand = Infragistics.Win.UltraWinGrid.ViewStyleBand.OutlookGroupBy
 
-    Me.userControlDataGridvwMaintenanceCompany.DataGrid.DisplayLayout.Override.HeaderClickAction = CType(2, Infragistics.Win.UltraWinGrid.HeaderClickAction)
+    Me.userControlDataGridvwMaintenanceCompany.DataGrid.DisplayLayout.Override.HeaderClickAction = Infragistics.Win.UltraWinGrid.HeaderClickAction.SortSingle
 
     LoadDefault()
     ' The inner grid is built with FillAtStartup False, so this is the first fill. It is always
