@@ -136,9 +136,7 @@ Public Class vwReportAuditBySiteAndLocationUserDataGrid
 
 
 		' Data is loaded only at run time, so the designer never queries the provider.
-		Dim objRuntimeInitialized As Boolean = Not Me.DesignMode
-
-		If objRuntimeInitialized Then
+		If Not Me.DesignMode Then
 
             SetComboBoxColumnProperties(True)
 
