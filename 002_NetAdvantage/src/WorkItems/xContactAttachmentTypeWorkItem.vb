@@ -27,22 +27,22 @@ Public Class xContactAttachmentTypeWorkItem
         m_FormDefinitionDictionary.Add("xAttachmentType", New FormDefinition(Me, New xContactAttachmentTypeFormUserControl, StringResources.xContactAttachmentTypeName, StringResources.xContactAttachmentTypeDescription, "NetAdvantage"))
         Me.xAttachmentType.UICommandDefinitionContainer.Add(Constants.StandardCommandDefinitions.GetFormCommands(Me.xAttachmentType.Site))
 
-        Dim nuovoRelCommandDef As UICommandDefinition = Nothing
+        Dim relCommandDef As UICommandDefinition = Nothing
         ' New commands need Insert and View commands need Select, both checked on the related
         ' entity. The variable is reused, so each definition is added before the next New replaces
         ' it.
-        nuovoRelCommandDef = New UICommandDefinition("NeweaAssetAttachment", "eaAssetAttachment", Me.xAttachmentType.Site & ".New", 3, Nothing, DeklaritMode.Update)
-        nuovoRelCommandDef.PermissionName = "eaAssetAttachment.Insert"
-        Me.xAttachmentType.UICommandDefinitionContainer.Add(nuovoRelCommandDef)
-        nuovoRelCommandDef = New UICommandDefinition("VieweaAssetAttachment", "eaAssetAttachment", Me.xAttachmentType.Site & ".View", 3, Nothing, DeklaritMode.Update)
-        nuovoRelCommandDef.PermissionName = "eaAssetAttachment.Select"
-        Me.xAttachmentType.UICommandDefinitionContainer.Add(nuovoRelCommandDef)
-        nuovoRelCommandDef = New UICommandDefinition("NewxContactAttachment", "xContactAttachment", Me.xAttachmentType.Site & ".New", 3, Nothing, DeklaritMode.Update)
-        nuovoRelCommandDef.PermissionName = "xContactAttachment.Insert"
-        Me.xAttachmentType.UICommandDefinitionContainer.Add(nuovoRelCommandDef)
-        nuovoRelCommandDef = New UICommandDefinition("ViewxContactAttachment", "xContactAttachment", Me.xAttachmentType.Site & ".View", 3, Nothing, DeklaritMode.Update)
-        nuovoRelCommandDef.PermissionName = "xContactAttachment.Select"
-        Me.xAttachmentType.UICommandDefinitionContainer.Add(nuovoRelCommandDef)
+        relCommandDef = New UICommandDefinition("NeweaAssetAttachment", "eaAssetAttachment", Me.xAttachmentType.Site & ".New", 3, Nothing, DeklaritMode.Update)
+        relCommandDef.PermissionName = "eaAssetAttachment.Insert"
+        Me.xAttachmentType.UICommandDefinitionContainer.Add(relCommandDef)
+        relCommandDef = New UICommandDefinition("VieweaAssetAttachment", "eaAssetAttachment", Me.xAttachmentType.Site & ".View", 3, Nothing, DeklaritMode.Update)
+        relCommandDef.PermissionName = "eaAssetAttachment.Select"
+        Me.xAttachmentType.UICommandDefinitionContainer.Add(relCommandDef)
+        relCommandDef = New UICommandDefinition("NewxContactAttachment", "xContactAttachment", Me.xAttachmentType.Site & ".New", 3, Nothing, DeklaritMode.Update)
+        relCommandDef.PermissionName = "xContactAttachment.Insert"
+        Me.xAttachmentType.UICommandDefinitionContainer.Add(relCommandDef)
+        relCommandDef = New UICommandDefinition("ViewxContactAttachment", "xContactAttachment", Me.xAttachmentType.Site & ".View", 3, Nothing, DeklaritMode.Update)
+        relCommandDef.PermissionName = "xContactAttachment.Select"
+        Me.xAttachmentType.UICommandDefinitionContainer.Add(relCommandDef)
 
         ' The form and all its commands are registered before base initialization runs.
         MyBase.OnInitialized()
