@@ -24,12 +24,12 @@ Namespace Controllers
             If Not Nothing Is Me.CurrentRow Then
                 ' The list is fetched by a fixed name from the parent, so repeated commands reuse
                 ' one list instead of adding another. The name in Get and AddNew must match.
-                Dim creator As xAddressesWorkWithWorkItem = Me.WorkItem.Parent.Items.Get(Of xAddressesWorkWithWorkItem)("ZenlaRix.xAddressesFillByAddressTypeID")
-                If creator Is Nothing Then
-                    creator = Me.WorkItem.Parent.Items.AddNew(Of xAddressesWorkWithWorkItem)("ZenlaRix.xAddressesFillByAddressTypeID")
+                Dim workWithItem As xAddressesWorkWithWorkItem = Me.WorkItem.Parent.Items.Get(Of xAddressesWorkWithWorkItem)("ZenlaRix.xAddressesFillByAddressTypeID")
+                If workWithItem Is Nothing Then
+                    workWithItem = Me.WorkItem.Parent.Items.AddNew(Of xAddressesWorkWithWorkItem)("ZenlaRix.xAddressesFillByAddressTypeID")
                 End If
                 ' Requires a workspace named "main" in this work item.
-                creator.Show(Me.WorkItem.Workspaces("main"), "FillByAddressTypeID", Me.CurrentRow)
+                workWithItem.Show(Me.WorkItem.Workspaces("main"), "FillByAddressTypeID", Me.CurrentRow)
             End If
         End Sub
 #End Region

@@ -26,12 +26,12 @@ Namespace Controllers
             If Not Nothing Is Me.CurrentRow Then
                 ' The name is fixed per child type, so each command reuses its own list. Sharing a
                 ' name across types would break the typed Get.
-                Dim creator As eaAssetTypeWorkWithWorkItem = Me.WorkItem.Parent.Items.Get(Of eaAssetTypeWorkWithWorkItem)("ZenlaRix.eaAssetTypeFillByCompanyID")
-                If creator Is Nothing Then
-                    creator = Me.WorkItem.Parent.Items.AddNew(Of eaAssetTypeWorkWithWorkItem)("ZenlaRix.eaAssetTypeFillByCompanyID")
+                Dim workWithItem As eaAssetTypeWorkWithWorkItem = Me.WorkItem.Parent.Items.Get(Of eaAssetTypeWorkWithWorkItem)("ZenlaRix.eaAssetTypeFillByCompanyID")
+                If workWithItem Is Nothing Then
+                    workWithItem = Me.WorkItem.Parent.Items.AddNew(Of eaAssetTypeWorkWithWorkItem)("ZenlaRix.eaAssetTypeFillByCompanyID")
                 End If
                 ' All three handlers show their list in the workspace named "main".
-                creator.Show(Me.WorkItem.Workspaces("main"), "FillByCompanyID", Me.CurrentRow)
+                workWithItem.Show(Me.WorkItem.Workspaces("main"), "FillByCompanyID", Me.CurrentRow)
             End If
         End Sub
 #End Region
@@ -44,11 +44,11 @@ Namespace Controllers
         <Deklarit.Practices.CompositeUI.LocalCommandHandlerAttribute("xAddresses")> _
         Public Sub ShowxAddresses(ByVal sender As Object, ByVal e As EventArgs)
             If Not Nothing Is Me.CurrentRow Then
-                Dim creator As xAddressesWorkWithWorkItem = Me.WorkItem.Parent.Items.Get(Of xAddressesWorkWithWorkItem)("ZenlaRix.xAddressesFillByCompanyID")
-                If creator Is Nothing Then
-                    creator = Me.WorkItem.Parent.Items.AddNew(Of xAddressesWorkWithWorkItem)("ZenlaRix.xAddressesFillByCompanyID")
+                Dim workWithItem As xAddressesWorkWithWorkItem = Me.WorkItem.Parent.Items.Get(Of xAddressesWorkWithWorkItem)("ZenlaRix.xAddressesFillByCompanyID")
+                If workWithItem Is Nothing Then
+                    workWithItem = Me.WorkItem.Parent.Items.AddNew(Of xAddressesWorkWithWorkItem)("ZenlaRix.xAddressesFillByCompanyID")
                 End If
-                creator.Show(Me.WorkItem.Workspaces("main"), "FillByCompanyID", Me.CurrentRow)
+                workWithItem.Show(Me.WorkItem.Workspaces("main"), "FillByCompanyID", Me.CurrentRow)
             End If
         End Sub
 #End Region
@@ -61,11 +61,11 @@ Namespace Controllers
         <Deklarit.Practices.CompositeUI.LocalCommandHandlerAttribute("xContacts")> _
         Public Sub ShowxContacts(ByVal sender As Object, ByVal e As EventArgs)
             If Not Nothing Is Me.CurrentRow Then
-                Dim creator As xContactsWorkWithWorkItem = Me.WorkItem.Parent.Items.Get(Of xContactsWorkWithWorkItem)("ZenlaRix.xContactsFillByCompanyID")
-                If creator Is Nothing Then
-                    creator = Me.WorkItem.Parent.Items.AddNew(Of xContactsWorkWithWorkItem)("ZenlaRix.xContactsFillByCompanyID")
+                Dim workWithItem As xContactsWorkWithWorkItem = Me.WorkItem.Parent.Items.Get(Of xContactsWorkWithWorkItem)("ZenlaRix.xContactsFillByCompanyID")
+                If workWithItem Is Nothing Then
+                    workWithItem = Me.WorkItem.Parent.Items.AddNew(Of xContactsWorkWithWorkItem)("ZenlaRix.xContactsFillByCompanyID")
                 End If
-                creator.Show(Me.WorkItem.Workspaces("main"), "FillByCompanyID", Me.CurrentRow)
+                workWithItem.Show(Me.WorkItem.Workspaces("main"), "FillByCompanyID", Me.CurrentRow)
             End If
         End Sub
 #End Region

@@ -23,11 +23,11 @@ Namespace Controllers
         <Deklarit.Practices.CompositeUI.LocalCommandHandlerAttribute("eaAssetAttachment")> _
         Public Sub ShoweaAssetAttachment(ByVal sender As Object, ByVal e As EventArgs)
             If Not Nothing Is Me.CurrentRow Then
-                Dim creator As eaAssetAttachmentWorkWithWorkItem = Me.WorkItem.Parent.Items.Get(Of eaAssetAttachmentWorkWithWorkItem)("ZenlaRix.eaAssetAttachmentFillByAttachmentTypeID")
-                If creator Is Nothing Then
-                    creator = Me.WorkItem.Parent.Items.AddNew(Of eaAssetAttachmentWorkWithWorkItem)("ZenlaRix.eaAssetAttachmentFillByAttachmentTypeID")
+                Dim workWithItem As eaAssetAttachmentWorkWithWorkItem = Me.WorkItem.Parent.Items.Get(Of eaAssetAttachmentWorkWithWorkItem)("ZenlaRix.eaAssetAttachmentFillByAttachmentTypeID")
+                If workWithItem Is Nothing Then
+                    workWithItem = Me.WorkItem.Parent.Items.AddNew(Of eaAssetAttachmentWorkWithWorkItem)("ZenlaRix.eaAssetAttachmentFillByAttachmentTypeID")
                 End If
-                creator.Show(Me.WorkItem.Workspaces("main"), "FillByAttachmentTypeID", Me.CurrentRow)
+                workWithItem.Show(Me.WorkItem.Workspaces("main"), "FillByAttachmentTypeID", Me.CurrentRow)
             End If
         End Sub
 #End Region
@@ -41,11 +41,11 @@ Namespace Controllers
         <Deklarit.Practices.CompositeUI.LocalCommandHandlerAttribute("xContactAttachment")> _
         Public Sub ShowxContactAttachment(ByVal sender As Object, ByVal e As EventArgs)
             If Not Nothing Is Me.CurrentRow Then
-                Dim creator As xContactAttachmentWorkWithWorkItem = Me.WorkItem.Parent.Items.Get(Of xContactAttachmentWorkWithWorkItem)("ZenlaRix.xContactAttachmentFillByAttachmentTypeID")
-                If creator Is Nothing Then
-                    creator = Me.WorkItem.Parent.Items.AddNew(Of xContactAttachmentWorkWithWorkItem)("ZenlaRix.xContactAttachmentFillByAttachmentTypeID")
+                Dim workWithItem As xContactAttachmentWorkWithWorkItem = Me.WorkItem.Parent.Items.Get(Of xContactAttachmentWorkWithWorkItem)("ZenlaRix.xContactAttachmentFillByAttachmentTypeID")
+                If workWithItem Is Nothing Then
+                    workWithItem = Me.WorkItem.Parent.Items.AddNew(Of xContactAttachmentWorkWithWorkItem)("ZenlaRix.xContactAttachmentFillByAttachmentTypeID")
                 End If
-                creator.Show(Me.WorkItem.Workspaces("main"), "FillByAttachmentTypeID", Me.CurrentRow)
+                workWithItem.Show(Me.WorkItem.Workspaces("main"), "FillByAttachmentTypeID", Me.CurrentRow)
             End If
         End Sub
 #End Region
