@@ -54,21 +54,21 @@ Namespace WorkItems
             ' Each item is a fresh object, and only the variable is reused. Its PermissionName is
             ' set before Add. "New" items go under the form site plus ".New" and need the related
             ' Insert permission.
-            item = New UICommandDefinition("NeweaAssetType", "eaAssetType", Me.eaAssetCategory.Site & ".New", 3, Nothing, CType(2, DeklaritMode))
+            item = New UICommandDefinition("NeweaAssetType", "eaAssetType", Me.eaAssetCategory.Site & ".New", 3, Nothing, DeklaritMode.Update)
             item.PermissionName = "eaAssetType.Insert"
             Me.eaAssetCategory.UICommandDefinitionContainer.Add(item)
 
             ' "View" items go under ".View" and need the related Select permission.
-            item = New UICommandDefinition("VieweaAssetType", "eaAssetType", Me.eaAssetCategory.Site & ".View", 3, Nothing, CType(2, DeklaritMode))
+            item = New UICommandDefinition("VieweaAssetType", "eaAssetType", Me.eaAssetCategory.Site & ".View", 3, Nothing, DeklaritMode.Update)
             item.PermissionName = "eaAssetType.Select"
             Me.eaAssetCategory.UICommandDefinitionContainer.Add(item)
 
             ' The same New/View pair as above, repeated for the second related entity.
-            item = New UICommandDefinition("NeweaMobileNewAssetType", "eaMobileNewAssetType", Me.eaAssetCategory.Site & ".New", 3, Nothing, CType(2, DeklaritMode))
+            item = New UICommandDefinition("NeweaMobileNewAssetType", "eaMobileNewAssetType", Me.eaAssetCategory.Site & ".New", 3, Nothing, DeklaritMode.Update)
             item.PermissionName = "eaMobileNewAssetType.Insert"
             Me.eaAssetCategory.UICommandDefinitionContainer.Add(item)
 
-            item = New UICommandDefinition("VieweaMobileNewAssetType", "eaMobileNewAssetType", Me.eaAssetCategory.Site & ".View", 3, Nothing, CType(2, DeklaritMode))
+            item = New UICommandDefinition("VieweaMobileNewAssetType", "eaMobileNewAssetType", Me.eaAssetCategory.Site & ".View", 3, Nothing, DeklaritMode.Update)
             item.PermissionName = "eaMobileNewAssetType.Select"
             Me.eaAssetCategory.UICommandDefinitionContainer.Add(item)
 

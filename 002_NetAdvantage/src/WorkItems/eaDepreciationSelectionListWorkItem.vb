@@ -72,9 +72,9 @@ Namespace WorkItems
                                                 New UICommandDefinition("Refresh", Deklarit.Resources.Resources.toolRefresh, Site & ".Tasks", 3, Keys.F5, "eaDepreciation.Select"), _
                                                 New UICommandDefinition("FillAll", Deklarit.Resources.Resources.toolLoadAll, Site & ".Tasks", 9, Keys.F6, "eaDepreciation.Select"), _
                                                 New UICommandDefinition("Print", Deklarit.Resources.Resources.toolPrint, Site & ".Tasks", 5, Keys.Control Or Keys.P, "eaDepreciation.Select"), _
-                                                New UICommandDefinition("Export", Deklarit.Resources.Resources.toolExport, Site, False, True, CType(0, DeklaritMode)), _
+                                                New UICommandDefinition("Export", Deklarit.Resources.Resources.toolExport, Site, False, True, DeklaritMode.None), _
                                                 New UICommandDefinition("ExportExcel", Deklarit.Resources.Resources.toolExportExcel, Site & ".Export", 8, New Nullable(Of Keys), "eaDepreciation.Select"), _
-                                                New UICommandDefinition("Relationships", Deklarit.Resources.Resources.toolRelations, Site, False, True, CType(0, DeklaritMode))})
+                                                New UICommandDefinition("Relationships", Deklarit.Resources.Resources.toolRelations, Site, False, True, DeklaritMode.None)})
             End If
         End Sub
 

@@ -43,13 +43,13 @@ Namespace WorkItems
 
             ' Creates a discrepancy from the status form under Site & ".New". It is gated by
             ' eaDiscrepancy.Insert, not by a status permission.
-            commandDefinition = New UICommandDefinition("NeweaDiscrepancy", "eaDiscrepancy", Me.DiscrepancyStatus.Site & ".New", 3, New Nullable(Of System.Windows.Forms.Keys), CType(2, DeklaritMode))
+            commandDefinition = New UICommandDefinition("NeweaDiscrepancy", "eaDiscrepancy", Me.DiscrepancyStatus.Site & ".New", 3, New Nullable(Of System.Windows.Forms.Keys), DeklaritMode.Update)
             commandDefinition.PermissionName = "eaDiscrepancy.Insert"
             Me.DiscrepancyStatus.UICommandDefinitionContainer.Add(commandDefinition)
 
             ' Opens the related discrepancies under Site & ".View". It requires only
             ' eaDiscrepancy.Select.
-            commandDefinition = New UICommandDefinition("VieweaDiscrepancy", "eaDiscrepancy", Me.DiscrepancyStatus.Site & ".View", 3, New Nullable(Of System.Windows.Forms.Keys), CType(2, DeklaritMode))
+            commandDefinition = New UICommandDefinition("VieweaDiscrepancy", "eaDiscrepancy", Me.DiscrepancyStatus.Site & ".View", 3, New Nullable(Of System.Windows.Forms.Keys), DeklaritMode.Update)
             commandDefinition.PermissionName = "eaDiscrepancy.Select"
             Me.DiscrepancyStatus.UICommandDefinitionContainer.Add(commandDefinition)
 

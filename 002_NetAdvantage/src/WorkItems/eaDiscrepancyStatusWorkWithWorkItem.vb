@@ -35,10 +35,10 @@ Namespace WorkItems
                 New UICommandDefinition("Refresh", Deklarit.Resources.Resources.toolRefresh, Me.Site & ".Tasks", 3, Keys.F5, "eaDiscrepancyStatus.Select"), _
                 New UICommandDefinition("FillAll", Deklarit.Resources.Resources.toolLoadAll, Me.Site & ".Tasks", 9, Keys.F6, "eaDiscrepancyStatus.Select"), _
                 New UICommandDefinition("Print", Deklarit.Resources.Resources.toolPrint, Me.Site & ".Tasks", 5, Keys.Control Or Keys.P, "eaDiscrepancyStatus.Select"), _
-                New UICommandDefinition("Export", Deklarit.Resources.Resources.toolExport, Me.Site, False, True, CType(0, DeklaritMode)), _
+                New UICommandDefinition("Export", Deklarit.Resources.Resources.toolExport, Me.Site, False, True, DeklaritMode.None), _
                  New UICommandDefinition("ExportExcel", Deklarit.Resources.Resources.toolExportExcel, Me.Site & ".Export", 8, New Nullable(Of Keys), "eaDiscrepancyStatus.Select"), _
                 New UICommandDefinition("eaDiscrepancy", "eaDiscrepancy", Me.Site & ".Relationships", 11, New Nullable(Of Keys), "eaDiscrepancy.Select"), _
-                New UICommandDefinition("Relationships", Deklarit.Resources.Resources.toolRelations, Me.Site, False, True, CType(0, DeklaritMode))})
+                New UICommandDefinition("Relationships", Deklarit.Resources.Resources.toolRelations, Me.Site, False, True, DeklaritMode.None)})
         End Sub
 #End Region
 

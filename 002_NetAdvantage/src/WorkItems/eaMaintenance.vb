@@ -76,14 +76,14 @@ Public Class eaMaintenanceWorkItem
         'Add report command
         Dim command As UICommandDefinition = Nothing
         'NeweaAsset
-        command = New UICommandDefinition("NeweaAsset", "eaAsset", eaMaintenance.Site & ".New", 3, Nothing, CType(2, DeklaritMode))
+        command = New UICommandDefinition("NeweaAsset", "eaAsset", eaMaintenance.Site & ".New", 3, Nothing, DeklaritMode.Update)
         ' The asset commands on this form are gated by the asset permissions, not the maintenance
         ' ones. A user allowed to edit maintenance records but not to insert assets is not offered
         ' this command.
         command.PermissionName = "eaAsset.Insert"
         eaMaintenance.UICommandDefinitionContainer.Add(command)
         'VieweaAsset
-        command = New UICommandDefinition("VieweaAsset", "eaAsset", eaMaintenance.Site & ".View", 3, Nothing, CType(2, DeklaritMode))
+        command = New UICommandDefinition("VieweaAsset", "eaAsset", eaMaintenance.Site & ".View", 3, Nothing, DeklaritMode.Update)
         ' Opening a linked asset needs only eaAsset.Select.
         command.PermissionName = "eaAsset.Select"
         eaMaintenance.UICommandDefinitionContainer.Add(command)
