@@ -69,7 +69,7 @@ Namespace Controllers
             Dim w As eaSiteWorkItem = WorkItem.Items.AddNew(Of eaSiteWorkItem)()
             DataAdapterFactory.GeteaSiteDataAdapter().Fill(w.DataSet, fillByRow("SiteID"))
             Dim selectedRow As DataRow = Nothing
-            If w.RootForm.Show(DeklaritMode.selection, fillByRow, False) = DialogResult.OK Then _
+            If w.RootForm.Show(DeklaritMode.Update, fillByRow, False) = DialogResult.OK Then _
                 selectedRow = DataSetUtil.GetRootTable(w.DataSet).Rows(0)
             w.Terminate()
             WorkItem.Activate()

@@ -69,7 +69,7 @@ Namespace Controllers
             Dim w As eaMaintenanceOccursWorkItem = WorkItem.Items.AddNew(Of eaMaintenanceOccursWorkItem)()
             DataAdapterFactory.GeteaMaintenanceOccursDataAdapter().Fill(w.DataSet, fillByRow("MaintenanceOccursID"))
             Dim selectedRow As DataRow = Nothing
-            If w.RootForm.Show(DeklaritMode.selection, fillByRow, False) = DialogResult.OK Then _
+            If w.RootForm.Show(DeklaritMode.Update, fillByRow, False) = DialogResult.OK Then _
                 selectedRow = DataSetUtil.GetRootTable(w.DataSet).Rows(0)
             w.Terminate()
             WorkItem.Activate()

@@ -68,7 +68,7 @@ Namespace Controllers
             Dim w As eaAssetWorkItem = WorkItem.Items.AddNew(Of eaAssetWorkItem)()
             DataAdapterFactory.GeteaAssetDataAdapter().Fill(w.DataSet, fillByRow("AssetID"))
             Dim selectedRow As DataRow = Nothing
-            If w.RootForm.Show(DeklaritMode.selection, fillByRow, False) = DialogResult.OK Then _
+            If w.RootForm.Show(DeklaritMode.Update, fillByRow, False) = DialogResult.OK Then _
                 selectedRow = DataSetUtil.GetRootTable(w.DataSet).Rows(0)
             w.Terminate()
             WorkItem.Activate()
